@@ -1,0 +1,458 @@
+Imports MySql.Data.MySqlClient
+
+Partial Public Class Payments2
+    Inherits System.Windows.Forms.Form
+
+    Private Sub cmbSlip_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then
+            If RadioButton1.Checked = True Then
+                by_Slip()
+                showRecorddone()
+            ElseIf RadioButton4.Checked = True Then
+                data_sale()
+            ElseIf RadioButton5.Checked = True Then
+                data_pur_carpet()
+            ElseIf RadioButton2.Checked = True Then
+                listDue.Items.Clear()
+                listDone.Items.Clear()
+                Dim check As Boolean = False
+                Dim rd As MySqlDataReader
+                Dim str As String = ""
+                ' A table name cannot be bound as a parameter. It is looked up in finishingtype
+                ' and prefixed with "finishing", and if several rows match, the last one wins.
+                Dim sql As String = "select tablename from finishingtype where finishingname=@finishingname"
+                Dim cmd As New MySqlCommand(sql, con)
+                cmd.Parameters.AddWithValue("@finishingname", cmbId.Text)
+                rd = cmd.ExecuteReader
+                While rd.Read
+                    str = "finishing" & rd.GetString(0)
+                End While
+                rd.Close()
+                Dim cmd1 As New MySqlCommand
+                Dim cmd2 As New MySqlCommand
+                Dim c As String
+                Dim totrecieve As Decimal = 0
+                Dim j As Integer = 0
+                Dim k As Integer = 0
+                Dim dum As Decimal = 0
+                Dim g As Decimal = 0
+                Dim g1 As Decimal = 0
+                Dim t As Decimal = 0
+
+
+                Dim str1(2) As String
+                str1(0) = "select * from "
+                str1(1) = str
+                str1(2) = " where id=@id"
+                c = String.Concat(str1)
+                cmd1 = New MySqlCommand(c, con)
+                cmd1.Parameters.AddWithValue("@id", cmbSlip.Text)
+                rd = cmd1.ExecuteReader
+                While rd.Read
+                    ' A row is kept only when its column 14 date passes CheckGreaterMonth against
+                    ' both pickers.
+                    If CheckGreaterMonth(Datfrom.Text, rd.GetValue(14)) And CheckGreaterMonth(rd.GetValue(14), Datto.Text) Then
+                        Dim slip As String = ""
+                        listDue.Items.Add(rd.GetString(14))
+                        ' j is the index of the row just added. This holds because the list was
+                        ' cleared above and j goes up once per added row.
+                        listDue.Items(j).SubItems.Add(rd.GetString(7) & "/" & rd.GetString(2))
+                        slip = rd.GetString(2)
+                        Try
+
+                            If cmbId.Text = "BINDING" Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(10))
+                            ElseIf (cmbId.Text = "KHATTI") Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(10))
+                            ElseIf (cmbId.Text = "THOKAI") Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(10))
+
+
+                            ElseIf (cmbId.Text = "REPAIR") Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(10))
+                            Else
+                                listDue.Items(j).SubItems.Add(rd.GetString(11))
+                            End If
+                            listDue.Items(j).SubItems.Add("1")
+
+                            'if binding or khatti in run mtr to set  dim in sq mtr 
+
+                            If cmbId.Text = "BINDING" Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(11))
+                            ElseIf (cmbId.Text = "KHATTI") Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(11))
+                            ElseIf (cmbId.Text = "THOKAI") Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(11))
+
+
+                            ElseIf (cmbId.Text = "REPAIR") Then
+                                listDue.Items(j).SubItems.Add(rd.GetString(11))
+
+                            Else
+                                If (rd.GetString(4) = "M") Then
+
+                                    ' cAREA is shared state set by calculateArea. It is read here
+                                    ' and again for the amount, net and received cells further
+                                    ' down, so no other calculateArea call may run between them.
+                                    calculateArea(rd.GetString(11), "Meter")
+                                    listDue.Items(j).SubItems.Add(Format(cAREA, "0.00"))
+                                ElseIf (rd.GetString(4) = "F") Then
+                                    calculateArea(rd.GetString(11), "Feet")
+                                    listDue.Items(j).SubItems.Add(Format(cAREA, "0.00"))
+                                ElseIf (rd.GetString(4) = "Y") Then
+                                    calculateArea(rd.GetString(11), "Yard")
+                                    listDue.Items(j).SubItems.Add(Format(cAREA, "0.00"))
+                                ElseIf (rd.GetString(4) = "I") Then
+                                    calculateArea(rd.GetString(11), "Inch")
+                                    listDue.Items(j).SubItems.Add(Format(cAREA, "0.00"))
+                                ElseIf (rd.GetString(4) = "P") Then
+                                    calculateArea(rd.GetString(11), "Piece")
+                                    listDue.Items(j).SubItems.Add(Format(cAREA, "0.00"))
+                                End If
+
+                            End If
+
+                        Catch ex As Exception
+                            listDue.Items(j).SubItems.Add(rd.GetString(10))
+                            listDue.Items(j).SubItems.Add("1")
+                            listDue.Items(j).SubItems.Add("-")
+
+                        End Try
+
+                        listDue.Items(j).SubItems.Add(rd.GetString(12)) ' add rate 
+
+
+                        If (cmbId.Text = "BINDING") Then
+
+                            ' For the four length-priced types the amount is column 11 times the
+                            ' rate, for example 12.5 × 40 = 500. All other types use the area.
+                            listDue.Items(j).SubItems.Add(CDbl(rd.GetString(11)) * CDbl(rd.GetString(12)))
+
+                        ElseIf (cmbId.Text = "KHATTI") Then
+
+                            listDue.Items(j).SubItems.Add(CDbl(rd.GetString(11)) * CDbl(rd.GetString(12)))
+
+                        ElseIf (cmbId.Text = "THOKAI") Then
+
+                            ' The String operand is converted implicitly, which compiles only with
+                            ' Option Strict Off.
+                            listDue.Items(j).SubItems.Add((rd.GetString(11)) * CDbl(rd.GetString(12)))
+
+                        ElseIf (cmbId.Text = "REPAIR") Then
+
+                            listDue.Items(j).SubItems.Add((rd.GetString(11)) * CDbl(rd.GetString(12)))
+                        Else
+                            listDue.Items(j).SubItems.Add((cAREA) * CDbl(rd.GetString(12)))
+                        End If
+
+                        listDue.Items(j).SubItems.Add(rd.GetString(15))
+
+                        If (cmbId.Text = "BINDING") Then
+                            ' The net is the amount minus column 15, for example 500 - 50 = 450.
+                            listDue.Items(j).SubItems.Add(CDbl(rd.GetString(11)) * CDbl(rd.GetString(12)) - CDbl(rd.GetString(15)))
+                        ElseIf (cmbId.Text = "KHATTI") Then
+                            listDue.Items(j).SubItems.Add(CDbl(rd.GetString(11)) * CDbl(rd.GetString(12)) - CDbl(rd.GetString(15)))
+                        ElseIf (cmbId.Text = "THOKAI") Then
+                            listDue.Items(j).SubItems.Add(CDbl(rd.GetString(11)) * CDbl(rd.GetString(12)) - CDbl(rd.GetString(15)))
+
+                        ElseIf (cmbId.Text = "REPAIR") Then
+                            listDue.Items(j).SubItems.Add(CDbl(rd.GetString(11)) * CDbl(rd.GetString(12)) - CDbl(rd.GetString(15)))
+                        Else
+                            listDue.Items(j).SubItems.Add((cAREA) * CDbl(rd.GetString(12)) - CDbl(rd.GetString(15)))
+                        End If
+
+                        ' Column 9 is always "0.00", and the totals row copies that value. In this
+                        ' mode the due label therefore always shows 0.
+                        listDue.Items(j).SubItems.Add("0.00")
+
+                        If (cmbId.Text = "BINDING") Then
+                            totrecieve = "0"
+                            ' The amount is multiplied by 0.0206 and rounded to two places through
+                            ' Format, for example 500 × 0.0206 = 10.30.
+                            totrecieve = Format((CDbl(rd.GetString(11)) * CDbl(rd.GetString(12))) * 0.0206, "0.00")
+                        ElseIf (cmbId.Text = "KHATTI") Then
+                            totrecieve = "0"
+                            totrecieve = Format((CDbl(rd.GetString(11)) * CDbl(rd.GetString(12))) * 0.0206, "0.00")
+                        ElseIf (cmbId.Text = "THOKAI") Then
+                            totrecieve = "0"
+                            totrecieve = Format((CDbl(rd.GetString(11)) * CDbl(rd.GetString(12))) * 0.0206, "0.00")
+
+
+                        ElseIf (cmbId.Text = "REPAIR") Then
+                            totrecieve = "0"
+                            totrecieve = Format((CDbl(rd.GetString(11)) * CDbl(rd.GetString(12))) * 0.0206, "0.00")
+
+                        Else
+                            totrecieve = "0"
+                            totrecieve = Format((CDbl(cAREA) * CDbl(rd.GetString(12))) * 0.0206, "0.00")
+                        End If
+                        listDue.Items(j).SubItems.Add(totrecieve)
+
+                        ' The column 6 and column 8 sums have no Try, so non-numeric text ends the
+                        ' handler. Unparseable values in columns 7 and 10 are skipped.
+                        t = t + listDue.Items(j).SubItems(6).Text
+
+                        g = g + listDue.Items(j).SubItems(8).Text
+                        Try
+                            g1 = g1 + listDue.Items(j).SubItems(10).Text
+                        Catch ex As Exception
+                        End Try
+
+                        Try
+                            dum = dum + listDue.Items(j).SubItems(7).Text
+                        Catch ex As Exception
+                        End Try
+
+                        j += 1
+                        k = k + 1
+                    End If
+                End While
+                rd.Close()
+
+                ' The totals row is appended last, and its cells line up with the data columns:
+                ' count in 2, amount in 6, column 15 in 7, net in 8, due in 9, received in 10. The
+                ' summary below reads it as the last row.
+                listDue.Items.Add("")
+                listDue.Items(j).BackColor = Color.LightSkyBlue
+                listDue.Items(j).SubItems.Add("Tot.Pcs")
+                listDue.Items(j).SubItems.Add(k)
+                listDue.Items(j).SubItems.Add("")
+                listDue.Items(j).SubItems.Add("")
+                listDue.Items(j).SubItems.Add("")
+                listDue.Items(j).SubItems.Add(t)
+                listDue.Items(j).SubItems.Add(dum)
+                listDue.Items(j).SubItems.Add(g)
+                listDue.Items(j).SubItems.Add("0.00")
+                listDue.Items(j).SubItems.Add(g1)
+                showRecorddone()
+
+
+            ElseIf RadioButton3.Checked = True Then
+
+                data_prchase_by_id()
+            End If
+
+            ' x > 0 needs at least one data row plus the totals row. With no matching records the
+            ' labels keep their old values.
+            Dim x = 0
+            x = listDue.Items.Count - 1
+            Dim total As Decimal = 0
+            Dim due As Decimal = 0
+            Dim bal As Decimal = 0
+            If x > 0 Then
+
+                total = CDec(listDue.Items(x).SubItems(8).Text)
+                due = CDec(listDue.Items(x).SubItems(9).Text)
+
+                Dim amttot As Decimal = 0
+                Try
+
+                    ' The paid amount is column 1 minus column 2 of the last listDone row. If
+                    ' listDone is empty, the index is -1 and the catch sets the amount to 0.
+                    amttot = CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(1).Text)) - CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(2).Text))
+
+
+                Catch ex As Exception
+                    amttot = 0
+                End Try
+                ' For example, total 450 + due 0 - paid 200 = balance 250.
+                bal = CDec(total + due) - CDec(amttot)
+                lbdue.Text = Format(total, "0.00")
+                lbDone.Text = Format(amttot, "0.00")
+                Label18.Text = Format(due, "0.00")
+                lbBal.Text = Format(bal, "0.00")
+            End If
+        End If
+    End Sub
+
+    Private Sub cmbSlip_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' RadioButton6 selects saving net balance entries. The other path calls save() and resets
+        ' the form-level i.
+        If RadioButton6.Checked = False Then
+            save()
+            i = 0
+        Else
+            savenet()
+        End If
+    End Sub
+    Function savenet() As Boolean
+        Try
+
+            ' This local i hides the form-level i.
+            Dim i As Integer = 0
+            If listPayEntry.Items.Count = 0 Then
+                MsgBox("No Record For Save", MsgBoxStyle.Information, "Empty Recordlist")
+                Exit Function
+            End If
+
+            For i = 0 To listPayEntry.Items.Count - 1
+                ' The values are positional, so the parameter order must match the netbal column
+                ' order. The order is subitem 2, item text, subitem 4, subitem 3, subitem 6.
+                Dim sq As String = "insert into netbal values(@p1,@p2,@p3,@p4,@p5)"
+                Dim cmd As New MySqlCommand(sq, con)
+                cmd.Parameters.AddWithValue("@p1", listPayEntry.Items(i).SubItems(2).Text)
+                cmd.Parameters.AddWithValue("@p2", listPayEntry.Items(i).Text)
+                cmd.Parameters.AddWithValue("@p3", listPayEntry.Items(i).SubItems(4).Text)
+                cmd.Parameters.AddWithValue("@p4", listPayEntry.Items(i).SubItems(3).Text)
+                cmd.Parameters.AddWithValue("@p5", listPayEntry.Items(i).SubItems(6).Text)
+                ' Each row is inserted by its own command. If one fails, the rows before it stay
+                ' inserted, no message is shown and the lists are not cleared.
+                cmd.ExecuteNonQuery()
+            Next
+            MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
+            listDue.Items.Clear()
+            listDone.Items.Clear()
+            listPayEntry.Items.Clear()
+            cmbSlip.Text = ""
+
+
+        Catch ex As Exception
+
+        End Try
+    End Function
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+
+
+        If RadioButton1.Checked = True Then
+            load_slip_byid()
+
+        Else
+
+        End If
+
+        If (RadioButton1.Checked = True) Then
+
+            by_id()
+            showRecorddone()
+        ElseIf (RadioButton3.Checked = True) Then
+            data_prchase_by_id()
+        ElseIf RadioButton4.Checked = True Then
+            data_sale()
+        ElseIf RadioButton5.Checked = True Then
+            data_pur_carpet()
+
+        End If
+
+        Dim x = 0
+        x = listDue.Items.Count - 1
+        Dim total As Decimal = 0
+        Dim due As Decimal = 0
+        Dim bal As Decimal = 0
+        If x > 0 Then
+
+            total = CDec(listDue.Items(x).SubItems(8).Text)
+            due = CDec(listDue.Items(x).SubItems(9).Text)
+
+            Dim amttot As Decimal = 0
+
+            ' listDone must hold at least one row here, because the index is Count - 1 and this
+            ' step has no Try.
+            amttot = CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(1).Text)) - CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(2).Text))
+
+            bal = CDec(total + due) - CDec(amttot)
+            lbdue.Text = Format(total, "0.00")
+            lbDone.Text = Format(amttot, "0.00")
+            Label18.Text = Format(due, "0.00")
+            lbBal.Text = Format(bal, "0.00")
+        End If
+    End Sub
+    ''' <summary>
+    ''' Lists one row per distinct (slipno, len) pair in recieved for the selected id. A slip stored
+    ''' with two len codes yields two rows. The outer reader stays open on con2, so the inner
+    ''' queries run on con and con1, because Connector/NET allows only one open reader per
+    ''' connection.
+    ''' </summary>
+    Function showRecord() As Boolean
+        listDue.Items.Clear()
+        Dim rd As MySqlDataReader
+        Dim i As Integer = 0
+        Dim cmd1 As MySqlCommand
+        ' con2 is opened and closed here, and con1 is opened and closed on every pass. con must
+        ' already be open.
+        con2.Open()
+        Dim sql As String = "select distinct(slipno),len from recieved where  id=@id "
+
+        cmd1 = New MySqlCommand(sql, con2)
+        cmd1.Parameters.AddWithValue("@id", cmbId.Text)
+        rd = cmd1.ExecuteReader
+        While rd.Read
+
+            Dim totout As Double = 0
+            Dim rate As Double = 0
+            Dim track As Double = 0
+            Dim bal As Double = 0
+            Dim cal As Double = 0
+            sql = "select * from recieved where slipno=@slipno and id=@id "
+            Dim cmd As New MySqlCommand(sql, con)
+            cmd.Parameters.AddWithValue("@slipno", rd.GetValue(0))
+            cmd.Parameters.AddWithValue("@id", cmbId.Text)
+            Dim rdr As MySqlDataReader = cmd.ExecuteReader
+            While rdr.Read
+                totout = totout + rdr.GetValue(8)
+
+                ' The unit code comes from the outer reader's len column. An unknown code skips
+                ' calculateArea, so cAREA keeps the value from the previous call.
+                If rd.GetValue(1) = "M" Then
+                    calculateArea(rdr.GetValue(11), "Meter")
+                ElseIf rd.GetValue(1) = "F" Then
+                    calculateArea(rdr.GetValue(11), "Feet")
+                ElseIf rd.GetValue(1) = "Y" Then
+                    calculateArea(rdr.GetValue(11), "Yard")
+                ElseIf rd.GetValue(1) = "I" Then
+                    calculateArea(rdr.GetValue(11), "Inch")
+                ElseIf rd.GetValue(1) = "P" Then
+                    calculateArea(rdr.GetValue(11), "Piece")
+                End If
+
+                ' track sums area times column 7, and cal = track * rate. For example, area 6.00 ×
+                ' 2 pieces = 12, and at rate 50 that gives 600; with 400 already out, bal = 200.
+                track = track + (Convert.ToDouble(cAREA) * CDbl(rdr.GetString(7)))
+            End While
+            rdr.Close()
+
+            con1.Open()
+            sql = "select weavingrate from isumasterrate where slipno=@slipno and id=@id"
+
+            Dim cmd11 As New MySqlCommand(sql, con1)
+            cmd11.Parameters.AddWithValue("@slipno", rd.GetValue(0))
+            cmd11.Parameters.AddWithValue("@id", cmbId.Text)
+            Dim rda As MySqlDataReader = cmd11.ExecuteReader
+            ' If several rate rows match, the last one wins. If none match, rate stays 0 and cal
+            ' is 0.
+            While rda.Read
+                rate = CDbl(rda.GetValue(0))
+            End While
+            rda.Close()
+            con1.Close()
+
+            con1.Open()
+            sql = "select distinct(recdate) from recieved  where slipno=@slipno and id=@id "
+            cmd = New MySqlCommand(sql, con1)
+            cmd.Parameters.AddWithValue("@slipno", rd.GetValue(0))
+            cmd.Parameters.AddWithValue("@id", cmbId.Text)
+            Dim rddr As MySqlDataReader = cmd.ExecuteReader
+            ' Only the first distinct recdate is read, and it becomes the row's date cell.
+            rddr.Read()
+            cal = track * rate
+            bal = cal - totout
+            listDue.Items.Add(rddr.GetValue(0))
+            listDue.Items(i).SubItems.Add(rd.GetValue(0))
+            listDue.Items(i).SubItems.Add(Format(cal, "0.00"))
+            listDue.Items(i).SubItems.Add(Format(totout, "0.00"))
+            listDue.Items(i).SubItems.Add(Format(bal, "0.00"))
+            i = i + 1
+            rddr.Close()
+            con1.Close()
+
+        End While
+        rd.Close()
+        con2.Close()
+
+    End Function
+
+End Class

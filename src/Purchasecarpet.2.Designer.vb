@@ -1,0 +1,59 @@
+Partial Class Purchasecarpet
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents id_nam As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lbacarpetno As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents btnPrintToExcel As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents btnaddlist As System.Windows.Forms.Button
+    Friend WithEvents btncancel As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Panelprinttype As System.Windows.Forms.Panel
+    Friend WithEvents btnpanelSave As System.Windows.Forms.Button
+    Friend WithEvents RadioTemporary As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioFinished As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioRaw As System.Windows.Forms.RadioButton
+
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents cmbsiz As ComboBox
+    Friend WithEvents cmbcolor As ComboBox
+    Friend WithEvents cmbdesign As ComboBox
+    Friend WithEvents cmbquality As ComboBox
+    Friend WithEvents cmbdat As DateTimePicker
+    Friend WithEvents txtremark As TextBox
+    Friend WithEvents txtremarks As TextBox
+    Friend WithEvents txtbalance As TextBox
+    Friend WithEvents txttotal As TextBox
+    Friend WithEvents txtpanelty As TextBox
+    Friend WithEvents txtrate As TextBox
+End Class

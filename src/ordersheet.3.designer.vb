@@ -1,0 +1,4 @@
+Partial Class ordersheet
+    Inherits System.Windows.Forms.Form
+
+End Class
