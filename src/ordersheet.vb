@@ -3,7 +3,7 @@ Partial Public Class ordersheet
     Dim StrtBale As Integer = 1
     Dim EnBale As Integer = 1
     Dim TotQuantity As Long = 0
-    Dim x As Integer = 0, i As Integer = 0, listRow As Integer, gloQnty As Integer
+    Dim x As Integer = 0, i As Integer = 0
     Dim len As Char = "M"
     Dim strAltBale() As String
     Dim fst As Boolean = False

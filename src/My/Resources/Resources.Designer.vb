@@ -101,6 +101,13 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property head_telmetia() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("head_telmetia", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
         Friend ReadOnly Property head1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("head1", resourceCulture)

@@ -1,0 +1,18 @@
+DROP TABLE IF EXISTS buyertemplates;
+CREATE TABLE buyertemplates (
+  buyercode varchar(255) DEFAULT NULL,
+  exporter varchar(255) DEFAULT NULL,
+  buyerifother varchar(255) DEFAULT NULL,
+  consignee varchar(255) DEFAULT NULL,
+  exporterref varchar(255) DEFAULT NULL,
+  notifyaddress varchar(255) DEFAULT NULL,
+  precarriageby varchar(255) DEFAULT NULL,
+  placeofreceipt varchar(255) DEFAULT NULL,
+  countryoforgin varchar(255) DEFAULT NULL,
+  countryoffinal varchar(255) DEFAULT NULL,
+  vesselfilghtno varchar(255) DEFAULT NULL,
+  portofloading varchar(255) DEFAULT NULL,
+  portofdischarge varchar(255) DEFAULT NULL,
+  finaldestination varchar(255) DEFAULT NULL,
+  termofpayment varchar(255) DEFAULT NULL
+);

@@ -1,0 +1,4 @@
+DROP TABLE IF EXISTS color;
+CREATE TABLE color (
+  color varchar(255) DEFAULT NULL
+);

@@ -1,0 +1,4 @@
+DROP TABLE IF EXISTS design;
+CREATE TABLE design (
+  design varchar(255) DEFAULT NULL
+);

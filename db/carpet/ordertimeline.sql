@@ -1,0 +1,26 @@
+DROP TABLE IF EXISTS ordertimeline;
+CREATE TABLE ordertimeline (
+  orderno varchar(255) DEFAULT NULL,
+  c1 varchar(255) DEFAULT NULL,
+  c2 varchar(255) DEFAULT NULL,
+  c3 varchar(255) DEFAULT NULL,
+  c4 varchar(255) DEFAULT NULL,
+  c5 varchar(255) DEFAULT NULL,
+  c6 varchar(255) DEFAULT NULL,
+  c7 varchar(255) DEFAULT NULL,
+  c8 varchar(255) DEFAULT NULL,
+  c9 varchar(255) DEFAULT NULL,
+  c10 varchar(255) DEFAULT NULL,
+  c11 varchar(255) DEFAULT NULL,
+  c12 varchar(255) DEFAULT NULL,
+  c13 varchar(255) DEFAULT NULL,
+  c14 varchar(255) DEFAULT NULL,
+  c15 varchar(255) DEFAULT NULL,
+  c16 varchar(255) DEFAULT NULL,
+  c17 varchar(255) DEFAULT NULL,
+  c18 varchar(255) DEFAULT NULL,
+  c19 varchar(255) DEFAULT NULL,
+  c20 varchar(255) DEFAULT NULL,
+  c21 varchar(255) DEFAULT NULL,
+  c22 varchar(255) DEFAULT NULL
+);

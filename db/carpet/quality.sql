@@ -1,0 +1,4 @@
+DROP TABLE IF EXISTS quality;
+CREATE TABLE quality (
+  quality varchar(255) DEFAULT NULL
+);

@@ -1,0 +1,4 @@
+DROP TABLE IF EXISTS shape;
+CREATE TABLE shape (
+  shape varchar(255) DEFAULT NULL
+);

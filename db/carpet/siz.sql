@@ -1,0 +1,4 @@
+DROP TABLE IF EXISTS siz;
+CREATE TABLE siz (
+  siz varchar(255) DEFAULT NULL
+);
