@@ -483,7 +483,7 @@ Public Class DirectStockEntry
             ' Answering No saves nothing to stock. Either way the Rejected box is cleared and the
             ' function ends, skipping the main stock inserts.
             If dr = Windows.Forms.DialogResult.Yes Then
-                qry = "insert into rawstock values(@osno,@baleno,@quality,@design,@size,@color,@shape, '1', @unit,@rejected, @remarks,0)"
+                qry = "insert into rawstock(osno,baleno,quality,design,siz,color,shape,instock,len,rejected,remarks,tno) values(@osno,@baleno,@quality,@design,@size,@color,@shape, '1', @unit,@rejected, @remarks,0)"
                 Dim cmd As New MySqlCommand(qry, con)
                 cmd.Parameters.AddWithValue("@osno", cbOrdNo.Text)
                 cmd.Parameters.AddWithValue("@baleno", txtBaleNo.Text)
@@ -551,7 +551,7 @@ Public Class DirectStockEntry
         ' This is a separate If, not ElseIf. The two stock buttons share Panel2, so only one of
         ' them can be checked.
         If rbFinishedStock.Checked = True Then
-            qry = "insert into finishedstock values(@osno,@baleno,@quality,@design,@size,@color,@shape, '1', @unit,@rejected, @remarks,@date,0)"
+            qry = "insert into finishedstock(osno,baleno,quality,design,siz,color,shape,instock,len,rejected,remarks,recdat,tno) values(@osno,@baleno,@quality,@design,@size,@color,@shape, '1', @unit,@rejected, @remarks,@date,0)"
             Dim cmd As New MySqlCommand(qry, con)
             cmd.Parameters.AddWithValue("@osno", cbOrdNo.Text)
             cmd.Parameters.AddWithValue("@baleno", txtBaleNo.Text)

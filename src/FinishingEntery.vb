@@ -145,7 +145,7 @@ Public Class FinishingEntery
                 ' insert fails, the Finishing row already written stays.
                 mycmd.ExecuteNonQuery()
 
-                Dim sql2 As String = "insert into rawstock values(@osno,@bale,@quality,@design,@size,@color,@shape,@status,@meter,@type,@remarks,@dat)"
+                Dim sql2 As String = "insert into rawstock(osno,baleno,quality,design,siz,color,shape,instock,len,rejected,remarks,recdat) values(@osno,@bale,@quality,@design,@size,@color,@shape,@status,@meter,@type,@remarks,@dat)"
                 Dim mycmd2 As New MySqlCommand(sql2, con)
                 mycmd2.Parameters.AddWithValue("@osno", txtosno.Text)
                 mycmd2.Parameters.AddWithValue("@bale", txtbale.Text)

@@ -96,12 +96,14 @@ Public Class Finishingtype
         ' ShowDialog blocks until the editor closes.
         fform.ShowDialog()
         fform.Focus()
+        load_data()
     End Sub
 
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         Dim fform As Editfinishingtype = New Editfinishingtype
         fform.ShowDialog()
         fform.Focus()
+        load_data()
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged

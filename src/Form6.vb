@@ -301,7 +301,7 @@ Public Class Form6
 
                         Catch ex As Exception
                             rdr.Close()
-                            str2 = "insert into materials values(@material,@submaterial,@quantity,'Kg.')"
+                            str2 = "insert into materials(material,submaterial,quantity,type) values(@material,@submaterial,@quantity,'Kg.')"
                             cmd1 = New MySqlCommand(str2, con)
                             cmd1.Parameters.AddWithValue("@material", ListView2.Items(i).Text)
                             cmd1.Parameters.AddWithValue("@submaterial", TextBox7.Text)
@@ -403,7 +403,7 @@ Public Class Form6
 
                             Catch ex As Exception
                                 rdr.Close()
-                                str2 = "insert into materials values(@material,@submaterial,@quantity,'Kg.')"
+                                str2 = "insert into materials(material,submaterial,quantity,type) values(@material,@submaterial,@quantity,'Kg.')"
                                 cmd1 = New MySqlCommand(str2, con)
                                 cmd1.Parameters.AddWithValue("@material", ListView1.Items(i).Text)
                                 cmd1.Parameters.AddWithValue("@submaterial", ListView1.Items(i).SubItems(1).Text)
@@ -552,7 +552,7 @@ Public Class Form6
 
                         Catch ex As Exception
                             rdr.Close()
-                            str2 = "insert into materials values(@material,@submaterial,@quantity,'Kg.')"
+                            str2 = "insert into materials(material,submaterial,quantity,type) values(@material,@submaterial,@quantity,'Kg.')"
                             cmd1 = New MySqlCommand(str2, con)
                             cmd1.Parameters.AddWithValue("@material", ListView1.Items(i).Text)
                             cmd1.Parameters.AddWithValue("@submaterial", ListView1.Items(i).SubItems(6).Text)

@@ -203,7 +203,7 @@ Partial Public Class Form7
 
         ' Order numbers are collected first and the reader is closed, so con is free for the
         ' sheetdetails reader in this loop.
-        For x = 0 To ar.Count - 1
+        For x As Integer = 0 To ar.Count - 1
             str1 = "select * from  sheetdetails where osno=@osno"
             da = New MySqlCommand(str1, con)
             da.Parameters.AddWithValue("@osno", ar(x))

@@ -396,7 +396,7 @@ Partial Public Class Invice
     End Function
 
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If CheckBox6.Checked = True Then
             new_invoice()
         Else
@@ -487,7 +487,7 @@ Partial Public Class Invice
         End Try
 
     End Function
-    Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
         Dim index As Integer = 0
 
         indexes = ListView2.SelectedIndices

@@ -528,7 +528,7 @@ Partial Public Class Issuematerial
                     Try
                         ' A new material type starts with quantity '0' and unit 'Kg. '. Insert
                         ' errors are ignored, and the row stays in the list either way.
-                        query = "insert into materials values(@material,@submaterial,'0','Kg. ')"
+                        query = "insert into materials(material,submaterial,quantity,type) values(@material,@submaterial,'0','Kg. ')"
                         cmd = New MySqlCommand(query, con)
                         cmd.Parameters.AddWithValue("@material", cmbmaterial.Text)
                         cmd.Parameters.AddWithValue("@submaterial", cmbsubmaterial.Text)

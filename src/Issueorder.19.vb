@@ -104,7 +104,7 @@ Partial Public Class Issueorder
                     Try
                         ' Unknown pairs start at quantity 0 with unit 'Kg. '. An insert failure is
                         ' ignored, and the list row is kept.
-                        Dim ckk As MySqlCommand = New MySqlCommand("insert into materials values(@material,@submaterial,@quantity,'Kg. ')", con)
+                        Dim ckk As MySqlCommand = New MySqlCommand("insert into materials(material,submaterial,quantity,type) values(@material,@submaterial,@quantity,'Kg. ')", con)
                         ckk.Parameters.AddWithValue("@material", cmbmaterial.Text)
                         ckk.Parameters.AddWithValue("@submaterial", cmbsubmaterial.Text)
                         ckk.Parameters.AddWithValue("@quantity", 0)

@@ -24,7 +24,7 @@ Partial Public Class Issueorder2
         Dim eb As String
 
 
-        For x = 0 To list.Items.Count - 1
+        For x As Integer = 0 To list.Items.Count - 1
             If list.Items(x).Checked = True Then
                 len = list.Items(x).SubItems(1).Text.Length
 

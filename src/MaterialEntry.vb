@@ -41,9 +41,8 @@ Public Class MaterialEntry
             ' as typed.
             Dim uppercase As String = txtmaterial.Text.ToUpper
 
-            ' The insert has no column list, so the materials columns must be in the order
-            ' material, submaterial, quantity, type.
-            Dim value As String = "insert into materials values(@material, @submaterial, @quantity, @type)"
+            ' The insert fills the columns material, submaterial, quantity and type.
+            Dim value As String = "insert into materials(material,submaterial,quantity,type) values(@material, @submaterial, @quantity, @type)"
             Dim cmd As MySqlCommand = New MySqlCommand(value, con)
             cmd.Parameters.AddWithValue("@material", uppercase)
             cmd.Parameters.AddWithValue("@submaterial", cmbsubmaterial.Text)

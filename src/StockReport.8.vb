@@ -318,7 +318,7 @@ Partial Public Class StockReport
         End Try
     End Function
 
-    Private Sub StockReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StockReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         finshing()
         lodosno()
     End Sub

@@ -741,7 +741,7 @@ Public Class finishing
                         Try
                             ' Eleven values in stock-table order. '1' marks the carpet as in
                             ' stock, and 'NO' is a fixed value for the tenth column.
-                            Dim ss As String = "insert into " & getPlace & " values(@osno, @baleno, @quality, @design, @siz, @color, @shape, '1', @len,'NO', @remarks)"
+                            Dim ss As String = "insert into " & getPlace & "(osno,baleno,quality,design,siz,color,shape,instock,len,rejected,remarks) values(@osno, @baleno, @quality, @design, @siz, @color, @shape, '1', @len,'NO', @remarks)"
                             Dim mmcd As MySqlCommand = New MySqlCommand(ss, con)
                             mmcd.Parameters.AddWithValue("@osno", ListView2.Items(i).Text)
                             mmcd.Parameters.AddWithValue("@baleno", ListView2.Items(i).SubItems(1).Text)
@@ -884,7 +884,7 @@ Public Class finishing
                             Try
                                 ' Length and remarks come from the process-view positions 4 and 5.
                                 ' 'No' fills the same tenth column as in the stock branch.
-                                Dim strr2 As String = "insert into " & getPlace & " values (@osno, @baleno, @quality, @design, @siz, @color, @shape, '1', @len, 'No', @remarks)"
+                                Dim strr2 As String = "insert into " & getPlace & "(osno,baleno,quality,design,siz,color,shape,instock,len,rejected,remarks) values (@osno, @baleno, @quality, @design, @siz, @color, @shape, '1', @len, 'No', @remarks)"
                                 Dim cmd2 As MySqlCommand = New MySqlCommand(strr2, con)
                                 cmd2.Parameters.AddWithValue("@osno", ListView2.Items(i).Text)
                                 cmd2.Parameters.AddWithValue("@baleno", ListView2.Items(i).SubItems(1).Text)

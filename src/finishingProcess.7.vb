@@ -500,7 +500,7 @@ Partial Public Class finishingProcess
                         ' Copies rawstock columns 0 to 12 by position. Column 7 becomes the
                         ' literal 1 and column 11 becomes the receive date, so the target table
                         ' must share rawstock's column layout.
-                        updatestocko = "insert into " & stock & " values(@v0, @v1, @v2, @v3, @v4, @v5, @v6, 1 ,@v8,@v9,@v10,@rdate,@v12 )"
+                        updatestocko = "insert into " & stock & "(osno,baleno,quality,design,siz,color,shape,instock,len,rejected,remarks,recdat,tno) values(@v0, @v1, @v2, @v3, @v4, @v5, @v6, 1 ,@v8,@v9,@v10,@rdate,@v12 )"
                         Dim cmd_sstocks8 As New MySqlCommand(updatestocko, con)
                         cmd_sstocks8.Parameters.AddWithValue("@v0", "" & read_sstock3.GetValue(0))
                         cmd_sstocks8.Parameters.AddWithValue("@v1", "" & read_sstock3.GetValue(1))

@@ -245,7 +245,7 @@ Public Class material_ordr_agnst_req
             ' taken from column 5.
             If flag = False Then
                 Dim insert2 As String
-                insert2 = "insert into materials  values(@material,@submaterial,'0',@type)"
+                insert2 = "insert into materials(material,submaterial,quantity,type) values(@material,@submaterial,'0',@type)"
                 cmd2 = New MySqlCommand(insert2, con)
                 cmd2.Parameters.AddWithValue("@material", listview1.Items(i).Text)
                 cmd2.Parameters.AddWithValue("@submaterial", listview1.Items(i).SubItems(1).Text)

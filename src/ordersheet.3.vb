@@ -157,7 +157,7 @@ finish:
         Try
             Dim sql As String
 
-            sql = "insert into osdates values(@osno,@pono,@ostart,@ocomp)"
+            sql = "insert into osdates(osno,pono,ostart,ocomp) values(@osno,@pono,@ostart,@ocomp)"
 
             Dim cmd As New MySqlCommand(sql, con)
             cmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
