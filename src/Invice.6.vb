@@ -487,6 +487,14 @@ Partial Public Class Invice
         End Try
 
     End Function
+    Private Sub Invice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Same rows as Invice_new.load_inf: packing list, invoice, buyer code, order no.-date.
+        Dim dr As MySqlDataReader = New MySqlCommand("select g.packinglistno, g.invoiceno, ifnull((select max(i.buyercode) from packinginfo i where i.packinglistno=g.packinglistno),''), concat(g.ordersheetno,'-',g.orderdate) from packinggeneral g", con).ExecuteReader
+        While dr.Read
+            ListView2.Items.Add(New ListViewItem(New String() {dr.GetString(0), dr.GetString(1), dr.GetString(2), dr.GetString(3)}))
+        End While
+        dr.Close()
+    End Sub
     Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
         Dim index As Integer = 0
 

@@ -94,7 +94,7 @@ Partial Public Class Invice_new
 
 
 
-    Private Sub Invice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Invice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         load_inf()
         Panel1.Visible = False
         Panel15.Visible = False

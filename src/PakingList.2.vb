@@ -15,7 +15,7 @@ Partial Public Class PakingList
 
     End Sub
 
-    Private Sub cmbOrderSheetNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbOrderSheetNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrderSheetNo.SelectedIndexChanged
         Dim str As String
         str = "select dat from ordersheet where osno=@osno"
         Dim cmd As New MySqlCommand(str, con)
@@ -297,14 +297,14 @@ Partial Public Class PakingList
         Dim qltyIndex As Integer
         Dim check As Boolean = False
 
-        ' The carpet number must match column 0 of a row still in stocks.
+        ' The carpet number must match column 0 of a row still in stocks, unless packed without stock.
         For i As Integer = 0 To stocks.Items.Count - 1
             If stocks.Items(i).SubItems(0).Text = txtcarpetno.Text Then
                 check = True
                 Exit For
             End If
         Next
-        If check = False Then
+        If check = False And Not rbnWithoutStock.Checked Then
             MsgBox("This Carpet No. Not Exists.", MsgBoxStyle.Critical, "Not Exists")
             txtcarpetno.Focus()
             Exit Sub

@@ -382,7 +382,7 @@ Partial Public Class PakingList
 
     End Function
 
-    Private Sub txtCarpetNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCarpetNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcarpetno.KeyDown
 
 
         If e.KeyCode = Keys.Enter Then
@@ -440,9 +440,7 @@ Partial Public Class PakingList
     End Sub
 
     Private Sub rdFinishedStock_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdFinishedStock.CheckedChanged
-
-
-
+        If rdFinishedStock.Checked Then load_data()
     End Sub
     Public Function loadCarpetNoFromList() As Boolean
         ' Suggestions are rebuilt from stocks column 0, so they always follow the last load.
@@ -465,7 +463,7 @@ Partial Public Class PakingList
     End Function
 
     Private Sub rbnRawStock_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbnRawStock.CheckedChanged
-
+        If rbnRawStock.Checked Then load_data()
     End Sub
 
     Private Sub cmbSelectedOrderNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSelectedOrderNo.SelectedIndexChanged

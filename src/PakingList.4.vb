@@ -54,6 +54,9 @@ Partial Public Class PakingList
                 MsgBox("Please Select Quality,Design,Color,Size or Only Quality or Only Design or Only Color or Only Size ")
             End Try
 
+        ElseIf rdFinishedStock.Checked Or rbnRawStock.Checked Then
+            tableSelection()
+            str = "select baleno,quality,design,color,siz,instock,osno,len,shape,tno from " & tablename & " where instock=1"
         Else
 
             ' Stock Group Corrected
@@ -113,6 +116,8 @@ Partial Public Class PakingList
     End Function
 
     Private Sub rbnSelectedOrderNo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbnSelectedOrderNo.CheckedChanged
+        cmbSelectedOrderNo.Enabled = rbnSelectedOrderNo.Checked
+        If rbnSelectedOrderNo.Checked Then LoadOrderNo()
     End Sub
 
     ''' <summary>
@@ -147,6 +152,8 @@ Partial Public Class PakingList
     End Function
 
     Private Sub rbnWithoutStock_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbnWithoutStock.CheckedChanged
+        ' Without stock the carpet is typed in, so no stock rows are offered.
+        If rbnWithoutStock.Checked Then stocks.Items.Clear()
     End Sub
 
     Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click

@@ -127,7 +127,7 @@ Partial Public Class PakingList
         releaseObject(oSheet)
     End Function
 
-    Private Sub txtPackingListno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPackingListno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPackingListno.TextChanged
 
     End Sub
 
@@ -520,7 +520,8 @@ Partial Public Class PakingList
 
     End Sub
 
-    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        ' Packing details are edited by reopening the list (Load Packing List) and saving the update.
+        Button11_Click(sender, e)
     End Sub
 End Class

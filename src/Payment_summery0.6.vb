@@ -346,4 +346,21 @@ Partial Public Class Payment_summery0
             Tot_pcs = 0
         Next
     End Sub
+    ' The loaders that Button2 and showpaymnt call are the 0 variants of this file and .5.
+    Sub load_datallpursum()
+        load_datallpursum0()
+    End Sub
+
+    Sub load_datapursum()
+        load_datapursum0()
+    End Sub
+
+    Sub load_datallpursummat()
+        load_datallpursummat0()
+    End Sub
+
+    Sub load_datapursummat()
+        load_datapursummat0()
+    End Sub
+
 End Class

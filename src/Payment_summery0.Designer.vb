@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Payment_summery0
     Inherits System.Windows.Forms.Form
 

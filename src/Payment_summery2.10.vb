@@ -456,4 +456,19 @@ Partial Public Class Payment_summery2
 
     End Sub
 
+    ''' <summary>
+    ''' Single-party form of load_datallpursum: the slips of cmbnam, or only the slip in cmbbilno.
+    ''' </summary>
+    Public Sub load_datapursum()
+        load_datallpursum()
+        If cmbbilno.Text = "" Then Exit Sub
+        For i As Integer = ListView1.Items.Count - 1 To 0 Step -1
+            If ListView1.Items(i).SubItems(2).Text <> cmbbilno.Text Then ListView1.Items.RemoveAt(i)
+        Next
+    End Sub
+
+    Sub load_datapursummat()
+        load_datapursummat0()
+    End Sub
+
 End Class

@@ -22,7 +22,7 @@ Partial Public Class Payment_summery2
         Dim pp As Integer = 0
 
         Dim d2 As String
-        Dim rc, y As Integer
+        Dim rc, x, y As Integer
         Dim multcnt As Decimal
         Dim c4 As String
         '/////////////////////////////////////////////////////////////////////

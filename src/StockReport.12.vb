@@ -444,4 +444,79 @@ Partial Public Class StockReport
         End If
     End Sub
 
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
+        If ListBox6.SelectedItem = Nothing Then
+            MsgBox("Please Select One Value in Color", vbInformation, "Selection Error")
+        Else
+            ListBox5.Items.Add(ListBox6.SelectedItem)
+            ListBox6.Items.Remove(ListBox6.SelectedItem)
+        End If
+    End Sub
+
+    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
+        If ListBox8.SelectedItem = Nothing Then
+            MsgBox("Please Select One Value in Size", vbInformation, "Selection Error")
+        Else
+            ListBox7.Items.Add(ListBox8.SelectedItem)
+            ListBox8.Items.Remove(ListBox8.SelectedItem)
+        End If
+    End Sub
+
+    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
+        For z = 0 To ListBox8.Items.Count - 1
+            ListBox7.Items.Add(ListBox8.Items.Item(z))
+        Next
+        ListBox8.Items.Clear()
+    End Sub
+
+    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
+        If ListBox7.SelectedItem = Nothing Then
+            MsgBox("Please Select One Value in Selected Size", vbInformation, "Selection Error")
+        Else
+            ListBox8.Items.Add(ListBox7.SelectedItem)
+            ListBox7.Items.Remove(ListBox7.SelectedItem)
+        End If
+    End Sub
+
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
+        For z = 0 To ListBox7.Items.Count - 1
+            ListBox8.Items.Add(ListBox7.Items.Item(z))
+        Next
+        ListBox7.Items.Clear()
+    End Sub
+
+    Private Sub RadioButton12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton12.CheckedChanged
+        ListBox8.Enabled = True
+        ListBox7.Enabled = True
+        Button29.Enabled = True
+        Button28.Enabled = True
+        Button27.Enabled = True
+        Button26.Enabled = True
+        loadSize()
+    End Sub
+
+    Private Sub RadioButton14_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton14.CheckedChanged
+        ListBox8.Enabled = False
+        ListBox7.Enabled = False
+        Button29.Enabled = False
+        Button28.Enabled = False
+        Button27.Enabled = False
+        Button26.Enabled = False
+        loadSize()
+    End Sub
+
+    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
+        ' Qnty wise, chart wise or carpet-number wise (by order number when RadioButton13 is checked)
+        If RadioButton15.Checked = True Then
+            printSize()
+        ElseIf RadioButton16.Checked = True Then
+            chartprnt()
+        ElseIf RadioButton13.Checked = True Then
+            prnt_osno()
+        ElseIf RadioButton14.Checked = True Then
+            prnt_crptnowisall()
+        Else
+            prnt_crptnowise()
+        End If
+    End Sub
 End Class

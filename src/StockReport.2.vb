@@ -412,4 +412,16 @@ Partial Public Class StockReport
     End Function
 
 
+    'Splits a size at the first "x" into Len and Bre (as StockDetail does)
+    Function SeperateSize(ByVal CarpetSize As String) As Boolean
+        Len = ""
+        Bre = ""
+        For i As Integer = 1 To CarpetSize.Length
+            If Mid(CarpetSize, i, 1) = "x" Or Mid(CarpetSize, i, 1) = "X" Then
+                Len = Trim(Mid(CarpetSize, 1, (i - 1)))
+                Bre = Trim(Mid(CarpetSize, (i + 1)))
+                Exit For
+            End If
+        Next
+    End Function
 End Class

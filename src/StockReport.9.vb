@@ -245,4 +245,69 @@ Partial Public Class StockReport
         'quality setting(out)......
 
     End Function
+    'Colour twin of printDesign: one row a colour from row 7 in columns 5 to 8, then the grand total
+    Public Function printColor() As Boolean
+        Dim colno As Integer = 7
+        Dim st_totalArea As Double = 0
+        Dim st_tpcs As Integer = 0
+        Dim colors As New List(Of String)
+        Dim xlt As New Excel.Application
+        Dim xlw As Excel.Workbook = xlt.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\color.xls")
+        Dim xls As Excel.Worksheet = xlw.Worksheets("sheet1")
+
+        If RadioButton9.Checked = True Then
+            For Each c In ListBox5.Items
+                colors.Add(CStr(c))
+            Next
+        Else
+            Dim cmmd As New MySqlCommand("select distinct(color) from finishedstock where instock=1 order by color", con)
+            Dim drd As MySqlDataReader = cmmd.ExecuteReader
+            While drd.Read
+                colors.Add(drd.GetValue(0).ToString)
+            End While
+            drd.Close()
+        End If
+        If CheckBox29.Checked = True Then xls.Cells(6, 8) = "Order No"
+        For Each clr As String In colors
+            Dim rr As String = "select * from finishedstock where color=@color and instock=1"
+            If CheckBox29.Checked = True Then rr = rr & " and osno=@osno"
+            Dim cmmd1 As New MySqlCommand(rr, con)
+            cmmd1.Parameters.AddWithValue("@color", clr)
+            cmmd1.Parameters.AddWithValue("@osno", Me.ComboBox4.Text)
+            Dim drd1 As MySqlDataReader = cmmd1.ExecuteReader
+            Dim st_pcs As Integer = 0
+            Dim st_area As Double = 0
+            While drd1.Read
+                st_pcs += 1
+                If Trim(drd1.GetValue(8)) = "M" Then
+                    calculateArea(drd1.GetValue(4), "Meter")
+                ElseIf Trim(drd1.GetValue(8)) = "F" Or Trim(drd1.GetValue(8)) = "Y" Then
+                    calculateArea(drd1.GetValue(4), "Yard")
+                End If
+                st_area += CDbl(cAREA)
+            End While
+            drd1.Close()
+            If st_pcs > 0 Then
+                xls.Cells(colno, 5) = "'" & clr
+                xls.Cells(colno, 6) = st_pcs
+                xls.Cells(colno, 7) = st_area
+                If CheckBox29.Checked = True Then xls.Cells(colno, 8) = Me.ComboBox4.Text
+                st_totalArea += st_area
+                st_tpcs += st_pcs
+                colno = colno + 1
+            End If
+        Next
+        xls.Cells(colno + 2, 5) = "Grand Total:"
+        xls.Cells(colno + 2, 6) = st_tpcs
+        xls.Cells(colno + 2, 7) = st_totalArea
+        xlt.Application.Visible = True
+        Try
+            xlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Me.Label19.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+            releaseObject(xlt)
+            releaseObject(xlw)
+            releaseObject(xls)
+        Catch ex As Exception
+            MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
+        End Try
+    End Function
 End Class

@@ -33,6 +33,13 @@ Partial Public Class finishingProcess
     Private lenec1 As String = "---"
     Private lenec2 As String = "---"
     Private clear_row As Boolean = False
+    Private indexrec As ListView.SelectedIndexCollection
+    Private indexupdate As ListView.SelectedIndexCollection
+    Private indupdate As Integer
+    Private indexissurec As ListView.SelectedIndexCollection
+    Private indissurec As Integer
+    Private tableRecIsu As String
+    Private lenoptionRec As String
 
     Public Sub New()
         InitializeComponent()

@@ -496,7 +496,7 @@ Partial Public Class ordersheet
 
     End Sub
 
-    Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
 
     End Sub
 
@@ -560,12 +560,82 @@ Partial Public Class ordersheet
         End If
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         mtr_fet_lodsz()
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         del()
+
+    End Sub
+
+    Private Sub ordersheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        loadAll()
+        createBaleNo()
+        cmplt_ordsht()
+        loadTemp()
+        dt_visbletr()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the selected line. A saved line (up to listRow) leaves sheetdetails and orderoptions
+    ''' and the header total, unless some of it is already issued.
+    ''' </summary>
+    Function del() As Boolean
+        If list.SelectedIndices.Count = 0 Then Exit Function
+        Dim i As Integer = list.SelectedIndices(0)
+        If MsgBox("Are you sure to Delete This Carpet?", MsgBoxStyle.YesNo, "Delete Data") = MsgBoxResult.No Then Exit Function
+        If i <= listRow Then
+            Dim cmd As New MySqlCommand("select isueqnty from sheetdetails where osno=@osno and tno=@tno", con)
+            cmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
+            cmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
+            If Val(cmd.ExecuteScalar & "") > 0 Then
+                MsgBox("This Order Already Issued,You Can't Delete.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Not Allow")
+                Exit Function
+            End If
+            For Each sql As String In {"delete from sheetdetails where osno=@osno and tno=@tno", "delete from orderoptions where osno=@osno and tno=@tno", "update ordersheet set totqnty=totqnty-@qty where osno=@osno"}
+                cmd = New MySqlCommand(sql, con)
+                cmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
+                cmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
+                cmd.Parameters.AddWithValue("@qty", list.Items(i).SubItems(5).Text)
+                cmd.ExecuteNonQuery()
+            Next
+            listRow = listRow - 1
+        End If
+        list.Items.RemoveAt(i)
+        Panel12.Visible = False
+    End Function
+
+    ''' <summary>
+    ''' Removes a line not yet saved from the list (and from the sheet total).
+    ''' </summary>
+    Private Sub Btnpdelt2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnpdelt2.Click
+        TotQuantity = TotQuantity - list.Items(ind).SubItems(5).Text
+        list.Items.RemoveAt(ind)
+        Panel12.Visible = False
+    End Sub
+
+    Private Sub txtPqnty_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPqnty.LostFocus
+        txtPqnty_TextChanged(sender, e)
+    End Sub
+
+    Private Sub txtsize_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsize.KeyPress
+        cmbPsize_KeyPress(sender, e)
+    End Sub
+
+    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
+
+    End Sub
+
+    Private Sub Panel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel4.Paint, Panel6.Paint, Panel12.Paint
+
+    End Sub
+
+    Private Sub cmbPsize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPsize.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub txtpono_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtpono.TextChanged
 
     End Sub
 End Class
