@@ -18,7 +18,7 @@ cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/* "$BIN/"
 filter=""
 [ -n "$ONLY" ] && filter="-namespace $ONLY"
 set +e
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$BIN/xunit.console.exe" "$BIN/TORVAVIK.Tests.dll" -parallel none -noshadow $filter -xml "$OUT/results.xml"
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" timeout ${TEST_TIMEOUT:-2400} mono "$BIN/xunit.console.exe" "$BIN/TORVAVIK.Tests.dll" -parallel none -noshadow $filter -xml "$OUT/results.xml"
 rc=$?
 python3 - "$OUT/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET

@@ -15,14 +15,14 @@ Public Class AllStockReport
         Dim MyReader As MySqlDataReader = Nothing
         Dim MyReader1 As MySqlDataReader = Nothing
         Try
-            Dim SQL As String = "select quality, design, siz, color, shape, len from finishedstock where instock='1'"
+            Dim SQL As String = "select quality, design, siz, color, shape, len from finishedstock where instock='1' order by quality, design, siz, color, shape"
             Dim MyCommand As New MySqlCommand(SQL, con)
             MyReader = MyCommand.ExecuteReader()
             Do While MyReader.Read()
                 ' Reset for each group because qnty is a field that calArea also reads.
                 qnty = 0
                 Dim k As Integer = 0
-                SQL = "select instock from finishedstock where quality=@quality and design=@design and siz=@siz and color=@color and shape=@shape"
+                SQL = "select instock from finishedstock where quality=@quality and design=@design and siz=@siz and color=@color and shape=@shape and instock='1'"
                 ' The inner query runs on con1 because con still has the outer reader open, and a
                 ' MySQL connection allows only one open reader at a time.
                 Dim MyCommand1 As New MySqlCommand(SQL, con1)
@@ -32,8 +32,8 @@ Public Class AllStockReport
                 MyCommand1.Parameters.AddWithValue("@color", MyReader.GetValue(3))
                 MyCommand1.Parameters.AddWithValue("@shape", MyReader.GetValue(4))
                 MyReader1 = MyCommand1.ExecuteReader()
-                ' Counts every row with this quality, design, size, colour and shape, whatever its
-                ' instock value.
+                ' Counts the in-stock rows with this quality, design, size, colour and shape; the
+                ' outer rows are ordered so, and the group's rows are skipped below.
                 Do While MyReader1.Read
                     qnty = qnty + 1
                     k = k + 1
@@ -59,7 +59,8 @@ Public Class AllStockReport
                 calArea()
                 ListView2.Items(i).SubItems.Add(totarea)
                 i = i + 1
-                For j As Integer = 0 To k - 1
+                ' The group's first row is already read, so its other k - 1 rows are skipped.
+                For j As Integer = 0 To k - 2
                     MyReader.Read()
                 Next
             Loop

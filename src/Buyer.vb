@@ -93,6 +93,7 @@ Public Class Buyer
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
         ' Buyer_Load reads Buyer_update, so it is cleared before the form closes.
         Buyer_update = False
+        Buyer_bool = False
         btnsave.Text = "Update"
         btndelete.Visible = False
         FadeClose(Me)
@@ -482,7 +483,8 @@ Public Class Buyer
             MsgBox("Error while update Data", MsgBoxStyle.Critical, "Error")
         End Try
     End Function
-    Dim inx As Integer = 0
+    ' -1 until a row is picked in update mode, so typing a new rate row edits no listed row.
+    Dim inx As Integer = -1
     Dim index As ListView.SelectedIndexCollection
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         If Buyer_update = True Then
@@ -514,7 +516,7 @@ Public Class Buyer
         End Try
     End Sub
 
-    Private Sub txtquality_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtquality_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtquality.TextChanged
         Try
             ListView1.Items(inx).Text = txtquality.Text
         Catch ex As Exception
@@ -522,7 +524,7 @@ Public Class Buyer
         End Try
     End Sub
 
-    Private Sub txtdesign_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtdesign_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdesign.TextChanged
         Try
             ListView1.Items(inx).SubItems(1).Text = txtdesign.Text
         Catch ex As Exception
@@ -589,6 +591,15 @@ Public Class Buyer
 
     Private Sub txtdesign_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdesign.SelectedIndexChanged
 
+    End Sub
+
+    Private Sub btnattechimages_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnattechimages.Click
+        Dim dlg As New OpenFileDialog
+        dlg.Filter = "Images|*.jpg;*.jpeg;*.bmp;*.gif;*.png"
+        If dlg.ShowDialog() = DialogResult.OK Then
+            txtimgloc.Text = dlg.FileName
+            PictureBox1.Image = Image.FromFile(dlg.FileName)
+        End If
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -47,6 +47,7 @@ Public Class BuyerDetails
 
         ' Sub-item 1 is the order sheet number, read from column 0.
         Buyer_OSNO = ListView1.Items.Item(ind).SubItems(1).Text
+        Tot_pcs = ListView1.Items.Item(ind).SubItems(4).Text
         BuyerOSNOBool = True
         Dim f = New BuyerHistory()
         f.ShowDialog()

@@ -19,28 +19,28 @@ Partial Class Colorcode
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(80, 20)
         Me.Label1.Text = "Shade Code"
-        Me.Controls.Add(Me.Label1)
         Me.txtcolor.Location = New System.Drawing.Point(95, 12)
         Me.txtcolor.Name = "txtcolor"
         Me.txtcolor.Size = New System.Drawing.Size(150, 20)
-        Me.Controls.Add(Me.txtcolor)
         Me.btnsave.Location = New System.Drawing.Point(255, 10)
         Me.btnsave.Name = "btnsave"
         Me.btnsave.Size = New System.Drawing.Size(80, 25)
         Me.btnsave.Text = "&Save"
-        Me.Controls.Add(Me.btnsave)
         Me.ListView1.Location = New System.Drawing.Point(12, 45)
         Me.ListView1.Name = "ListView1"
         Me.ListView1.Size = New System.Drawing.Size(323, 220)
         Me.ListView1.View = System.Windows.Forms.View.Details
         Me.ListView1.FullRowSelect = True
         Me.ListView1.Columns.Add("Shade Code", 200)
-        Me.Controls.Add(Me.ListView1)
         Me.btnclose.Location = New System.Drawing.Point(255, 275)
         Me.btnclose.Name = "btnclose"
         Me.btnclose.Size = New System.Drawing.Size(80, 25)
         Me.btnclose.Text = "&Close"
         Me.Controls.Add(Me.btnclose)
+        Me.Controls.Add(Me.ListView1)
+        Me.Controls.Add(Me.btnsave)
+        Me.Controls.Add(Me.txtcolor)
+        Me.Controls.Add(Me.Label1)
         Me.ClientSize = New System.Drawing.Size(350, 310)
         Me.Name = "Colorcode"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -902,6 +902,11 @@ Public Class Contractor
     End Sub
 
     Private Sub btnattechimage_Click(sender As System.Object, e As System.EventArgs) Handles btnattechimage.Click
-
+        Dim dlg As New OpenFileDialog
+        dlg.Filter = "Images|*.jpg;*.jpeg;*.bmp;*.gif;*.png"
+        If dlg.ShowDialog() = DialogResult.OK Then
+            txtimgloc.Text = dlg.FileName
+            PictureBox1.Image = Image.FromFile(dlg.FileName)
+        End If
     End Sub
 End Class

@@ -43,8 +43,11 @@ Public Class Editfinishingtype
             MsgBox("No data selected for delete or some data are blank!", MsgBoxStyle.Exclamation, "Blank Fields")
         ElseIf MsgBox("Are you sure to delete data!", MsgBoxStyle.YesNo, "Delete") = MsgBoxResult.Yes Then
             Try
+                ' The type's table goes with it, so a type created later can take its number.
                 Dim cmd As New MySqlCommand("delete from finishingtype where tablename=@tbl", con)
                 cmd.Parameters.AddWithValue("@tbl", ListView1.SelectedItems(0).SubItems(1).Text)
+                cmd.ExecuteNonQuery()
+                cmd.CommandText = "drop table if exists finishing" & Val(ListView1.SelectedItems(0).SubItems(1).Text)
                 cmd.ExecuteNonQuery()
                 load_Data()
                 MsgBox("Data deleted", MsgBoxStyle.Information, "Deleted")

@@ -76,11 +76,15 @@ Public Class Editissuematerials
             obj1.Parameters.AddWithValue("@challan", cmbslip.Text)
             obj1.Parameters.AddWithValue("@id", cmbid.Text)
             obj1.ExecuteNonQuery()
-            Dim obj2 As New MySqlCommand("update materials set quantity=quantity+@back where material=@material and submaterial=@submaterial", con)
-            obj2.Parameters.AddWithValue("@back", CDec(row.SubItems(2).Text) - IIf(delete, 0, CDec(txtqnty.Text)))
-            obj2.Parameters.AddWithValue("@material", row.Text)
-            obj2.Parameters.AddWithValue("@submaterial", row.SubItems(1).Text)
-            obj2.ExecuteNonQuery()
+            ' A shade-wise issue lowered the lot (the remarks) in materials2, any other issue materials.
+            For Each upd As String In New String() {"update materials2 set quantity=quantity+@back where material=@material and submaterial=@submaterial and lotno=@lotno", "update materials set quantity=quantity+@back where material=@material and submaterial=@submaterial"}
+                Dim obj2 As New MySqlCommand(upd, con)
+                obj2.Parameters.AddWithValue("@back", CDec(row.SubItems(2).Text) - IIf(delete, 0, CDec(txtqnty.Text)))
+                obj2.Parameters.AddWithValue("@material", row.Text)
+                obj2.Parameters.AddWithValue("@submaterial", row.SubItems(1).Text)
+                obj2.Parameters.AddWithValue("@lotno", row.SubItems(4).Text)
+                If obj2.ExecuteNonQuery() > 0 Then Exit For
+            Next
             Call show_Data()
             MsgBox("Data saved successfully", MsgBoxStyle.Information, "Data Saved")
             txtmaterial.Text = ""

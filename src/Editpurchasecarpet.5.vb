@@ -504,14 +504,15 @@ Partial Public Class Editpurchasecarpet
 
     End Sub
     Public Function showamt()
-
+        Txtamt.Text = Format(Val(txtarea.Text) * Val(txtrate.Text), "0.00")
     End Function
 
     Public Function showrat()
-
+        If Val(txtarea.Text) <> 0 Then txtrate.Text = Format(Val(Txtamt.Text) / Val(txtarea.Text), "0.00")
     End Function
     Public Function showarea()
-
+        calculateArea(txtsiz.Text, If(txtlen.Text = "M", "Meter", If(txtlen.Text = "F", "Feet", "Yard")))
+        txtarea.Text = cAREA
     End Function
 
     Private Sub txtrate_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtrate.LostFocus

@@ -536,7 +536,7 @@ Partial Public Class Form5
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
 
     End Sub
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.TextChanged
         Try
             ComboBox3.Items.Clear()
             Dim query As String = "select distinct (pchno) from dyrrawmaterial where dyrname=@dyrname"

@@ -5,13 +5,13 @@ Partial Public Class Form5
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents ListView3 As System.Windows.Forms.ListView
 
-    Dim tno_list As List(Of String)
-    Dim isu_qnty As List(Of String)
-    Dim quality_list As List(Of String)
-    Dim design_list As List(Of String)
-    Dim color_list As List(Of String)
-    Dim size_list As List(Of String)
-    Dim area_list As List(Of String)
+    Dim tno_list As New List(Of String)
+    Dim isu_qnty As New List(Of String)
+    Dim quality_list As New List(Of String)
+    Dim design_list As New List(Of String)
+    Dim color_list As New List(Of String)
+    Dim size_list As New List(Of String)
+    Dim area_list As New List(Of String)
     Dim mat_gpno As String
     Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
         Try

@@ -20,30 +20,30 @@ Partial Class Gatepass
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(70, 20)
         Me.Label1.Text = "Id"
-        Me.Controls.Add(Me.Label1)
         Me.cmbid.Location = New System.Drawing.Point(90, 12)
         Me.cmbid.Name = "cmbid"
         Me.cmbid.Size = New System.Drawing.Size(150, 21)
-        Me.Controls.Add(Me.cmbid)
         Me.Label2.Location = New System.Drawing.Point(12, 45)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(70, 20)
         Me.Label2.Text = "Challan"
-        Me.Controls.Add(Me.Label2)
         Me.cmbchallan.Location = New System.Drawing.Point(90, 42)
         Me.cmbchallan.Name = "cmbchallan"
         Me.cmbchallan.Size = New System.Drawing.Size(150, 21)
-        Me.Controls.Add(Me.cmbchallan)
         Me.btnprint.Location = New System.Drawing.Point(90, 80)
         Me.btnprint.Name = "btnprint"
         Me.btnprint.Size = New System.Drawing.Size(70, 28)
         Me.btnprint.Text = "&Print"
-        Me.Controls.Add(Me.btnprint)
         Me.btnclose.Location = New System.Drawing.Point(170, 80)
         Me.btnclose.Name = "btnclose"
         Me.btnclose.Size = New System.Drawing.Size(70, 28)
         Me.btnclose.Text = "&Close"
         Me.Controls.Add(Me.btnclose)
+        Me.Controls.Add(Me.btnprint)
+        Me.Controls.Add(Me.cmbchallan)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.cmbid)
+        Me.Controls.Add(Me.Label1)
         Me.ClientSize = New System.Drawing.Size(260, 125)
         Me.Name = "Gatepass"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

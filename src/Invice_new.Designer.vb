@@ -31,7 +31,6 @@ Partial Class Invice_new
         Me.RadioButton8 = New System.Windows.Forms.RadioButton()
         Me.RadioButton3 = New System.Windows.Forms.RadioButton()
         Me.Button20 = New System.Windows.Forms.Button()
-        Me.Button18 = New System.Windows.Forms.Button()
         Me.Button19 = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button17 = New System.Windows.Forms.Button()
@@ -159,10 +158,6 @@ Partial Class Invice_new
         Me.Button20.Size = New System.Drawing.Size(90, 28)
         Me.Button20.Text = "&Print"
         Me.Panel15.Controls.Add(Me.Button20)
-        Me.Button18.Location = New System.Drawing.Point(104, 380)
-        Me.Button18.Size = New System.Drawing.Size(90, 28)
-        Me.Button18.Text = "&Clear"
-        Me.Panel15.Controls.Add(Me.Button18)
         Me.Button19.Location = New System.Drawing.Point(200, 380)
         Me.Button19.Size = New System.Drawing.Size(90, 28)
         Me.Button19.Text = "&Back"

@@ -487,9 +487,10 @@ Partial Public Class Issuematerial
 
         Try
             dr = read_last_id.ExecuteReader
+            Dim usingno As Integer
             While dr.Read
+                usingno = dr.GetValue(0)
             End While
-            Dim usingno As Integer = dr.GetValue(0)
 
             Me.txtinvoice.Text = usingno + 1
             dr.Close()

@@ -75,7 +75,7 @@ Partial Public Class Issueorder
                     End Try
                 End If
             Next
-            list.Items(member_Index).Checked = False
+            If list.SelectedIndices.Count > 0 Then list.Items(member_Index).Checked = False
         Else
             listMaterials.Items.Clear()
             listGucchi.Items.Clear()
@@ -161,7 +161,7 @@ Partial Public Class Issueorder
                     End Try
                 End If
             Next
-            list.Items(member_Index).Checked = False
+            If list.SelectedIndices.Count > 0 Then list.Items(member_Index).Checked = False
         End If
 
     End Sub

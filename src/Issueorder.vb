@@ -49,7 +49,7 @@ Partial Public Class Issueorder
     ''' starting value of a String field.
     ''' </summary>
     Dim i As Integer
-    Dim sizeL As List(Of String)
+    Dim sizeL As New List(Of String)
     ''' <summary>
     ''' The array is Nothing until it is dimensioned. ReDim Preserve can resize only the last
     ''' dimension of a two-dimensional array, so growing the row count needs a new array and a copy.
@@ -68,20 +68,15 @@ Partial Public Class Issueorder
     Dim z, len As Integer
     Dim quality, design, color As String
     Dim indexGucchi As Integer
-    ''' <summary>
-    ''' Both lists start as Nothing. Calling Add, Count or Contains before a New assignment raises a
-    ''' NullReferenceException.
-    ''' </summary>
-    Dim gloQltyL, gloDesignL As List(Of String)
+    Dim gloQltyL, gloDesignL As New List(Of String)
     ''' <summary>
     ''' This field starts at 0 until it is assigned.
     ''' </summary>
     Dim listFirstBale As Integer
     ''' <summary>
-    ''' This list starts as Nothing and needs New List(Of Integer) before use. Values unboxed from
-    ''' it are Integer, so any quantity beyond Integer.MaxValue overflows.
+    ''' Values unboxed from it are Integer, so any quantity beyond Integer.MaxValue overflows.
     ''' </summary>
-    Dim listQnty As List(Of Integer)
+    Dim listQnty As New List(Of Integer)
     Dim tnoVar As String
     ''' <summary>
     ''' Both names take the As Boolean clause, so each field is a Boolean and starts as False.
@@ -113,10 +108,7 @@ Partial Public Class Issueorder
     ''' </summary>
     Dim indx As ListView.SelectedIndexCollection
     Dim pre_CarpetNo As String
-    ''' <summary>
-    ''' This list starts as Nothing until it is assigned.
-    ''' </summary>
-    Dim gloCol As List(Of String)
+    Dim gloCol As New List(Of String)
     Dim qunt As String
     Dim stbale As String
     Dim enbale As String
@@ -126,10 +118,9 @@ Partial Public Class Issueorder
     ''' </summary>
     Dim ArrUP(,) As String
     ''' <summary>
-    ''' This list starts as Nothing until it is assigned. It is a List(Of String), so it holds text
-    ''' and needs parsing before any arithmetic.
+    ''' It is a List(Of String), so it holds text and needs parsing before any arithmetic.
     ''' </summary>
-    Dim length As List(Of String)
+    Dim length As New List(Of String)
     Dim nextbale As String
     ''' <summary>
     ''' As an Integer, this field rejects fractional quantities. Assigning from text that is not a

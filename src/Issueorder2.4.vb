@@ -96,11 +96,13 @@ Partial Public Class Issueorder2
 
                 ' pre_CarpetNo and NC_Carpetno hold the values from the last row handled in the
                 ' loop above, and every selected row receives that same "prefix-end" text.
-                For Each i In indexes
-                    list.Items(i).SubItems(1).Text = pre_CarpetNo & "-" & (NC_Carpetno)
-                    txtBaleNo.Text = ""
-                    txtBaleNo.Text = (NC_Carpetno)
-                Next
+                If NC_Carpetno <> "" Then
+                    For Each i In indexes
+                        list.Items(i).SubItems(1).Text = pre_CarpetNo & "-" & (NC_Carpetno)
+                        txtBaleNo.Text = ""
+                        txtBaleNo.Text = (NC_Carpetno)
+                    Next
+                End If
 
             Catch ex As Exception
 

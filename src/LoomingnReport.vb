@@ -70,12 +70,12 @@ Public Class LoomingnReport
                     xlsheet.Cells(i, 5) = sReader.GetString(0)
                     sReader.Close()
                     xlsheet.Cells(i, 6) = lReader.GetString(4)
-                    Dim qty As String = mReader.GetString(4)
+                    Dim qty As String = lReader.GetValue(3)
 
                     str = "select siz,design,color,quality from sheetdetails where osno=@osno and tno=@tno"
                     mcmd = New MySqlCommand(str, con2)
                     mcmd.Parameters.AddWithValue("@osno", lReader.GetString(1))
-                    mcmd.Parameters.AddWithValue("@tno", mReader.GetString(5))
+                    mcmd.Parameters.AddWithValue("@tno", lReader.GetString(4))
                     sReader = mcmd.ExecuteReader
                     sReader.Read()
                     xlsheet.Cells(i, 7) = sReader.GetString(3)
@@ -99,6 +99,8 @@ Public Class LoomingnReport
             End While
         End While
         mReader.Close()
+        con1.Close()
+        con2.Close()
         xlapp.Visible = True
         ' The time stamp uses underscores because slashes and colons cannot appear in a file name.
         xlwbook.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\LoomReport_" & Format(DateTime.Now, "d_M_yyyy h_m_s"), , , , , , XlSaveAsAccessMode.xlNoChange)

@@ -178,4 +178,83 @@ Partial Public Class Material_Purchase_and_Issue_Report
             Call pur_datesmry()
         End If
     End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If ListView1.Items.Count = 0 Then
+            MsgBox("There are no data for print", MsgBoxStyle.Information, "No data")
+        Else
+            print()
+        End If
+    End Sub
+
+    Private Sub releaseObject(ByVal obj As Object)
+        Try
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+            obj = Nothing
+        Catch ex As Exception
+            obj = Nothing
+        Finally
+            GC.Collect()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Purchases and returns (in) and issues (out) of the item up to Datto, in date order:
+    ''' date, challan, party, sub item, in, out, rate.
+    ''' </summary>
+    Function ledger() As List(Of String())
+        Dim rows As New List(Of String())
+        Dim w As String = " where material=@item and (@sub='' or submaterial=@sub)"
+        Dim com As New MySqlCommand("select dat,chno,name,submaterial,quantity,'0',rate from purchasematerial" & w & _
+            " union all select dat,challan,id,submaterial,quantity,'0',rate from creditmaterial" & w & _
+            " union all select dat,challan,id,submaterial,'0',quantity,rat from issuedmaterial" & w, con)
+        com.Parameters.AddWithValue("@item", cmbitem.Text)
+        com.Parameters.AddWithValue("@sub", cmbsubitem.Text)
+        Dim dr As MySqlDataReader = com.ExecuteReader
+        While dr.Read
+            If CheckGreaterMonth(dr.GetString(0), Datto.Text) Then
+                rows.Add(New String() {dr.GetString(0), dr.GetString(1), dr.GetString(2), dr.GetString(3), dr.GetString(4), dr.GetString(5), dr.GetString(6)})
+            End If
+        End While
+        dr.Close()
+        rows.Sort(Function(a, b) IIf(a(0) = b(0), 0, IIf(CheckGreaterMonth(a(0), b(0)), -1, 1)))
+        Return rows
+    End Function
+
+    ''' <summary>
+    ''' Date-wise ledger: rows before Datfrom only make the opening balance.
+    ''' </summary>
+    Function pur_date2()
+        Dim bal As Decimal = 0
+        For Each r As String() In ledger()
+            Dim op As Decimal = bal
+            bal = bal + Val(r(4)) - Val(r(5))
+            If CheckGreaterMonth(Datfrom.Text, r(0)) Then
+                ListView1.Items.Add(r(0)).SubItems.AddRange(New String() {r(1), r(2) & " " & r(3), Format(op, "0.000"), r(4), r(5), "", Format(bal, "0.000"), r(6), Format(Val(r(6)) * (Val(r(4)) + Val(r(5))), "0.00")})
+            End If
+        Next
+        Label3.Visible = False
+    End Function
+
+    ''' <summary>
+    ''' One row a sub item: opening balance at Datfrom, in and out in the period, closing balance.
+    ''' </summary>
+    Function pur_datesmry()
+        Dim subs As New List(Of String)
+        Dim v As New Dictionary(Of String, Decimal())
+        For Each r As String() In ledger()
+            If Not v.ContainsKey(r(3)) Then v(r(3)) = New Decimal() {0, 0, 0, 0} : subs.Add(r(3))
+            If CheckGreaterMonth(Datfrom.Text, r(0)) Then
+                v(r(3))(1) += Val(r(4))
+                v(r(3))(2) += Val(r(5))
+            Else
+                v(r(3))(0) += Val(r(4)) - Val(r(5))
+            End If
+            If Val(r(4)) > 0 Then v(r(3))(3) = Val(r(6))
+        Next
+        For Each s As String In subs
+            Dim a As Decimal() = v(s)
+            Dim bal As Decimal = a(0) + a(1) - a(2)
+            ListView1.Items.Add(Datto.Text).SubItems.AddRange(New String() {"", cmbitem.Text & " " & s, Format(a(0), "0.000"), Format(a(1), "0.000"), Format(a(2), "0.000"), "", Format(bal, "0.000"), a(3), Format(bal * a(3), "0.00")})
+        Next
+    End Function
 End Class

@@ -32,7 +32,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Private found As Boolean
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         If RadioButton1.Checked = True Then
             ListView1.Items.Clear()
             ' ListView.Clear drops the column headers as well as the rows, so the ten columns
@@ -163,7 +163,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
 
     End Function
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         loddataitem()
     End Sub
     ''' <summary>

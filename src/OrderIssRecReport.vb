@@ -35,7 +35,7 @@ Partial Public Class OrderIssRecReport
     ''' Loads the pick lists first, then hides and unchecks both radio buttons, so neither mode is
     ''' selected when the form opens.
     ''' </summary>
-    Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ListView3.Items.Clear()
         lod_id_odr()
         by_ord()

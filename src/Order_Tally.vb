@@ -15,7 +15,8 @@ Partial Public Class Order_Tally
         load_id()
         Me.DoubleBuffered = True
         wp = 2
-        BackgroundWorker1.RunWorkerAsync()
+        ' loaddata fills lv and ProgressBar1, so it runs here on the form's thread, not on BackgroundWorker1.
+        loaddata()
     End Sub
     Function load_id()
         ComboBox1.Items.Clear()

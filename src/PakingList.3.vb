@@ -440,7 +440,7 @@ Partial Public Class PakingList
     End Sub
 
     Private Sub rdFinishedStock_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdFinishedStock.CheckedChanged
-        If rdFinishedStock.Checked Then load_data()
+        If rdFinishedStock.Checked Then tablename = "finishedstock" : load_data()
     End Sub
     Public Function loadCarpetNoFromList() As Boolean
         ' Suggestions are rebuilt from stocks column 0, so they always follow the last load.
@@ -463,7 +463,7 @@ Partial Public Class PakingList
     End Function
 
     Private Sub rbnRawStock_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbnRawStock.CheckedChanged
-        If rbnRawStock.Checked Then load_data()
+        If rbnRawStock.Checked Then tablename = "rawstock" : load_data()
     End Sub
 
     Private Sub cmbSelectedOrderNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSelectedOrderNo.SelectedIndexChanged

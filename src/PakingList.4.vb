@@ -55,7 +55,7 @@ Partial Public Class PakingList
             End Try
 
         ElseIf rdFinishedStock.Checked Or rbnRawStock.Checked Then
-            tableSelection()
+            ' tablename is set by the Finished/Raw Stock radio that was just checked.
             str = "select baleno,quality,design,color,siz,instock,osno,len,shape,tno from " & tablename & " where instock=1"
         Else
 

@@ -263,10 +263,10 @@ Partial Public Class Payment_summery2
         cmddelt.Parameters.AddWithValue("@id", cmbnam.Text)
         Dim readvou As MySqlDataReader = cmddelt.ExecuteReader()
         Try
-            While readvou.Read
+            If readvou.Read Then
                 varxx = True
 
-            End While
+            End If
             If varxx = True Then
                 txtdat.Text = readvou.GetValue(0)
                 txtnewdat.Text = readvou.GetValue(0)

@@ -121,7 +121,7 @@ Partial Public Class Payments2
         End Try
     End Function
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
 

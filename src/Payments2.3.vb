@@ -270,7 +270,7 @@ Partial Public Class Payments2
     End Function
 
 
-    Private Sub cmbId_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbId_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbId.KeyDown
         Dim tm, totaldues, taxt, paidamt As Decimal
         Dim i As Integer
         If e.KeyCode = Keys.Enter Then
@@ -318,7 +318,7 @@ Partial Public Class Payments2
     ''' Only RadioButton1 reloads slips on a selection change. The other options load on Enter in
     ''' cmbId_KeyDown.
     ''' </summary>
-    Private Sub cmbId_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbId_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbId.SelectedIndexChanged
         If RadioButton1.Checked = True Then
             load_slip_byid()
         Else
@@ -370,7 +370,7 @@ Partial Public Class Payments2
         i = i + 1
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         If cmbId.Text = Nothing Then
             MsgBox("Please Select contractor Id", MsgBoxStyle.Information, "Selection Error")
@@ -402,22 +402,22 @@ Partial Public Class Payments2
     End Sub
 
 
-    Private Sub rbPayCash_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbPayCash_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPayCash.CheckedChanged
         txtBankName.Text = rbPayCash.Text
     End Sub
 
-    Private Sub rbPayBank_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbPayBank_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPayBank.CheckedChanged
         txtBankName.Text = rbPayBank.Text
     End Sub
 
-    Private Sub btnremove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnremove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnremove.Click
         listPayEntry.Items().RemoveAt(ind)
         ' i is the next row index used by showdata, so it must stay equal to the listPayEntry row
         ' count after each removal.
         i = i - 1
     End Sub
 
-    Private Sub listPayEntry_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub listPayEntry_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles listPayEntry.SelectedIndexChanged
         index = listPayEntry.SelectedIndices
 
         ' The loop body is empty on purpose. It leaves ind at the last selected index, which
@@ -427,7 +427,7 @@ Partial Public Class Payments2
         Next
     End Sub
 
-    Private Sub txtAmt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAmt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmt.KeyPress
         ' Only letters are blocked, so digits, signs, punctuation and control keys still reach the
         ' box.
         If Char.IsLetter(e.KeyChar) Then

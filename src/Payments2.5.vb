@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Payments2
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmbSlip_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbSlip_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbSlip.KeyDown
         If e.KeyCode = Keys.Enter Then
             If RadioButton1.Checked = True Then
                 by_Slip()
@@ -265,12 +265,12 @@ Partial Public Class Payments2
         End If
     End Sub
 
-    Private Sub cmbSlip_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSlip_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSlip.SelectedIndexChanged
 
     End Sub
 
 
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' RadioButton6 selects saving net balance entries. The other path calls save() and resets
         ' the form-level i.
         If RadioButton6.Checked = False Then
@@ -453,6 +453,140 @@ Partial Public Class Payments2
         rd.Close()
         con2.Close()
 
+    End Function
+
+    ''' <summary>
+    ''' Weaving dues of the party in cmbId: its receipts within Datfrom..Datto, all slips.
+    ''' </summary>
+    Function by_id() As Boolean
+        cmbSlip.Text = ""
+        weaving_due("select * from recieved where id=@id")
+    End Function
+
+    ''' <summary>
+    ''' Weaving dues of the slip in cmbSlip, whatever their dates.
+    ''' </summary>
+    Function by_Slip() As Boolean
+        weaving_due("select * from recieved where slipno=@slip")
+    End Function
+
+    ''' <summary>
+    ''' Fills listDue with a row a receipt (Rec.Date, Slip, size, Qnt., Area, Rate, Amount,
+    ''' Pen., Tot.Amt.(8), Comission(9), Remark), rate and commission a unit of area from
+    ''' isumasterrate, then the "Tot.Pcs" totals row that the callers read.
+    ''' </summary>
+    Private Sub weaving_due(ByVal sql As String)
+        listDue.Items.Clear()
+        Dim rows As New List(Of String())
+        Dim cmd As New MySqlCommand(sql, con)
+        cmd.Parameters.AddWithValue("@id", cmbId.Text)
+        cmd.Parameters.AddWithValue("@slip", cmbSlip.Text)
+        Dim rd As MySqlDataReader = cmd.ExecuteReader
+        Try
+            While rd.Read
+                If cmbSlip.Text <> "" OrElse (CheckGreaterMonth(Datfrom.Text, rd(12).ToString) And CheckGreaterMonth(rd(12).ToString, Datto.Text)) Then
+                    rows.Add(New String() {rd(12).ToString, rd(2).ToString, rd(0).ToString, rd(11).ToString, rd(7).ToString, rd(13).ToString, rd(8).ToString, rd(9).ToString})
+                End If
+            End While
+        Finally
+            rd.Close()
+        End Try
+        Dim tq, ta, tp, tt, tc As Decimal
+        For j As Integer = 0 To rows.Count - 1
+            Dim r() As String = rows(j)
+            Dim rate, cms As Decimal
+            cmd = New MySqlCommand("select weavingrate,comission from isumasterrate where slipno=@slip and id=@id", con)
+            cmd.Parameters.AddWithValue("@slip", r(1))
+            cmd.Parameters.AddWithValue("@id", r(2))
+            rd = cmd.ExecuteReader
+            While rd.Read
+                rate = Val(rd(0).ToString)
+                cms = Val(rd(1).ToString)
+            End While
+            rd.Close()
+            Dim um As String = "Piece"
+            Select Case r(5)
+                Case "M" : um = "Meter"
+                Case "F" : um = "Feet"
+                Case "Y" : um = "Yard"
+                Case "I" : um = "Inch"
+            End Select
+            cAREA = 0
+            calculateArea(r(3), um)
+            Dim qty As Decimal = Val(r(4))
+            Dim area As Decimal = cAREA * qty
+            Dim pen As Decimal = Val(r(6))
+            Dim amt As Decimal = Format(area * rate, "0.00")
+            Dim cm As Decimal = Format(area * cms, "0.00")
+            listDue.Items.Add(r(0))
+            listDue.Items(j).SubItems.Add(r(1))
+            listDue.Items(j).SubItems.Add(r(3))
+            listDue.Items(j).SubItems.Add(qty)
+            listDue.Items(j).SubItems.Add(Format(area, "0.00"))
+            listDue.Items(j).SubItems.Add(rate)
+            listDue.Items(j).SubItems.Add(Format(amt, "0.00"))
+            listDue.Items(j).SubItems.Add(Format(pen, "0.00"))
+            listDue.Items(j).SubItems.Add(Format(amt - pen, "0.00"))
+            listDue.Items(j).SubItems.Add(Format(cm, "0.00"))
+            listDue.Items(j).SubItems.Add(r(7))
+            tq += qty : ta += amt : tp += pen : tt += amt - pen : tc += cm
+        Next
+        Dim k As Integer = listDue.Items.Count
+        listDue.Items.Add("")
+        listDue.Items(k).BackColor = Color.LightSkyBlue
+        listDue.Items(k).SubItems.Add("Tot.Pcs")
+        listDue.Items(k).SubItems.Add("")
+        listDue.Items(k).SubItems.Add(tq)
+        listDue.Items(k).SubItems.Add("")
+        listDue.Items(k).SubItems.Add("")
+        listDue.Items(k).SubItems.Add(Format(ta, "0.00"))
+        listDue.Items(k).SubItems.Add(Format(tp, "0.00"))
+        listDue.Items(k).SubItems.Add(Format(tt, "0.00"))
+        listDue.Items(k).SubItems.Add(Format(tc, "0.00"))
+        listDue.Items(k).SubItems.Add("")
+    End Sub
+
+    ''' <summary>
+    ''' Fills listDone with the payments of cmbId (and of the slip in cmbSlip, else those dated
+    ''' within Datfrom..Datto): Date, Pay.Amt, Credit Amt (negative entries), Bank, Process, Slip,
+    ''' Remarks, then a totals row whose columns 1 and 2 the callers read.
+    ''' </summary>
+    Function showRecorddone() As Boolean
+        listDone.Items.Clear()
+        Dim sql As String = "select * from payments where 1=1"
+        If cmbId.Text <> "" Then sql = sql & " and id=@id"
+        If cmbSlip.Text <> "" Then sql = sql & " and slipno=@slipno"
+        Dim cmd As New MySqlCommand(sql, con)
+        cmd.Parameters.AddWithValue("@id", cmbId.Text)
+        cmd.Parameters.AddWithValue("@slipno", cmbSlip.Text)
+        Dim rd As MySqlDataReader = cmd.ExecuteReader
+        Dim r As Integer = 0
+        Dim pay, cr As Decimal
+        Try
+            While rd.Read
+                If cmbSlip.Text = "" AndAlso Not (CheckGreaterMonth(Datfrom.Text, rd(0).ToString) And CheckGreaterMonth(rd(0).ToString, Datto.Text)) Then Continue While
+                Dim amt As Decimal = Val(rd(3).ToString)
+                listDone.Items.Add(rd(0).ToString)
+                listDone.Items(r).SubItems.Add(Format(IIf(amt >= 0, amt, 0), "0.00"))
+                listDone.Items(r).SubItems.Add(Format(IIf(amt < 0, -amt, 0), "0.00"))
+                listDone.Items(r).SubItems.Add(rd(2).ToString & "/" & rd(1).ToString)
+                listDone.Items(r).SubItems.Add(rd(7).ToString)
+                listDone.Items(r).SubItems.Add(rd(5).ToString & "/" & rd(4).ToString)
+                listDone.Items(r).SubItems.Add(rd(6).ToString)
+                If amt >= 0 Then pay += amt Else cr -= amt
+                r = r + 1
+            End While
+        Finally
+            rd.Close()
+        End Try
+        listDone.Items.Add("Total")
+        listDone.Items(r).BackColor = Color.LightSkyBlue
+        listDone.Items(r).SubItems.Add(Format(pay, "0.00"))
+        listDone.Items(r).SubItems.Add(Format(cr, "0.00"))
+        For c As Integer = 3 To 6
+            listDone.Items(r).SubItems.Add("")
+        Next
+        Return True
     End Function
 
 End Class

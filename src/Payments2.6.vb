@@ -177,4 +177,60 @@ Partial Public Class Payments2
             .Focus()
         End With
     End Sub
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        If listDue.Items.Count = 0 Then
+            MsgBox("No Record For Print", MsgBoxStyle.Information, "Empty Recordlist")
+        Else
+            printPayment()
+        End If
+    End Sub
+
+    ' All Details: every slip of the party in cmbId, as Show does without a slip.
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        cmbSlip.Text = ""
+        Button3_Click(sender, e)
+    End Sub
+
+    ' The modes: clear the lists and fill cmbId and cmbSlip, as RadioButton5_CheckedChanged does.
+    Private Sub set_mode(ByVal idcap As String, ByVal slipcap As String, ByVal sqlid As String, ByVal sqlslip As String)
+        listDue.Items.Clear()
+        listDone.Items.Clear()
+        Label9.Text = idcap
+        Label3.Text = slipcap
+        cmbSlip.Text = ""
+        cmbId.Text = ""
+        For Each cmb As ComboBox In New ComboBox() {cmbId, cmbSlip}
+            cmb.Items.Clear()
+            Dim rd As MySqlDataReader = New MySqlCommand(IIf(cmb Is cmbId, sqlid, sqlslip), con).ExecuteReader
+            Try
+                While rd.Read
+                    cmb.Items.Add(rd(0).ToString)
+                    cmb.AutoCompleteCustomSource.Add(rd(0).ToString)
+                End While
+            Finally
+                rd.Close()
+            End Try
+        Next
+        rbProcessW.Enabled = RadioButton1.Checked
+        rbProcessf.Enabled = RadioButton2.Checked
+        rbProcessW.Checked = RadioButton1.Checked
+        rbProcessf.Checked = RadioButton2.Checked
+    End Sub
+
+    ' On opening, Payments_Load fills the weaving lists.
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If RadioButton1.Checked And Visible Then set_mode("Name/Id", "Slip No.", "select distinct(id) from recieved", "select distinct(slipno) from recieved")
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+        If RadioButton2.Checked Then set_mode("Finishing", "Finisher Id", "select finishingname from finishingtype", "select distinct(fid) from finisher")
+    End Sub
+
+    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+        If RadioButton3.Checked Then set_mode("Name", "Invoice", "select distinct(name) from purchasematerial", "select distinct(invoice) from purchasematerial")
+    End Sub
+
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
+        If RadioButton4.Checked Then set_mode("Name", "Invoice No.", "select distinct(name) from invoice", "select distinct(invoiceno) from invoice")
+    End Sub
 End Class

@@ -281,19 +281,18 @@ Partial Public Class Purchasecarpet
                 ' the columns added so far and i unchanged.
                 ListView1.Items.Item(i).SubItems.Add(Format(Convert.ToDecimal(txtrate.Text), "0.00"))
                 ListView1.Items.Item(i).SubItems.Add(Format(Convert.ToDecimal(txttotal.Text), "0.00"))
-                ' Rejected rows get only the "Yes" column. Shape, remarks, balance, rtlp and
-                ' weight are added only for rows that are not rejected, so column counts differ
-                ' between the two kinds of row.
+                ' Rejected rows get "Yes", the others "No"; shape, remarks, balance, rtlp and
+                ' weight follow on every row, where the save routines read them.
                 If cbRejected.Checked = True Then
                     ListView1.Items.Item(i).SubItems.Add("Yes")
                 Else
                     ListView1.Items.Item(i).SubItems.Add("No")
-                    ListView1.Items.Item(i).SubItems.Add(cmbShape.Text)
-                    ListView1.Items.Item(i).SubItems.Add(txtremarks.Text)
-                    ListView1.Items.Item(i).SubItems.Add(txtbalance.Text)
-                    ListView1.Items.Item(i).SubItems.Add(txtrtlp.Text)
-                    ListView1.Items.Item(i).SubItems.Add(txtweight.Text)
                 End If
+                ListView1.Items.Item(i).SubItems.Add(cmbShape.Text)
+                ListView1.Items.Item(i).SubItems.Add(txtremarks.Text)
+                ListView1.Items.Item(i).SubItems.Add(txtbalance.Text)
+                ListView1.Items.Item(i).SubItems.Add(txtrtlp.Text)
+                ListView1.Items.Item(i).SubItems.Add(txtweight.Text)
 
                 ' Incremented only after every column has been added.
                 i = i + 1

@@ -464,7 +464,7 @@ Partial Public Class Purchasecarpet
         f.Focus()
     End Sub
 
-    Private Sub btnsave_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnsave_Click(sender As System.Object, e As System.EventArgs) Handles btnsavedata.Click
         ' Only reveals the stock-type panel. Saving happens from the panel's save button.
         Panelprinttype.Visible = True
     End Sub

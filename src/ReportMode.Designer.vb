@@ -32,6 +32,7 @@ Partial Class ReportMode
         Me.btnLoom_Report = New System.Windows.Forms.Button()
         Me.btnLoomingnReport = New System.Windows.Forms.Button()
         Me.btnProductionbutton = New System.Windows.Forms.Button()
+        Me.btnStockDetail = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
@@ -181,12 +182,21 @@ Partial Class ReportMode
         Me.btnProductionbutton.Text = "Production"
         Me.btnProductionbutton.UseVisualStyleBackColor = True
         '
+        'btnStockDetail
+        '
+        Me.btnStockDetail.Location = New System.Drawing.Point(420, 212)
+        Me.btnStockDetail.Name = "btnStockDetail"
+        Me.btnStockDetail.Size = New System.Drawing.Size(190, 30)
+        Me.btnStockDetail.TabIndex = 14
+        Me.btnStockDetail.Text = "Stock Detail"
+        Me.btnStockDetail.UseVisualStyleBackColor = True
+        '
         'btnClose
         '
-        Me.btnClose.Location = New System.Drawing.Point(420, 212)
+        Me.btnClose.Location = New System.Drawing.Point(20, 250)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(190, 30)
-        Me.btnClose.TabIndex = 14
+        Me.btnClose.TabIndex = 15
         Me.btnClose.Text = "Close"
         Me.btnClose.UseVisualStyleBackColor = True
         '
@@ -194,7 +204,7 @@ Partial Class ReportMode
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(620, 270)
+        Me.ClientSize = New System.Drawing.Size(620, 308)
         Me.Controls.Add(Me.btnAllorderreport)
         Me.Controls.Add(Me.btnOrderNotRecoeved)
         Me.Controls.Add(Me.btnForm8)
@@ -209,6 +219,7 @@ Partial Class ReportMode
         Me.Controls.Add(Me.btnLoom_Report)
         Me.Controls.Add(Me.btnLoomingnReport)
         Me.Controls.Add(Me.btnProductionbutton)
+        Me.Controls.Add(Me.btnStockDetail)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.Panel1)
         Me.Name = "ReportMode"
@@ -234,5 +245,6 @@ Partial Class ReportMode
     Friend WithEvents btnLoom_Report As System.Windows.Forms.Button
     Friend WithEvents btnLoomingnReport As System.Windows.Forms.Button
     Friend WithEvents btnProductionbutton As System.Windows.Forms.Button
+    Friend WithEvents btnStockDetail As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
 End Class

@@ -301,20 +301,20 @@ Public Class RestoreBackup
     Public Sub Restore()
         ' Only a Yes answer leads to a restore.
         If MsgBox("Are you sure to restore data?", MsgBoxStyle.YesNo) = vbYes Then
-            ' The text is split at its last backslash. For "C:\bk\set1.dat", len is 5, bfile is
+            ' The text is split at its last backslash or slash. For "C:\bk\set1.dat", len is 5, bfile is
             ' "C:\bk" and bname is "set1.dat". Mid is 1-based, so len + 2 starts just after the
             ' backslash.
-            Dim len As Integer = txtBackupFile.Text.LastIndexOf("\")
+            Dim len As Integer = txtBackupFile.Text.LastIndexOfAny("\/".ToCharArray())
             Dim bfile As String = Mid(txtBackupFile.Text, 1, len)
             Dim bname As String = Mid(txtBackupFile.Text, len + 2)
             ' Drops a four-character extension such as ".dat", leaving "set1". A path with no
-            ' backslash, or a file name shorter than four characters, makes Mid throw.
+            ' separator, or a file name shorter than four characters, makes Mid throw.
             bname = Mid(bname, 1, bname.Length - 4)
 
             Dim restoreObj As New dbBR.dbBR
 
             restoreObj.UserId = "root"
-            restoreObj.Password = "YOUR_PASSWORD"
+            restoreObj.Password = "YOUR_DB_PASSWORD"
             restoreObj.ServerAddress = TORVAVIK.components.ServerAddress
 
             restoreObj.BackupLocation = bfile

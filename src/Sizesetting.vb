@@ -382,7 +382,7 @@ Public Class Sizesetting
         End If
 
     End Sub
-    Private Sub txtms_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtms_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtms.LostFocus
         txtms.Text = ValidateSize(txtms.Text)
 
     End Sub

@@ -218,4 +218,34 @@ Partial Public Class StockDetail
         End If
     End Sub
 
+    ''' <summary>
+    ''' Copies the stock rows of the chosen filter into sortcarpetstring (both sort tables emptied
+    ''' first), as show_buyerdata does; RunWorkerCompleted then lists them as Show All does.
+    ''' </summary>
+    Private Sub transferTotemp_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles transferTotemp.DoWork
+        Dim cmd As New MySqlCommand("delete from sortcarpetstring", con)
+        cmd.ExecuteNonQuery()
+        cmd = New MySqlCommand("delete from sortcarpetint", con)
+        cmd.ExecuteNonQuery()
+        For Each tbl As String In If(CheckBox4.Checked, {"finishedstock", "finishingstock"}, {"finishedstock"})
+            Dim str As String = "select baleno,siz,quality,design,color,osno,recdat from " & tbl & " where 1=1"
+            If rball.Checked Or RadioButton1.Checked Or radiodate.Checked Then str = str & " and instock='1'"
+            If rbname.Checked Or RadioButton1.Checked Then str = str & " and osno=@osno"
+            cmd = New MySqlCommand(str, con)
+            cmd.Parameters.AddWithValue("@osno", cmbosno.Text)
+            Dim rows As New DataTable
+            rows.Load(cmd.ExecuteReader)
+            For Each r As DataRow In rows.Rows
+                ' By date: only rows received from DateTimePicker1 to DateTimePicker2
+                If (rbdate.Checked Or radiodate.Checked) AndAlso Not (CheckGreaterMonth(DateTimePicker1.Text, "" & r(6)) And CheckGreaterMonth("" & r(6), DateTimePicker2.Text)) Then Continue For
+                cmd = New MySqlCommand("insert into sortcarpetstring values(@v0,@v1,@v2,@v3,@v4,@v5,@v6,@v7,@v8)", con)
+                AddValueParams(cmd, r(0), r(1), r(2), r(3), r(4), r(5), "-", r(6), r(1))
+                cmd.ExecuteNonQuery()
+            Next
+        Next
+    End Sub
+
+    Private Sub transferTotemp_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles transferTotemp.RunWorkerCompleted
+        showchart()
+    End Sub
 End Class

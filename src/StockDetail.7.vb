@@ -96,7 +96,7 @@ Partial Public Class StockDetail
         rsLocal2 = cmd.ExecuteReader
         While rsLocal2.Read = True
             cmbbyrcod.Items.Add(rsLocal2.GetValue(0))
-            cmbbyrcod.AutoCompleteCustomSource.Add(rsLocal2.GetValue(0))
+            cmbbyrcod.AutoCompleteCustomSource.Add(rsLocal2.GetValue(0).ToString)
         End While
         rsLocal2.Close()
     End Function

@@ -519,4 +519,50 @@ Partial Public Class StockReport
             prnt_crptnowise()
         End If
     End Sub
+
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        printDate()
+    End Sub
+
+    ''' <summary>
+    ''' Finished stock received up to DateTimePicker1 (RadioButton1) or from DateTimePicker1 to
+    ''' DateTimePicker2, one row a carpet from row 7 as print does, then the totals.
+    ''' </summary>
+    Public Function printDate() As Boolean
+        Dim i As Integer = 7
+        Dim k As Integer = 0
+        Dim cost1 As Double = 0
+        Dim app As New Excel.Application
+        Dim wb As Excel.Workbook = app.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\stockreport.xls")
+        Dim sht As Excel.Worksheet = wb.Worksheets("sheet1")
+        sht.Cells(4, 2) = Label2.Text & " " & If(RadioButton1.Checked, "Upto " & DateTimePicker1.Text, DateTimePicker1.Text & " To " & DateTimePicker2.Text)
+        Dim rows As New DataTable
+        rows.Load(New MySqlCommand("select * from finishedstock where instock=1 order by baleno", con).ExecuteReader)
+        For Each r As DataRow In rows.Rows
+            Dim dat As String = "" & r(11)
+            If RadioButton1.Checked Then
+                If Not CheckGreaterMonth(dat, DateTimePicker1.Text) Then Continue For
+            ElseIf Not (CheckGreaterMonth(DateTimePicker1.Text, dat) And CheckGreaterMonth(dat, DateTimePicker2.Text)) Then
+                Continue For
+            End If
+            sht.Cells(i, 3) = r(1)
+            sht.Cells(i, 4) = "'" & r(2)
+            sht.Cells(i, 5) = "'" & r(3)
+            sht.Cells(i, 6) = r(5)
+            sht.Cells(i, 7) = r(4)
+            calculateArea("" & r(4), If(Trim("" & r(8)) = "M", "Meter", If(Trim("" & r(8)) = "F", "Feet", "Yard")))
+            sht.Cells(i, 8) = cAREA
+            sht.Cells(i, 9) = dat
+            cost1 = cost1 + cAREA
+            i = i + 1
+            k = k + 1
+        Next
+        sht.Cells(i + 1, 3) = "Total"
+        sht.Cells(i + 1, 5) = "Pieces:"
+        sht.Cells(i + 1, 6) = k
+        sht.Cells(i + 1, 7) = "Area:"
+        sht.Cells(i + 1, 8) = cost1
+        app.Application.Visible = True
+        wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label2.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+    End Function
 End Class

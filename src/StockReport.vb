@@ -46,13 +46,13 @@ Partial Public Class StockReport
     End Sub
 
     ''' <summary>
-    ''' Button4 and Button9 hide all six panels and show none.
+    ''' Button4 shows the date panel; Button9 hides all six panels and shows none.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         pnlprintallstocks.Visible = False
         pnlprintbyquality.Visible = False
         pnlprintstockbycolor.Visible = False
-        pnlprintstockbydate.Visible = False
+        pnlprintstockbydate.Visible = True
         pnlprintstockbydesign.Visible = False
         pnlprintstockbysize.Visible = False
     End Sub

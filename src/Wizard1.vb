@@ -270,7 +270,7 @@ Public Class Wizard1
         row = 0
         sum = 0
         Dim APP As New Excel.Application
-        Dim WB As Excel.Workbook = APP.Workbooks.Open("D:\PELTARO Common\ReportToExcel\CarpetStockWizard1.xls")
+        Dim WB As Excel.Workbook = APP.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\CarpetStockWizard1.xls")
         Dim WS As Excel.Worksheet = WB.Worksheets("sheet1")
         APP.Application.Visible = True
         WS.Cells(1, 1) = CompanyNam
@@ -326,7 +326,7 @@ Public Class Wizard1
             ' Underscores keep characters that are not allowed in file names, such as '/' and ':',
             ' out of the saved workbook's name.
             date1 = Format(DateTime.Now, "d_M_yyyy h_m")
-            WB.SaveAs("D:\PELTARO Common\XL_Report\Carpet_Stock_Wizard1_" & date1)
+            WB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard1_" & date1)
             ' The COM objects are released so the Excel process is not kept alive by this form.
             releaseObject(APP)
             releaseObject(WB)
@@ -429,7 +429,7 @@ Public Class Wizard1
         Me.Close()
         StockDetail.Close()
         Dim stockdet As StockDetail = New StockDetail
-        Me.Show(stockdet)
+        StockDetail.Show()
 
 
     End Function

@@ -297,7 +297,7 @@ Public Class Wizard2
         Dim oXL As New Excel.Application
         ' The report is filled from a template workbook and saved under a new name below, so the
         ' template file stays unchanged.
-        Dim oWb As Excel.Workbook = oXL.Workbooks.Open("D:\PELTARO Common\ReportToExcel\CarpetStockWizard2.xls")
+        Dim oWb As Excel.Workbook = oXL.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\CarpetStockWizard2.xls")
         Dim oSheet As Excel.Worksheet = oWb.Worksheets("sheet1")
         oXL.Application.Visible = True
 
@@ -376,7 +376,7 @@ Public Class Wizard2
 
         Try
             ' Underscores are used because slashes and colons are not allowed in file names.
-            oWb.SaveAs("D:\PELTARO Common\XL_Report\Carpet_Stock_Wizard2_" & Format(Date.Now, "d_M_yyyy h_m"))
+            oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard2_" & Format(Date.Now, "d_M_yyyy h_m"))
             releaseObject(oXL)
             releaseObject(oWb)
             releaseObject(oSheet)
@@ -483,7 +483,7 @@ Public Class Wizard2
 
         StockDetail.Close()
         ssdf = New StockDetail
-        Show(ssdf)
+        StockDetail.Show()
 
     End Function
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

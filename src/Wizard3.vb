@@ -340,7 +340,7 @@ Public Class Wizard3
 
 
         appXL = New Microsoft.Office.Interop.Excel.Application
-        wbXl = appXL.Workbooks.Open("D:\CIS Common\ReportToExcel\CarpetStockWizard3.xls")
+        wbXl = appXL.Workbooks.Open(System.Windows.Forms.Application.StartupPath & "\Common Files\ReportToExcel\CarpetStockWizard3.xls")
         shXL = wbXl.Worksheets("sheet1")
 
         appXL.Application.Visible = True
@@ -455,7 +455,7 @@ Public Class Wizard3
         Try
 
             'Enter File name and Path to save
-            wbXl.SaveAs("D:\CIS Common\XL_Report\Carpet_Stock_Wizard3_" & Format(DateTime.Now, "d_M_yyyy h_m"))
+            wbXl.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard3_" & Format(DateTime.Now, "d_M_yyyy h_m"))
             ' Errors in saving and releasing are swallowed; the workbook stays open in the visible
             ' Excel window either way.
             releaseObject(appXL)
@@ -585,7 +585,7 @@ Public Class Wizard3
         StockDetail.Close()
 
         Dim st As New StockDetail
-        Show(st)
+        StockDetail.Show()
 
     End Function
 

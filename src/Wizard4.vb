@@ -248,7 +248,7 @@ Public Class Wizard4
         ' Start EXCEL and get Application object
         Dim oExcel As New excel.Application
         ' open a workbook
-        Dim oBook As excel.Workbook = oExcel.Workbooks.Open("D:\CIS Common\ReportToExcel\CarpetStockWizard4.xls")
+        Dim oBook As excel.Workbook = oExcel.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\CarpetStockWizard4.xls")
         Dim oSheet As excel.Worksheet = oBook.Worksheets("sheet1")
         ' The workbook is left open and visible for the user. Quit is never called.
         oExcel.Application.Visible = True
@@ -335,7 +335,7 @@ Public Class Wizard4
         Try
             ' The file name has minute resolution on a 12-hour clock, so saves in the same minute,
             ' or twelve hours apart on the same day, produce the same name.
-            oBook.SaveAs("D:\CIS Common\XL_Report\Carpet_Stock_Wizard4_" & Format(DateTime.Now, "d_M_yyyy h_m"), Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, excel.XlSaveAsAccessMode.xlNoChange, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing)
+            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard4_" & Format(DateTime.Now, "d_M_yyyy h_m"), Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, excel.XlSaveAsAccessMode.xlNoChange, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing)
             ' release references
             releaseObject(oExcel)
             releaseObject(oBook)
@@ -446,7 +446,7 @@ Public Class Wizard4
         Me.Close()
         StockDetail.Close() 'close stockdetail form
         Dim stck As New TORVAVIK.StockDetail
-        Show(stck)
+        StockDetail.Show()
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

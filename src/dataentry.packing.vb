@@ -1,4 +1,9 @@
 Partial Class dataentry
+    Private Sub btnPakingList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPakingList.Click
+        Dim objPakingList As New PakingList
+        objPakingList.ShowDialog()
+    End Sub
+
     Private Sub btnEditPackingGeneral_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditPackingGeneral.Click
         Dim objeditPackingGeneral As New editPackingGeneral
         objeditPackingGeneral.ShowDialog()

@@ -111,7 +111,7 @@ Public Class finishing
     ''' stay disabled.
     ''' </summary>
     Public Function transferFromMySql() As Boolean
-        Dim cm As New OleDb.OleDbCommand
+        Dim cm As OleDb.OleDbCommand
         Dim cmd As New MySqlCommand, re As MySqlDataReader
         ' These controls stay disabled until bgFinishing_RunWorkerCompleted turns them back on. A
         ' new control that must wait for the analysis belongs in both lists.

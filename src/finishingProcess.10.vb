@@ -140,7 +140,7 @@ Partial Public Class finishingProcess
     ''' Fills the last ListView1 row with size, rate and area, then recomputes the total area in
     ''' Label36.
     ''' </summary>
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
 
 
         If RadioButton7.Checked Then
@@ -264,7 +264,7 @@ Partial Public Class finishingProcess
     End Sub
 #End Region
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         remove_list()
         Me.Button13.Enabled = False
     End Sub
@@ -272,7 +272,7 @@ Partial Public Class finishingProcess
     ''' <summary>
     ''' After the empty loop, i is the last selected index, or 0 when nothing is selected.
     ''' </summary>
-    Private Sub ListView1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDoubleClick
         Dim i As Integer
         Dim iCol As ListView.SelectedIndexCollection = ListView1.SelectedIndices
         For Each i In iCol
@@ -296,7 +296,7 @@ Partial Public Class finishingProcess
         End Try
     End Sub
 
-    Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         Button13.Enabled = True
     End Sub
 
@@ -330,7 +330,7 @@ Partial Public Class finishingProcess
 
     End Function
 
-    Private Sub ComboBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox2.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' ComboBox1 is cleared so the next entry starts empty.
             Me.ComboBox1.Text = ""
@@ -349,7 +349,7 @@ Partial Public Class finishingProcess
         End If
     End Sub
 
-    Private Sub ComboBox2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.Leave
         Try
             Me.ComboBox2.Text = Trim(Me.ComboBox2.Text).ToUpper
         Catch ex As Exception
@@ -409,7 +409,7 @@ Partial Public Class finishingProcess
     ''' Writes the entered values into the last ListView2 row. Nothing happens while TextBox4 is
     ''' empty.
     ''' </summary>
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         Dim i, pick As Integer
         If Me.TextBox4.Text <> "" Then
 
@@ -447,7 +447,7 @@ Partial Public Class finishingProcess
         End If
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         remove_rec_list()
         Me.Button14.Enabled = False
     End Sub
@@ -562,7 +562,7 @@ Partial Public Class finishingProcess
 
     End Function
 
-    Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
         Button14.Enabled = True
     End Sub
 

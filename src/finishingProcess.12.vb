@@ -458,7 +458,7 @@ Partial Public Class finishingProcess
 
     End Sub
 
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Dim ss As New Sizesetting
         ss.ShowDialog()
         ' ShowDialog is modal, so Focus runs only after the dialog has closed.

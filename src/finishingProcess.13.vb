@@ -8,7 +8,7 @@ Partial Public Class finishingProcess
     Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         ' Nothing is written unless the user confirms; a challan number, at least one carpet and a
         ' finisher are required after that.
         If MsgBox("Are you sure to Recieve Carpet?", vbYesNo, "Recieve Data") = vbNo Then
@@ -230,7 +230,7 @@ Partial Public Class finishingProcess
     ''' Enter on the length option writes the entered values into the last row of ListView1 and then
     ''' sets its area and rate.
     ''' </summary>
-    Private Sub cmblenopt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmblenopt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmblenopt.KeyDown
         Dim cnt1, tr As Integer
 
         If cmblenopt.Visible = True Then
@@ -312,7 +312,7 @@ Partial Public Class finishingProcess
 
     End Sub
 
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
 
         Dim fnbal As New FinishingBalance
         fnbal.ShowDialog()
@@ -352,13 +352,13 @@ Partial Public Class finishingProcess
 
     End Sub
 
-    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.TextBox2.Focus()
         End If
     End Sub
 
-    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
         ' Only letters are blocked; digits, spaces and punctuation still get through.
         If Char.IsLetter(e.KeyChar) Then
             e.Handled = True
@@ -397,7 +397,7 @@ Partial Public Class finishingProcess
 
     End Sub
 
-    Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.txtRate1.Focus()
         End If
@@ -417,7 +417,7 @@ Partial Public Class finishingProcess
 
     End Sub
 
-    Private Sub Button12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Button12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button12.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.ComboBox1.Focus()
         End If

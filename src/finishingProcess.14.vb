@@ -402,7 +402,7 @@ Partial Public Class finishingProcess
     ''' Chooses the loader by which of order number, finishing type and worker id are filled in.
     ''' With no finishing type chosen, no branch runs and the list is left as it is.
     ''' </summary>
-    Private Sub Button30_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button30_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button30.Click
         If (cmbodrno.Text <> "" And ComboBox4.Text <> "" And ComboBox5.Text = "") Then
             lod_by_odr_type()
         ElseIf (cmbodrno.Text <> "" And ComboBox4.Text <> "" And ComboBox5.Text <> "") Then

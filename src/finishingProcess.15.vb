@@ -383,15 +383,15 @@ Partial Public Class finishingProcess
     End Function
 
 
-    Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
         Me.Close()
     End Sub
 
-    Private Sub Button20_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button20_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         Panel17.Visible = True
     End Sub
 
-    Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click
         ' Either print choice hides the options panel afterwards.
         If prnt_detail.Checked = True Then
             prnt_details()

@@ -80,11 +80,11 @@ Partial Public Class finishingProcess
 
     End Function
 
-    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
         Panel17.Visible = False
     End Sub
 
-    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
         Dim rr As New OrderIssRecReport
         rr.ShowDialog()
         rr.Focus()
@@ -103,7 +103,7 @@ Partial Public Class finishingProcess
 
     End Sub
 
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
         Dim h As Integer = 0
         ' Writes the selection into column 10 of the last row of ListView1. The list must hold at
         ' least one row.
@@ -111,7 +111,7 @@ Partial Public Class finishingProcess
         ListView1.Items(h).SubItems(10).Text = ComboBox6.Text
     End Sub
 
-    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
         Dim ss As New Finishingtype
         ss.Show()
     End Sub
@@ -171,7 +171,7 @@ Partial Public Class finishingProcess
         sdd.Focus()
     End Sub
 
-    Private Sub TextBox5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
         ' Only letters are blocked. Digits, punctuation and symbols still pass.
         If Char.IsLetter(e.KeyChar) Then
             e.Handled = True
@@ -326,7 +326,7 @@ Partial Public Class finishingProcess
         stndsiz.Checked = True
 
     End Sub
-    Private Sub ComboBox1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.Leave
         Try
             ' The entry is stored trimmed and in upper case so it matches the list texts however
             ' it was typed.

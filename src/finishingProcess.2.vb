@@ -213,6 +213,7 @@ Partial Public Class finishingProcess
             dtrp = cmd.ExecuteReader
 
             While dtrp.Read
+                cmbFinId.Items.Add(dtrp.GetValue(0))
                 cmbFinRec.Items.Add(dtrp.GetValue(0))
                 cmbFinRec.AutoCompleteCustomSource.Add(dtrp.GetString(0))
                 cmbFinEdit.Items.Add(dtrp.GetValue(0))

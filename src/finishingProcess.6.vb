@@ -61,7 +61,7 @@ Partial Public Class finishingProcess
     ''' Rebuilds the list from scratch. Each in-stock row yields one list row per rawstock row with
     ''' the same bale number, and none if there is no match.
     ''' </summary>
-    Public Function showrec_by_id() As Boolean
+    Public Function showrec_by_id(Optional ByVal byId As Boolean = True) As Boolean
         Me.listMainRec.Items.Clear()
         Me.ComboBox2.Items.Clear()
 
@@ -70,7 +70,7 @@ Partial Public Class finishingProcess
 
         Dim command As MySqlCommand
         Dim reader As MySqlDataReader
-        query = "select * from " & tableRec & " where instock=1 and id=@id"
+        query = "select * from " & tableRec & " where instock=1" & If(byId, " and id=@id", "")
         command = New MySqlCommand(query, con)
         command.Parameters.AddWithValue("@id", Me.cmbFinRec.Text)
         reader = command.ExecuteReader
@@ -85,6 +85,7 @@ Partial Public Class finishingProcess
             query = "select * from rawstock where baleno=@baleno"
             command1 = New MySqlCommand(query, con1)
             command1.Parameters.AddWithValue("@baleno", Convert.ToString(reader.GetValue(2)))
+            If Not byId Then command1.CommandText &= rec_filter(command1)
             dr = command1.ExecuteReader
             While dr.Read
                 Me.listMainRec.Items.Add(reader.GetValue(2))

@@ -221,7 +221,7 @@ Partial Public Class finishingProcess
         fl12.Focus()
     End Sub
 
-    Private Sub cmbFinEdit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbFinEdit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFinEdit.SelectedIndexChanged
         Dim r1 As MySqlDataReader
         Dim tempqry As Object = "select * from finisher where fid=@fid"
         Try
@@ -245,7 +245,7 @@ Partial Public Class finishingProcess
     ''' <summary>
     ''' Whole Area shows only the first rate box.
     ''' </summary>
-    Private Sub rbWholeEdit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbWholeEdit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbWholeEdit.CheckedChanged
         If rbWholeEdit.Checked = True Then
             lbrateEdit.Visible = True
             txtRate1Edit.Visible = True
@@ -261,7 +261,7 @@ Partial Public Class finishingProcess
     ''' <summary>
     ''' Running Length shows both length boxes, both rates and both checkboxes.
     ''' </summary>
-    Private Sub rbRunningEdit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbRunningEdit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbRunningEdit.CheckedChanged
         If rbRunningEdit.Checked = True Then
             lbrateEdit.Visible = True
             txtRate1Edit.Visible = True
@@ -277,7 +277,7 @@ Partial Public Class finishingProcess
     ''' <summary>
     ''' Squire shows only the second length box and the second rate box.
     ''' </summary>
-    Private Sub rbSquireEdit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbSquireEdit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbSquireEdit.CheckedChanged
         If rbSquireEdit.Checked = True Then
             lbrateEdit.Visible = True
             txtRate1Edit.Visible = False
@@ -306,11 +306,11 @@ Partial Public Class finishingProcess
         Me.Close()
     End Sub
 
-    Private Sub btncloseEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btncloseEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncloseEdit.Click
         panelEdit.Visible = False
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Dim count As Integer
         Dim i As Integer = 0
         Dim sub4 As Integer = 0
@@ -492,7 +492,7 @@ Partial Public Class finishingProcess
         showedit()
     End Function
 
-    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         updateEdit()
     End Sub
 

@@ -329,7 +329,7 @@ Partial Class map_print
         Me.Button1.TabIndex = 179
         Me.Button1.Text = "Print Bill"
         Me.Button1.UseVisualStyleBackColor = True
-        Me.Button1.Visible = False
+        Me.Button1.Visible = True
         '
         'cmbbilno
         '

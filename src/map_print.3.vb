@@ -14,7 +14,7 @@ Partial Public Class map_print
     ''' Both branches reload the lists. Only the viewer shown changes, and the viewer being shown is
     ''' cleared first so it does not display an old report.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
 
         If RadioButton2.Checked = True Then
             ReportViewer2.Clear()
@@ -34,7 +34,7 @@ Partial Public Class map_print
     ''' <summary>
     ''' Acts only on becoming checked, so unchecking it leaves the viewers as they are.
     ''' </summary>
-    Private Sub RadioButton3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton3.CheckedChanged
         If RadioButton3.Checked = True Then
 
             ReportViewer1.Clear()
@@ -44,7 +44,7 @@ Partial Public Class map_print
 
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton4.CheckedChanged
         If RadioButton4.Checked = True Then
             ReportViewer1.Clear()
             ReportViewer1.Visible = True
@@ -254,7 +254,7 @@ Partial Public Class map_print
         End Try
 
     End Function
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
 
         ' Reloads only when RadioButton1 is checked. The Else branch in the RadioButton2 handler
         ' covers the switch back the other way.
@@ -267,7 +267,7 @@ Partial Public Class map_print
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' cmbnam holds ids from the id query. Only an empty text is refused, so text that is not
         ' in the list still passes.
         If cmbnam.Text = "" Then
@@ -282,6 +282,8 @@ Partial Public Class map_print
         End If
 
         Call print1()
-
+        ' Then the payment entry panel, for the bill just printed (Close hides it again).
+        rbtall.Enabled = False
+        Panel1.Visible = True
     End Sub
 End Class

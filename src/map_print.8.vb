@@ -22,7 +22,7 @@ Partial Public Class map_print
     End Sub
 
 
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         sale_item = 10
         Dim pays As New Payment_summery2
         pays.ShowDialog()
@@ -30,7 +30,7 @@ Partial Public Class map_print
         RadioButton1.Checked = True
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         If cmbnam.Text = Nothing Then
             MsgBox("Please Select contractor Id", MsgBoxStyle.Information, "Selection Error")
             cmbnam.Focus()
@@ -102,7 +102,7 @@ Partial Public Class map_print
     End Function
 
 
-    Private Sub btnremove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnremove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnremove.Click
         Try
             listPayEntry.Items.RemoveAt(ind)
             i = i - 1
@@ -110,7 +110,7 @@ Partial Public Class map_print
         End Try
     End Sub
 
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If RadioButton6.Checked = False Then
             save()
             ' Resets the form-level row counter used by btnremove. The local i inside save does
@@ -220,7 +220,7 @@ Partial Public Class map_print
 
     End Function
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         ' Closes both panels and enables rbtall again.
         rbtall.Enabled = True
         Panel1.Visible = False
@@ -228,7 +228,7 @@ Partial Public Class map_print
 
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         showpayment()
     End Sub
     Function showpayment()
@@ -274,7 +274,7 @@ Partial Public Class map_print
         End Try
     End Function
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
 
         ' Deletes every Weaving Carpet row with this memo number and contractor id, not only the
         ' row that was displayed.
@@ -317,7 +317,7 @@ Partial Public Class map_print
         PanelUpdat.Visible = False
     End Sub
 
-    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
         If RadioButton6.Checked = True Then
             ' The opening-balance mode fills the memo field with a fixed label. Unchecking clears
             ' that label and the amount.
@@ -332,21 +332,21 @@ Partial Public Class map_print
         End If
     End Sub
 
-    Private Sub rbPayCash_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbPayCash_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPayCash.CheckedChanged
         ' The radio caption becomes the cash/bank column that save writes as @p2.
         txtBankName.Text = rbPayCash.Text
     End Sub
 
-    Private Sub rbPayBank_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbPayBank_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPayBank.CheckedChanged
         txtBankName.Text = rbPayBank.Text
 
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         PanelUpdat.Visible = True
     End Sub
 
-    Private Sub cmbnam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbnam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbnam.SelectedIndexChanged
         Try
             ' Bill numbers are reloaded for each contractor, so bills from the previous selection
             ' are not kept.
@@ -399,5 +399,17 @@ Partial Public Class map_print
         End If
     End Sub
 
+    ' Show Challan / Show Balance: the slips of the chosen filters, or of all (rbtall) in one report.
+    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
+        If rbtall.Checked = True Then
+            load_data2()
+        Else
+            load_data()
+        End If
+    End Sub
+
+    Private Sub listPayEntry_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles listPayEntry.SelectedIndexChanged
+        If listPayEntry.SelectedIndices.Count > 0 Then ind = listPayEntry.SelectedIndices(0)
+    End Sub
 
 End Class

@@ -756,7 +756,7 @@ Public Class material_ordr_agnst_req
     End Function
 
     Private Sub cmbodno_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbbach.SelectedIndexChanged
-
+        LoadSlipData()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

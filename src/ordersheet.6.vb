@@ -524,7 +524,7 @@ Partial Public Class ordersheet
             Dim len = sizes.Length
             ' strmtr lives outside the row loop, so a size with no x reuses the previous row's
             ' value.
-            For i = 1 To len
+            For i As Integer = 1 To len
                 If Mid(sizes, i, 1) = "x" Or Mid(sizes, i, 1) = "X" Then
                     strmtr = Mid(sizes, 1, i - 1)
                     Strfet = Mid(sizes, i + 1)

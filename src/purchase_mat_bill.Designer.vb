@@ -18,21 +18,21 @@ Partial Class purchase_mat_bill
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(70, 20)
         Me.Label1.Text = "Order No"
-        Me.Controls.Add(Me.Label1)
         Me.cmbordno.Location = New System.Drawing.Point(90, 12)
         Me.cmbordno.Name = "cmbordno"
         Me.cmbordno.Size = New System.Drawing.Size(150, 21)
-        Me.Controls.Add(Me.cmbordno)
         Me.btnprint.Location = New System.Drawing.Point(90, 50)
         Me.btnprint.Name = "btnprint"
         Me.btnprint.Size = New System.Drawing.Size(70, 28)
         Me.btnprint.Text = "&Print"
-        Me.Controls.Add(Me.btnprint)
         Me.btnclose.Location = New System.Drawing.Point(170, 50)
         Me.btnclose.Name = "btnclose"
         Me.btnclose.Size = New System.Drawing.Size(70, 28)
         Me.btnclose.Text = "&Close"
         Me.Controls.Add(Me.btnclose)
+        Me.Controls.Add(Me.btnprint)
+        Me.Controls.Add(Me.cmbordno)
+        Me.Controls.Add(Me.Label1)
         Me.ClientSize = New System.Drawing.Size(260, 95)
         Me.Name = "purchase_mat_bill"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -67,13 +67,12 @@ Partial Public Class recieve
     Public Function remark_auto() As Boolean
         Dim cmd As MySqlCommand
         Try
-            ' A NULL remark makes GetString throw. The catch then ends the loop, so remarks after
-            ' it are not offered.
+            ' A NULL remark is offered as empty text, so the reader always reaches Close.
             Dim chksql As String = "select distinct(remarks) from recieved"
             cmd = New MySqlCommand(chksql, con)
             Dim dr As MySqlDataReader = cmd.ExecuteReader
             Do While dr.Read = True
-                txtRemarks.AutoCompleteCustomSource.Add(dr.GetString(0))
+                txtRemarks.AutoCompleteCustomSource.Add(dr.GetValue(0).ToString)
             Loop
             dr.Close()
         Catch ex As Exception

@@ -546,7 +546,7 @@ Partial Public Class recieve
         End Try
     End Sub
 
-    Private Sub listOrdersheet_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub listOrdersheet_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles listOrdersheet.KeyDown
         ' Both Enter and Escape close the panel and switch the form to receive mode.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Escape Then
             panelOrdersheet.Visible = False

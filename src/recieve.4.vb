@@ -28,12 +28,12 @@ Partial Public Class recieve
         End Try
     End Sub
 
-    Private Sub txtId_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtId_GotFocus(sender As Object, e As EventArgs) Handles txtId.GotFocus
         panelID.Visible = True
         panelID.Enabled = True
         panelOrdersheet.Visible = False
     End Sub
-    Private Sub txtSlipNo_Enter(sender As Object, e As EventArgs)
+    Private Sub txtSlipNo_Enter(sender As Object, e As EventArgs) Handles txtSlipNo.Enter
         loadOrdersheet()
 
     End Sub
@@ -267,6 +267,7 @@ Partial Public Class recieve
             MsgBox("Please select Name or Id of the contractor.", MsgBoxStyle.Exclamation, "Select Name No.")
         Else
             If txtChallanNo.Text = "" Then
+                chno()
             End If
 
             saveRecieved()

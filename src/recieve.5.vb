@@ -84,7 +84,7 @@ Partial Public Class recieve
 
     End Sub
 
-    Private Sub txtOrderSheet_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtOrderSheet_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtOrderSheet.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' With CheckBox9 unchecked, Enter loads the order's items and moves to the list; with
             ' it checked, focus goes to buyer code instead.
@@ -102,13 +102,13 @@ Partial Public Class recieve
 
     End Sub
 
-    Private Sub ListView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtQnty.Focus()
         End If
     End Sub
 
-    Private Sub ListView1_SelectedIndexChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub ListView1_SelectedIndexChanged_1(sender As System.Object, e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         indexes = ListView1.SelectedIndices
         i = 0
         ' With several rows selected, the fields end up holding the last selected row's values.
@@ -266,7 +266,7 @@ Partial Public Class recieve
         Return True
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If txtcno2.Text = " " Then
             txtcno2.Text = InputBox("Please Enter Carpet No")
         End If
@@ -436,36 +436,36 @@ Partial Public Class recieve
         l.Focus()
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButton4_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton4.CheckedChanged
         ' CheckBox1 is shown only while RadioButton4 is chosen.
         CheckBox1.Visible = True
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButton3_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton3.CheckedChanged
         CheckBox1.Visible = False
 
     End Sub
 
-    Private Sub RadioButton5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButton5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton5.CheckedChanged
         CheckBox1.Visible = False
     End Sub
 
-    Private Sub RadioButton4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButton4_Click(sender As System.Object, e As System.EventArgs) Handles RadioButton4.Click
 
     End Sub
 
-    Private Sub RadioButton5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButton5_Click(sender As System.Object, e As System.EventArgs) Handles RadioButton5.Click
 
     End Sub
 
-    Private Sub RadioButton3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButton3_Click(sender As System.Object, e As System.EventArgs) Handles RadioButton3.Click
     End Sub
 
 
     Private Sub listOrdersheet_Click(sender As System.Object, e As System.EventArgs)
 
     End Sub
-    Private Sub listOrdersheet_DoubleClick1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub listOrdersheet_DoubleClick1(ByVal sender As Object, ByVal e As EventArgs) Handles listOrdersheet.DoubleClick
         panelOrdersheet.Visible = False
 
         ''''''''OrderSheet
@@ -501,7 +501,7 @@ Partial Public Class recieve
 
     End Sub
 
-    Private Sub listOrdersheet_SelectedIndexChanged_1(sender As System.Object, e As System.EventArgs)
+    Private Sub listOrdersheet_SelectedIndexChanged_1(sender As System.Object, e As System.EventArgs) Handles listOrdersheet.SelectedIndexChanged
 
         Try
             indexes = listOrdersheet.SelectedIndices
@@ -531,7 +531,7 @@ Partial Public Class recieve
 
     End Sub
 
-    Private Sub rbincntv_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbincntv_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbincntv.CheckedChanged
         If rbincntv.Checked = True Then
             Try
                 indexes = ListView1.SelectedIndices

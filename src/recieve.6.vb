@@ -6,7 +6,7 @@ Partial Public Class recieve
     ''' Removes every ticked received carpet. Column 0 holds the quantity, column 1 the bale text
     ''' and column 15 the order sheet number, as laid out by load_info.
     ''' </summary>
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
 
         Dim flag = False
@@ -120,7 +120,7 @@ Partial Public Class recieve
                             prv = char_firstBal
                             last = int_secondBal
 
-                            newBale = prv & "" & bal
+                            newBale = prv & If(prv = "", "", " ") & bal
 
                             While bal <= last
                                 Try
@@ -190,12 +190,12 @@ Partial Public Class recieve
     End Sub
 
 
-    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
 
     End Sub
 
 
-    Private Sub rbPcs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbPcs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPcs.CheckedChanged
 
     End Sub
 
@@ -203,7 +203,7 @@ Partial Public Class recieve
 
     End Sub
 
-    Private Sub txtSlipNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSlipNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSlipNo.KeyDown
         If e.KeyCode = Keys.Enter Then
 
             ' With CheckBox9 unchecked, Enter loads the ids and order sheets for the slip and then

@@ -292,12 +292,12 @@ Partial Public Class recieve
 
     End Function
 
-    Private Sub txtSlipNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSlipNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSlipNo.LostFocus
 
 
     End Sub
 
-    Private Sub txtSlipNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSlipNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSlipNo.SelectedIndexChanged
         ' With CheckBox9 checked, choosing a slip moves straight on to the id box.
         If CheckBox9.Checked = True Then
             txtId.Focus()

@@ -379,7 +379,7 @@ Partial Public Class recieve
     End Sub
 
     Private Sub CheckBox6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
-
+        Button4.Visible = CheckBox6.Checked
     End Sub
 
     ''' <summary>

@@ -291,7 +291,7 @@ Partial Public Class recieve2
                             ' gives 3 and 7, but "3,7" gives only 3. startBal is set once before
                             ' the row loop, and listBal collects numbers from every checked row
                             ' together.
-                            For x = 0 To arViewItems.Length - 1 'CIRCLE THROUGH THE CHAR ARRAY STRING
+                            For x As Integer = 0 To arViewItems.Length - 1 'CIRCLE THROUGH THE CHAR ARRAY STRING
                                 If arViewItems(x) = "," Then 'make another small array
                                     strBal = ""
                                     For j = startBal To (x - 1)

@@ -4,9 +4,9 @@ CREATE TABLE materials (
   submaterial varchar(255) DEFAULT NULL,
   quantity varchar(255) DEFAULT NULL,
   type varchar(255) DEFAULT NULL,
-  code varchar(255) DEFAULT NULL,
-  purrate varchar(255) DEFAULT NULL,
-  dyeingrate varchar(255) DEFAULT NULL,
-  hsn varchar(255) DEFAULT NULL,
-  gst varchar(255) DEFAULT NULL
+  code varchar(255) DEFAULT '',
+  purrate varchar(255) DEFAULT '',
+  dyeingrate varchar(255) DEFAULT '',
+  hsn varchar(255) DEFAULT '',
+  gst varchar(255) DEFAULT ''
 );

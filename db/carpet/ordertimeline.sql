@@ -1,7 +1,7 @@
 DROP TABLE IF EXISTS ordertimeline;
 CREATE TABLE ordertimeline (
+  buyercode varchar(255) DEFAULT NULL,
   orderno varchar(255) DEFAULT NULL,
-  c1 varchar(255) DEFAULT NULL,
   c2 varchar(255) DEFAULT NULL,
   c3 varchar(255) DEFAULT NULL,
   c4 varchar(255) DEFAULT NULL,

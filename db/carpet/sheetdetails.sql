@@ -7,7 +7,7 @@ CREATE TABLE sheetdetails (
   color varchar(255) DEFAULT NULL,
   quantity varchar(255) DEFAULT NULL,
   remarks varchar(255) DEFAULT NULL,
-  isueqnty varchar(255) DEFAULT NULL,
+  isueqnty int DEFAULT NULL,
   tno int DEFAULT NULL,
   startbale varchar(255) DEFAULT NULL,
   endbale varchar(255) DEFAULT NULL,

@@ -9,6 +9,12 @@ Namespace Common
             Dim main = TORVAVIK.My.MyProject.Forms.prntrec
             If Not main.Visible Then main.Show()
             Application.DoEvents()
+            ' Each test starts on the connections as the start leaves them, whatever a test before it
+            ' left open or switched.
+            For Each c In {TORVAVIK.components.mysqlcon, TORVAVIK.components.con, TORVAVIK.components.con1, TORVAVIK.components.con2, TORVAVIK.components.con3, TORVAVIK.components.con4, TORVAVIK.components.con5}
+                If c IsNot Nothing AndAlso c.State <> ConnectionState.Closed Then c.Close()
+            Next
+            TORVAVIK.components.ConnectToDatabase()
         End Sub
 
         ''' <summary>Shows a form as the program opens it (Show where it uses ShowDialog, so the test can drive it).</summary>

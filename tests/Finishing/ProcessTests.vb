@@ -1,0 +1,130 @@
+Imports System.IO
+
+Namespace Finishing
+    Public Class ProcessTests
+        Inherits ProgramTest
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            FinData.DropMade()
+        End Sub
+
+        ''' <summary>A finishing type with a rate, a finisher and a raw stock carpet; the finishing screen's Issue tab on Raw Stock.</summary>
+        Private Shared Function Ready(k As String) As finishingProcess
+            FinData.NewType("T" & k)
+            Db.Exec("insert into finishingrate values(@p0,@p1,'D','F','25')", "T" & k, "Q" & k)
+            Db.Exec("insert into finisher(fid,nam,branch,mobile) values(@p0,'Fin','Main','98')", "F" & k)
+            Db.Exec("insert into rawstock values(@p0,@p1,@p2,'D','5x8','RED','RECT','1','F','NO','R','01/01/2025',0)", "OS" & k, "B" & k, "Q" & k)
+            Dim f = Open(Of finishingProcess)()
+            f.TabControl1.SelectedTab = f.TabPage1
+            ' Issue to a finisher (not "Send To Finished Stk"); the stock list shows this order's carpets.
+            f.CheckBox2.Checked = False
+            f.RadioButton7.Checked = True
+            f.cmbOrderSheetNo.Text = "OS" & k
+            f.listFin.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Raw Stock").Selected = True
+            Return f
+        End Function
+
+        Private Shared Function Issued(k As String) As finishingProcess
+            Dim f = Ready(k)
+            f.listIssue.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            Assert.Equal("1", f.txtChallanNo.Text)
+            f.cmbFinId.Text = "F" & k
+            f.ComboBox1.Text = "B" & k
+            Masters.Modal.Handler(f, "ComboBox1_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("25", f.ListView1.Items(0).SubItems(8).Text)
+            Dialogs.Answer()
+            f.btnIssue.PerformClick()
+            Assert.Equal("Data Save SuccessFully", Dialogs.Last())
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub IssuesACarpetToAFinisher()
+            Dim k = FinData.Key()
+            Dim f = Issued(k)
+            Dim tbl = "finishing" & Db.Scalar("select tablename from finishingtype where finishingname=@p0", "T" & k).ToString()
+            Dim row = Db.Rows("select osno, id, instock, len, challan, len1, rate1, rdat from " & tbl & " where baleno=@p0", "B" & k).Rows(0)
+            Assert.Equal({"OS" & k, "F" & k, "1", "F", "1", "5x8", "25", "---"}, row.ItemArray.Select(Function(v) v.ToString()).ToArray())
+            Assert.Equal("0", Db.Scalar("select instock from rawstock where baleno=@p0", "B" & k).ToString())
+            Assert.Equal(0, f.ListView1.Items.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ListsAndReceivesAnIssuedCarpet()
+            Dim k = FinData.Key()
+            Dim f = Issued(k)
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            Assert.Equal("B" & k, f.listMainRec.Items.Cast(Of ListViewItem)().Single().Text)
+            f.ComboBox2.Text = "B" & k
+            f.cmbFinRec.Text = "F" & k
+            Masters.Modal.Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(1, f.ListView2.Items.Count)
+            Dialogs.Answer("Yes")
+            f.Button17.PerformClick()
+            Dim tbl = "finishing" & Db.Scalar("select tablename from finishingtype where finishingname=@p0", "T" & k).ToString()
+            Assert.Equal("0", Db.Scalar("select instock from " & tbl & " where baleno=@p0", "B" & k).ToString())
+            Assert.Equal(1L, Db.Scalar("select count(*) from tempstock where trim(baleno)=@p0 and instock=1", "B" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ReportsAndPrintsTheIssueList()
+            Dim k = FinData.Key()
+            Dim f = Issued(k)
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.ComboBox4.Text = "T" & k
+            f.Datfrom.Value = Date.Today.AddDays(-1)
+            f.Button30.PerformClick()
+            Assert.Equal("B" & k, f.ListView3.Items(0).SubItems(1).Text)
+            f.Button20.PerformClick()
+            f.Button32.PerformClick()
+            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Dim report = Directory.GetFiles(dir, "fin_details_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
+            Assert.Contains("'B" & k, File.ReadAllText(report))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SendsAStockCarpetToFinishedStockAndPrintsTheList()
+            Dim k = FinData.Key()
+            Dim f = Ready(k)
+            f.btnPrint.PerformClick()
+            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Dim report = Directory.GetFiles(dir, "Stock_rawstock_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
+            Assert.Contains("B" & k & vbTab & "OS" & k, File.ReadAllText(report))
+
+            f.lishMain.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "B" & k).Selected = True
+            f.btnSendToStock.PerformClick()
+            Assert.False(f.rbRawStock.Enabled)
+            f.rbFinishedStock.Checked = True
+            Dialogs.Answer()
+            f.btnSend.PerformClick()
+            Assert.Equal("Data Send SuccessFully", Dialogs.Last())
+            Assert.Equal("0", Db.Scalar("select instock from rawstock where baleno=@p0", "B" & k).ToString())
+            Assert.Equal("Q" & k, Db.Scalar("select quality from finishedstock where baleno=@p0 and instock=1", "B" & k))
+            Assert.DoesNotContain("B" & k, f.lishMain.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub IssueNeedsCarpetsAndAFinisher()
+            Dim k = FinData.Key()
+            Dim f = Ready(k)
+            Dialogs.Answer()
+            f.btnIssue.PerformClick()
+            Assert.Equal("Please Select Carpet From Enter Carpet No. To Issue  ", Dialogs.Last())
+            f.listIssue.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            f.cmbFinId.Text = "F" & k
+            f.ComboBox1.Text = "B" & k
+            Masters.Modal.Handler(f, "ComboBox1_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.cmbFinId.Text = ""
+            f.btnIssue.PerformClick()
+            Assert.Equal("Please Select Finishing Type, Finisher Id and Challan No", Dialogs.Last())
+            Assert.Equal("1", Db.Scalar("select instock from rawstock where baleno=@p0", "B" & k).ToString())
+            f.Close()
+        End Sub
+    End Class
+End Namespace

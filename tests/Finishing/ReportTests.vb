@@ -1,0 +1,60 @@
+Imports System.IO
+
+Namespace Finishing
+    Public Class ReportTests
+        Inherits ProgramTest
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            FinData.DropMade()
+        End Sub
+
+        <Fact>
+        Public Sub EntersACarpetAtAFinisherAndReportsIt()
+            Dim k = FinData.Key()
+            Dim tbl = FinData.NewType("T" & k)
+            FinData.Entered("T" & k, "F" & k, "B" & k)
+            Assert.Equal("F" & k, Db.Scalar("select id from " & tbl & " where baleno=@p0 and instock=1", "B" & k))
+            Assert.Equal("QF", Db.Scalar("select quality from rawstock where baleno=@p0", "B" & k))
+
+            Dim r = Open(Of iss_rec_report)()
+            r.cmbtype.Text = "T" & k
+            r.cmbid.Text = "F" & k
+            r.Datfrom.Value = Date.Today.AddDays(-1)
+            r.btnshow.PerformClick()
+            Assert.Equal(1, r.ListView1.Items.Count)
+            Dim it = r.ListView1.Items(0)
+            Assert.Equal("B" & k, it.SubItems(1).Text)
+            Assert.Equal("QF", it.SubItems(2).Text)
+            Assert.Equal("7", it.SubItems(11).Text)
+            r.btnexcel.PerformClick()
+            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Dim report = Directory.GetFiles(dir, "fin_iss_rec_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
+            Assert.Contains("B" & k, File.ReadAllText(report))
+            r.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ShowsTheBalanceAtAFinisher()
+            Dim k = FinData.Key()
+            FinData.NewType("T" & k)
+            FinData.Entered("T" & k, "F" & k, "B" & k)
+            Dim f = Open(Of FinishingBalance)()
+            f.cmbfinishingtype.Text = "T" & k
+            f.radid.Checked = True
+            f.cmbid.Text = "F" & k
+            f.btnall.PerformClick()
+            Assert.Equal("B" & k, f.ListView1.Items(0).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheReportNeedsAProcessType()
+            Dim r = Open(Of iss_rec_report)()
+            Dialogs.Answer()
+            r.btnshow.PerformClick()
+            Assert.Equal("Please Select Process Type", Dialogs.Last())
+            r.Close()
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,106 @@
+Imports System.IO
+
+Namespace Masters
+    Public Class ContractorTests
+        Inherits ProgramTest
+
+        Private Shared Sub Saved(k As String)
+            TORVAVIK.components.contractor_update = False
+            TORVAVIK.components.contractordetail = False
+            Dim f = Open(Of Contractor)()
+            f.txtcid.Text = "C" & k
+            f.txtname.Focus()
+            Application.DoEvents()
+            Assert.Equal("C" & k, f.txtname.Text)
+            f.txtname.Text = "Weaver " & k
+            f.txtstreet.Text = "Street"
+            f.txtcity.Text = "City"
+            f.txtmobile.Text = "99"
+            f.txttype.SelectedItem = "Contractor"
+            f.txtquality.Text = "Q1"
+            f.txtdesign.Text = "D1"
+            f.txtrate.Text = "12.5"
+            f.cmbratein.Text = "Sq.Feet"
+            f.txtcommission.Text = "1"
+            Modal.Handler(f, "txtcommission_KeyDown", New KeyEventArgs(Keys.Enter))
+            Dialogs.Answer("Yes", "OK")
+            f.btnsave.PerformClick()
+            Assert.Equal("Data Save sucessfully", Dialogs.Last())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub CreatesAContractorWithItsRates()
+            Dim k = Modal.Key()
+            Saved(k)
+            Assert.Equal("Weaver " & k, Db.Scalar("select nam from contractor where cid=@p0", "C" & k))
+            Assert.Equal("12.50", Db.Scalar("select rate from contractrate where cid=@p0 and quality='Q1'", "C" & k))
+        End Sub
+
+        <Fact>
+        Public Sub ListsContractorsToExcelAndPicksOne()
+            Dim k = Modal.Key()
+            Saved(k)
+            ' The list stops at a row with NULLs, which only other tests' bare rows have (the program writes every column).
+            Db.Exec("delete from contractor where type is null")
+            Dim f = Open(Of Contractorslist)()
+            Dim item = f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "C" & k)
+            item.Selected = True
+            Assert.Equal("C" & k, TORVAVIK.components.Contractor_Id)
+            f.btnexcel.PerformClick()
+            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Dim report = Directory.GetFiles(dir, "Cont_list*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
+            Assert.Contains("C" & k & vbTab & "Weaver " & k, File.ReadAllText(report))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AContractorWithoutTypeIsNotSaved()
+            Dim k = Modal.Key()
+            Dim f = Open(Of Contractor)()
+            f.txtcid.Text = "C" & k
+            f.txtname.Text = "Weaver " & k
+            f.txtstreet.Text = "Street"
+            f.txttype.SelectedIndex = -1
+            Dialogs.Answer()
+            f.btnsave.PerformClick()
+            Assert.Equal("There are blank some fields", Dialogs.Last())
+            Assert.Equal(0L, Db.Scalar("select count(*) from contractor where cid=@p0", "C" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SavesAGradeWiseWeavingRate()
+            Dim k = Modal.Key()
+            Db.Exec("insert into quality values (@p0)", "Q" & k)
+            Dim f = Open(Of ContracterRat)()
+            f.txtcid.SelectedItem = "GRADE (A)"
+            f.txtquality.SelectedItem = "Q" & k
+            f.txtrate.Text = "30"
+            f.cmbratein.Text = "Sq.Meter"
+            Dim listed = False
+            ' After a save the form reopens itself (ShowDialog) with the rates listed.
+            Modal.OnShown(Of ContracterRat)(Sub(r) listed = r.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.SubItems(1).Text = "Q" & k))
+            Dialogs.Answer("Yes", "OK")
+            f.btnsave.PerformClick()
+            Assert.True(listed)
+            Assert.Equal("30", Db.Scalar("select rate from contractrate where cid='GRADE (A)' and quality=@p0", "Q" & k))
+        End Sub
+
+        <Fact>
+        Public Sub AttachesAnImage()
+            Dim file = Path.Combine(Path.GetTempPath(), "c" & Modal.Key() & ".png")
+            Using b As New Drawing.Bitmap(4, 4)
+                b.Save(file, Drawing.Imaging.ImageFormat.Png)
+            End Using
+            TORVAVIK.components.contractor_update = False
+            TORVAVIK.components.contractordetail = False
+            Dim f = Open(Of Contractor)()
+            Modal.PickFile(file)
+            f.btnattechimage.PerformClick()
+            Assert.Equal(file, f.txtimgloc.Text)
+            Assert.NotNull(f.PictureBox1.Image)
+            f.Close()
+        End Sub
+    End Class
+End Namespace

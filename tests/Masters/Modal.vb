@@ -1,0 +1,41 @@
+Namespace Masters
+    ''' <summary>
+    ''' For a form that the code under test opens with ShowDialog: once a modal T is shown, runs act
+    ''' on it (may be Nothing) and closes it, so the opener goes on.
+    ''' </summary>
+    Friend NotInheritable Class Modal
+        Public Shared Sub OnShown(Of T As Form)(act As Action(Of T))
+            Dim tm As New Timer With {.Interval = 100}
+            AddHandler tm.Tick, Sub()
+                                    Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                                    If f Is Nothing Then Return
+                                    tm.Stop()
+                                    If act IsNot Nothing Then act(f)
+                                    f.Close()
+                                End Sub
+            tm.Start()
+        End Sub
+
+        ''' <summary>Answers the next open-file dialog with file: its "File name:" box, then Open.</summary>
+        Public Shared Sub PickFile(file As String)
+            Dim tm As New Timer With {.Interval = 100}
+            AddHandler tm.Tick, Sub()
+                                    Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name = "DialogForm")
+                                    If d Is Nothing Then Return
+                                    tm.Stop()
+                                    d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = file
+                                    d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                End Sub
+            tm.Start()
+        End Sub
+
+        ''' <summary>Calls a form's Private event handler, for events no control can raise here (double-click, Enter key).</summary>
+        Public Shared Sub Handler(f As Form, name As String, Optional e As EventArgs = Nothing)
+            f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
+        End Sub
+
+        Friend Shared Function Key() As String
+            Return Guid.NewGuid().ToString("N").Substring(0, 8)
+        End Function
+    End Class
+End Namespace

@@ -1,0 +1,110 @@
+Namespace Materials
+    Public Class IssueMaterialTests
+        Inherits ProgramTest
+
+        Private Shared Function Stock(material As String) As Decimal
+            Return CDec(Db.Scalar("select quantity from materials where material=@p0", material))
+        End Function
+
+        Private Shared Function Written(prefix As String) As String
+            Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Return IO.File.ReadAllText(IO.Directory.GetFiles(dir, prefix & "*").Single())
+        End Function
+
+        <Fact>
+        Public Sub IssuesToAContractorThenEditsDeletesAndPrintsTheGatePass()
+            Dim k = MaterialItemsTests.Key()
+            Dim ch = CStr(New Random().Next(100000, 999999))
+            Db.Exec("insert into contractor values(@p0,'Weaver','St','','','','','','','','','','','','','','')", "C" & k)
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.')", "Y" & k)
+            Dim f = Open(Of Issuematerial)()
+            f.txtissueto.Text = "C" & k
+            f.txtslipno.Text = "SL" & k
+            f.txtordno.Text = "OS" & k
+            f.txtinvoice.Text = ch
+            f.CheckBox2.Checked = False
+            f.cmbmaterial.Text = "Y" & k
+            f.cmbsubmaterial.Text = "S1"
+            f.txtqnty.Text = "12"
+            f.btnAdd.PerformClick()
+            f.btnissue.PerformClick()
+            Assert.Equal("Record saved", Dialogs.Last())
+            Assert.Equal("12", Db.Scalar("select quantity from issuedmaterial where id=@p0 and challan=@p1 and slipno=@p2", "C" & k, ch, "SL" & k))
+            Assert.Equal(38D, Stock("Y" & k))
+            f.Close()
+
+            Dim g = Open(Of Gatepass)()
+            g.cmbid.Text = "C" & k
+            g.cmbchallan.Text = ch
+            g.btnprint.PerformClick()
+            Assert.Contains("Y" & k & vbTab & "S1" & vbTab & vbTab & "12", Written("gatepass_" & ch & "_"))
+            g.Close()
+
+            Dim ed = Open(Of Editissuematerials)()
+            ed.cmbid.Text = "C" & k
+            ed.cmbslip.Text = ch
+            ed.ListView1save.Items(0).Selected = True
+            ed.txtqnty.Text = "10"
+            Dialogs.Answer("Yes")
+            ed.btnissue.PerformClick()
+            Assert.Equal("10", Db.Scalar("select quantity from issuedmaterial where id=@p0 and challan=@p1", "C" & k, ch))
+            Assert.Equal(40D, Stock("Y" & k))
+            ed.ListView1save.Items(0).Selected = True
+            Dialogs.Answer("Yes")
+            ed.btndelete.PerformClick()
+            Assert.Equal(0, ed.ListView1save.Items.Count)
+            Assert.Equal(50D, Stock("Y" & k))
+            ed.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AnIssueWithoutSlipNoIsRefused()
+            Dim k = MaterialItemsTests.Key()
+            Db.Exec("insert into contractor values(@p0,'Weaver','St','','','','','','','','','','','','','','')", "C" & k)
+            Dim f = Open(Of Issuematerial)()
+            f.txtissueto.Text = "C" & k
+            f.txtslipno.Text = ""
+            f.btnAdd.PerformClick()
+            Assert.Equal("Please Enter data in Slip No. field", Dialogs.Last())
+            Assert.Equal(0, f.ListView1save.Items.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub RecordsAReturnAndDeletesItAgain()
+            Dim k = MaterialItemsTests.Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','20','Kg.')", "R" & k)
+            Db.Exec("insert into users(username,password,type) values(@p0,'pw','ADMIN')", "A" & k)
+            Dim f = Open(Of DebitCreditMaterials)()
+            f.txtid.Text = "C" & k
+            f.txtslipno.Text = "SL" & k
+            f.txtchallan.Text = "RC" & k
+            f.txtgpno.Text = "G1"
+            f.cmbmaterial.Text = "R" & k
+            f.cmbsubmat.Text = "S1"
+            ' The quantity is checked first.
+            f.txtqnty.Text = "two"
+            f.btnsave.PerformClick()
+            Assert.Equal("Please fill Id, Material and Quantity", Dialogs.Last())
+            f.txtqnty.Text = "5"
+            f.btnsave.PerformClick()
+            Assert.Equal("5", Db.Scalar("select quantity from creditmaterial where id=@p0 and challan=@p1 and gpno='G1'", "C" & k, "RC" & k))
+            Assert.Equal(25D, Stock("R" & k))
+            f.Close()
+
+            Dim ed = Open(Of Edit_Credit_Mat)()
+            ed.cmbslip.Text = "RC" & k
+            ed.cmbchn.Text = "G1"
+            ed.ListView1save.Items(0).Selected = True
+            ed.Button1.PerformClick()
+            ed.txtusername.Text = "A" & k
+            ed.txtpassword.Text = "pw"
+            ed.Button17.PerformClick()
+            Dialogs.Answer("Yes")
+            ed.btndelete.PerformClick()
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from creditmaterial where challan=@p0", "RC" & k)))
+            Assert.Equal(20D, Stock("R" & k))
+            ed.Close()
+        End Sub
+    End Class
+End Namespace

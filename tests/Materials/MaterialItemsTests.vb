@@ -1,0 +1,74 @@
+Namespace Materials
+    Public Class MaterialItemsTests
+        Inherits ProgramTest
+
+        Friend Shared Function Key() As String
+            Return Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper
+        End Function
+
+        <Fact>
+        Public Sub CreatesAnItemAndAShade()
+            Dim k = Key()
+            Dim f = Open(Of Creatematerial)()
+            f.cmbitm.Text = "it" & k
+            f.cmbsubitm.Text = "S1"
+            f.txthsn.Text = "5106"
+            f.txtgst.Text = "5"
+            Dialogs.Answer()
+            f.btnsave.PerformClick()
+            Assert.Equal("5106", Db.Scalar("select hsn from materials where material=@p0 and submaterial='S1'", "IT" & k))
+            f.Close()
+
+            Dim c = Open(Of Colorcode)()
+            c.txtcolor.Text = "SH" & k
+            c.btnsave.PerformClick()
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from color_code where color=@p0", "SH" & k)))
+            Assert.True(c.ListView1.Items.Cast(Of ListViewItem).Any(Function(x) x.Text = "SH" & k))
+            ' The same shade twice is refused.
+            c.txtcolor.Text = "SH" & k
+            c.btnsave.PerformClick()
+            Assert.Equal("This shade code allready exist", Dialogs.Last())
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from color_code where color=@p0", "SH" & k)))
+            c.Close()
+        End Sub
+
+        <Fact>
+        Public Sub EntersAMaterialWithItsOpeningQuantity()
+            Dim k = Key()
+            Dim f = Open(Of MaterialEntry)()
+            f.txtmaterial.Text = "m" & k
+            f.cmbsubmaterial.Text = "S1"
+            f.txtquality.Text = "40"
+            Dialogs.Answer("Yes")
+            f.btnsave.PerformClick()
+            Assert.Equal("40", Db.Scalar("select quantity from materials where material=@p0", "M" & k))
+            ' An empty quantity is refused before the question.
+            f.txtmaterial.Text = "N" & k
+            f.btnsave.PerformClick()
+            Assert.Equal("There are blank some fields!", Dialogs.Last())
+            Assert.Null(Db.Scalar("select quantity from materials where material=@p0", "N" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub DefinesConsumptionPerQualityDesignAndSize()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'W1','0','Kg.')", "WOOL" & k)
+            Dim f = Open(Of MaterialSetting)()
+            f.txtqlty.Text = "Q" & k
+            f.txtdsgn.Text = "D1"
+            f.txtcolor.Text = "5.0X8.0"
+            f.cmblen.Text = "Sq.Ft."
+            f.RadioButton1.Checked = True
+            f.cmbcolor.Text = "WOOL" & k
+            f.cmbsubmat.Text = "W1"
+            f.txtwoolqnty.Text = "0.25"
+            f.btnadd.PerformClick()
+            Dialogs.Answer("Yes")
+            f.btnsave.PerformClick()
+            Dim r = Db.Rows("select material,submaterial,quantity,lentype from materialsetting where quality=@p0", "Q" & k).Rows(0)
+            Assert.Equal("WOOL" & k & " W1 0.25 Sq.Ft.", String.Join(" ", r.ItemArray))
+            f.Close()
+        End Sub
+    End Class
+End Namespace

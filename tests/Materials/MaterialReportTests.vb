@@ -1,0 +1,40 @@
+Namespace Materials
+    Public Class MaterialReportTests
+        Inherits ProgramTest
+
+        <Fact>
+        Public Sub ShowsTheLedgerAndSummaryOfAnItemAndPrintsIt()
+            Dim k = MaterialItemsTests.Key()
+            Db.Exec("insert into purchasematerial values('01/04/2026','B1','Supplier','St',@p0,'S1','30','10','300','5','L1','Kg.','','0','1','','1','','')", "L" & k)
+            Db.Exec("insert into issuedmaterial values('C1','OS1','SL1','7','10/04/2026',@p0,'S1','12','','10',0)", "L" & k)
+            Db.Exec("insert into creditmaterial values('C1','SL1','12/04/2026',@p0,'S1','5','','OS1','8','0','10')", "L" & k)
+            Dim f = Open(Of Material_Purchase_and_Issue_Report)()
+            f.RadioButton1.Checked = True
+            f.cmbitem.Text = "L" & k
+            f.Datfrom.Value = New Date(2026, 4, 5)
+            f.Datto.Value = New Date(2026, 4, 30)
+            ' The purchase before the period is the opening balance.
+            f.Button7.PerformClick()
+            Dim rows = f.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) String.Join(" ", x.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToList()
+            Assert.Equal({"10/04/2026 7 C1 S1 30.000 0 12  18.000 10 120.00", "12/04/2026 8 C1 S1 18.000 5 0  23.000 10 50.00"}, rows)
+            f.Button1.PerformClick()
+            Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Dim file = IO.Directory.GetFiles(dir, " Mat_Pur_*").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
+            Assert.Contains("12/04/2026" & vbTab & "8" & vbTab & "C1 S1" & vbTab & "18.000" & vbTab & "5" & vbTab & "0" & vbTab & "23.000", IO.File.ReadAllText(file))
+
+            f.Button2.PerformClick()
+            Assert.Equal("30.000 5.000 12.000  23.000", String.Join(" ", f.ListView1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(3).Take(5).Select(Function(c) c.Text)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AnEmptyLedgerIsNotPrinted()
+            Dim f = Open(Of Material_Purchase_and_Issue_Report)()
+            f.Button1.PerformClick()
+            Assert.Equal("There are no data for print", Dialogs.Last())
+            f.Button2.PerformClick()
+            Assert.Equal("Please Select Item ", Dialogs.Last())
+            f.Close()
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,198 @@
+Imports System.Reflection
+
+Namespace Orders
+    Public Class IssueorderTests
+        Inherits ProgramTest
+
+        ' Saving opens a fresh screen modally: close it once it shows.
+        Private Shared Sub Save(f As Issueorder)
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each o In Application.OpenForms.OfType(Of Issueorder)().Where(Function(x) x IsNot f).ToList()
+                                       o.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            f.Button2.PerformClick()
+            t.Stop()
+        End Sub
+
+        Private Shared Sub Handler(f As Issueorder, name As String, e As EventArgs)
+            f.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, e})
+        End Sub
+
+        ' Weaver W<k> is registered; order O<k> has one line (tno 1) of 5 carpets, bales 1-5, none issued yet.
+        Private Shared Function OrderSheet() As String
+            Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
+            Db.Exec("insert into contractor(cid,nam,street) values(@p0,'Weaver','Loom Road')", "W" & k)
+            Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B1','5',0,'F','P1','1','5','01/02/2026','','',0)", "O" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',0,1,'1','5','0','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Return k
+        End Function
+
+        ' Picks weaver, slip and order as the user does, then selects the order's line (which fills
+        ' quantity and rate) and ticks it.
+        Private Shared Function PickOrder(k As String) As Issueorder
+            Dim f = Open(Of Issueorder)()
+            f.CheckBox9.Checked = False
+            f.txtId.SelectedItem = "W" & k
+            f.txtSlipNo.Text = "S" & k
+            f.txtordersheet.Items.Add("O" & k)
+            f.txtordersheet.SelectedItem = "O" & k
+            f.list.Items(0).Selected = True
+            f.list.Items(0).Checked = True
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub IssuesAnOrderLineToAWeaver()
+            Dim k = OrderSheet()
+            Dim f = PickOrder(k)
+            Assert.Equal("5", f.txtquantity.Text)
+            Dialogs.Answer("Yes")
+            f.btnadd.PerformClick()
+            Assert.Equal(1, f.List1.Items.Count)
+            Dialogs.Answer("Yes", "OK")
+            Save(f)
+            Assert.Contains("Order Issued Successfully", Dialogs.Seen)
+            Dim row = Db.Rows("select osno,quantity,tno,startbale,endbale from issueorder where id=@p0 and slipno=@p1", "W" & k, "S" & k).Rows(0)
+            Assert.Equal({"O" & k, "5", "1", "1", "5"}, {row(0).ToString, row(1).ToString, row(2).ToString, row(3).ToString, row(4).ToString})
+            Assert.Equal("5", Db.Scalar("select isueqnty from sheetdetails where osno=@p0", "O" & k))
+            Assert.Equal("5", Db.Scalar("select issueqnty from ordersheet where osno=@p0", "O" & k))
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from isudetails where id=@p0", "W" & k)))
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from isumasterrate where id=@p0", "W" & k)))
+        End Sub
+
+        <Fact>
+        Public Sub SavingWithoutAWeaverIdAsksForIt()
+            Dim k = OrderSheet()
+            Dim f = PickOrder(k)
+            Dialogs.Answer("Yes")
+            f.btnadd.PerformClick()
+            f.txtId.SelectedIndex = -1
+            Dialogs.Answer()
+            f.Button2.PerformClick()
+            Assert.Equal("Please Select Contrator Id.", Dialogs.Last())
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from issueorder where slipno=@p0", "S" & k)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub IssuesYarnToAWeaver()
+            Dim k = OrderSheet()
+            Db.Exec("insert into materials(material,submaterial,quantity) values(@p0,@p1,'10')", "M" & k, "SM" & k)
+            Dim f = Open(Of Issueorder)()
+            f.txtid2.SelectedItem = "W" & k
+            f.txtordersheet2.Text = "O" & k
+            f.txtSlipNo2.Text = "S" & k
+            f.cmbmaterial.SelectedItem = "M" & k
+            f.cmbsubmaterial.Text = "SM" & k
+            f.txtqnty.Text = "3"
+            f.Button20.PerformClick()
+            Assert.Equal(1, f.ListView1save.Items.Count)
+            Dialogs.Answer()
+            f.Button18.PerformClick()
+            Assert.Equal("Record saved", Dialogs.Last())
+            Dim row = Db.Rows("select osno,slipno,quantity from issuedmaterial where id=@p0 and submaterial=@p1", "W" & k, "SM" & k).Rows(0)
+            Assert.Equal({"O" & k, "S" & k, "3"}, {row(0).ToString, row(1).ToString, row(2).ToString})
+            Assert.Equal(7D, CDec(Db.Scalar("select quantity from materials where material=@p0", "M" & k)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub DeletesALineOfAnIssuedSlip()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("update sheetdetails set isueqnty=2 where osno=@p0", "O" & k)
+            Db.Exec("update ordersheet set issueqnty='2' where osno=@p0", "O" & k)
+            Dim f = Open(Of Issueorder)()
+            f.CheckBox9.Checked = False
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("W" & k, f.txtId.Text)
+            f.list.Items(0).Selected = True
+            Handler(f, "list_DoubleClick", EventArgs.Empty)
+            Assert.Equal("2", f.txtPqnty.Text)
+            Dialogs.Answer("Yes", "OK")
+            f.btnPdelete.PerformClick()
+            Assert.Equal("Data Deleted Successfully ", Dialogs.Last())
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from issueorder where slipno=@p0", "S" & k)))
+            Assert.Equal(0, CInt(Db.Scalar("select isueqnty from sheetdetails where osno=@p0", "O" & k)))
+            Assert.Equal("0", Db.Scalar("select issueqnty from ordersheet where osno=@p0", "O" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub IssuesWithoutAnExistingOrder()
+            Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
+            Db.Exec("insert into contractor(cid,nam,street) values(@p0,'Weaver','Loom Road')", "W" & k)
+            Dim f = Open(Of Issueorder)()
+            Assert.True(f.CheckBox9.Checked)
+            f.txtquality.Text = "Q" & k
+            f.cmbtyp.SelectedItem = "Weaving"
+            f.txtdesign.Text = "D1"
+            f.txtcolor.Text = "Red"
+            f.txtsize.Text = "5.0X8.0"
+            f.txtqunt.Text = "2"
+            f.txtratt.Text = "10"
+            f.txtid2.SelectedItem = "W" & k
+            f.txtSlipNo2.Text = "S" & k
+            f.txtordersheet2.Text = "O" & k
+            f.txtbuyercode.Text = "B" & k
+            Dialogs.Answer("Yes")
+            f.btnsav.PerformClick()
+            Assert.Equal("2", Db.Scalar("select totqnty from ordersheet where osno=@p0", "O" & k))
+            Assert.Equal("Q" & k, Db.Scalar("select quality from sheetdetails where osno=@p0", "O" & k))
+            Dim row = Db.Rows("select id,quantity from issueorder where slipno=@p0", "S" & k).Rows(0)
+            Assert.Equal("W" & k, row(0))
+            Assert.Equal(2.0, CDbl(row(1)))
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from isudetails where slipno=@p0", "S" & k)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TransfersPartOfASlipToASubJobOrder()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10.00','0.00','0.00',@p3,'D1','5.0X8.0')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Dim f = Open(Of Issueorder)()
+            f.CheckBox9.Checked = False
+            f.cbSubJobOrder.Checked = True
+            f.txtSubJobOrder.Text = "J" & k
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.list.Items(0).Selected = True
+            f.list.Items(0).Checked = True
+            f.txtquantity.Text = "1"
+            Dialogs.Answer("Yes")
+            f.btnadd.PerformClick()
+            Assert.Equal("1", f.List1.Items(0).Text)
+            Dialogs.Answer("Yes", "Yes", "OK")
+            Save(f)
+            Assert.Contains("Successfully saved", Dialogs.Seen)
+            Assert.Equal(1.0, CDbl(Db.Scalar("select quantity from issueorder where slipno=@p0", "J" & k)))
+            Assert.Equal(3.0, CDbl(Db.Scalar("select quantity from issueorder where slipno=@p0", "S" & k)))
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from isudetails where slipno=@p0", "J" & k)))
+        End Sub
+
+        <Fact>
+        Public Sub PrintsTheJobCardOfASlip()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,weight,recievedsiz,recdate,len) values(@p0,@p1,@p2,'1','1','01/04/2026','CH1','1','0','12','5.0X8.0','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Dim f = Open(Of Issueorder)()
+            f.btnPrint.PerformClick()
+            f.RadioButton6.Checked = True
+            f.cmbchallan.Text = "S" & k
+            f.Button12.PerformClick()
+            Dim viewer = TORVAVIK.My.MyProject.Forms.frmVendorOrdersheetIssueOrder
+            Assert.True(viewer.Visible)
+            Dim row = CType(viewer.repVendorOrderSheetBindingSource.DataSource, List(Of repVendorOrderSheet)).Single()
+            Assert.Equal("D1", row.Design)
+            Assert.Equal("Card No.: S" & k, row.SlipNo)
+            viewer.Close()
+            f.Close()
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,140 @@
+Namespace Receiving
+    Public Class RecieveTests
+        Inherits ProgramTest
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            ReceivingData.FreshConnection()
+        End Sub
+
+        <Fact>
+        Public Sub ReceivesCarpetsAgainstAnIssueSlip()
+            Dim d As New ReceivingData
+            Dim f = Open(Of recieve)()
+            f.txtId.Text = d.Id
+            f.txtSlipNo.Text = d.Slip
+            ReceivingData.Enter(f, "txtSlipNo_KeyDown", f.txtSlipNo)
+            Assert.Equal(1, f.ListView1.Items.Count)
+            f.ListView1.Items(0).Selected = True
+            f.txtQnty.Text = "2"
+            f.txtRejectCarpet.Text = "2"
+            f.txtcod2.Text = d.Code
+            f.txtcno2.Text = "1"
+            f.ListView1.Items(0).Checked = True
+            f.Button1.PerformClick()
+            Assert.Equal(1, f.ListView2.Items.Count)
+            f.txtChallanNo.Text = d.Challan
+            Dim tm = ReceivingData.CloseNew(Of recieve)(f)
+            Dialogs.Answer()
+            f.btnRecieve.PerformClick()
+            tm.Stop()
+            Dim r = Db.Rows("select quantity, baleno, tno from recieved where challan=@p0", d.Challan)
+            Assert.Equal(1, r.Rows.Count)
+            Assert.Equal("2", r.Rows(0)(0))
+            Assert.Equal(d.Code & " 1-" & d.Code & " 2", r.Rows(0)(1))
+            Assert.Equal("2", Db.Scalar("select recqnty from sheetdetails where osno=@p0", d.Osno))
+            Assert.Equal(2L, Db.Scalar("select count(*) from rawstock where osno=@p0", d.Osno))
+            Assert.Equal("Yes", Db.Scalar("select rejected from rawstock where baleno=@p0", d.Code & " 2"))
+            Assert.Equal(2L, Db.Scalar("select count(*) from carpetno where carpetno like @p0", d.Code & " %"))
+        End Sub
+
+        <Fact>
+        Public Sub ReceivesWithoutAnIssueOrder()
+            Dim d As New ReceivingData
+            Dim cno = New Random().Next(100000000, 999999999)
+            Dim f = Open(Of recieve)()
+            f.CheckBox9.Checked = True
+            f.txtId.Text = d.Id : f.txtSlipNo.Text = d.Slip & "N" : f.txtOrderSheet.Text = d.Osno & "N"
+            f.txtbuyercode.Text = "B" & d.K : f.txtChallanNo.Text = d.Challan
+            f.txtquality.Text = "Q" & d.K : f.txtdesign.Text = "D" & d.K : f.txtcolor.Text = "Red"
+            f.cmbsize.Text = "5x8" : f.TextBox2.Text = "5x8" : f.txtqunt2.Text = "2"
+            f.strtbal.Text = "1" : f.endbal.Text = "2" : f.txttno.Text = "1" : f.txtcno.Text = CStr(cno)
+            Dialogs.Answer("Yes")
+            f.btnsav.PerformClick()
+            Assert.Equal("2", Db.Scalar("select quantity from recieved where challan=@p0", d.Challan))
+            Assert.Equal(cno & "-" & (cno + 1), Db.Scalar("select baleno from recieved where challan=@p0", d.Challan))
+            Assert.Equal(1L, Db.Scalar("select count(*) from issueorder where slipno=@p0", d.Slip & "N"))
+            Assert.Equal(2L, Db.Scalar("select count(*) from cno where cno in (@p0, @p1)", cno, cno + 1))
+        End Sub
+
+        ' Loads the saved challan as the Enter key in the challan box does.
+        Private Shared Function OpenChallan(d As ReceivingData) As recieve
+            d.Received()
+            Dim f = Open(Of recieve)()
+            f.txtChallanNo.Text = d.Challan
+            ReceivingData.Enter(f, "txtChallanNo_KeyDown", f.txtChallanNo)
+            Assert.Equal(1, f.ListView1.Items.Count)
+            f.ListView1.Items(0).Checked = True
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub EditsAReceivedChallan()
+            Dim d As New ReceivingData
+            Dim f = OpenChallan(d)
+            Assert.Equal(d.Slip, f.txtSlipNo.Text)
+            f.ListView1.Items(0).SubItems(8).Text = "9.5"
+            Dialogs.Answer("Yes")
+            f.btnUpdate.PerformClick()
+            Assert.Equal("9.5", Db.Scalar("select weight from recieved where challan=@p0", d.Challan))
+            Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+        End Sub
+
+        <Fact>
+        Public Sub DeletesReceivedCarpets()
+            Dim d As New ReceivingData
+            Dim f = OpenChallan(d)
+            Dialogs.Answer("Yes")
+            f.Button3.PerformClick()
+            Assert.Equal(0L, Db.Scalar("select count(*) from recieved where challan=@p0", d.Challan))
+            Assert.Equal(0L, Db.Scalar("select count(*) from rawstock where osno=@p0", d.Osno))
+            Assert.Equal("0", Db.Scalar("select recqnty from sheetdetails where osno=@p0", d.Osno))
+        End Sub
+
+        <Fact>
+        Public Sub ReturnsAReceivedCarpet()
+            Dim d As New ReceivingData
+            Dim f = OpenChallan(d)
+            f.CheckBox6.Checked = True
+            f.ListView1.Items(0).Selected = True
+            f.txtQnty.Text = "1"
+            Dialogs.Answer("Yes")
+            f.Button4.PerformClick()
+            Assert.Equal("1", Db.Scalar("select quantity from recieved where challan=@p0", d.Challan))
+            Assert.Equal("1", Db.Scalar("select recqnty from sheetdetails where osno=@p0", d.Osno))
+            Assert.Equal("1", Db.Scalar("select quantity from recieved_ret where challan=@p0", d.Challan))
+        End Sub
+
+        <Fact>
+        Public Sub RefusesToReturnMoreThanReceived()
+            Dim d As New ReceivingData
+            Dim f = OpenChallan(d)
+            f.CheckBox6.Checked = True
+            f.ListView1.Items(0).Selected = True
+            f.txtQnty.Text = "3"
+            Dialogs.Answer("Yes")
+            f.Button4.PerformClick()
+            Assert.Equal("Quantity is greater than Received Quantity", Dialogs.Last())
+            Assert.Equal(0L, Db.Scalar("select count(*) from recieved_ret where challan=@p0", d.Challan))
+        End Sub
+
+        <Fact>
+        Public Sub RefusesASaveWithNothingToSaveOrNoChallan()
+            Dim d As New ReceivingData
+            Dim f = Open(Of recieve)()
+            f.txtId.Text = d.Id
+            Dialogs.Answer()
+            f.btnRecieve.PerformClick()
+            Assert.Equal("Please add record in the list.", Dialogs.Last())
+            ' Receiving without an issue order needs a challan no.
+            f.CheckBox9.Checked = True
+            f.txtSlipNo.Text = d.Slip : f.txtOrderSheet.Text = d.Osno : f.txtbuyercode.Text = "B"
+            f.txtquality.Text = "Q" : f.txtdesign.Text = "D" : f.txtcolor.Text = "Red"
+            f.cmbsize.Text = "5x8" : f.TextBox2.Text = "5x8" : f.txtqunt2.Text = "2"
+            f.txtChallanNo.Text = ""
+            f.btnsav.PerformClick()
+            Assert.Equal("Please Enter challan no.", Dialogs.Last())
+            Assert.Equal(0L, Db.Scalar("select count(*) from recieved where id=@p0", d.Id))
+        End Sub
+    End Class
+End Namespace

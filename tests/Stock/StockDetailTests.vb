@@ -1,0 +1,65 @@
+Namespace Stock
+    Public Class StockDetailTests
+        Inherits ProgramTest
+
+        Private Shared Function Listed(f As StockDetail) As String()
+            Return f.lst.Items.Cast(Of ListViewItem).Select(Function(x) x.Text).ToArray()
+        End Function
+
+        <Fact>
+        Public Sub ShowsTheStockOfAnOrder()
+            Dim k = StockData.Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D1", "Red")
+            StockData.Carpet("O" & k, "B" & k, "Q" & k, "D1", "Red")
+            Db.Exec("update finishedstock set instock=0 where baleno=@p0", "B" & k)
+            Dim f = Open(Of StockDetail)()
+            f.Button1.PerformClick()
+            f.RadioButton1.Checked = True
+            f.cmbosno.Text = "O" & k
+            f.Button5.PerformClick()
+            StockData.WaitFor(Function() f.btnShowAll.Enabled AndAlso f.lst.Items.Count > 0)
+            Assert.Equal({"A" & k}, Listed(f))
+            ' All stock of the order, sold carpets too.
+            f.Button1.PerformClick()
+            f.rbname.Checked = True
+            f.cmbosno.Text = "O" & k
+            f.Button5.PerformClick()
+            StockData.WaitFor(Function() f.btnShowAll.Enabled AndAlso f.lst.Items.Count > 1)
+            Assert.Equal({"A" & k, "B" & k}, Listed(f))
+            ' Search within what is shown.
+            f.v1.Text = "baleno"
+            f.h1.Text = "B" & k
+            f.btnSearch.PerformClick()
+            Assert.Equal({"B" & k}, Listed(f))
+        End Sub
+
+        <Fact>
+        Public Sub WizardCountsToExcelAndShowsInStockDetail()
+            Dim k = StockData.Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")
+            Dim w = Open(Of Wizard1)()
+            w.rbQuality.Checked = True
+            w.btnDone.PerformClick()
+            w.lbAll.SelectedItem = "Q" & k
+            w.btnSelectOne.PerformClick()
+            w.btnFinish.PerformClick()
+            Assert.Contains("'Q" & k & vbTab & "1", StockData.Report("Carpet_Stock_Wizard1_"))
+            ' Step 2 within the quality chosen in step 1, shown in StockDetail.
+            TORVAVIK.components.listWIZARD1.Clear()
+            TORVAVIK.components.listWIZARD1.Add("Q" & k)
+            TORVAVIK.components.tabWIZARD1 = "Quality"
+            TORVAVIK.components.wiz_osno = ""
+            Dim w2 = Open(Of Wizard2)()
+            w2.rbDesign.Checked = True
+            w2.btnDone.PerformClick()
+            w2.lbAll.SelectedItem = "D" & k
+            w2.btnSelectOne.PerformClick()
+            w2.Button2.PerformClick()
+            Dim sd = TORVAVIK.My.MyProject.Forms.StockDetail
+            StockData.WaitFor(Function() sd.btnShowAll.Enabled AndAlso sd.lst.Items.Count > 0)
+            Assert.True(sd.Visible)
+            Assert.Equal({"A" & k}, Listed(sd))
+            sd.Close()
+        End Sub
+    End Class
+End Namespace

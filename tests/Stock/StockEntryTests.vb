@@ -1,0 +1,42 @@
+Namespace Stock
+    Public Class StockEntryTests
+        Inherits ProgramTest
+
+        <Fact>
+        Public Sub CreatesACollection()
+            Dim k = StockData.Key()
+            Dim f = Open(Of createCollection)()
+            f.txtCollectionNo.Text = "K" & k
+            f.cmbQuality.Text = "Q" & k
+            f.cmbDesign.Text = "D1"
+            f.cmbColor.Text = "Red"
+            f.cmbSize.Text = "5x8"
+            f.btnSave.PerformClick()
+            Assert.Equal("Collection Successfully Created", Dialogs.Last())
+            Assert.Equal("Q" & k, Db.Scalar("select quality from collection where collectionno=@p0", "K" & k))
+            ' The same collection again is refused.
+            f.btnSave.PerformClick()
+            Assert.Equal("Please Select Other Collection", Dialogs.Last())
+            Assert.Equal(1L, Db.Scalar("select count(*) from collection where collectionno=@p0", "K" & k))
+        End Sub
+
+        <Fact>
+        Public Sub EntersOpeningStockOnceACarpet()
+            Dim k = StockData.Key()
+            Dim f = Open(Of DirectStockEntry)()
+            f.cbOrdNo.Text = "O" & k
+            f.txtBaleNo.Text = "E" & k
+            f.cbQuality.Text = "Q" & k
+            f.cbDesign.Text = "D1"
+            f.cbColor.Text = "Red"
+            f.cbSize.Text = "5x8"
+            f.btnAddList.PerformClick()
+            Assert.Equal("Data Saved Successfully", Dialogs.Last())
+            Assert.Equal("Q" & k, Db.Scalar("select quality from finishedstock where baleno=@p0 and instock=1", "E" & k))
+            f.txtBaleNo.Text = "E" & k
+            f.btnAddList.PerformClick()
+            Assert.StartsWith("Carpet No. E" & k & " is already exist", Dialogs.Last())
+            Assert.Equal(1L, Db.Scalar("select count(*) from finishedstock where baleno=@p0", "E" & k))
+        End Sub
+    End Class
+End Namespace
