@@ -220,7 +220,7 @@ Partial Public Class finishingProcess
                 If Not FinsrRat.Checked Then
                     rstr = "select * from finishingrate where qulty=@qulty and fintype=@fintype "
                 Else
-                    rstr = "select * from finisherrate where qulty=@qulty and fid=@fid and fintype=@fintype "
+                    rstr = "select * from finisherrate where quality=@qulty and fid=@fid and fintype=@fintype "
                 End If
 
 
@@ -378,7 +378,7 @@ Partial Public Class finishingProcess
                     If Not CheckBox2.Checked Then
                         rstr = "select ratein from finishingrate where qulty=@qulty and fintype=@fintype "
                     Else
-                        rstr = "select * from finisherrate where qulty=@qulty and fid=@fid and fintype=@fintype "
+                        rstr = "select * from finisherrate where quality=@qulty and fid=@fid and fintype=@fintype "
                     End If
 
 

@@ -11,7 +11,7 @@ CREATE TABLE finishedstock (
   len varchar(255) DEFAULT NULL,
   rejected varchar(255) DEFAULT NULL,
   remarks varchar(255) DEFAULT NULL,
-  recdat varchar(255) DEFAULT NULL,
-  tno varchar(255) DEFAULT NULL,
+  recdat varchar(255) DEFAULT '',
+  tno varchar(255) DEFAULT '',
   quantity varchar(255) DEFAULT NULL
 );

@@ -11,6 +11,6 @@ CREATE TABLE rawstock (
   len varchar(255) DEFAULT NULL,
   rejected varchar(255) DEFAULT NULL,
   remarks varchar(255) DEFAULT NULL,
-  recdat varchar(255) DEFAULT NULL,
-  tno varchar(255) DEFAULT NULL
+  recdat varchar(255) DEFAULT '',
+  tno varchar(255) DEFAULT ''
 );

@@ -52,6 +52,21 @@ Namespace Finishing
         End Sub
 
         <Fact>
+        Public Sub PrintsTheIssueChallan()
+            Dim k = FinData.Key()
+            Dim f = Issued(k)
+            f.Button41.PerformClick()
+            f.cbFinishgType.Text = "T" & k
+            f.cbFinisherId.Text = "F" & k
+            f.cbChallanNo.Text = "1"
+            f.Button40.PerformClick()
+            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Dim report = Directory.GetFiles(dir, "Print_Finiproses_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
+            Assert.Contains("B" & k & vbTab & " Q" & k, File.ReadAllText(report))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub ListsAndReceivesAnIssuedCarpet()
             Dim k = FinData.Key()
             Dim f = Issued(k)
@@ -67,6 +82,24 @@ Namespace Finishing
             Dim tbl = "finishing" & Db.Scalar("select tablename from finishingtype where finishingname=@p0", "T" & k).ToString()
             Assert.Equal("0", Db.Scalar("select instock from " & tbl & " where baleno=@p0", "B" & k).ToString())
             Assert.Equal(1L, Db.Scalar("select count(*) from tempstock where trim(baleno)=@p0 and instock=1", "B" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SendsAnIssuedCarpetToFinishedStock()
+            Dim k = FinData.Key()
+            Dim f = Issued(k)
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            f.ComboBox2.Text = "B" & k
+            Masters.Modal.Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.Button4.PerformClick()
+            f.rbFinRec.Checked = True
+            Dialogs.Answer()
+            f.Button10.PerformClick()
+            Assert.Equal("Data Send SuccessFully", Dialogs.Last())
+            Assert.Equal("Q" & k, Db.Scalar("select quality from finishedstock where baleno=@p0 and instock=1", "B" & k))
+            Assert.Empty(f.listMainRec.Items)
             f.Close()
         End Sub
 

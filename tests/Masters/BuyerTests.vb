@@ -62,6 +62,7 @@ Namespace Masters
             Assert.Equal(0L, Db.Scalar("select count(*) from buyerrate where bcode=@p0", "B" & k))
             f.btnclose.PerformClick()
             Assert.False(TORVAVIK.components.Buyer_update)
+            f.Close()
         End Sub
 
         <Fact>
@@ -98,6 +99,7 @@ Namespace Masters
             Assert.Equal(1, lines)
             Assert.Equal("Total no.of Pcs. : 5", total)
             f.btnPclose.PerformClick()
+            f.Close()
         End Sub
         <Fact>
         Public Sub AttachesAnImage()

@@ -85,6 +85,7 @@ Namespace Masters
             f.btnsave.PerformClick()
             Assert.True(listed)
             Assert.Equal("30", Db.Scalar("select rate from contractrate where cid='GRADE (A)' and quality=@p0", "Q" & k))
+            f.Close()
         End Sub
 
         <Fact>

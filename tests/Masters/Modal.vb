@@ -10,7 +10,11 @@ Namespace Masters
                                     Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
                                     If f Is Nothing Then Return
                                     tm.Stop()
-                                    If act IsNot Nothing Then act(f)
+                                    ' A failing step must not leave the modal form open: the test fails on its own checks.
+                                    Try
+                                        If act IsNot Nothing Then act(f)
+                                    Catch ex As Exception
+                                    End Try
                                     f.Close()
                                 End Sub
             tm.Start()
@@ -23,8 +27,12 @@ Namespace Masters
                                     Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name = "DialogForm")
                                     If d Is Nothing Then Return
                                     tm.Stop()
-                                    d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = file
-                                    d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                    Try
+                                        d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = file
+                                        d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                    Catch ex As Exception
+                                        d.Close()
+                                    End Try
                                 End Sub
             tm.Start()
         End Sub

@@ -59,6 +59,7 @@ Namespace Masters
             Assert.Equal("Please Select the meter size!", seen)
             Assert.Equal("This size already exist", Dialogs.Last())
             Assert.Equal("F" & k, Db.Scalar("select fsize from sizescale where msize=@p0", "M" & k))
+            f.Close()
         End Sub
 
         <Fact>

@@ -57,6 +57,7 @@ Namespace Materials
             Dim text = IO.File.ReadAllText(IO.Directory.GetFiles(dir, "purchase_order_" & no & "_*").Single())
             Assert.Contains("Y" & k & vbTab & "S1" & vbTab & vbTab & "25" & vbTab & "10" & vbTab & "250", text)
             p.Close()
+            f.Close()
         End Sub
 
         <Fact>

@@ -24,7 +24,7 @@ Namespace Orders
         ' Weaver W<k> is registered; order O<k> has one line (tno 1) of 5 carpets, bales 1-5, none issued yet.
         Private Shared Function OrderSheet() As String
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
-            Db.Exec("insert into contractor(cid,nam,street) values(@p0,'Weaver','Loom Road')", "W" & k)
+            Db.Exec("insert into contractor values(@p0,'Weaver','Loom Road','','','','','','','','','','','','---','Weaver','T')", "W" & k)
             Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B1','5',0,'F','P1','1','5','01/02/2026','','',0)", "O" & k)
             Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',0,1,'1','5','0','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
             Return k
@@ -80,7 +80,7 @@ Namespace Orders
         <Fact>
         Public Sub IssuesYarnToAWeaver()
             Dim k = OrderSheet()
-            Db.Exec("insert into materials(material,submaterial,quantity) values(@p0,@p1,'10')", "M" & k, "SM" & k)
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,@p1,'10','Kg.')", "M" & k, "SM" & k)
             Dim f = Open(Of Issueorder)()
             f.txtid2.SelectedItem = "W" & k
             f.txtordersheet2.Text = "O" & k
@@ -125,7 +125,7 @@ Namespace Orders
         <Fact>
         Public Sub IssuesWithoutAnExistingOrder()
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
-            Db.Exec("insert into contractor(cid,nam,street) values(@p0,'Weaver','Loom Road')", "W" & k)
+            Db.Exec("insert into contractor values(@p0,'Weaver','Loom Road','','','','','','','','','','','','---','Weaver','T')", "W" & k)
             Dim f = Open(Of Issueorder)()
             Assert.True(f.CheckBox9.Checked)
             f.txtquality.Text = "Q" & k
@@ -174,13 +174,14 @@ Namespace Orders
             Assert.Equal(1.0, CDbl(Db.Scalar("select quantity from issueorder where slipno=@p0", "J" & k)))
             Assert.Equal(3.0, CDbl(Db.Scalar("select quantity from issueorder where slipno=@p0", "S" & k)))
             Assert.Equal(1L, CLng(Db.Scalar("select count(*) from isudetails where slipno=@p0", "J" & k)))
+            f.Close()
         End Sub
 
         <Fact>
         Public Sub PrintsTheJobCardOfASlip()
             Dim k = OrderSheet()
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
-            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,weight,recievedsiz,recdate,len) values(@p0,@p1,@p2,'1','1','01/04/2026','CH1','1','0','12','5.0X8.0','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,'1','1','01/04/2026','CH1','1','0','---','12','5.0X8.0','01/04/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k)
             Dim f = Open(Of Issueorder)()
             f.btnPrint.PerformClick()
             f.RadioButton6.Checked = True

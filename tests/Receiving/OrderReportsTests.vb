@@ -33,18 +33,18 @@ Namespace Receiving
             Assert.Equal("2", f.ListView1.Items(0).SubItems(6).Text)
             f.Button3.PerformClick()
             Assert.Contains("Q" & d.K, Saved("Recieving_Report_Challan_"))
+            f.Close()
         End Sub
 
         <Fact>
         Public Sub OrderTallyOfASlipToExcel()
             Dim d As New ReceivingData
-            ' Issue rows without slip, id or date, which the program never writes (other tests leave them), stop the slip list.
-            Db.Exec("delete from issueorder where slipno is null or id is null or dat is null")
             Dim f = Open(Of Order_Tally)()
             Dim it = f.lv.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = d.Slip)
             it.Selected = True
             f.Button2.PerformClick()
             Assert.Contains("Q" & d.K, Saved(" ordertally-" & d.Slip))
+            f.Close()
         End Sub
 
         <Fact>
@@ -56,6 +56,7 @@ Namespace Receiving
             f.Datto.Value = New Date(2026, 12, 31)
             f.Button30.PerformClick()
             Assert.True(Rows(f.ListView3, 10, d.Slip) > 0)
+            f.Close()
         End Sub
 
         <Fact>
@@ -71,6 +72,8 @@ Namespace Receiving
             Dim detail = Application.OpenForms.OfType(Of Allorderdetailreport)().Last()
             Assert.Equal("Q" & d.K, detail.ListView1.Items(0).Text)
             Assert.Contains(d.Osno, detail.Label1.Text)
+            detail.Close()
+            f.Close()
         End Sub
 
         <Fact>
@@ -83,6 +86,7 @@ Namespace Receiving
             Assert.Equal(1, Rows(f.ListView1, 2, d.Slip))
             f.btnexcel.PerformClick()
             Assert.Contains(d.Slip, Saved("Allordersummery_"))
+            f.Close()
         End Sub
 
         <Fact>
@@ -98,6 +102,7 @@ Namespace Receiving
             f.Button1.PerformClick()
             Assert.Equal("Data Saved", Dialogs.Last())
             Assert.Equal(1L, Db.Scalar("select count(*) from ordertimeline where orderno=@p0", d.Osno))
+            f.Close()
         End Sub
 
         <Fact>
@@ -116,6 +121,8 @@ Namespace Receiving
             Assert.Equal(1, Rows(f9.list, 9, d.Slip))
             f9.Button2.PerformClick()
             Assert.Contains(d.Slip, Saved("Deldate_rep"))
+            f8.Close()
+            f9.Close()
         End Sub
 
         <Fact>
@@ -128,6 +135,7 @@ Namespace Receiving
             Assert.Equal(1, f.ListView1.Items.Count)
             Assert.Equal("01/01/2026", f.ListView1.Items(0).SubItems(4).Text)
             Assert.Equal(d.Code & " 1-" & d.Code & " 2", f.ListView1.Items(0).SubItems(6).Text)
+            f.Close()
         End Sub
 
         <Fact>
@@ -141,6 +149,8 @@ Namespace Receiving
             Dim t = Open(Of OrdrCmpltTimLine)()
             t.Button1.PerformClick()
             Assert.Equal("Make Sure that all the fields are not left Blank", Dialogs.Last())
+            f.Close()
+            t.Close()
         End Sub
     End Class
 End Namespace

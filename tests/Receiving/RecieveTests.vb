@@ -36,6 +36,7 @@ Namespace Receiving
             Assert.Equal(2L, Db.Scalar("select count(*) from rawstock where osno=@p0", d.Osno))
             Assert.Equal("Yes", Db.Scalar("select rejected from rawstock where baleno=@p0", d.Code & " 2"))
             Assert.Equal(2L, Db.Scalar("select count(*) from carpetno where carpetno like @p0", d.Code & " %"))
+            f.Close()
         End Sub
 
         <Fact>
@@ -55,6 +56,7 @@ Namespace Receiving
             Assert.Equal(cno & "-" & (cno + 1), Db.Scalar("select baleno from recieved where challan=@p0", d.Challan))
             Assert.Equal(1L, Db.Scalar("select count(*) from issueorder where slipno=@p0", d.Slip & "N"))
             Assert.Equal(2L, Db.Scalar("select count(*) from cno where cno in (@p0, @p1)", cno, cno + 1))
+            f.Close()
         End Sub
 
         ' Loads the saved challan as the Enter key in the challan box does.
@@ -78,6 +80,7 @@ Namespace Receiving
             f.btnUpdate.PerformClick()
             Assert.Equal("9.5", Db.Scalar("select weight from recieved where challan=@p0", d.Challan))
             Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+            f.Close()
         End Sub
 
         <Fact>
@@ -89,6 +92,7 @@ Namespace Receiving
             Assert.Equal(0L, Db.Scalar("select count(*) from recieved where challan=@p0", d.Challan))
             Assert.Equal(0L, Db.Scalar("select count(*) from rawstock where osno=@p0", d.Osno))
             Assert.Equal("0", Db.Scalar("select recqnty from sheetdetails where osno=@p0", d.Osno))
+            f.Close()
         End Sub
 
         <Fact>
@@ -103,6 +107,7 @@ Namespace Receiving
             Assert.Equal("1", Db.Scalar("select quantity from recieved where challan=@p0", d.Challan))
             Assert.Equal("1", Db.Scalar("select recqnty from sheetdetails where osno=@p0", d.Osno))
             Assert.Equal("1", Db.Scalar("select quantity from recieved_ret where challan=@p0", d.Challan))
+            f.Close()
         End Sub
 
         <Fact>
@@ -116,6 +121,7 @@ Namespace Receiving
             f.Button4.PerformClick()
             Assert.Equal("Quantity is greater than Received Quantity", Dialogs.Last())
             Assert.Equal(0L, Db.Scalar("select count(*) from recieved_ret where challan=@p0", d.Challan))
+            f.Close()
         End Sub
 
         <Fact>
@@ -135,6 +141,7 @@ Namespace Receiving
             f.btnsav.PerformClick()
             Assert.Equal("Please Enter challan no.", Dialogs.Last())
             Assert.Equal(0L, Db.Scalar("select count(*) from recieved where id=@p0", d.Id))
+            f.Close()
         End Sub
     End Class
 End Namespace

@@ -38,6 +38,7 @@ Namespace Stock
             Dim p = Db.Rows("select challan,sid,quality,siz,rate from purchase where baleno=@p0", "C" & k).Rows(0)
             Assert.Equal({challan, "S1", "Q" & k, "5x8", "10.00"}, p.ItemArray.Select(Function(x) CStr(x)).ToArray())
             Assert.Equal(1, CInt(Db.Scalar("select instock from finishedstock where baleno=@p0 and osno='77'", "C" & k)))
+            f.Close()
         End Sub
 
         <Fact>
@@ -56,6 +57,7 @@ Namespace Stock
             f.btnaddlist.PerformClick()
             Assert.Equal("Carpet No. 'C" & k & "' already exist in list.", Dialogs.Last())
             Assert.Equal(1, f.ListView1.Items.Count)
+            f.Close()
         End Sub
 
         <Fact>
@@ -70,6 +72,7 @@ Namespace Stock
             Save(f)
             Assert.Equal("Yes", Db.Scalar("select rejected from rawstock where baleno=@p0", "C" & k))
             Assert.Null(Db.Scalar("select baleno from finishedstock where baleno=@p0", "C" & k))
+            f.Close()
         End Sub
 
         <Fact>
@@ -80,11 +83,15 @@ Namespace Stock
             TORVAVIK.components.purchno = "CH" & k
             TORVAVIK.components.purnam = "S1"
             Dim f = Open(Of Editpurchasecarpet)()
+            ' Read on load; left set, it would open later forms (recieve) on this challan.
+            TORVAVIK.components.purchno = ""
+            TORVAVIK.components.purnam = ""
             Assert.Equal(1, f.ListView1.Items.Count)
             Dialogs.Answer("Yes")
             f.Button2.PerformClick()
             Assert.Null(Db.Scalar("select baleno from purchase where challan=@p0", "CH" & k))
             Assert.Null(Db.Scalar("select baleno from finishedstock where baleno=@p0", "C" & k))
+            f.Close()
         End Sub
     End Class
 End Namespace

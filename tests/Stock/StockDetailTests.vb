@@ -31,6 +31,7 @@ Namespace Stock
             f.h1.Text = "B" & k
             f.btnSearch.PerformClick()
             Assert.Equal({"B" & k}, Listed(f))
+            f.Close()
         End Sub
 
         <Fact>
@@ -60,6 +61,8 @@ Namespace Stock
             Assert.True(sd.Visible)
             Assert.Equal({"A" & k}, Listed(sd))
             sd.Close()
+            w.Close()
+            w2.Close()
         End Sub
     End Class
 End Namespace

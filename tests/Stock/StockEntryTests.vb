@@ -18,6 +18,7 @@ Namespace Stock
             f.btnSave.PerformClick()
             Assert.Equal("Please Select Other Collection", Dialogs.Last())
             Assert.Equal(1L, Db.Scalar("select count(*) from collection where collectionno=@p0", "K" & k))
+            f.Close()
         End Sub
 
         <Fact>
@@ -37,6 +38,7 @@ Namespace Stock
             f.btnAddList.PerformClick()
             Assert.StartsWith("Carpet No. E" & k & " is already exist", Dialogs.Last())
             Assert.Equal(1L, Db.Scalar("select count(*) from finishedstock where baleno=@p0", "E" & k))
+            f.Close()
         End Sub
     End Class
 End Namespace

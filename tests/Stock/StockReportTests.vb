@@ -29,6 +29,7 @@ Namespace Stock
             f.RadioButton16.Checked = True
             f.Button30.PerformClick()
             Assert.Contains("=sum(D6:D", StockData.Report(" Chart_stk_Report_"))
+            f.Close()
         End Sub
 
         <Fact>
@@ -46,6 +47,7 @@ Namespace Stock
             Dim text = StockData.Report("Print Stock By Date_")
             Assert.Contains("A" & k & vbTab & "'Q" & k, text)
             Assert.DoesNotContain("B" & k, text)
+            f.Close()
         End Sub
 
         <Fact>
@@ -57,6 +59,7 @@ Namespace Stock
             f.Button24.PerformClick()
             Assert.Equal("Please Select One Value in Color", Dialogs.Last())
             Assert.Equal(0, f.ListBox5.Items.Count)
+            f.Close()
         End Sub
 
         <Fact>
@@ -76,6 +79,7 @@ Namespace Stock
             Finally
                 f.Button1.PerformClick()
             End Try
+            f.Close()
         End Sub
     End Class
 End Namespace
