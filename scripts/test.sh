@@ -2,7 +2,6 @@
 # Builds the program and its tests and runs the tests under Mono and Xvfb against the local MariaDB.
 # Installs and starts what is missing first (scripts/setup.sh). The schema in db/ is loaded afresh
 # when database carpet is missing, under CI, or with FRESH_DB=1.
-# Developers: scripts/test.sh [part ...] also builds those parts' unfinished files (-p:Part_<part>=true);
 # BUILDROOT=/tmp/x keeps the build apart from others'; ONLY=TORVAVIK.Tests.<Part> runs one namespace.
 set -e
 cd "$(dirname "$0")/.."
@@ -10,9 +9,7 @@ KEEP_DB=1
 if [ -n "$CI" ] || [ -n "$FRESH_DB" ]; then KEEP_DB=; fi
 KEEP_DB=$KEEP_DB bash scripts/setup.sh
 OUT=${BUILDROOT:-/tmp/torvavik-test}
-props=""
-for p in "$@"; do props="$props -p:Part_$p=true"; done
-dotnet build tests/TORVAVIK.Tests.vbproj -p:BuildRoot=$OUT $props -nologo -v q -clp:ErrorsOnly
+dotnet build tests/TORVAVIK.Tests.vbproj -p:BuildRoot=$OUT -nologo -v q -clp:ErrorsOnly
 BIN=$OUT/bin/TORVAVIK.Tests/Debug/net48
 cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/* "$BIN/"
 filter=""
