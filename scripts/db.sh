@@ -12,7 +12,15 @@ lower_case_table_names=1
 sql_mode=''
 bind-address=127.0.0.1
 CNF
-if ! mysqladmin -uroot -p$PW ping >/dev/null 2>&1 && ! mysqladmin -uroot ping >/dev/null 2>&1; then
+ping() { mysqladmin -uroot -p$PW ping >/dev/null 2>&1 || mysqladmin -uroot ping >/dev/null 2>&1; }
+q() { mysql -uroot -p$PW -N -e "$1" 2>/dev/null || mysql -uroot -N -e "$1" 2>/dev/null; }
+# A server that runs without lower_case_table_names (one the package started) is stopped and made anew.
+if ping && [ "$(q 'select @@lower_case_table_names')" != "1" ]; then
+  mysqladmin -uroot -p$PW shutdown 2>/dev/null || mysqladmin -uroot shutdown
+  for i in $(seq 30); do ping || break; sleep 1; done
+  rm -f /var/lib/mysql/.torvavik
+fi
+if ! ping; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
   # lower_case_table_names can only be set on a data directory made with it.
   if [ ! -f /var/lib/mysql/.torvavik ]; then
@@ -20,7 +28,7 @@ if ! mysqladmin -uroot -p$PW ping >/dev/null 2>&1 && ! mysqladmin -uroot ping >/
     touch /var/lib/mysql/.torvavik
   fi
   (mariadbd-safe --user=mysql >/dev/null 2>&1 &)
-  for i in $(seq 60); do mysqladmin -uroot -p$PW ping >/dev/null 2>&1 || mysqladmin -uroot ping >/dev/null 2>&1 && break; sleep 1; done
+  for i in $(seq 60); do ping && break; sleep 1; done
 fi
 if mysql -uroot -e "select 1" >/dev/null 2>&1; then
   mysql -uroot -e "ALTER USER 'root'@'localhost' IDENTIFIED VIA mysql_native_password USING PASSWORD('$PW'); FLUSH PRIVILEGES;"

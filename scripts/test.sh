@@ -11,7 +11,8 @@ KEEP_DB=$KEEP_DB bash scripts/setup.sh
 OUT=${BUILDROOT:-/tmp/torvavik-test}
 dotnet build tests/TORVAVIK.Tests.vbproj -p:BuildRoot=$OUT -nologo -v q -clp:ErrorsOnly
 BIN=$OUT/bin/TORVAVIK.Tests/Debug/net48
-cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/* "$BIN/"
+PKGS=$(dotnet nuget locals global-packages -l | sed "s/^global-packages: //")
+cp "$PKGS"/xunit.runner.console/2.9.3/tools/net472/* "$BIN/"
 filter=""
 [ -n "$ONLY" ] && filter="-namespace $ONLY"
 set +e
