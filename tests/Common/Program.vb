@@ -17,6 +17,18 @@ Namespace Common
             TORVAVIK.components.ConnectToDatabase()
         End Sub
 
+        ''' <summary>A suffix of the test's own, which makes its data unique in the shared database.</summary>
+        Public Shared Function Key() As String
+            Return Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
+        End Function
+
+        ''' <summary>The text of the newest export in Common Files\XL_Report whose name starts with prefix, or "".</summary>
+        Public Shared Function Report(prefix As String) As String
+            Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
+            Dim f = New IO.DirectoryInfo(dir).GetFiles(prefix & "*").OrderBy(Function(x) x.LastWriteTimeUtc).LastOrDefault()
+            Return If(f Is Nothing, "", IO.File.ReadAllText(f.FullName))
+        End Function
+
         ''' <summary>Shows a form as the program opens it (Show where it uses ShowDialog, so the test can drive it).</summary>
         Public Shared Function Open(Of T As {Form, New})() As T
             Dim f As New T

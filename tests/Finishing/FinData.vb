@@ -1,8 +1,5 @@
 Namespace Finishing
     Friend NotInheritable Class FinData
-        Friend Shared Function Key() As String
-            Return Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
-        End Function
 
         Private Shared ReadOnly Made As New List(Of String)
 

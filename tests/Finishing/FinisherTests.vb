@@ -4,7 +4,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub CreatesListsAndEditsAFinisher()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Open(Of Finisher)()
             f.txtfid.Text = "F" & k
             f.txtname.Text = "Fin " & k
@@ -34,7 +34,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub AFinisherWithoutNameIsNotSaved()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Open(Of Finisher)()
             f.txtfid.Text = "F" & k
             Dialogs.Answer()

@@ -9,7 +9,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub CreatesRenamesAndDeletesAType()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim tbl = FinData.NewType("T" & k)
             Assert.Equal(0L, Db.Scalar("select count(*) from " & tbl))
             Db.Exec("insert into finishingrate values(@p0,'Q','D','F','5')", "T" & k)
@@ -32,7 +32,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub SavesARateOnceOnly()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Open(Of Finishing_Rate)()
             f.cmbFinType.Text = "T" & k
             f.cmbqlty.Text = "Q" & k

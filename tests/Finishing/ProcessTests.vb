@@ -41,7 +41,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub IssuesACarpetToAFinisher()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Issued(k)
             Dim tbl = "finishing" & Db.Scalar("select tablename from finishingtype where finishingname=@p0", "T" & k).ToString()
             Dim row = Db.Rows("select osno, id, instock, len, challan, len1, rate1, rdat from " & tbl & " where baleno=@p0", "B" & k).Rows(0)
@@ -53,22 +53,20 @@ Namespace Finishing
 
         <Fact>
         Public Sub PrintsTheIssueChallan()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Issued(k)
             f.Button41.PerformClick()
             f.cbFinishgType.Text = "T" & k
             f.cbFinisherId.Text = "F" & k
             f.cbChallanNo.Text = "1"
             f.Button40.PerformClick()
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim report = Directory.GetFiles(dir, "Print_Finiproses_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
-            Assert.Contains("B" & k & vbTab & " Q" & k, File.ReadAllText(report))
+            Assert.Contains("B" & k & vbTab & " Q" & k, Report("Print_Finiproses_"))
             f.Close()
         End Sub
 
         <Fact>
         Public Sub ListsAndReceivesAnIssuedCarpet()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Issued(k)
             f.TabControl1.SelectedTab = f.TabPage2
             f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
@@ -87,7 +85,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub SendsAnIssuedCarpetToFinishedStock()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Issued(k)
             f.TabControl1.SelectedTab = f.TabPage2
             f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
@@ -105,7 +103,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub ReportsAndPrintsTheIssueList()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Issued(k)
             f.TabControl1.SelectedTab = f.TabPage3
             f.ComboBox4.Text = "T" & k
@@ -114,20 +112,16 @@ Namespace Finishing
             Assert.Equal("B" & k, f.ListView3.Items(0).SubItems(1).Text)
             f.Button20.PerformClick()
             f.Button32.PerformClick()
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim report = Directory.GetFiles(dir, "fin_details_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
-            Assert.Contains("'B" & k, File.ReadAllText(report))
+            Assert.Contains("'B" & k, Report("fin_details_"))
             f.Close()
         End Sub
 
         <Fact>
         Public Sub SendsAStockCarpetToFinishedStockAndPrintsTheList()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Ready(k)
             f.btnPrint.PerformClick()
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim report = Directory.GetFiles(dir, "Stock_rawstock_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
-            Assert.Contains("B" & k & vbTab & "OS" & k, File.ReadAllText(report))
+            Assert.Contains("B" & k & vbTab & "OS" & k, Report("Stock_rawstock_"))
 
             f.lishMain.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "B" & k).Selected = True
             f.btnSendToStock.PerformClick()
@@ -144,7 +138,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub IssueNeedsCarpetsAndAFinisher()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim f = Ready(k)
             Dialogs.Answer()
             f.btnIssue.PerformClick()

@@ -11,7 +11,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub EntersACarpetAtAFinisherAndReportsIt()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim tbl = FinData.NewType("T" & k)
             FinData.Entered("T" & k, "F" & k, "B" & k)
             Assert.Equal("F" & k, Db.Scalar("select id from " & tbl & " where baleno=@p0 and instock=1", "B" & k))
@@ -28,15 +28,13 @@ Namespace Finishing
             Assert.Equal("QF", it.SubItems(2).Text)
             Assert.Equal("7", it.SubItems(11).Text)
             r.btnexcel.PerformClick()
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim report = Directory.GetFiles(dir, "fin_iss_rec_*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
-            Assert.Contains("B" & k, File.ReadAllText(report))
+            Assert.Contains("B" & k, Report("fin_iss_rec_"))
             r.Close()
         End Sub
 
         <Fact>
         Public Sub ShowsTheBalanceAtAFinisher()
-            Dim k = FinData.Key()
+            Dim k = Key()
             FinData.NewType("T" & k)
             FinData.Entered("T" & k, "F" & k, "B" & k)
             Dim f = Open(Of FinishingBalance)()

@@ -20,7 +20,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub SavesShowsAndPrintsABill()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim bill = CStr(New Random().Next(100000, 999999))
             Dim f = Filled(k, bill)
             Assert.Equal("20.00", f.txtdisamt.Text)
@@ -53,7 +53,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub ABillWithoutPartyOrWithAUsedNumberIsNotSaved()
-            Dim k = FinData.Key()
+            Dim k = Key()
             Dim bill = CStr(New Random().Next(100000, 999999))
             Dim f = Filled(k, bill)
             f.btnadd.PerformClick()
@@ -73,7 +73,7 @@ Namespace Finishing
 
         <Fact>
         Public Sub ALineWithoutItemIsNotAdded()
-            Dim f = Filled(FinData.Key(), "1")
+            Dim f = Filled(Key(), "1")
             f.cmbqlt2.Text = ""
             Dialogs.Answer()
             f.btnadd.PerformClick()

@@ -8,7 +8,7 @@ Namespace Masters
         ' company database of its own (the program's company switch), so a restore wipes no one else's rows.
         <Fact>
         Public Sub BacksUpAndRestoresTheDatabase()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Dim id = New Random().Next(100000, 999999)
             Dim q = "carpet_" & id & ".quality"
             Db.Exec("create database carpet_" & id)

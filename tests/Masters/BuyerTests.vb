@@ -31,7 +31,7 @@ Namespace Masters
 
         <Fact>
         Public Sub CreatesABuyerWithItsRates()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Assert.Equal("Record saved sucessfully", Saved(k))
             Assert.Equal("Name " & k, Db.Scalar("select bname from buyer where bcode=@p0", "B" & k))
             Dim rates = Db.Rows("select quality,design,rate,length from buyerrate where bcode=@p0 order by quality", "B" & k)
@@ -42,7 +42,7 @@ Namespace Masters
 
         <Fact>
         Public Sub EditsAndDeletesABuyerFromTheList()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Saved(k)
             ' As BuyerList's Edit does: the list's row sets Buyer_Id and the form opens in update mode.
             TORVAVIK.components.Buyer_Id = "B" & k
@@ -67,7 +67,7 @@ Namespace Masters
 
         <Fact>
         Public Sub ABuyerWithoutNameIsNotSaved()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Dim f = NewBuyer()
             f.txtbcode.Text = "B" & k
             f.txtstreet.Text = "Street"
@@ -80,7 +80,7 @@ Namespace Masters
 
         <Fact>
         Public Sub ListsABuyersOrderSheetsAndOneSheetsLines()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into ordersheet values (@p0,'01-12-2026',@p1,'5','2','F','PO1','1','5','20-12-2026','','','0')", "OS" & k, "B" & k)
             Db.Exec("insert into sheetdetails values (@p0,'5X8','D1','Rect','Red','5','','0',1,'1','5','0','0','0','Q1','10')", "OS" & k)
             TORVAVIK.components.Buyer_Cod = "B" & k
@@ -103,7 +103,7 @@ Namespace Masters
         End Sub
         <Fact>
         Public Sub AttachesAnImage()
-            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "b" & Modal.Key() & ".png")
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "b" & Key() & ".png")
             Using b As New Drawing.Bitmap(4, 4)
                 b.Save(file, Drawing.Imaging.ImageFormat.Png)
             End Using

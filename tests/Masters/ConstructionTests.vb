@@ -26,7 +26,7 @@ Namespace Masters
 
         <Fact>
         Public Sub CreatesAGradeWithItsQuality()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Dim f = Grade(k)
             Assert.Equal("Data saved successfully", Dialogs.Last())
             Assert.Equal("R" & k, Db.Scalar("select remark from grade where grade='WOOL' and quality=@p0", "Q" & k))
@@ -40,7 +40,7 @@ Namespace Masters
 
         <Fact>
         Public Sub AnAdminEditsAndDeletesAGrade()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Grade(k).Close()
             Dim f = Login(k, "ADMIN")
             Assert.True(f.btnupdate.Enabled)
@@ -59,7 +59,7 @@ Namespace Masters
 
         <Fact>
         Public Sub AUserWhoIsNotAdminMayNotEdit()
-            Dim f = Login(Modal.Key(), "USER")
+            Dim f = Login(Key(), "USER")
             Assert.Equal("You Are Not Authorized", Dialogs.Last())
             Assert.False(f.btndelete.Enabled)
             f.Close()

@@ -31,7 +31,7 @@ Namespace Masters
 
         <Fact>
         Public Sub CreatesAContractorWithItsRates()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Saved(k)
             Assert.Equal("Weaver " & k, Db.Scalar("select nam from contractor where cid=@p0", "C" & k))
             Assert.Equal("12.50", Db.Scalar("select rate from contractrate where cid=@p0 and quality='Q1'", "C" & k))
@@ -39,7 +39,7 @@ Namespace Masters
 
         <Fact>
         Public Sub ListsContractorsToExcelAndPicksOne()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Saved(k)
             ' The list stops at a row with NULLs, which only other tests' bare rows have (the program writes every column).
             Db.Exec("delete from contractor where type is null")
@@ -48,15 +48,13 @@ Namespace Masters
             item.Selected = True
             Assert.Equal("C" & k, TORVAVIK.components.Contractor_Id)
             f.btnexcel.PerformClick()
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim report = Directory.GetFiles(dir, "Cont_list*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last()
-            Assert.Contains("C" & k & vbTab & "Weaver " & k, File.ReadAllText(report))
+            Assert.Contains("C" & k & vbTab & "Weaver " & k, Report("Cont_list"))
             f.Close()
         End Sub
 
         <Fact>
         Public Sub AContractorWithoutTypeIsNotSaved()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Dim f = Open(Of Contractor)()
             f.txtcid.Text = "C" & k
             f.txtname.Text = "Weaver " & k
@@ -71,7 +69,7 @@ Namespace Masters
 
         <Fact>
         Public Sub SavesAGradeWiseWeavingRate()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into quality values (@p0)", "Q" & k)
             Dim f = Open(Of ContracterRat)()
             f.txtcid.SelectedItem = "GRADE (A)"
@@ -90,7 +88,7 @@ Namespace Masters
 
         <Fact>
         Public Sub AttachesAnImage()
-            Dim file = Path.Combine(Path.GetTempPath(), "c" & Modal.Key() & ".png")
+            Dim file = Path.Combine(Path.GetTempPath(), "c" & Key() & ".png")
             Using b As New Drawing.Bitmap(4, 4)
                 b.Save(file, Drawing.Imaging.ImageFormat.Png)
             End Using

@@ -14,7 +14,7 @@ Namespace Masters
         ' Image designer: a carpet in stock shows its details and picture.
         <Fact>
         Public Sub ShowsAChosenCarpetWithItsPicture()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into carpetno values (@p0)", "CN" & k)
             Db.Exec("insert into finishedstock values ('OS',@p0,@p1,'D1','5X8','Red','Rect',1,'F','0','','10-12-2026','0','1')", "CN" & k, "Q" & k)
             Picture(TORVAVIK.components.GetImageDir() & "Q" & k & "_D1_Red.img")
@@ -27,7 +27,7 @@ Namespace Masters
 
         <Fact>
         Public Sub ACarpetNotInStockIsReported()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into carpetno values (@p0)", "CN" & k)
             Dim f = Open(Of Carpet_Design)()
             Dialogs.Answer("OK")
@@ -39,7 +39,7 @@ Namespace Masters
         ' Data entry, Test: a jpg converted to a bmp.
         <Fact>
         Public Sub ConvertsAnImageToBmp()
-            Dim dir = Path.Combine(Path.GetTempPath(), "img" & Modal.Key())
+            Dim dir = Path.Combine(Path.GetTempPath(), "img" & Key())
             Directory.CreateDirectory(dir)
             Picture(Path.Combine(dir, "in.jpg"))
             Dim f = Open(Of Test)()

@@ -10,10 +10,6 @@ Namespace Masters
             Db.Exec("insert into sheetdetails values (@p0,'5X8','D1','Rect','Red','2','','2',1,'1','2','0','0','0','Q1','10')", "OS" & k)
         End Sub
 
-        Private Shared Function Report(prefix As String) As String
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Return File.ReadAllText(Directory.GetFiles(dir, prefix & "*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last())
-        End Function
 
         Private Shared Function Visit(k As String, progress As String) As loom_visit_report
             Issued(k)
@@ -31,7 +27,7 @@ Namespace Masters
 
         <Fact>
         Public Sub RecordsALoomVisit()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Visit(k, "50%").Close()
             Assert.Equal("Data Saved", Dialogs.Last())
             Assert.Equal("50%", Db.Scalar("select progress from loomvisit where cno=@p0 and slipno=@p1 and visitby='Inspector'", "E" & k, "S" & k))
@@ -39,7 +35,7 @@ Namespace Masters
 
         <Fact>
         Public Sub ALoomVisitNeedsItsProgress()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Visit(k, "").Close()
             Assert.Equal("Please Fill Progresh Field", Dialogs.Last())
             Assert.Equal(0L, Db.Scalar("select count(*) from loomvisit where cno=@p0", "E" & k))
@@ -47,7 +43,7 @@ Namespace Masters
 
         <Fact>
         Public Sub WritesTheLoomReportOfAnOrder()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Issued(k)
             Db.Exec("insert into contractor values (@p0,@p1,'Street','','','','','','','','','','','','---','Weaver','T')", "C" & k, "Weaver " & k)
             ' The buyer list stops at a NULL code, which only other tests' bare rows have (the program writes every column).
@@ -64,7 +60,7 @@ Namespace Masters
 
         <Fact>
         Public Sub WritesTheLoomingReportOfABranch()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Issued(k)
             Db.Exec("insert into branch values (@p0,@p1)", "C" & k, "Br" & k)
             Db.Exec("insert into buyer values (@p0,@p1,'','','','','','','','')", "B" & k, "Br" & k)

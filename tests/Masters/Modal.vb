@@ -41,9 +41,5 @@ Namespace Masters
         Public Shared Sub Handler(f As Form, name As String, Optional e As EventArgs = Nothing)
             f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
         End Sub
-
-        Friend Shared Function Key() As String
-            Return Guid.NewGuid().ToString("N").Substring(0, 8)
-        End Function
     End Class
 End Namespace

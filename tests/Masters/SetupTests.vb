@@ -5,7 +5,7 @@ Namespace Masters
         ' Main window, Setup, Create Master: a new design.
         <Fact>
         Public Sub CreatesADesignFromTheSetupMenu()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Modal.OnShown(Of setupmode)(
                 Sub(s)
                     Modal.OnShown(Of Edit_Quality_Dsgn)(
@@ -24,7 +24,7 @@ Namespace Masters
 
         <Fact>
         Public Sub AnAdminRenamesAndDeletesAQuality()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into quality values (@p0)", "Q" & k)
             Db.Exec("insert into users values (@p0,'pw','ADMIN')", "U" & k)
             Dim f = Open(Of Edit_Quality_Dsgn)()
@@ -49,7 +49,7 @@ Namespace Masters
 
         <Fact>
         Public Sub AMasterNeedsANewName()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into quality values (@p0)", "Q" & k)
             Dim f = Open(Of Edit_Quality_Dsgn)()
             Dialogs.Answer("OK")
@@ -66,7 +66,7 @@ Namespace Masters
         ' Report mode, Production, Order Details By Buyer.
         <Fact>
         Public Sub ListsABuyersOrdersWithIssuedAndReceivedQuantities()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into buyer values (@p0,'','','','','','','','','')", "B" & k)
             Db.Exec("insert into ordersheet values (@p0,'01-12-2026',@p1,'10','5','F','PO1','1','10','20-12-2026','','','4')", "OS" & k, "B" & k)
             Db.Exec("insert into issueorder values (@p1,@p0,'02-12-2026',3,'1','S1','F','1','3','20-12-2026','5X8','','','',''), (@p1,@p0,'02-12-2026',2,'1','S2','F','4','5','20-12-2026','5X8','','','','')", "OS" & k, "C" & k)

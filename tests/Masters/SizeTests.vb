@@ -36,7 +36,7 @@ Namespace Masters
         ' size picks the unit, then its size scale form opens for that unit.
         <Fact>
         Public Sub KeepsSizeScalesForTheChosenUnit()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into siz values (@p0)", "M" & k)
             Dim f = Open(Of size)()
             f.rbmetr.Checked = True
@@ -64,7 +64,7 @@ Namespace Masters
 
         <Fact>
         Public Sub DeletesASizeScale()
-            Dim k = Modal.Key()
+            Dim k = Key()
             Db.Exec("insert into sizescale values (@p0,@p1,'')", "M" & k, "F" & k)
             TORVAVIK.components.size_setting = "feet"
             Dim f = Open(Of ssizesetting)()

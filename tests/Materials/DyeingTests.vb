@@ -8,7 +8,7 @@ Namespace Materials
 
         <Fact>
         Public Sub IssuesRawMaterialToADyerAndEditsTheIssue()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Dim gp = CStr(New Random().Next(100000, 999999))
             Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.')", "Y" & k)
             Dim r = Open(Of issuerawmatfordyng)()
@@ -67,7 +67,7 @@ Namespace Materials
 
         <Fact>
         Public Sub ReceivesDyedMaterialReportsAndEditsTheReceipt()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Dim gp = CStr(New Random().Next(100000, 999999))
             Db.Exec("insert into dyngissu2 values(@p0,'01/04/2026',@p1,@p2,'Red','20',@p3,'10/04/2026')", "D" & k, gp, "Y" & k, "MK" & k)
             Dim f = Open(Of Form6)()

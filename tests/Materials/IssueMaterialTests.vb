@@ -13,7 +13,7 @@ Namespace Materials
 
         <Fact>
         Public Sub IssuesToAContractorThenEditsDeletesAndPrintsTheGatePass()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Dim ch = CStr(New Random().Next(100000, 999999))
             Db.Exec("insert into contractor values(@p0,'Weaver','St','','','','','','','','','','','','','','')", "C" & k)
             Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.')", "Y" & k)
@@ -59,7 +59,7 @@ Namespace Materials
 
         <Fact>
         Public Sub AnIssueWithoutSlipNoIsRefused()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Db.Exec("insert into contractor values(@p0,'Weaver','St','','','','','','','','','','','','','','')", "C" & k)
             Dim f = Open(Of Issuematerial)()
             f.txtissueto.Text = "C" & k
@@ -72,7 +72,7 @@ Namespace Materials
 
         <Fact>
         Public Sub RecordsAReturnAndDeletesItAgain()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','20','Kg.')", "R" & k)
             Db.Exec("insert into users(username,password,type) values(@p0,'pw','ADMIN')", "A" & k)
             Dim f = Open(Of DebitCreditMaterials)()

@@ -2,9 +2,6 @@ Namespace Materials
     Public Class MaterialItemsTests
         Inherits ProgramTest
 
-        Friend Shared Function Key() As String
-            Return Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper
-        End Function
 
         <Fact>
         Public Sub CreatesAnItemAndAShade()

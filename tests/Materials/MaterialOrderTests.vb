@@ -17,7 +17,7 @@ Namespace Materials
 
         <Fact>
         Public Sub PlacesEditsAndPrintsAnOrderAgainstTheRequirement()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Dim no = CStr(New Random().Next(100000, 999999))
             Db.Exec("insert into contractor values(@p0,'Supplier','St','','','','','','','','','','','','','','')", "C" & k)
             Db.Exec("insert into materials(material,submaterial,quantity,type,purrate,gst) values(@p0,'S1','0','Kg.','10','5')", "Y" & k)
@@ -70,7 +70,7 @@ Namespace Materials
 
         <Fact>
         Public Sub DeletesAPurchaseBillLineAndTakesItFromStock()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','70','Kg.')", "P" & k)
             Db.Exec("insert into users(username,password,type) values(@p0,'pw','ADMIN')", "A" & k)
             Db.Exec("insert into purchasematerial values('01/04/2026',@p0,'Supplier','St',@p1,'S1','30','10','300','5','L1','Kg.','','0','1','','1','','')", "B" & k, "P" & k)

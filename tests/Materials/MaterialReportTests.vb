@@ -4,7 +4,7 @@ Namespace Materials
 
         <Fact>
         Public Sub ShowsTheLedgerAndSummaryOfAnItemAndPrintsIt()
-            Dim k = MaterialItemsTests.Key()
+            Dim k = Key()
             Db.Exec("insert into purchasematerial values('01/04/2026','B1','Supplier','St',@p0,'S1','30','10','300','5','L1','Kg.','','0','1','','1','','')", "L" & k)
             Db.Exec("insert into issuedmaterial values('C1','OS1','SL1','7','10/04/2026',@p0,'S1','12','','10',0)", "L" & k)
             Db.Exec("insert into creditmaterial values('C1','SL1','12/04/2026',@p0,'S1','5','','OS1','8','0','10')", "L" & k)
@@ -18,9 +18,8 @@ Namespace Materials
             Dim rows = f.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) String.Join(" ", x.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToList()
             Assert.Equal({"10/04/2026 7 C1 S1 30.000 0 12  18.000 10 120.00", "12/04/2026 8 C1 S1 18.000 5 0  23.000 10 50.00"}, rows)
             f.Button1.PerformClick()
-            Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim file = IO.Directory.GetFiles(dir, " Mat_Pur_*").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
-            Assert.Contains("12/04/2026" & vbTab & "8" & vbTab & "C1 S1" & vbTab & "18.000" & vbTab & "5" & vbTab & "0" & vbTab & "23.000", IO.File.ReadAllText(file))
+            Dim text = Report(" Mat_Pur_")
+            Assert.Contains("12/04/2026" & vbTab & "8" & vbTab & "C1 S1" & vbTab & "18.000" & vbTab & "5" & vbTab & "0" & vbTab & "23.000", text)
 
             f.Button2.PerformClick()
             Assert.Equal("30.000 5.000 12.000  23.000", String.Join(" ", f.ListView1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(3).Take(5).Select(Function(c) c.Text)))

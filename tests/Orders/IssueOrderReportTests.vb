@@ -43,10 +43,9 @@ Namespace Orders
             f.Button3.PerformClick()
             Assert.Equal("S" & k, f.list.Items(0).Text)
             f.Button1.PerformClick()
-            Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim file = IO.Directory.GetFiles(dir, "Issued_Order_Report_*").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
-            Assert.Contains("W" & k, IO.File.ReadAllText(file))
-            Assert.Contains("S" & k, IO.File.ReadAllText(file))
+            Dim text = Report("Issued_Order_Report_")
+            Assert.Contains("W" & k, text)
+            Assert.Contains("S" & k, text)
             f.Close()
         End Sub
 

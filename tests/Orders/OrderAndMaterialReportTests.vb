@@ -15,9 +15,7 @@ Namespace Orders
             f.datfrom.Value = New Date(2026, 1, 1)
             f.RadioButton6.Checked = True
             f.Button12.PerformClick()
-            Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim file = IO.Directory.GetFiles(dir, "*Order_Material_Report-_*").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
-            Dim text = IO.File.ReadAllText(file)
+            Dim text = Report("*Order_Material_Report-_")
             Assert.Contains("S" & k, text)
             Assert.Contains("D" & k, text)
             f.Close()

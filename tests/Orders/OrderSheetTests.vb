@@ -4,9 +4,6 @@ Namespace Orders
     Public Class OrderSheetTests
         Inherits ProgramTest
 
-        Private Shared Function Key() As String
-            Return Guid.NewGuid().ToString("N").Substring(0, 8)
-        End Function
 
         ' No unfinished sheet waits in the temp file, so the form opens empty.
         Private Shared Function OpenSheet() As ordersheet

@@ -13,7 +13,7 @@ Namespace Packing
 
         <Fact>
         Public Sub MakesAnInvoiceOfAPackingListAndRecordsIt()
-            Dim k = PakingListTests.Key()
+            Dim k = Key()
             PakingListTests.Saved("PL" & k, "B" & k, "A" & k)
             Db.Exec("insert into buyerrate values (@p0,'Q1','D1','12','F')", "B" & k)
             Dim f = OpenOn("PL" & k)
@@ -27,13 +27,13 @@ Namespace Packing
             f.Button4.PerformClick()
             Assert.False(f.Panel1.Visible)
             Assert.Equal("50", Db.Scalar("select freight from invoice where invoiceno=@p0", "INPL" & k))
-            Assert.Contains("Q1 5.0X8.0" & vbTab & vbTab & "1" & vbTab & "40.00" & vbTab & "10.00" & vbTab & "400.00", PakingListTests.Report("Invoice_"))
+            Assert.Contains("Q1 5.0X8.0" & vbTab & vbTab & "1" & vbTab & "40.00" & vbTab & "10.00" & vbTab & "400.00", Report("Invoice_"))
             f.Close()
         End Sub
 
         <Fact>
         Public Sub MakesAnInvoiceWithTheNewInvoiceScreen()
-            Dim k = PakingListTests.Key()
+            Dim k = Key()
             PakingListTests.Saved("PL" & k, "B" & k, "A" & k)
             Dim f = Open(Of Invice_new)()
             Dim row = f.ListView2.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = "PL" & k)
@@ -42,26 +42,26 @@ Namespace Packing
             f.Button1.PerformClick()
             f.Button4.PerformClick()
             Assert.False(f.Panel1.Visible)
-            Assert.Contains("INPL" & k, PakingListTests.Report("Invoice_"))
+            Assert.Contains("INPL" & k, Report("Invoice_"))
             f.Close()
         End Sub
 
         <Fact>
         Public Sub WritesShippingInstructionsOfAnInvoice()
-            Dim k = PakingListTests.Key()
+            Dim k = Key()
             PakingListTests.Saved("PL" & k, "B" & k, "A" & k)
             Dim f = OpenOn("PL" & k)
             f.Button17.PerformClick()
             Assert.True(f.Panel15.Visible)
             f.RadioButton5.Checked = True
             f.Button20.PerformClick()
-            Assert.Contains("Cons", PakingListTests.Report("shpinstr_"))
+            Assert.Contains("Cons", Report("shpinstr_"))
             f.Close()
         End Sub
 
         <Fact>
         Public Sub AsksForAListAndForNumericAmounts()
-            Dim k = PakingListTests.Key()
+            Dim k = Key()
             PakingListTests.Saved("PL" & k, "B" & k, "A" & k)
             Dim f = Open(Of Invice)()
             Dialogs.Answer("OK", "OK")
@@ -78,7 +78,7 @@ Namespace Packing
 
         <Fact>
         Public Sub EditsARecordedInvoice()
-            Dim k = PakingListTests.Key()
+            Dim k = Key()
             Db.Exec("insert into invoice values (@p0,'3','1','12','120',@p1,'OS','20','18','0','0','0','-','Cons')", "IN" & k, "B" & k)
             Dim f = Open(Of editInvoice)()
             f.cmbInvoiceNo.Text = "IN" & k
@@ -93,7 +93,7 @@ Namespace Packing
 
         <Fact>
         Public Sub ShowsTheProfitOfAPackingList()
-            Dim k = PakingListTests.Key()
+            Dim k = Key()
             PakingListTests.Saved("PL" & k, "B" & k, "A" & k)
             Dim f = Open(Of Form10)()
             f.ComboBox1.Text = "PL" & k
@@ -105,13 +105,13 @@ Namespace Packing
 
         <Fact>
         Public Sub WritesTheBalanceReportOfABuyerOrder()
-            Dim k = PakingListTests.Key()
+            Dim k = Key()
             Db.Exec("insert into ordersheet (osno,dat,buyercode,dd) values (@p0,'01-12-2026',@p1,'31-12-2026')", "OS" & k, "B" & k)
             Db.Exec("insert into sheetdetails (osno,siz,design,shape,color,quantity,tno,startbale,endbale,quality) values (@p0,'5.0X8.0','D1','Rect','Red','2',1,'1','2','Q1')", "OS" & k)
             Dim f = Open(Of Form7)()
             f.txtodrno.Text = "OS" & k
             f.Button2.PerformClick()
-            Dim sheet = PakingListTests.Report("Ordbal_reportII")
+            Dim sheet = Report("Ordbal_reportII")
             Assert.Contains("2" & vbTab & "01-12-2026" & vbTab & "OS" & k, sheet)
             f.Close()
         End Sub

@@ -5,9 +5,6 @@ Namespace Packing
     Public Class PakingListTests
         Inherits ProgramTest
 
-        Friend Shared Function Key() As String
-            Return Guid.NewGuid().ToString("N").Substring(0, 8)
-        End Function
 
         Friend Shared Sub Stock(osno As String, baleno As String, Optional quality As String = "Q1")
             Db.Exec("insert into finishedstock (osno,baleno,quality,design,siz,color,shape,instock,len,tno) values (@p0,@p1,@p2,'D1','5.0X8.0','Red','Rect',1,'F','T1')", osno, baleno, quality)
@@ -20,10 +17,6 @@ Namespace Packing
             Db.Exec("insert into packingdetail values ('1','Q1','D1','Red','5.0X8.0',@p1,'F','1','Rect',@p2,'20','18','10',@p2,@p0,'T1')", pl, carpet, "OS" & pl)
         End Sub
 
-        Friend Shared Function Report(prefix As String) As String
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Return File.ReadAllText(Directory.GetFiles(dir, prefix & "*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last())
-        End Function
 
         ' Picks order osno's stock on the details tab and adds carpet baleno to the list.
         Private Shared Sub AddCarpet(f As PakingList, osno As String, baleno As String)

@@ -4,9 +4,6 @@ Namespace Payments
     Public Class PaymentsTests
         Inherits ProgramTest
 
-        Private Shared Function Key() As String
-            Return Guid.NewGuid().ToString("N").Substring(0, 8)
-        End Function
 
         ' The tests' receipts and payments are dated on a day of their own, apart from other parts' data.
         Private Shared ReadOnly Day As New Date(2001, 1, 2)
@@ -18,10 +15,6 @@ Namespace Payments
             Db.Exec("insert into isumasterrate (id,slipno,weavingrate,comission) values (@p0,@p1,'10','1')", id, slip)
         End Sub
 
-        Private Shared Function Report(prefix As String) As String
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Return File.ReadAllText(Directory.GetFiles(dir, prefix & "*").OrderBy(Function(n) File.GetLastWriteTime(n)).Last())
-        End Function
 
         Private Shared Function Payments2(id As String) As TORVAVIK.Payments2
             Dim f = Open(Of TORVAVIK.Payments2)()

@@ -10,12 +10,6 @@ Namespace Receiving
             ReceivingData.FreshConnection()
         End Sub
 
-        ' The text of the newest report saved under XL_Report whose name starts with prefix.
-        Private Shared Function Saved(prefix As String) As String
-            Dim dir = Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim f = New DirectoryInfo(dir).GetFiles(prefix & "*").OrderBy(Function(x) x.LastWriteTime).LastOrDefault()
-            Return If(f Is Nothing, "", File.ReadAllText(f.FullName))
-        End Function
 
         Private Shared Function Rows(lv As ListView, col As Integer, text As String) As Integer
             Return lv.Items.Cast(Of ListViewItem)().Count(Function(i) i.SubItems.Count > col AndAlso i.SubItems(col).Text = text)
@@ -32,7 +26,7 @@ Namespace Receiving
             Assert.Equal(1, Rows(f.ListView1, 1, d.Slip))
             Assert.Equal("2", f.ListView1.Items(0).SubItems(6).Text)
             f.Button3.PerformClick()
-            Assert.Contains("Q" & d.K, Saved("Recieving_Report_Challan_"))
+            Assert.Contains("Q" & d.K, Report("Recieving_Report_Challan_"))
             f.Close()
         End Sub
 
@@ -43,7 +37,7 @@ Namespace Receiving
             Dim it = f.lv.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = d.Slip)
             it.Selected = True
             f.Button2.PerformClick()
-            Assert.Contains("Q" & d.K, Saved(" ordertally-" & d.Slip))
+            Assert.Contains("Q" & d.K, Report(" ordertally-" & d.Slip))
             f.Close()
         End Sub
 
@@ -85,7 +79,7 @@ Namespace Receiving
             f.btnall.PerformClick()
             Assert.Equal(1, Rows(f.ListView1, 2, d.Slip))
             f.btnexcel.PerformClick()
-            Assert.Contains(d.Slip, Saved("Allordersummery_"))
+            Assert.Contains(d.Slip, Report("Allordersummery_"))
             f.Close()
         End Sub
 
@@ -111,7 +105,7 @@ Namespace Receiving
             Dim f8 = Open(Of Form8)()
             f8.txtodrno.Text = d.Osno
             f8.Button1.PerformClick()
-            Assert.Contains("Q" & d.K, Saved("Print_Print_Dyeing_"))
+            Assert.Contains("Q" & d.K, Report("Print_Print_Dyeing_"))
             Dim f9 = Open(Of Form9)()
             f9.RadioButton1.Checked = True
             f9.ComboBox1.Text = d.Id
@@ -120,7 +114,7 @@ Namespace Receiving
             f9.Button1.PerformClick()
             Assert.Equal(1, Rows(f9.list, 9, d.Slip))
             f9.Button2.PerformClick()
-            Assert.Contains(d.Slip, Saved("Deldate_rep"))
+            Assert.Contains(d.Slip, Report("Deldate_rep"))
             f8.Close()
             f9.Close()
         End Sub

@@ -25,7 +25,7 @@ Namespace Stock
 
         <Fact>
         Public Sub RecordsAChallanIntoPurchaseAndFinishedStock()
-            Dim k = StockData.Key()
+            Dim k = Key()
             Dim f = Open(Of Purchasecarpet)()
             FillLine(f, "C" & k, "Q" & k)
             Assert.Equal("40.00", f.txtarea.Text)
@@ -43,7 +43,7 @@ Namespace Stock
 
         <Fact>
         Public Sub ALineNeedsItsFieldsAndAFreshCarpetNo()
-            Dim k = StockData.Key()
+            Dim k = Key()
             Dim f = Open(Of Purchasecarpet)()
             FillLine(f, "C" & k, "")
             f.btnaddlist.PerformClick()
@@ -62,7 +62,7 @@ Namespace Stock
 
         <Fact>
         Public Sub ARejectedCarpetGoesOnlyToRawStock()
-            Dim k = StockData.Key()
+            Dim k = Key()
             Dim f = Open(Of Purchasecarpet)()
             f.Chkopnstk.Checked = True
             FillLine(f, "C" & k, "Q" & k)
@@ -77,7 +77,7 @@ Namespace Stock
 
         <Fact>
         Public Sub DeletesAWholeChallan()
-            Dim k = StockData.Key()
+            Dim k = Key()
             Db.Exec("insert into purchase values('77','10/12/2026',@p0,@p1,'S1','Q1','D1','5x8','Red','10','F','0','','0','','1')", "CH" & k, "C" & k)
             StockData.Carpet("77", "C" & k, "Q1", "D1", "Red")
             TORVAVIK.components.purchno = "CH" & k

@@ -1,21 +1,12 @@
 Namespace Stock
     ''' <summary>Test data and waits shared by the stock tests.</summary>
     Friend NotInheritable Class StockData
-        Public Shared Function Key() As String
-            Return Guid.NewGuid().ToString("N").Substring(0, 8)
-        End Function
 
         ''' <summary>A carpet in finished stock, received on 10/12/2026, size 5x8 in feet.</summary>
         Public Shared Sub Carpet(osno As String, baleno As String, quality As String, design As String, color As String)
             Db.Exec("insert into finishedstock values(@p0,@p1,@p2,@p3,'5x8',@p4,'Rect',1,'F','No','','10/12/2026','0','1')", osno, baleno, quality, design, color)
         End Sub
 
-        ''' <summary>The text of the newest report saved under XL_Report whose name starts with prefix.</summary>
-        Public Shared Function Report(prefix As String) As String
-            Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim f = New IO.DirectoryInfo(dir).GetFiles(prefix & "*").OrderBy(Function(x) x.LastWriteTimeUtc).LastOrDefault()
-            Return If(f Is Nothing, "", IO.File.ReadAllText(f.FullName))
-        End Function
 
         ''' <summary>Closes every other T that shows (the fresh form a save opens modally) until stopped.</summary>
         Public Shared Function CloseOthers(Of T As Form)(keep As Form) As Timer

@@ -8,7 +8,7 @@ Namespace Stock
 
         <Fact>
         Public Sub ShowsTheStockOfAnOrder()
-            Dim k = StockData.Key()
+            Dim k = Key()
             StockData.Carpet("O" & k, "A" & k, "Q" & k, "D1", "Red")
             StockData.Carpet("O" & k, "B" & k, "Q" & k, "D1", "Red")
             Db.Exec("update finishedstock set instock=0 where baleno=@p0", "B" & k)
@@ -36,7 +36,7 @@ Namespace Stock
 
         <Fact>
         Public Sub WizardCountsToExcelAndShowsInStockDetail()
-            Dim k = StockData.Key()
+            Dim k = Key()
             StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")
             Dim w = Open(Of Wizard1)()
             w.rbQuality.Checked = True
@@ -44,7 +44,7 @@ Namespace Stock
             w.lbAll.SelectedItem = "Q" & k
             w.btnSelectOne.PerformClick()
             w.btnFinish.PerformClick()
-            Assert.Contains("'Q" & k & vbTab & "1", StockData.Report("Carpet_Stock_Wizard1_"))
+            Assert.Contains("'Q" & k & vbTab & "1", Report("Carpet_Stock_Wizard1_"))
             ' Step 2 within the quality chosen in step 1, shown in StockDetail.
             TORVAVIK.components.listWIZARD1.Clear()
             TORVAVIK.components.listWIZARD1.Add("Q" & k)

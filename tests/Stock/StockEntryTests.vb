@@ -4,7 +4,7 @@ Namespace Stock
 
         <Fact>
         Public Sub CreatesACollection()
-            Dim k = StockData.Key()
+            Dim k = Key()
             Dim f = Open(Of createCollection)()
             f.txtCollectionNo.Text = "K" & k
             f.cmbQuality.Text = "Q" & k
@@ -23,7 +23,7 @@ Namespace Stock
 
         <Fact>
         Public Sub EntersOpeningStockOnceACarpet()
-            Dim k = StockData.Key()
+            Dim k = Key()
             Dim f = Open(Of DirectStockEntry)()
             f.cbOrdNo.Text = "O" & k
             f.txtBaleNo.Text = "E" & k
