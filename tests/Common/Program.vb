@@ -29,6 +29,23 @@ Namespace Common
             Return If(f Is Nothing, "", IO.File.ReadAllText(f.FullName))
         End Function
 
+        ''' <summary>Closes every other T that shows (the fresh copy a save opens modally) until the timer is stopped.</summary>
+        Public Shared Function CloseOthers(Of T As Form)(keep As Form) As Timer
+            Dim tm As New Timer With {.Interval = 100}
+            AddHandler tm.Tick, Sub()
+                                    For Each o In Application.OpenForms.OfType(Of T)().Where(Function(x) x IsNot keep AndAlso x.Visible).ToList()
+                                        o.Close()
+                                    Next
+                                End Sub
+            tm.Start()
+            Return tm
+        End Function
+
+        ''' <summary>Calls a form's Private event handler, for events no control can raise here (double-click, Enter key).</summary>
+        Public Shared Sub Handler(f As Form, name As String, Optional e As EventArgs = Nothing)
+            f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
+        End Sub
+
         ''' <summary>Shows a form as the program opens it (Show where it uses ShowDialog, so the test can drive it).</summary>
         Public Shared Function Open(Of T As {Form, New})() As T
             Dim f As New T

@@ -31,7 +31,7 @@ Namespace Finishing
             Assert.Equal("1", f.txtChallanNo.Text)
             f.cmbFinId.Text = "F" & k
             f.ComboBox1.Text = "B" & k
-            Masters.Modal.Handler(f, "ComboBox1_KeyDown", New KeyEventArgs(Keys.Enter))
+            Handler(f, "ComboBox1_KeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("25", f.ListView1.Items(0).SubItems(8).Text)
             Dialogs.Answer()
             f.btnIssue.PerformClick()
@@ -73,7 +73,7 @@ Namespace Finishing
             Assert.Equal("B" & k, f.listMainRec.Items.Cast(Of ListViewItem)().Single().Text)
             f.ComboBox2.Text = "B" & k
             f.cmbFinRec.Text = "F" & k
-            Masters.Modal.Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal(1, f.ListView2.Items.Count)
             Dialogs.Answer("Yes")
             f.Button17.PerformClick()
@@ -90,7 +90,7 @@ Namespace Finishing
             f.TabControl1.SelectedTab = f.TabPage2
             f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
             f.ComboBox2.Text = "B" & k
-            Masters.Modal.Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
             f.Button4.PerformClick()
             f.rbFinRec.Checked = True
             Dialogs.Answer()
@@ -146,7 +146,7 @@ Namespace Finishing
             f.listIssue.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
             f.cmbFinId.Text = "F" & k
             f.ComboBox1.Text = "B" & k
-            Masters.Modal.Handler(f, "ComboBox1_KeyDown", New KeyEventArgs(Keys.Enter))
+            Handler(f, "ComboBox1_KeyDown", New KeyEventArgs(Keys.Enter))
             f.cmbFinId.Text = ""
             f.btnIssue.PerformClick()
             Assert.Equal("Please Select Finishing Type, Finisher Id and Challan No", Dialogs.Last())

@@ -95,7 +95,7 @@ Namespace Masters
                                                lines = h.list.Items.Count
                                                total = h.lbltotpcs.Text
                                            End Sub)
-            Modal.Handler(f, "ListView1_DoubleClick")
+            Handler(f, "ListView1_DoubleClick")
             Assert.Equal(1, lines)
             Assert.Equal("Total no.of Pcs. : 5", total)
             f.btnPclose.PerformClick()

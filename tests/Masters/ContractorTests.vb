@@ -22,7 +22,7 @@ Namespace Masters
             f.txtrate.Text = "12.5"
             f.cmbratein.Text = "Sq.Feet"
             f.txtcommission.Text = "1"
-            Modal.Handler(f, "txtcommission_KeyDown", New KeyEventArgs(Keys.Enter))
+            Handler(f, "txtcommission_KeyDown", New KeyEventArgs(Keys.Enter))
             Dialogs.Answer("Yes", "OK")
             f.btnsave.PerformClick()
             Assert.Equal("Data Save sucessfully", Dialogs.Last())

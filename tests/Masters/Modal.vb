@@ -37,9 +37,5 @@ Namespace Masters
             tm.Start()
         End Sub
 
-        ''' <summary>Calls a form's Private event handler, for events no control can raise here (double-click, Enter key).</summary>
-        Public Shared Sub Handler(f As Form, name As String, Optional e As EventArgs = Nothing)
-            f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
-        End Sub
     End Class
 End Namespace

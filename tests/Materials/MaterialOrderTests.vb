@@ -4,13 +4,7 @@ Namespace Materials
 
         ' Saving closes the order form and opens a fresh one modally: close that once it shows.
         Private Shared Sub SaveAndCloseTheNext(f As material_ordr_agnst_req)
-            Dim t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each o In Application.OpenForms.OfType(Of material_ordr_agnst_req)().Where(Function(x) x IsNot f).ToList()
-                                       o.Close()
-                                   Next
-                               End Sub
-            t.Start()
+            Dim t = CloseOthers(Of material_ordr_agnst_req)(f)
             f.btnsave.PerformClick()
             t.Stop()
         End Sub

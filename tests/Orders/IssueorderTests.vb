@@ -1,24 +1,12 @@
-Imports System.Reflection
-
 Namespace Orders
     Public Class IssueorderTests
         Inherits ProgramTest
 
         ' Saving opens a fresh screen modally: close it once it shows.
         Private Shared Sub Save(f As Issueorder)
-            Dim t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each o In Application.OpenForms.OfType(Of Issueorder)().Where(Function(x) x IsNot f).ToList()
-                                       o.Close()
-                                   Next
-                               End Sub
-            t.Start()
+            Dim t = CloseOthers(Of Issueorder)(f)
             f.Button2.PerformClick()
             t.Stop()
-        End Sub
-
-        Private Shared Sub Handler(f As Issueorder, name As String, e As EventArgs)
-            f.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, e})
         End Sub
 
         ' Weaver W<k> is registered; order O<k> has one line (tno 1) of 5 carpets, bales 1-5, none issued yet.

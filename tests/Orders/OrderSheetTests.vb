@@ -43,13 +43,7 @@ Namespace Orders
             f.Button1.PerformClick()
             Assert.Equal(1, f.list.Items.Count)
             ' Saving opens a fresh sheet modally: close it once it shows.
-            Dim t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each o In Application.OpenForms.OfType(Of ordersheet)().Where(Function(x) x IsNot f).ToList()
-                                       o.Close()
-                                   Next
-                               End Sub
-            t.Start()
+            Dim t = CloseOthers(Of ordersheet)(f)
             Dialogs.Answer("Yes")
             f.Button2.PerformClick()
             t.Stop()

@@ -45,16 +45,5 @@ Namespace Receiving
             Application.DoEvents()
         End Sub
 
-        ''' <summary>Closes, while the caller waits, the fresh copies of T that a save opens modally.</summary>
-        Public Shared Function CloseNew(Of T As Form)(keep As Form) As Timer
-            Dim tm As New Timer With {.Interval = 100}
-            AddHandler tm.Tick, Sub()
-                                    For Each o In Application.OpenForms.OfType(Of T)().Where(Function(x) x IsNot keep).ToList()
-                                        o.Close()
-                                    Next
-                                End Sub
-            tm.Start()
-            Return tm
-        End Function
     End Class
 End Namespace

@@ -24,7 +24,7 @@ Namespace Receiving
             f.Button1.PerformClick()
             Assert.Equal(1, f.ListView2.Items.Count)
             f.txtChallanNo.Text = d.Challan
-            Dim tm = ReceivingData.CloseNew(Of recieve)(f)
+            Dim tm = CloseOthers(Of recieve)(f)
             Dialogs.Answer()
             f.btnRecieve.PerformClick()
             tm.Stop()

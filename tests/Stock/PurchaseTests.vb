@@ -18,7 +18,7 @@ Namespace Stock
         ' Save as the save panel does, closing the fresh entry form it opens.
         Private Shared Sub Save(f As Purchasecarpet)
             f.btnsavedata.PerformClick()
-            Dim t = StockData.CloseOthers(Of Purchasecarpet)(f)
+            Dim t = CloseOthers(Of Purchasecarpet)(f)
             f.btnpanelSave.PerformClick()
             t.Stop()
         End Sub

@@ -8,17 +8,6 @@ Namespace Stock
         End Sub
 
 
-        ''' <summary>Closes every other T that shows (the fresh form a save opens modally) until stopped.</summary>
-        Public Shared Function CloseOthers(Of T As Form)(keep As Form) As Timer
-            Dim tm As New Timer With {.Interval = 100}
-            AddHandler tm.Tick, Sub()
-                                    For Each o In Application.OpenForms.OfType(Of T)().Where(Function(x) x IsNot keep AndAlso x.Visible).ToList()
-                                        o.Close()
-                                    Next
-                                End Sub
-            tm.Start()
-            Return tm
-        End Function
 
         ''' <summary>Lets the forms run until done() holds (background loads), at most 20 s.</summary>
         Public Shared Sub WaitFor(done As Func(Of Boolean))
