@@ -45,6 +45,11 @@ Namespace Common
             End Using
         End Function
 
+        ''' <summary>A weaver in table contractor, with every column filled as Contractor saves it.</summary>
+        Public Shared Sub Weaver(id As String, name As String, street As String)
+            Exec("insert into contractor values(@p0,@p1,@p2,'','','','','','','','','','','','---','Weaver','T')", id, name, street)
+        End Sub
+
         ''' <summary>Makes the one default company that the main window shows.</summary>
         Public Shared Sub SetCompany(name As String, address As String)
             Using c = Open("mysql")

@@ -45,7 +45,7 @@ Namespace Masters
         Public Sub WritesTheLoomReportOfAnOrder()
             Dim k = Key()
             Issued(k)
-            Db.Exec("insert into contractor values (@p0,@p1,'Street','','','','','','','','','','','','---','Weaver','T')", "C" & k, "Weaver " & k)
+            Db.Weaver("C" & k, "Weaver " & k, "Street")
             ' The buyer list stops at a NULL code, which only other tests' bare rows have (the program writes every column).
             Db.Exec("delete from ordersheet where buyercode is null")
             Dim f = Open(Of Loom_Report)()

@@ -7,7 +7,7 @@ Namespace Orders
         <Fact>
         Public Sub EditsTheRateOfAnIssuedSlip()
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
-            Db.Exec("insert into contractor values(@p0,'Weaver','Loom Road','','','','','','','','','','','','---','Weaver','T')", "W" & k)
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
             Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',4,1,'1','5','3','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
             Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)

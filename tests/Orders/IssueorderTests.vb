@@ -12,7 +12,7 @@ Namespace Orders
         ' Weaver W<k> is registered; order O<k> has one line (tno 1) of 5 carpets, bales 1-5, none issued yet.
         Private Shared Function OrderSheet() As String
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
-            Db.Exec("insert into contractor values(@p0,'Weaver','Loom Road','','','','','','','','','','','','---','Weaver','T')", "W" & k)
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
             Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B1','5',0,'F','P1','1','5','01/02/2026','','',0)", "O" & k)
             Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',0,1,'1','5','0','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
             Return k
@@ -113,7 +113,7 @@ Namespace Orders
         <Fact>
         Public Sub IssuesWithoutAnExistingOrder()
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
-            Db.Exec("insert into contractor values(@p0,'Weaver','Loom Road','','','','','','','','','','','','---','Weaver','T')", "W" & k)
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
             Dim f = Open(Of Issueorder)()
             Assert.True(f.CheckBox9.Checked)
             f.txtquality.Text = "Q" & k

@@ -8,7 +8,7 @@ Namespace Orders
             Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B1','5',4,'F','P1','1','5','01/02/2026','','',0)", "O" & k)
             Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0',@p1,'Rect.','Red','5','',4,1,'1','5','3','2.000',0,'Q1','10.00')", "O" & k, "D" & k)
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',4,'1',@p2,'M','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
-            Db.Exec("insert into contractor values(@p0,'Weaver','Loom Road','','','','','','','','','','','','---','Weaver','T')", "W" & k)
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
             Dim f = Open(Of Order_and_Material_Report)()
             f.osno.Text = "O" & k
             f.cmbid.Text = "W" & k

@@ -17,7 +17,7 @@ Namespace Receiving
             Db.Exec("insert into sheetdetails values(@p0,'5x8','D" & K & "','Rect','Red','5','','5',1,'1','5','5','2',0,'Q" & K & "','10')", Osno)
             Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',5,'1',@p2,'F','1','5','01/03/2026','5x8','','','','')", Id, Osno, Slip)
             Db.Exec("insert into isudetails values(@p0,@p1,@p2,'Q" & K & "','D" & K & "','Red','1','','')", Id, Osno, Slip)
-            Db.Exec("insert into contractor values(@p0,@p1,'','','','','','','','','','','','','---','Weaver','T')", Id, "Weaver " & K)
+            Db.Weaver(Id, "Weaver " & K, "")
             Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10','0','1','Q" & K & "','D" & K & "','5x8')", Id, Osno, Slip)
         End Sub
 
