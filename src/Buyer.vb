@@ -46,6 +46,7 @@ Public Class Buyer
             Next
             MsgBox("Record saved sucessfully", MsgBoxStyle.Information, "Saved")
             ListView1.Items.Clear()
+            i = 0
             clear()
             btnattechimages.Focus()
         Catch ex As Exception

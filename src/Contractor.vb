@@ -130,6 +130,7 @@ Public Class Contractor
     End Function
     Public Function clear_data() As Boolean
         ListView1.Items.Clear()
+        i = 0
         txtcid.Text = ""
         txtname.Text = ""
         txtstreet.Text = ""

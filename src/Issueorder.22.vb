@@ -100,7 +100,7 @@ Partial Public Class Issueorder
                 m = tb2(1)
 
 
-                Dim str1 As String = "insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@id, @osno, @dt, @quantity, @tno, @slipno, @tasnid, @firstbale, @lastbale, @ddat, @sub6)"
+                Dim str1 As String = "insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@id, @osno, @dt, @quantity, @tno, @slipno, @tasnid, @firstbale, @lastbale, @ddat, @sub6)"
                 Dim cmd1 As New MySqlCommand(str1, con)
                 cmd1.Parameters.AddWithValue("@id", Me.txtId.Text)
                 cmd1.Parameters.AddWithValue("@osno", Me.List1.Items(i).SubItems(14).Text)

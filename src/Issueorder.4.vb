@@ -359,7 +359,7 @@ Partial Public Class Issueorder
                     new_Bale = new_Bale + 1
                 Next
                 Try
-                    str = "insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@cid, @osno, @dt, @qty, @tno, @subjob, @unit, @startbale, @endbale, @ddat, @size)"
+                    str = "insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@cid, @osno, @dt, @qty, @tno, @subjob, @unit, @startbale, @endbale, @ddat, @size)"
                     cmdd = New MySqlCommand(str, con)
                     cmdd.Parameters.AddWithValue("@cid", txtId.Text)
                     cmdd.Parameters.AddWithValue("@osno", List1.Items(i).SubItems(14).Text)

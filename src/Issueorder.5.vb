@@ -155,8 +155,8 @@ Partial Public Class Issueorder
         While (frm.Visible = True)
             'empty loop
         End While
-        txtId.Text = Contractor_Id
         loadId()
+        txtId.Text = Contractor_Id
     End Sub
 
     Private Sub list_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles list.DoubleClick

@@ -601,7 +601,7 @@ Partial Public Class Issueorder2
             ' issueorder, isudetails and isumasterrate are inserted one after another with no
             ' shared transaction. If one fails, the later ones are skipped, but rows already
             ' written stay.
-            obj = "insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@id, @osno,@date, @qnty,@tno,@slipno,@unit,@sbal,@ebal,@ddate,@size)"
+            obj = "insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@id, @osno,@date, @qnty,@tno,@slipno,@unit,@sbal,@ebal,@ddate,@size)"
             Dim cmd4 As New MySqlCommand(obj, con)
             cmd4.Parameters.AddWithValue("@id", txtId.Text)
             cmd4.Parameters.AddWithValue("@osno", txtordersheet.Text)

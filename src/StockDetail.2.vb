@@ -214,6 +214,12 @@ Partial Public Class StockDetail
     End Sub
 
     Private Sub bgShowAll_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgShowAll.DoWork
+        ' The list, labels and bar are filled on the form's thread: under Mono, GDI+ fails when
+        ' they are changed from the worker's thread while the form paints.
+        If InvokeRequired Then
+            Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf bgShowAll_DoWork), sender, e)
+            Exit Sub
+        End If
         lst.BeginUpdate()
 
         Dim cmd As MySqlCommand

@@ -138,6 +138,8 @@ Module components
         Dim path As Object
         path = Application.StartupPath & "\database"
 
+        ' The connections below are the default company's, which SetCompanyDbData reads here.
+        isdefault = "Y"
         con = New MySqlConnection
         con.ConnectionString = "database=carpet; data source=" & ServerAddress & ";user id=root ;password=YOUR_DB_PASSWORD;"
 

@@ -417,7 +417,7 @@ Partial Public Class finishingProcess
             txtlen2Edit.Text = listEdit.Items(indedit).SubItems(8).Text
             txtRate1Edit.Text = listEdit.Items(indedit).SubItems(9).Text
             txtRate2Edit.Text = listEdit.Items(indedit).SubItems(10).Text
-            txtremarksEdit.Text = listEdit.Items(indedit).SubItems(11).Text
+            txtremarksEdit.Text = listEdit.Items(indedit).SubItems(12).Text
 
             sendDateToDTP(listEdit.Items(indedit).SubItems(11).Text)
             datdueEdit.Value = New Date(strYEAR, strMONTH, strDATE)

@@ -276,7 +276,7 @@ Lp:
                         cArea = 0
                         pc = 0
                         If cmbbilno.Text <> "" Then
-                            s = "select * from wasrec where qulty =@qulty and gpno =@bill"
+                            s = "select * from wasrec where qulty =@qulty and gpno =@bill and rate =@rate"
                         Else
                             If cmbnam.Text <> "" Then
                                 s = "select * from wasrec where qulty =@qulty and id =@id and rate =@rate"
@@ -306,7 +306,6 @@ Lp:
                                 End If
                                 pcs = pcs + 1
                                 calculateArea(reader1.GetString(8), reader1.GetString(14))
-                                ar = ar + Format(cArea, "0.00")
                                 ' The piece area is rounded to two decimals before it is priced.
                                 ' Example: 12.3456 becomes 12.35.
                                 cArea = Format(cArea, "0.00")

@@ -16,9 +16,8 @@ Partial Public Class map_print
         Dim PayCmd As New MySqlCommand
         Dim PayRate, Amount, PTotal As Decimal
         Dim po As Boolean = False
-        Dim payflg, pflg As String
-        ' pflg is a String, so assigning a Boolean stores its text form; "Not pflg" further down
-        ' converts that text back to a Boolean.
+        Dim payflg As String
+        Dim pflg As Boolean
         pflg = po
         ' Which branch matches depends on exactly which combos are empty, so one added filter
         ' combination needs its own branch here and under RadioButton2.

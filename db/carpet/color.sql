@@ -1,4 +1,5 @@
 DROP TABLE IF EXISTS color;
 CREATE TABLE color (
-  color varchar(255) DEFAULT NULL
+  color varchar(255) DEFAULT NULL,
+  UNIQUE KEY color (color)
 );

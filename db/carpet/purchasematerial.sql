@@ -9,14 +9,14 @@ CREATE TABLE purchasematerial (
   quantity varchar(255) DEFAULT NULL,
   rate varchar(255) DEFAULT NULL,
   total varchar(255) DEFAULT NULL,
-  vat varchar(255) DEFAULT NULL,
-  lotno varchar(255) DEFAULT NULL,
   type varchar(255) DEFAULT NULL,
+  lotno varchar(255) DEFAULT NULL,
+  vat varchar(255) DEFAULT NULL,
   orderno varchar(255) DEFAULT NULL,
   discount varchar(255) DEFAULT NULL,
-  sno varchar(255) DEFAULT NULL,
   invoice varchar(255) DEFAULT NULL,
   remarks varchar(255) DEFAULT NULL,
+  sno varchar(255) DEFAULT NULL,
   c17 varchar(255) DEFAULT NULL,
   c18 varchar(255) DEFAULT NULL
 );

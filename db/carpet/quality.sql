@@ -1,4 +1,5 @@
 DROP TABLE IF EXISTS quality;
 CREATE TABLE quality (
-  quality varchar(255) DEFAULT NULL
+  quality varchar(255) DEFAULT NULL,
+  UNIQUE KEY quality (quality)
 );

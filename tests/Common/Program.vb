@@ -4,7 +4,11 @@ Namespace Common
     ''' connects to the database. Tests of every part begin here.
     ''' </summary>
     Public Class ProgramTest
+        ' When this test began: Report reads only the exports written since, none that an earlier test or run left.
+        Private Shared started As Date
+
         Public Sub New()
+            started = Date.UtcNow
             Dialogs.Answer()
             Dim main = TORVAVIK.My.MyProject.Forms.prntrec
             If Not main.Visible Then main.Show()
@@ -22,10 +26,10 @@ Namespace Common
             Return Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
         End Function
 
-        ''' <summary>The text of the newest export in Common Files\XL_Report whose name starts with prefix, or "".</summary>
+        ''' <summary>The text of the newest export in Common Files\XL_Report whose name starts with prefix, written by this test, or "".</summary>
         Public Shared Function Report(prefix As String) As String
             Dim dir = IO.Path.Combine(Application.StartupPath, "Common Files", "XL_Report")
-            Dim f = New IO.DirectoryInfo(dir).GetFiles(prefix & "*").OrderBy(Function(x) x.LastWriteTimeUtc).LastOrDefault()
+            Dim f = New IO.DirectoryInfo(dir).GetFiles(prefix & "*").Where(Function(x) x.LastWriteTimeUtc >= started).OrderBy(Function(x) x.LastWriteTimeUtc).LastOrDefault()
             Return If(f Is Nothing, "", IO.File.ReadAllText(f.FullName))
         End Function
 

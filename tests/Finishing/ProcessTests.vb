@@ -84,6 +84,24 @@ Namespace Finishing
         End Sub
 
         <Fact>
+        Public Sub EditingAnIssuedCarpetKeepsItsRemarks()
+            Dim k = Key()
+            Dim f = Issued(k)
+            Dim tbl = "finishing" & Db.Scalar("select tablename from finishingtype where finishingname=@p0", "T" & k).ToString()
+            Dim remarks = Db.Scalar("select remarks from " & tbl & " where baleno=@p0", "B" & k).ToString()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            f.listMainRec.Items(0).Checked = True
+            Dialogs.Answer()
+            f.Button11.PerformClick()
+            f.listEdit.Items(0).Selected = True
+            f.btnUpdate.PerformClick()
+            Assert.Contains(" Record Edit successFully", Dialogs.Seen)
+            Assert.Equal(remarks, Db.Scalar("select remarks from " & tbl & " where baleno=@p0", "B" & k).ToString())
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub SendsAnIssuedCarpetToFinishedStock()
             Dim k = Key()
             Dim f = Issued(k)

@@ -41,6 +41,23 @@ Namespace Masters
         End Sub
 
         <Fact>
+        Public Sub TwoBuyersSavedInOneWindowBothKeepTheirRates()
+            Dim k = Key()
+            Dim f = NewBuyer()
+            For Each b In {"B" & k, "C" & k}
+                f.txtbcode.Text = b
+                f.txtname.Text = "Name " & k
+                f.txtstreet.Text = "Street"
+                AddRate(f, "Q1", "D1", "10", "F")
+                Dialogs.Answer("Yes", "OK")
+                f.btnsave.PerformClick()
+                Assert.Equal("Record saved sucessfully", Dialogs.Last())
+            Next
+            f.Close()
+            Assert.Equal(1L, Db.Scalar("select count(*) from buyerrate where bcode=@p0", "C" & k))
+        End Sub
+
+        <Fact>
         Public Sub EditsAndDeletesABuyerFromTheList()
             Dim k = Key()
             Saved(k)

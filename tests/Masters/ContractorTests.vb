@@ -38,6 +38,29 @@ Namespace Masters
         End Sub
 
         <Fact>
+        Public Sub TwoContractorsSavedInOneWindowBothKeepTheirRates()
+            Dim k = Key()
+            TORVAVIK.components.contractor_update = False
+            TORVAVIK.components.contractordetail = False
+            Dim f = Open(Of Contractor)()
+            For Each c In {"C" & k, "D" & k}
+                f.txtcid.Text = c
+                f.txtname.Text = "Weaver " & k
+                f.txtstreet.Text = "Street"
+                f.txttype.Text = "Contractor"
+                f.txtquality.Text = "Q1"
+                f.txtrate.Text = "12.5"
+                f.txtcommission.Text = "1"
+                Handler(f, "txtcommission_KeyDown", New KeyEventArgs(Keys.Enter))
+                Dialogs.Answer("Yes", "OK")
+                f.btnsave.PerformClick()
+                Assert.Equal("Data Save sucessfully", Dialogs.Last())
+            Next
+            f.Close()
+            Assert.Equal("12.50", Db.Scalar("select rate from contractrate where cid=@p0", "D" & k))
+        End Sub
+
+        <Fact>
         Public Sub ListsContractorsToExcelAndPicksOne()
             Dim k = Key()
             Saved(k)

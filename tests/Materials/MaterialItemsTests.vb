@@ -30,6 +30,25 @@ Namespace Materials
         End Sub
 
         <Fact>
+        Public Sub DeletesAnItemAndTheNextScreenStillReadsTheDatabase()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','5','Kg.'),(@p1,'S1','5','Kg.')", "DEL" & k, "KEEP" & k)
+            ' Material Setting's Create opens its Edit screen.
+            Dim f = Open(Of Editcreatematerial)()
+            f.RadioButton1.Checked = True
+            f.Button1.PerformClick()
+            f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "DEL" & k).Selected = True
+            Dialogs.Answer("Yes", "OK")
+            f.btndelete.PerformClick()
+            Assert.Equal("Data deleted", Dialogs.Last())
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from materials where material=@p0", "DEL" & k)))
+            f.Close()
+            Dim c = Open(Of Creatematerial)()
+            Assert.Contains("KEEP" & k, c.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+            c.Close()
+        End Sub
+
+        <Fact>
         Public Sub EntersAMaterialWithItsOpeningQuantity()
             Dim k = Key()
             Dim f = Open(Of MaterialEntry)()

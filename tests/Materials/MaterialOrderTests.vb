@@ -67,7 +67,7 @@ Namespace Materials
             Dim k = Key()
             Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','70','Kg.')", "P" & k)
             Db.Exec("insert into users(username,password,type) values(@p0,'pw','ADMIN')", "A" & k)
-            Db.Exec("insert into purchasematerial values('01/04/2026',@p0,'Supplier','St',@p1,'S1','30','10','300','5','L1','Kg.','','0','1','','1','','')", "B" & k, "P" & k)
+            Db.Exec("insert into purchasematerial values('01/04/2026',@p0,'Supplier','St',@p1,'S1','30','10','300','Kg.','L1','5','','0','','1','1','','')", "B" & k, "P" & k)
             Dim f = Open(Of Editpurchasematerials)()
             f.cmbchno.Text = "B" & k
             f.listview1.Items(0).Selected = True
@@ -79,6 +79,29 @@ Namespace Materials
             f.btndelete.PerformClick()
             Assert.Equal(0L, CLng(Db.Scalar("select count(*) from purchasematerial where chno=@p0", "B" & k)))
             Assert.Equal(40D, CDec(Db.Scalar("select quantity from materials where material=@p0", "P" & k)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub EditsTheQuantityOfAPurchaseBillLine()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','70','Kg.')", "P" & k)
+            Db.Exec("insert into users(username,password,type) values(@p0,'pw','ADMIN')", "A" & k)
+            Db.Exec("insert into purchasematerial(dat,chno,name,address,material,submaterial,quantity,rate,total,type,lotno,vat,orderno,discount,invoice,remarks,sno) values('01/04/2026',@p0,'Supplier','St',@p1,'S1','30','10','300','Kg.','L1','5','','0','','-','7')", "B" & k, "P" & k)
+            Dim f = Open(Of Editpurchasematerials)()
+            f.cmbchno.Text = "B" & k
+            f.listview1.Items(0).Selected = True
+            Assert.Equal({"5", "L1", "7"}, {f.txtvat.Text, f.txtlotno.Text, f.txtsno.Text})
+            f.Button1.PerformClick()
+            f.txtusername.Text = "A" & k
+            f.txtpassword.Text = "pw"
+            f.Button17.PerformClick()
+            f.txtqnty.Text = "20"
+            Dialogs.Answer("Yes")
+            f.btnupdate.PerformClick()
+            Assert.Equal("Record updated successfully", Dialogs.Last())
+            Assert.Equal("20", Db.Scalar("select quantity from purchasematerial where chno=@p0", "B" & k))
+            Assert.Equal(60D, CDec(Db.Scalar("select quantity from materials where material=@p0", "P" & k)))
             f.Close()
         End Sub
     End Class

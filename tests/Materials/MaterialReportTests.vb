@@ -5,7 +5,7 @@ Namespace Materials
         <Fact>
         Public Sub ShowsTheLedgerAndSummaryOfAnItemAndPrintsIt()
             Dim k = Key()
-            Db.Exec("insert into purchasematerial values('01/04/2026','B1','Supplier','St',@p0,'S1','30','10','300','5','L1','Kg.','','0','1','','1','','')", "L" & k)
+            Db.Exec("insert into purchasematerial values('01/04/2026','B1','Supplier','St',@p0,'S1','30','10','300','Kg.','L1','5','','0','','1','1','','')", "L" & k)
             Db.Exec("insert into issuedmaterial values('C1','OS1','SL1','7','10/04/2026',@p0,'S1','12','','10',0)", "L" & k)
             Db.Exec("insert into creditmaterial values('C1','SL1','12/04/2026',@p0,'S1','5','','OS1','8','0','10')", "L" & k)
             Dim f = Open(Of Material_Purchase_and_Issue_Report)()

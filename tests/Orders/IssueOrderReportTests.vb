@@ -7,7 +7,7 @@ Namespace Orders
         ' Weaver W<k> got 4 carpets of order O<k> (line 1) on slip S<k>, and handed back 1.
         Private Shared Function Issued() As String
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
-            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',4,'1',@p2,'M','1','4','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',4,'1',@p2,'M','1','4','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
             Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','6','',4,1,'1','6','3','2.000',1,@p1,'10.00')", "O" & k, "Q" & k)
             Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,'1','1','01/04/2026',@p3,'1','0','---','12','5.0X8.0','15/03/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k, "C" & k)
             Db.Exec("insert into materialsetting values(@p0,'D1','WOOL','WOOL 2PLY','1.5','Sq.Ft.','Red','0','0')", "Q" & k)

@@ -9,7 +9,7 @@ Namespace Orders
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
             Db.Weaver("W" & k, "Weaver", "Loom Road")
             Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',4,1,'1','5','3','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
-            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
             Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
             Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10.00','0.00','0.00',@p3,'D1','5.0X8.0')", "W" & k, "O" & k, "S" & k, "Q" & k)
             ' Issueorder's "Edit Isu. Order" button opens this screen modally.

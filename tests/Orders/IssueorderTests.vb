@@ -52,6 +52,35 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub AnIssuedSlipShowsItsMaterialRequirement()
+            Dim k = OrderSheet()
+            Dim f = PickOrder(k)
+            Dialogs.Answer("Yes")
+            f.btnadd.PerformClick()
+            Dialogs.Answer("Yes", "OK")
+            Save(f)
+            Dim m = Open(Of Issuematerial)()
+            m.txtissueto.Text = "W" & k
+            m.txtslipno.Text = "S" & k
+            m.show_mat_req()
+            ' Size 5.0X8.0 in feet is 40 sq. ft a carpet, 200 for the 5 issued.
+            Assert.Equal({"5.0X8.0", "200", "5"}, m.ListView1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(3).Select(Function(c) c.Text).ToArray())
+            m.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AWeaverPickedFromTheContractorListLands()
+            Dim k = OrderSheet()
+            ' The list stops at a row with NULLs, which only other tests' bare rows have.
+            Db.Exec("delete from contractor where type is null")
+            Dim f = Open(Of Issueorder)()
+            Masters.Modal.OnShown(Of Contractorslist)(Sub(l) l.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "W" & k).Selected = True)
+            f.btnShowId.PerformClick()
+            Assert.Equal("W" & k, f.txtId.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub SavingWithoutAWeaverIdAsksForIt()
             Dim k = OrderSheet()
             Dim f = PickOrder(k)
@@ -90,7 +119,7 @@ Namespace Orders
         <Fact>
         Public Sub DeletesALineOfAnIssuedSlip()
             Dim k = OrderSheet()
-            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
             Db.Exec("update sheetdetails set isueqnty=2 where osno=@p0", "O" & k)
             Db.Exec("update ordersheet set issueqnty='2' where osno=@p0", "O" & k)
             Dim f = Open(Of Issueorder)()
@@ -141,7 +170,7 @@ Namespace Orders
         <Fact>
         Public Sub TransfersPartOfASlipToASubJobOrder()
             Dim k = OrderSheet()
-            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
             Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
             Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10.00','0.00','0.00',@p3,'D1','5.0X8.0')", "W" & k, "O" & k, "S" & k, "Q" & k)
             Dim f = Open(Of Issueorder)()
@@ -168,7 +197,7 @@ Namespace Orders
         <Fact>
         Public Sub PrintsTheJobCardOfASlip()
             Dim k = OrderSheet()
-            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
             Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,'1','1','01/04/2026','CH1','1','0','---','12','5.0X8.0','01/04/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k)
             Dim f = Open(Of Issueorder)()
             f.btnPrint.PerformClick()
@@ -181,6 +210,22 @@ Namespace Orders
             Assert.Equal("D1", row.Design)
             Assert.Equal("Card No.: S" & k, row.SlipNo)
             viewer.Close()
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PrintsTheWeaverAccountOfASlip()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Dim f = Open(Of Issueorder)()
+            f.btnPrint.PerformClick()
+            f.RadioButton8.Checked = True
+            f.cmbchallan.Text = "S" & k
+            f.Button12.PerformClick()
+            Dim text = Report(" Issuorder_report")
+            Assert.StartsWith("[CARD]", text)
+            Assert.Contains(" S" & k, text)
+            Assert.Contains("Q" & k, text)
             f.Close()
         End Sub
     End Class

@@ -7,7 +7,7 @@ Namespace Orders
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
             Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B1','5',4,'F','P1','1','5','01/02/2026','','',0)", "O" & k)
             Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0',@p1,'Rect.','Red','5','',4,1,'1','5','3','2.000',0,'Q1','10.00')", "O" & k, "D" & k)
-            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,paymode,startbale,endbale,dd,len) values(@p0,@p1,'01/03/2026',4,'1',@p2,'M','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',4,'1',@p2,'M','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
             Db.Weaver("W" & k, "Weaver", "Loom Road")
             Dim f = Open(Of Order_and_Material_Report)()
             f.osno.Text = "O" & k

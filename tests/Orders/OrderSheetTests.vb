@@ -102,7 +102,7 @@ Namespace Orders
             Dim k = Key()
             ' The order sheet's Print button opens this form modally.
             Dim p = Open(Of printOrderSheet2)()
-            Db.Exec("insert into purchasematerial(dat,chno,name,material,submaterial,quantity,rate,total,vat) values(@p0,@p1,@p2,'WOOL','WOOL 2PLY','2','5','10','5')", p.Datto.Text, "C" & k, "P" & k)
+            Db.Exec("insert into purchasematerial(dat,chno,name,material,submaterial,quantity,rate,total,vat,type) values(@p0,@p1,@p2,'WOOL','WOOL 2PLY','2','5','10','5','Kg.')", p.Datto.Text, "C" & k, "P" & k)
             p.CheckBox1.Checked = False
             p.RadioButton1.Checked = True
             p.cmbnam.Text = "P" & k
@@ -112,7 +112,8 @@ Namespace Orders
             Assert.True(viewer.Visible)
             Dim row = CType(viewer.repOrderSheetBindingSource.DataSource, List(Of repOrderSheet)).Single()
             Assert.Equal("P" & k, row.Design)
-            Assert.Equal("5", row.Shape)
+            Assert.Equal("Kg.", row.Shape)
+            Assert.Equal("5", row.Remarks)
             viewer.Close()
             p.Close()
         End Sub

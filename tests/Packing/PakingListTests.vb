@@ -169,22 +169,24 @@ Namespace Packing
         <Fact>
         Public Sub ListsFinishedOrRawStockAndPacksACarpetWithoutStock()
             Dim k = Key()
-            Stock("OS" & k, "C" & k)
+            Stock("OS" & k, "C" & k, "Q" & k)
             Db.Exec("insert into rawstock (osno,baleno,quality,design,siz,color,shape,instock,len,tno) values (@p0,@p1,'Q1','D1','5.0X8.0','Red','Rect',1,'F','T1')", "OS" & k, "R" & k)
             Dim f = Open(Of PakingList)()
             f.TabControl1.SelectedTab = f.TabPage3
             f.rdFinishedStock.Checked = True
             Dim listed = Function() f.stocks.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).ToList()
-            ' Other tests' stock is listed too, so the first row listed is checked against the table.
-            Assert.Equal(Db.Scalar("select baleno from finishedstock where instock=1 limit 1"), listed()(0))
+            ' Other tests' stock is listed too: this test's two carpets are looked for among it.
+            Assert.Contains("C" & k, listed())
+            Assert.DoesNotContain("R" & k, listed())
             f.rbnRawStock.Checked = True
-            Assert.Equal(Db.Scalar("select baleno from rawstock where instock=1 limit 1"), listed()(0))
+            Assert.Contains("R" & k, listed())
+            Assert.DoesNotContain("C" & k, listed())
             f.rbnWithoutStock.Checked = True
             Assert.Equal(0, f.stocks.Items.Count)
             For Each t As Control In {f.txtBaleNo, f.txtdesign, f.txtcolor, f.txtsize, f.txtOrderNo}
                 t.Text = "X"
             Next
-            f.txtquality.SelectedItem = "Q1"
+            f.txtquality.SelectedItem = "Q" & k
             f.txtcarpetno.Text = "W" & k
             f.Button8.PerformClick()
             Assert.Equal("W" & k, f.PackingList.Items(0).SubItems(5).Text)

@@ -79,7 +79,7 @@ Namespace Payments
         Public Sub Payments2ModesListTheirPartiesAndSlips()
             Dim k = Key()
             Db.Exec("insert into invoice values (@p0,'1','1','40','1000','BY1','O-1-02/01/2001','10','9','0','0','0','-',@p1)", "I" & k, "N" & k)
-            Db.Exec("insert into purchasematerial values (@p0,'CH1',@p1,'Addr','Wool','W1','10','5','50','0','L1','T','O1','0','1',@p2,'-','0','0')", DayText, "M" & k, "V" & k)
+            Db.Exec("insert into purchasematerial values (@p0,'CH1',@p1,'Addr','Wool','W1','10','5','50','T','L1','0','O1','0',@p2,'-','1','0','0')", DayText, "M" & k, "V" & k)
             Dim f = Payments2("")
             f.RadioButton4.Checked = True
             Assert.Contains("N" & k, f.cmbId.Items.Cast(Of Object).Select(Function(o) o.ToString))
@@ -209,6 +209,41 @@ Namespace Payments
             Dialogs.Answer("OK")
             f.btnSave.PerformClick()
             Assert.Equal("400", Db.Scalar("select amount from payments where id=@p0 and slipno=@p1 and processof='Weaving Carpet'", "W" & k, "G" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintBillsEachRateOfAGatePassOnItsOwnLine()
+            Dim k = Key()
+            ' Gate pass G<k>: quality Q<k>, two 5x8 ft carpets at rate 10 and one at rate 12.
+            For Each r In {"10", "10", "12"}
+                Db.Exec("insert into wasrec values (@p0,@p1,@p2,'OS1','Addr',@p3,'D1','Red','5x8','1',@p4,'1','B1','S1','Feet','ok','C1')", DayText, "G" & k, "W" & k, "Q" & k, r)
+            Next
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.RadioButton1.Checked = True
+            f.cmbnam.Text = "W" & k
+            f.cmbbilno.Text = "G" & k
+            f.Button1.PerformClick()
+            ' Bill lines from sheet row 9: line, rate, pieces, quality, rate, area, amount.
+            Dim rows = Report("Fin_Bill_").Split(ControlChars.Lf)
+            Assert.Equal({"1", "10", "2", " Q" & k, "10", "80", "800.00"}, rows(9).Split(ControlChars.Tab).Take(7).ToArray())
+            Assert.Equal({"2", "12", "1", " Q" & k, "12", "40", "480.00"}, rows(10).Split(ControlChars.Tab).Take(7).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintShowsTheWeavingBalance()
+            Dim k = Key()
+            ' Carpet C<k> of order O<k> was bought and has no receipt yet.
+            Db.Exec("insert into purchase values (@p0,@p1,'CH1',@p2,'S1','Q1','D1','5x8','Red','10','F','0','10','T1','1','1')", "O" & k, DayText, "C" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.Datfrom.Value = Day.AddDays(-1)
+            f.Datto.Value = Day.AddDays(1)
+            f.chkbal.Checked = True
+            f.cmbosno.Text = "O" & k
+            f.Button30.PerformClick()
+            Dim row = CType(f.BindingSource.DataSource, List(Of TORVAVIK.map_class)).Single()
+            Assert.Equal({"O" & k, "C" & k, "40.00", "400.00"}, {row.Osno, row.Type, row.Area.ToString(), row.Remark.ToString()})
             f.Close()
         End Sub
 

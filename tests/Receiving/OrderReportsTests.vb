@@ -92,10 +92,14 @@ Namespace Receiving
             For Each c In {f.ComboBox3, f.ComboBox4, f.ComboBox5, f.ComboBox6, f.ComboBox7, f.ComboBox8, f.ComboBox9}
                 c.Text = "5"
             Next
+            f.DateTimePicker1.Value = New Date(2026, 3, 2)
             Dialogs.Answer()
             f.Button1.PerformClick()
             Assert.Equal("Data Saved", Dialogs.Last())
             Assert.Equal(1L, Db.Scalar("select count(*) from ordertimeline where orderno=@p0", d.Osno))
+            ' Show Report reads the saved dates back.
+            f.Button4.PerformClick()
+            Assert.Contains("Map Order and Receive Report  02/03/2026", Report("Ordbal_reportII"))
             f.Close()
         End Sub
 

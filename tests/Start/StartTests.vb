@@ -12,4 +12,11 @@ Public Class StartTests
         Assert.Equal("12 Loom Road", main.lblCompanyAddress.Text)
         Assert.Equal(ConnectionState.Open, TORVAVIK.components.con.State)
     End Sub
+
+    <Fact>
+    Public Sub TheProgramsConfigKeepsItRunningWhenAFinalizerThrows()
+        ' Mono reads the policy from the executable's config: a form finalized undisposed can throw in GDI+.
+        Dim config = Xml.Linq.XDocument.Load(GetType(TORVAVIK.prntrec).Assembly.Location & ".config")
+        Assert.Equal("1", config.Root.Element("runtime").Element("legacyUnhandledExceptionPolicy")?.Attribute("enabled")?.Value)
+    End Sub
 End Class

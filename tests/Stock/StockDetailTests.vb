@@ -35,6 +35,24 @@ Namespace Stock
         End Sub
 
         <Fact>
+        Public Sub ListsAllStockOnTheFormsOwnThread()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D1", "Red")
+            Dim f = Open(Of StockDetail)()
+            ' Mono's GDI+ fails now and then when the worker's thread changes what the form paints.
+            Dim ui = Threading.Thread.CurrentThread
+            Dim elsewhere = False
+            AddHandler f.Label4.TextChanged, Sub() elsewhere = elsewhere OrElse Threading.Thread.CurrentThread IsNot ui
+            f.Button1.PerformClick()
+            f.rball.Checked = True
+            f.Button5.PerformClick()
+            StockData.WaitFor(Function() f.btnShowAll.Enabled AndAlso f.lst.Items.Count > 0)
+            Assert.Contains("A" & k, Listed(f))
+            Assert.False(elsewhere)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub WizardCountsToExcelAndShowsInStockDetail()
             Dim k = Key()
             StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")

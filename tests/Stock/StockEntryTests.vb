@@ -38,6 +38,11 @@ Namespace Stock
             f.btnAddList.PerformClick()
             Assert.StartsWith("Carpet No. E" & k & " is already exist", Dialogs.Last())
             Assert.Equal(1L, Db.Scalar("select count(*) from finishedstock where baleno=@p0", "E" & k))
+            ' A second carpet of the same quality leaves the quality once in its list.
+            f.txtBaleNo.Text = "F" & k
+            f.btnAddList.PerformClick()
+            Assert.Equal("Data Saved Successfully", Dialogs.Last())
+            Assert.Equal(1, f.cbQuality.Items.Cast(Of Object).Count(Function(o) o.ToString = "Q" & k))
             f.Close()
         End Sub
     End Class

@@ -24,7 +24,8 @@ Namespace Stock
             ' Size chart: one column a size, summed by formula.
             f.Button8.PerformClick()
             f.RadioButton12.Checked = True
-            f.ListBox8.SelectedItem = "5x8"
+            ' The size list folds case: 5x8 shows as other tests' stock may spell it (5X8).
+            f.ListBox8.SelectedItem = f.ListBox8.Items.Cast(Of Object).First(Function(x) CStr(x).ToUpper() = "5X8")
             f.Button29.PerformClick()
             f.RadioButton16.Checked = True
             f.Button30.PerformClick()
