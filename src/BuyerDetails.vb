@@ -32,8 +32,10 @@ Public Class BuyerDetails
                 ListView1.Items(i).SubItems.Add(reader.GetString(7) & "-" & reader.GetString(8))
                 i = i + 1
             Loop
-            reader.Close()
         Catch myerror As Exception
+            MsgBox(myerror.Message)
+        Finally
+            reader.Close()
         End Try
     End Function
 
@@ -52,6 +54,7 @@ Public Class BuyerDetails
         Dim f = New BuyerHistory()
         f.ShowDialog()
         f.Focus()
+        f.Dispose()
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
