@@ -28,8 +28,8 @@ Public Class BuyerHistory
         dr = cmd.ExecuteReader
         Try
 
-            ' If no sheet row matches, GetString throws and the empty Catch leaves the labels and
-            ' cod at their previous values.
+            ' If no sheet row matches, GetString throws and the Catch reports it and stops the
+            ' load before the buyer lookup.
             dr.Read()
             lbldate.Text = "Date : " & dr.GetString(1)
             lblosno.Text = "Order Sheet No. : " & TORVAVIK.components.Buyer_OSNO
@@ -38,6 +38,8 @@ Public Class BuyerHistory
             lbltotpcs.Text = "Total no.of Pcs. : " & TORVAVIK.components.Tot_pcs
             cod = dr.GetString(2)
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Return False
         Finally
             dr.Close()
         End Try
@@ -92,6 +94,7 @@ Public Class BuyerHistory
                 c += 1
             End While
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             dr0.Close()
         End Try
