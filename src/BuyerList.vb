@@ -13,17 +13,17 @@ Public Class BuyerList
         Dim dr As MySql.Data.MySqlClient.MySqlDataReader
         dr = cmd.ExecuteReader
         Dim mycnt As Integer = 0
-        ' Any read error, such as a NULL column in GetString, ends the load silently and keeps the
-        ' rows read so far.
+        ' NULL columns are shown as empty text; any other read error ends the load silently and keeps
+        ' the rows read so far.
         Try
             Do While dr.Read()
-                ListView1.Items.Add(dr.GetString(0))
+                ListView1.Items.Add(ColText(dr, 0))
                 ' mycnt is the index of the item just added, which holds only because the list was
                 ' cleared first.
-                ListView1.Items(mycnt).SubItems.Add(dr.GetString(1))
-                ListView1.Items(mycnt).SubItems.Add(dr.GetString(2))
+                ListView1.Items(mycnt).SubItems.Add(ColText(dr, 1))
+                ListView1.Items(mycnt).SubItems.Add(ColText(dr, 2))
                 ' Subitems must follow the column order: code, name, address, mobile.
-                ListView1.Items(mycnt).SubItems.Add(dr.GetString(8))
+                ListView1.Items(mycnt).SubItems.Add(ColText(dr, 8))
                 mycnt = mycnt + 1
             Loop
             dr.Close()
@@ -34,8 +34,14 @@ Public Class BuyerList
         End Try
     End Function
 
+    Private Function ColText(ByVal dr As MySql.Data.MySqlClient.MySqlDataReader, ByVal i As Integer) As String
+        If dr.IsDBNull(i) Then Return ""
+        Return dr.GetString(i)
+    End Function
+
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         index = ListView1.SelectedIndices
+        indx = -1
         ' The loop variable is the field indx, so afterwards it holds the last selected index that
         ' bool2 checks, and Buyer_Id holds that row's code.
         For Each indx In index
@@ -63,6 +69,7 @@ Public Class BuyerList
             Dim ad As New Buyer
             ad.ShowDialog()
             ad.Focus()
+            ad.Dispose()
             indx = -1
         End If
     End Function
@@ -79,6 +86,7 @@ Public Class BuyerList
         Dim ad As New Buyer
         ad.ShowDialog()
         ad.Focus()
+        ad.Dispose()
         ' Reset so the next Edit needs a fresh selection.
         indx = -1
     End Function
@@ -87,6 +95,7 @@ Public Class BuyerList
         Dim ad As New Buyer
         ad.ShowDialog()
         ad.Focus()
+        ad.Dispose()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
