@@ -21,15 +21,15 @@ Public Class Construction_Master
 
         Finally
             ' Closing here frees the shared connection for the next command.
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
     Function load_Data() As Boolean
         ListView1.Items.Clear()
+        Dim dr As MySqlDataReader = Nothing
         Try
             Dim cmd As MySqlCommand
-            Dim dr As MySqlDataReader
             Dim sql = "select grade,quality from grade order by grade"
             cmd = New MySqlCommand(sql, con)
             dr = cmd.ExecuteReader
@@ -43,13 +43,15 @@ Public Class Construction_Master
             dr.Close()
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
     Function load_gradData() As Boolean
         ListView1.Items.Clear()
+        Dim dr As MySqlDataReader = Nothing
         Try
             Dim cmd As MySqlCommand
-            Dim dr As MySqlDataReader
             Dim sql = "select grade,quality from grade where grade = @grade order by quality"
             cmd = New MySqlCommand(sql, con)
             ' DropDownList limits this text to the grades listed in the box.
@@ -63,7 +65,9 @@ Public Class Construction_Master
             End While
             dr.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbCritical, "Error")
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
     ''' <summary>
@@ -149,5 +153,6 @@ L1:
         Dim editgrade As New Editconstruction
         editgrade.ShowDialog()
         editgrade.Focus()
+        editgrade.Dispose()
     End Sub
 End Class
