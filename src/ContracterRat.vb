@@ -54,16 +54,14 @@ Public Class ContracterRat
             MsgBox("Data Save sucessfully", MsgBoxStyle.Information, "Data Saved")
             txtquality.Focus()
         Catch ex As Exception
-            MsgBox("Error while insert data", MsgBoxStyle.Critical, "Error")
+            MsgBox("Error while insert data" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Error")
+            Exit Function
         End Try
-        ' This runs after a save or a failed insert; blank fields or answering No return earlier
-        ' and keep the form open. The new instance reloads the list, so the saved row shows up and
-        ' counts in the duplicate check.
-        Me.Close()
-        Dim Child1 As New ContracterRat()
-
-        Child1.ShowDialog()
-        Child1.Focus()
+        ' This runs after a save; blank fields, answering No or a failed insert return earlier
+        ' and keep the form open. Reloading the list makes the saved row show up and
+        ' count in the duplicate check.
+        s = 0
+        load_listdetails()
     End Function
 
     Private Sub btnAddToList_Click(sender As System.Object, e As System.EventArgs)
