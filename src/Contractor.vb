@@ -148,22 +148,25 @@ Public Class Contractor
         txtcontractor.Text = ""
         txtquality.Text = ""
         txtrate.Text = ""
-        ' Commission goes back to "0" rather than empty because add_listdata converts it with
-        ' Convert.ToDecimal, which throws on empty text.
+        ' Commission goes back to "0" rather than empty because add_listdata refuses a commission
+        ' that is not a number, such as empty text.
         txtcommission.Text = "0"
     End Function
     Public Function add_listdata() As Boolean
 
         ' Only quality and rate are required. Design and rate-in may be empty.
+        Dim num As Decimal
         If txtquality.Text = Nothing Or txtrate.Text = Nothing Then
             MsgBox("There are some Blank fields for add", MsgBoxStyle.Information, "Blank")
+        ElseIf Not Decimal.TryParse(txtrate.Text, num) Or Not Decimal.TryParse(txtcommission.Text, num) Then
+            MsgBox("Rate and commission must be numbers", MsgBoxStyle.Information, "Invalid value")
 
         Else
             ListView1.Items.Add(txtquality.Text)
             ListView1.Items(i).SubItems.Add(txtdesign.Text)
             ' Rate and commission are stored as two-decimal text, for example "12.5" becomes
-            ' "12.50". Convert.ToDecimal throws on text that is not a number in the current
-            ' culture, and the KeyPress handlers block letters only.
+            ' "12.50". Text that is not a number in the current culture is refused above, as
+            ' the KeyPress handlers block letters only.
             ListView1.Items(i).SubItems.Add(Format(Convert.ToDecimal(txtrate.Text), "0.00"))
             ListView1.Items(i).SubItems.Add(cmbratein.Text)
             ListView1.Items(i).SubItems.Add(Format(Convert.ToDecimal(txtcommission.Text), "0.00"))
@@ -349,7 +352,7 @@ Public Class Contractor
             cmd.Parameters.AddWithValue("@email", txtemail.Text)
             cmd.Parameters.AddWithValue("@aliasname", txtaliasname.Text)
             cmd.Parameters.AddWithValue("@branch", txtbranch.Text)
-            cmd.Parameters.AddWithValue("@contractor", txtcontractor.Text)
+            cmd.Parameters.AddWithValue("@contractor", If(txtcontractor.Enabled, txtcontractor.Text, "---"))
             cmd.Parameters.AddWithValue("@type", txttype.Text)
             cmd.Parameters.AddWithValue("@alow", allowstatus)
             cmd.Parameters.AddWithValue("@oldcid", txtcid2.Text)
@@ -358,7 +361,7 @@ Public Class Contractor
 
             sql2 = "delete from contractrate where cid=@cid"
             Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(sql2, con)
-            cmd2.Parameters.AddWithValue("@cid", txtcid.Text)
+            cmd2.Parameters.AddWithValue("@cid", txtcid2.Text)
             cmd2.ExecuteNonQuery()
 
             'Insert Rates
@@ -374,6 +377,7 @@ Public Class Contractor
                 cmd3.ExecuteNonQuery()
 
             Next i
+            Contractor_Id = txtcid.Text
             load_contlist()
             MsgBox("Record updated successfully", MsgBoxStyle.Information, "Updated")
         Catch ex As Exception
@@ -866,9 +870,10 @@ Public Class Contractor
     End Sub
 
     Private Sub txtcid_LostFocus(sender As System.Object, e As System.EventArgs) Handles txtcid.LostFocus
-        ' Each time the id box loses focus, its text overwrites the name, including a name typed
-        ' earlier.
-        txtname.Text = txtcid.Text
+        ' When the id box loses focus and the name is still empty, the id is copied into the name.
+        If txtname.Text = "" Then
+            txtname.Text = txtcid.Text
+        End If
     End Sub
 
     Private Sub txtcid_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtcid.TextChanged
@@ -900,6 +905,7 @@ Public Class Contractor
         ' ShowDialog blocks until the list closes. Focus runs only afterwards.
         contlist.ShowDialog()
         contlist.Focus()
+        contlist.Dispose()
     End Sub
 
     Private Sub btnattechimage_Click(sender As System.Object, e As System.EventArgs) Handles btnattechimage.Click
