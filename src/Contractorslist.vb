@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Imports Microsoft.Office.Interop
 Public Class Contractorslist
     Dim index As ListView.SelectedIndexCollection
-    Dim indx As Integer
+    Dim indx As Integer = -1
     Private Sub Contractorslist_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         show_Data()
         contractor_update = False
@@ -24,9 +24,9 @@ Public Class Contractorslist
                 ListView1.Items(i).SubItems.Add(da.GetString(2))
                 ' Reader ordinals 0, 1, 2, 7, 5, 15 fill the list columns ID, Name, Address,
                 ' Mobile, City and Type, in that order.
-                ListView1.Items(i).SubItems.Add(da.GetString(7))
-                ListView1.Items(i).SubItems.Add(da.GetString(5))
-                ListView1.Items(i).SubItems.Add(da.GetString(15))
+                ListView1.Items(i).SubItems.Add(If(da.IsDBNull(7), "", da.GetString(7)))
+                ListView1.Items(i).SubItems.Add(If(da.IsDBNull(5), "", da.GetString(5)))
+                ListView1.Items(i).SubItems.Add(If(da.IsDBNull(15), "", da.GetString(15)))
                 i = i + 1
             End While
             da.Close()
@@ -53,6 +53,7 @@ Public Class Contractorslist
         Dim co As New Contractor
         co.ShowDialog()
         co.Focus()
+        co.Dispose()
 
     End Sub
 
@@ -65,6 +66,7 @@ Public Class Contractorslist
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         index = ListView1.SelectedIndices
+        indx = -1
         ' The loop leaves indx at the last selected index, and Contractor_Id holds that item's ID.
         For Each indx In index
             Contractor_Id = ListView1.Items(indx).Text
@@ -84,6 +86,7 @@ Public Class Contractorslist
         Dim co As New Contractor
         co.ShowDialog()
         co.Focus()
+        co.Dispose()
     End Sub
     Function Print_Excel() As Boolean
 
@@ -94,12 +97,13 @@ Public Class Contractorslist
     Function printCont_list() As Boolean
 
         Dim xlApp As New Excel.Application
-        Dim xlWorkBook As Excel.Workbook
-        Dim xlWorkSheet As Excel.Worksheet
-        xlWorkBook = xlApp.Workbooks.Open(Application.StartupPath + "\Common Files\ReportToExcel\Cont_list.xls")
-        xlWorkSheet = xlWorkBook.Worksheets("sheet1")
-        xlApp.Application.Visible = True
+        Dim xlWorkBook As Excel.Workbook = Nothing
+        Dim xlWorkSheet As Excel.Worksheet = Nothing
+        Dim saved As Boolean = False
         Try
+            xlWorkBook = xlApp.Workbooks.Open(Application.StartupPath + "\Common Files\ReportToExcel\Cont_list.xls")
+            xlWorkSheet = xlWorkBook.Worksheets("sheet1")
+            xlApp.Application.Visible = True
             Dim r As Integer
             ' Data starts at sheet row 10, below the template header; list item i goes to row 10 +
             ' i, so the third item (i = 2) lands on row 12.
@@ -117,15 +121,22 @@ Public Class Contractorslist
                 r += 1
             Next
             Try
-                ' The format has no zero padding, and "h" is the 12-hour clock.
-                xlWorkBook.SaveAs(Application.StartupPath + "\Common Files\XL_report\Cont_list" + Format(Date.Now, "d_M_yyyy_h_m_s"))
-                releaseObject(xlApp)
-                releaseObject(xlWorkBook)
-                releaseObject(xlWorkSheet)
+                ' The format has no zero padding, and "H" is the 24-hour clock.
+                xlWorkBook.SaveAs(Application.StartupPath + "\Common Files\XL_report\Cont_list" + Format(Date.Now, "d_M_yyyy_H_m_s"))
+                saved = True
             Catch ex As Exception
+                MsgBox("The report could not be saved.", MsgBoxStyle.Exclamation, "Error")
             End Try
         Catch ex As Exception
             MsgBox("Error in Transfarring data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
+        Finally
+            If Not saved Then
+                If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+                xlApp.Quit()
+            End If
+            releaseObject(xlApp)
+            releaseObject(xlWorkBook)
+            releaseObject(xlWorkSheet)
         End Try
     End Function
     Private Sub releaseObject(ByVal obj As Object)
@@ -150,6 +161,7 @@ Public Class Contractorslist
         Dim co As New Contractor
         co.ShowDialog()
         co.Focus()
+        co.Dispose()
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
@@ -160,6 +172,7 @@ Public Class Contractorslist
         Dim con As New ContracterRat
         con.ShowDialog()
         con.Focus()
+        con.Dispose()
     End Sub
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click

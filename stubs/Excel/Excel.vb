@@ -17,6 +17,7 @@ Namespace Microsoft.Office.Interop.Excel
     <ProgId("Excel.Application")>
     Public Class Application
         Public Property Visible As Boolean
+        Public Property DisplayAlerts As Boolean = True
         Public ReadOnly Property Workbooks As Workbooks
         Public Sub New()
             Workbooks = New Workbooks(Me)
@@ -33,6 +34,10 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
         Friend ActiveWorkbook As Workbook
+        ' No Excel process runs here, so quitting only lets go of the open workbook.
+        Public Sub Quit()
+            ActiveWorkbook = Nothing
+        End Sub
     End Class
 
     Public Class ApplicationClass
@@ -107,6 +112,10 @@ Namespace Microsoft.Office.Interop.Excel
                 ws.WriteRows(text)
             Next
             File.WriteAllText(Workbooks.LocalPath(CStr(Filename)), text.ToString)
+        End Sub
+
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
+            If Application.ActiveWorkbook Is Me Then Application.ActiveWorkbook = Nothing
         End Sub
     End Class
 
