@@ -14,6 +14,7 @@ Public Class Creatematerial
     Function load_Data() As Boolean
 
         ListView1.Items.Clear()
+        Dim dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
         Try
             Dim query As String
@@ -24,7 +25,6 @@ Public Class Creatematerial
             Dim cmd As MySql.Data.MySqlClient.MySqlCommand
             cmd = New MySql.Data.MySqlClient.MySqlCommand(query, con)
 
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader
             dr = cmd.ExecuteReader
 
             Dim i As Integer
@@ -48,6 +48,8 @@ Public Class Creatematerial
 
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -170,13 +172,13 @@ Public Class Creatematerial
     Function load_MaterialData() As Boolean
 
         cmbitm.Items.Clear()
+        Dim dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
         Try
             Dim query As String
             query = "select distinct (material) from materials"
             Dim cmd As MySql.Data.MySqlClient.MySqlCommand
             cmd = New MySql.Data.MySqlClient.MySqlCommand(query, con)
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader
             dr = cmd.ExecuteReader
             Dim i As Integer
             i = 0
@@ -189,6 +191,8 @@ Public Class Creatematerial
 
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
 
@@ -197,6 +201,7 @@ Public Class Creatematerial
     Function load_DataItm() As Boolean
 
         ListView1.Items.Clear()
+        Dim dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
         Try
             Dim query As String
@@ -205,7 +210,6 @@ Public Class Creatematerial
             cmd = New MySql.Data.MySqlClient.MySqlCommand(query, con)
             cmd.Parameters.AddWithValue("@material", cmbitm.Text)
 
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader
             dr = cmd.ExecuteReader
 
             Dim i As Integer
@@ -226,19 +230,21 @@ Public Class Creatematerial
 
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
     Function load_SubMaterialData() As Boolean
 
         cmbsubitm.Items.Clear()
+        Dim dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
         Try
             Dim query As String
             query = "select distinct (submaterial) from materials"
             Dim cmd As MySql.Data.MySqlClient.MySqlCommand
             cmd = New MySql.Data.MySqlClient.MySqlCommand(query, con)
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader
             dr = cmd.ExecuteReader
             Dim i As Integer
             i = 0
@@ -251,6 +257,8 @@ Public Class Creatematerial
 
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -271,13 +279,13 @@ Public Class Creatematerial
     ''' through load_DataItm.
     ''' </summary>
     Private Sub txtnewcolor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbitm.SelectedIndexChanged
+        Dim dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             Dim query As String
             query = "select distinct (submaterial) from materials where material=@material"
             Dim cmd As MySql.Data.MySqlClient.MySqlCommand
             cmd = New MySql.Data.MySqlClient.MySqlCommand(query, con)
             cmd.Parameters.AddWithValue("@material", cmbitm.Text)
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader
             dr = cmd.ExecuteReader
             ' The list is cleared only after ExecuteReader succeeds, so a failed query leaves the
             ' previous sub-items in place.
@@ -292,6 +300,8 @@ Public Class Creatematerial
 
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
         Try
             load_DataItm()
@@ -315,6 +325,7 @@ Public Class Creatematerial
         frm = New Colorcode
         frm.ShowDialog()
         frm.Focus()
+        frm.Dispose()
 
     End Sub
 
@@ -369,6 +380,7 @@ Public Class Creatematerial
             Dim frm As Form47
             frm = New Form47
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
@@ -446,6 +458,7 @@ Public Class Creatematerial
         ' then.
         frm.ShowDialog()
         frm.Focus()
+        frm.Dispose()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
