@@ -9,9 +9,9 @@ Public Class Edit_Credit_Mat
     End Sub
     Function load_id() As Boolean
         cmbid.Items.Clear()
+        Dim objrdr As MySqlDataReader = Nothing
         Try
             Dim obj As MySqlCommand
-            Dim objrdr As MySqlDataReader
             Dim count As Integer
             obj = New MySqlCommand("select distinct (id) from creditmaterial", con)
             objrdr = obj.ExecuteReader()
@@ -22,7 +22,8 @@ Public Class Edit_Credit_Mat
             objrdr.Close()
 
         Catch ex As Exception
-
+            If objrdr IsNot Nothing AndAlso Not objrdr.IsClosed Then objrdr.Close()
+            MsgBox("Error while loading data", MsgBoxStyle.Critical, "Error")
         End Try
 
     End Function
@@ -55,12 +56,13 @@ Public Class Edit_Credit_Mat
         cmbslip.Text = ""
         cmbchn.Text = ""
         cmbslip.Items.Clear()
+        Dim objrdr As MySqlDataReader = Nothing
 
         Try
             Dim obj As MySqlCommand
-            Dim objrdr As MySqlDataReader
             Dim count As Integer
-            obj = New MySqlCommand("select distinct (challan) from creditmaterial", con)
+            obj = New MySqlCommand("select distinct (challan) from creditmaterial where (@id='' or id=@id)", con)
+            obj.Parameters.AddWithValue("@id", cmbid.Text)
             objrdr = obj.ExecuteReader()
             count = 0
             While (objrdr.Read())
@@ -69,7 +71,7 @@ Public Class Edit_Credit_Mat
             objrdr.Close()
 
         Catch ex As Exception
-
+            If objrdr IsNot Nothing AndAlso Not objrdr.IsClosed Then objrdr.Close()
         End Try
 
     End Function
@@ -78,10 +80,10 @@ Public Class Edit_Credit_Mat
         cmbid.Text = ""
 
         cmbid.Items.Clear()
+        Dim objrdr As MySqlDataReader = Nothing
 
         Try
             Dim obj As MySqlCommand
-            Dim objrdr As MySqlDataReader
             Dim count As Integer
             obj = New MySqlCommand("select distinct (id) from creditmaterial where challan=@challan", con)
             obj.Parameters.AddWithValue("@challan", cmbslip.Text)
@@ -92,15 +94,15 @@ Public Class Edit_Credit_Mat
             End While
             objrdr.Close()
         Catch ex As Exception
-
+            If objrdr IsNot Nothing AndAlso Not objrdr.IsClosed Then objrdr.Close()
         End Try
     End Function
     Function load_invoice() As Boolean
         cmbchn.Text = ""
         cmbchn.Items.Clear()
+        Dim objrdr As MySqlDataReader = Nothing
         Try
             Dim obj As MySqlCommand
-            Dim objrdr As MySqlDataReader
             Dim count As Integer
             obj = New MySqlCommand("select distinct (gpno) from creditmaterial where challan=@challan", con)
             obj.Parameters.AddWithValue("@challan", cmbslip.Text)
@@ -112,7 +114,7 @@ Public Class Edit_Credit_Mat
             objrdr.Close()
 
         Catch ex As Exception
-
+            If objrdr IsNot Nothing AndAlso Not objrdr.IsClosed Then objrdr.Close()
         End Try
     End Function
     Private Sub cmbslip_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbslip.SelectedIndexChanged
@@ -122,9 +124,9 @@ Public Class Edit_Credit_Mat
 
     Function show_Data() As Boolean
         ListView1save.Items.Clear()
+        Dim objrdr As MySqlDataReader = Nothing
         Try
             Dim obj As MySqlCommand
-            Dim objrdr As MySqlDataReader
             Dim count As Integer
             obj = New MySqlCommand("select * from creditmaterial where id=@id and challan=@challan and gpno=@gpno", con)
             obj.Parameters.AddWithValue("@id", cmbid.Text)
@@ -143,7 +145,8 @@ Public Class Edit_Credit_Mat
             objrdr.Close()
 
         Catch ex As Exception
-
+            If objrdr IsNot Nothing AndAlso Not objrdr.IsClosed Then objrdr.Close()
+            MsgBox("Error while loading data", MsgBoxStyle.Critical, "Error")
         End Try
 
     End Function
@@ -174,6 +177,7 @@ Public Class Edit_Credit_Mat
                     End While
                     objrdr.Close()
                 Catch ex As Exception
+                    If Not objrdr.IsClosed Then objrdr.Close()
                     MsgBox("This Data Not Exist", MsgBoxStyle.Information, "Errer")
                 End Try
                 Try
@@ -190,15 +194,27 @@ Public Class Edit_Credit_Mat
                     obj1.Parameters.AddWithValue("@challan", cmbslip.Text)
                     obj1.Parameters.AddWithValue("@id", cmbid.Text)
                     obj1.Parameters.AddWithValue("@gpno", cmbchn.Text)
-                    obj1.ExecuteNonQuery()
                     current_mat_qnty = ListView1save.Items(indx).SubItems(2).Text
                     Dim subtract As Decimal = (mat_qnty * 1) - current_mat_qnty
                     Dim final_mat_qnty As Decimal = subtract + txtqnty.Text
+                    Dim mat_changed As Boolean = txtmaterial.Text <> ListView1save.Items(indx).Text OrElse txtsubmat.Text <> ListView1save.Items(indx).SubItems(1).Text
+                    Dim obj3 As New MySqlCommand("update materials set quantity=@quantity where material=@material and submaterial=@submaterial", con)
+                    If mat_changed Then
+                        Dim obj4 As New MySqlCommand("select quantity from materials where material=@material and submaterial=@submaterial", con)
+                        obj4.Parameters.AddWithValue("@material", txtmaterial.Text)
+                        obj4.Parameters.AddWithValue("@submaterial", txtsubmat.Text)
+                        obj3.Parameters.AddWithValue("@quantity", CDec(obj4.ExecuteScalar()) + CDec(txtqnty.Text))
+                        obj3.Parameters.AddWithValue("@material", txtmaterial.Text)
+                        obj3.Parameters.AddWithValue("@submaterial", txtsubmat.Text)
+                        final_mat_qnty = subtract
+                    End If
+                    obj1.ExecuteNonQuery()
                     obj2 = New MySqlCommand("update materials set quantity=@quantity where material=@material and submaterial=@submaterial", con)
                     obj2.Parameters.AddWithValue("@quantity", final_mat_qnty)
                     obj2.Parameters.AddWithValue("@material", ListView1save.Items(indx).Text)
                     obj2.Parameters.AddWithValue("@submaterial", ListView1save.Items(indx).SubItems(1).Text)
                     obj2.ExecuteNonQuery()
+                    If mat_changed Then obj3.ExecuteNonQuery()
                     Call show_Data()
                     MsgBox("Data updated successfully", MsgBoxStyle.Information, "Data Updated")
 
@@ -249,6 +265,7 @@ Public Class Edit_Credit_Mat
                     End While
                     objrdr.Close()
                 Catch ex As Exception
+                    If Not objrdr.IsClosed Then objrdr.Close()
                     MsgBox("This Data Not Exist", MsgBoxStyle.Information, "Errer")
                 End Try
                 Try
