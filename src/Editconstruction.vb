@@ -4,11 +4,11 @@ Public Class Editconstruction
     Dim ind As Integer
     Public Function load_Data() As Boolean
         ListView1.Items.Clear()
+        Dim rd As MySqlDataReader = Nothing
 
         Try
             Dim query1 As String = "select * from grade order by grade"
             Dim cmd As New MySqlCommand(query1, TORVAVIK.components.con)
-            Dim rd As MySqlDataReader
             rd = cmd.ExecuteReader
             Dim i As Integer = 0
             While rd.Read
@@ -19,7 +19,10 @@ Public Class Editconstruction
             End While
             rd.Close()
         Catch ex As Exception
-
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then
+                rd.Close()
+            End If
+            MsgBox("Error while load data", MsgBoxStyle.Critical, "Error")
         End Try
 
     End Function
@@ -86,9 +89,9 @@ Public Class Editconstruction
                 query = "delete from grade where grade=@grade and quality=@quality and remark=@remark"
 
                 Dim saveCmd As New MySqlCommand(query, TORVAVIK.components.con)
-                saveCmd.Parameters.AddWithValue("@grade", txtmat.Text)
-                saveCmd.Parameters.AddWithValue("@quality", txtsubmaterial.Text)
-                saveCmd.Parameters.AddWithValue("@remark", txtqnty.Text)
+                saveCmd.Parameters.AddWithValue("@grade", ListView1.Items(ind).Text)
+                saveCmd.Parameters.AddWithValue("@quality", ListView1.Items(ind).SubItems(1).Text)
+                saveCmd.Parameters.AddWithValue("@remark", ListView1.Items(ind).SubItems(2).Text)
                 saveCmd.ExecuteNonQuery()
                 load_Data()
                 Me.clear()
