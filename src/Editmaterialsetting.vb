@@ -8,7 +8,7 @@ Public Class Editmaterialsetting
     ''' <summary>
     ''' ind is also the loop variable in listcollist_SelectedIndexChanged, so it keeps the index of
     ''' the last selected row. Delete, Update and Delete All read their key values from that row. It
-    ''' is not reset when the list is cleared or reloaded.
+    ''' is set to -1 when choosing a colour reloads the grid.
     ''' </summary>
     Dim ind As Integer
     Private Sub Editmaterialsetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -20,21 +20,23 @@ Public Class Editmaterialsetting
         ' be open when this form runs. con1 is opened and closed around each use.
         If RadioButton1.Checked = True Then
             cmbquality.Items.Clear()
+            cmbquality.AutoCompleteCustomSource.Clear()
             ' Errors are swallowed here, so the quality list is simply left empty or part filled.
             Try
                 Dim query As String = "select distinct(quality) from materialsetting"
                 Dim command As MySqlCommand = New MySqlCommand(query, con)
-                Dim reader As MySqlDataReader = command.ExecuteReader
+                Using reader As MySqlDataReader = command.ExecuteReader
                 While reader.Read
                     cmbquality.Items.Add(reader.GetString(0))
                     cmbquality.AutoCompleteCustomSource.Add(reader.GetString(0))
                 End While
-                reader.Close()
+                End Using
             Catch exc As Exception
 
             End Try
         Else
             cmbquality.Items.Clear()
+            cmbquality.AutoCompleteCustomSource.Clear()
             Try
                 ' If an earlier call left con1 open, this Open fails and the list stays empty.
                 ' That is why every Catch closes con1.
@@ -62,22 +64,24 @@ Public Class Editmaterialsetting
         ' the previous quality is not kept.
         If RadioButton1.Checked = True Then
             cmbdesign.Items.Clear()
+            cmbdesign.AutoCompleteCustomSource.Clear()
             cmbdesign.Text = ""
             Try
                 Dim query As String = "select distinct(design) from materialsetting where quality=@quality"
                 Dim command As MySqlCommand = New MySqlCommand(query, con)
                 command.Parameters.AddWithValue("@quality", cmbquality.Text)
-                Dim reader As MySqlDataReader = command.ExecuteReader
+                Using reader As MySqlDataReader = command.ExecuteReader
                 While reader.Read
                     cmbdesign.Items.Add(reader.GetString(0))
                     cmbdesign.AutoCompleteCustomSource.Add(reader.GetString(0))
                 End While
-                reader.Close()
+                End Using
             Catch exc As Exception
 
             End Try
         ElseIf RadioButton2.Checked = True Then
             cmbdesign.Items.Clear()
+            cmbdesign.AutoCompleteCustomSource.Clear()
             cmbdesign.Text = ""
             Try
                 con1.Open()
@@ -100,23 +104,25 @@ Public Class Editmaterialsetting
         ' Loads the colours (sizes) for the chosen quality and design.
         If RadioButton1.Checked = True Then
             cmbcolor.Items.Clear()
+            cmbcolor.AutoCompleteCustomSource.Clear()
             cmbcolor.Text = ""
             Try
                 Dim query As String = "select distinct(color) from materialsetting where quality=@quality and design=@design"
                 Dim command As MySqlCommand = New MySqlCommand(query, con)
                 command.Parameters.AddWithValue("@quality", cmbquality.Text)
                 command.Parameters.AddWithValue("@design", cmbdesign.Text)
-                Dim reader As MySqlDataReader = command.ExecuteReader
+                Using reader As MySqlDataReader = command.ExecuteReader
                 While reader.Read
                     cmbcolor.Items.Add(reader.GetString(0))
                     cmbcolor.AutoCompleteCustomSource.Add(reader.GetString(0))
                 End While
-                reader.Close()
+                End Using
             Catch exc As Exception
 
             End Try
         Else
             cmbcolor.Items.Clear()
+            cmbcolor.AutoCompleteCustomSource.Clear()
             cmbcolor.Text = ""
             Try
                 con1.Open()
@@ -533,6 +539,8 @@ Public Class Editmaterialsetting
     Private Sub cmbcolor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbcolor.SelectedIndexChanged
         ' Choosing a colour loads the matching rows into the grid.
         Call Add_Datalist()
+        Call clear()
+        ind = -1
     End Sub
 
     Private Sub txtquantity_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtquantity.KeyPress
