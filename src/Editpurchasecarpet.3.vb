@@ -62,9 +62,9 @@ Partial Public Class Editpurchasecarpet
     Public Function save_data() As Boolean
 
 
-        ' chkall is not part of this test. With only chkall ticked, the method stops here with the
-        ' message.
-        If chkfinished.Checked = False And chktemp.Checked = False And chkraw.Checked = False Then
+        ' chkall is part of this test. The method stops here with the message only when no box is
+        ' ticked.
+        If chkfinished.Checked = False And chktemp.Checked = False And chkraw.Checked = False And chkall.Checked = False Then
             MsgBox("There are no any fields chescked!", MsgBoxStyle.Exclamation, "Blank fields")
             Exit Function
         End If
