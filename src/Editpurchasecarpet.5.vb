@@ -122,7 +122,6 @@ Partial Public Class Editpurchasecarpet
             cmd3.Parameters.AddWithValue("@color", ListView1.Items(ind).SubItems(7).Text)
             cmd3.Parameters.AddWithValue("@siz", ListView1.Items(ind).SubItems(6).Text)
             cmd3.ExecuteNonQuery()
-            show_Datalist()
 
             Dim cmd5 As MySqlCommand
             Dim str5 As String = "delete from tempstock where baleno=@baleno and osno=@osno and quality=@quality and design=@design and color=@color and siz=@siz "
@@ -143,6 +142,7 @@ Partial Public Class Editpurchasecarpet
             cmd6.Parameters.AddWithValue("@carpetno", ListView1.Items(ind).SubItems(1).Text)
             cmd6.ExecuteNonQuery()
 
+            show_Datalist()
             show_Datalist1()
             MsgBox("Data Deleted successfully", MsgBoxStyle.Information, "Deleted")
         Catch ex As Exception
@@ -498,6 +498,7 @@ Partial Public Class Editpurchasecarpet
             show_Datalist1()
             MsgBox("Data Deleted successfully", MsgBoxStyle.Information, "Deleted")
         Catch ex As Exception
+            con2.Close()
             MsgBox("Error while Deleting data", MsgBoxStyle.Critical, "Error")
         End Try
 
