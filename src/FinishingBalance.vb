@@ -75,6 +75,7 @@ Public Class FinishingBalance
             While read1.Read
                 ' Rows whose fourth column is zero are neither listed nor counted.
                 If read1.GetValue(3) <> 0 Then
+                    found = False
                     ' i always equals the index of the item just added, because the list was
                     ' cleared and exactly one item is added per kept row. The sub-items that
                     ' follow must be added in header order.
@@ -510,6 +511,7 @@ Public Class FinishingBalance
                             read3 = cmd3.ExecuteReader
                             While read3.Read
                                 found = True
+                                Exit While
                             End While
                             ' finishedstock is queried only when rawstock returned no row.
                             If found = False Then
@@ -522,7 +524,7 @@ Public Class FinishingBalance
                                 cmd3.Parameters.AddWithValue("@baleno", read2.GetString(2))
                                 read3 = cmd3.ExecuteReader
                                 While read3.Read
-
+                                    Exit While
                                 End While
                             End If
                             ListView1.Items(i).SubItems.Add(read3.GetString(2))
@@ -608,8 +610,8 @@ Public Class FinishingBalance
         If cmbfinishingtype.Text = Nothing Then
             MsgBox("There are no item selected", MsgBoxStyle.Information, "Blank List")
         Else
-            ' Any failure in the loop shows one error message. The Finally closes con2 so it is
-            ' not left open for the next Show.
+            ' Any failure in the loop shows one error message. The Finally closes the table-name
+            ' reader, con1, con2 and con3 so they are not left open for the next Show.
             Try
                 ListView1.Items.Clear()
                 query1 = "select tablename from finishingtype where finishingname=@finishingname"
@@ -653,6 +655,7 @@ Public Class FinishingBalance
                                 read3 = cmd3.ExecuteReader
                                 While read3.Read
                                     found = True
+                                    Exit While
                                 End While
                                 If found = False Then
                                     read3.Close()
@@ -662,7 +665,7 @@ Public Class FinishingBalance
                                     cmd3.Parameters.AddWithValue("@baleno", read2.GetString(2))
                                     read3 = cmd3.ExecuteReader
                                     While read3.Read
-
+                                        Exit While
                                     End While
                                 End If
                                 ListView1.Items(i).SubItems.Add(read3.GetString(2))
@@ -731,6 +734,9 @@ Public Class FinishingBalance
             Catch ex As Exception
                 MsgBox("Error while reading data", MsgBoxStyle.Critical, "Error")
             Finally
+                If read IsNot Nothing Then read.Close()
+                con1.Close()
+                con3.Close()
                 con2.Close()
             End Try
         End If
@@ -787,9 +793,9 @@ Public Class FinishingBalance
                     objworksheet.Cells(row, 2) = ListView1.Items(i).SubItems(0).Text
                     objworksheet.Cells(row, 3) = ListView1.Items(i).SubItems(1).Text
                     objworksheet.Cells(row, 4) = ListView1.Items(i).SubItems(2).Text
-                    objworksheet.Cells(row, 5) = ListView1.Items(i).SubItems(3).Text
                     ' The leading apostrophe makes Excel store the challan as text, so a value
                     ' such as 007 keeps its zeros.
+                    objworksheet.Cells(row, 5) = "'" & ListView1.Items(i).SubItems(3).Text
                     objworksheet.Cells(row, 6) = "'" & ListView1.Items(i).SubItems(4).Text
                     objworksheet.Cells(row, 7) = ListView1.Items(i).SubItems(5).Text
                     objworksheet.Cells(row, 8) = ListView1.Items(i).SubItems(6).Text
@@ -812,7 +818,7 @@ Public Class FinishingBalance
                 Try
                     ' The name carries day, month, year, hour, minute and second without leading
                     ' zeros, so each export gets its own file in XL_Report.
-                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalance__" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalance__" & Format(Date.Now, "d_M_yyyy H_m_s"))
 
                     releaseObject(ObjExcel)
                     releaseObject(ObjWorkBook)
@@ -847,7 +853,7 @@ Public Class FinishingBalance
                     objworksheet.Cells(row, 2) = ListView1.Items(i).SubItems(0).Text
                     objworksheet.Cells(row, 3) = ListView1.Items(i).SubItems(1).Text
                     objworksheet.Cells(row, 4) = ListView1.Items(i).SubItems(2).Text
-                    objworksheet.Cells(row, 5) = ListView1.Items(i).SubItems(3).Text
+                    objworksheet.Cells(row, 5) = "'" & ListView1.Items(i).SubItems(3).Text
                     objworksheet.Cells(row, 6) = "'" & ListView1.Items(i).SubItems(4).Text
                     objworksheet.Cells(row, 7) = ListView1.Items(i).SubItems(5).Text
                     objworksheet.Cells(row, 8) = ListView1.Items(i).SubItems(6).Text
@@ -862,7 +868,7 @@ Public Class FinishingBalance
                 objworksheet.Cells(row - 1, 1) = ""
                 objworksheet.Cells(row - 2, 1) = ""
                 Try
-                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalanceByID__" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalanceByID__" & Format(Date.Now, "d_M_yyyy H_m_s"))
                     releaseObject(ObjExcel)
                     releaseObject(ObjWorkBook)
                     releaseObject(objworksheet)
@@ -895,7 +901,7 @@ Public Class FinishingBalance
                     objworksheet.Cells(row, 2) = ListView1.Items(i).SubItems(0).Text
                     objworksheet.Cells(row, 3) = ListView1.Items(i).SubItems(1).Text
                     objworksheet.Cells(row, 4) = ListView1.Items(i).SubItems(2).Text
-                    objworksheet.Cells(row, 5) = ListView1.Items(i).SubItems(3).Text
+                    objworksheet.Cells(row, 5) = "'" & ListView1.Items(i).SubItems(3).Text
                     objworksheet.Cells(row, 6) = "'" & ListView1.Items(i).SubItems(4).Text
                     objworksheet.Cells(row, 7) = ListView1.Items(i).SubItems(5).Text
                     objworksheet.Cells(row, 8) = ListView1.Items(i).SubItems(6).Text
@@ -911,7 +917,7 @@ Public Class FinishingBalance
                 objworksheet.Cells(row - 2, 1) = ""
 
                 Try
-                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalanceByDatUpTo__" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalanceByDatUpTo__" & Format(Date.Now, "d_M_yyyy H_m_s"))
                     releaseObject(ObjExcel)
                     releaseObject(ObjWorkBook)
                     releaseObject(objworksheet)
@@ -944,7 +950,7 @@ Public Class FinishingBalance
                     objworksheet.Cells(row, 2) = ListView1.Items(i).SubItems(0).Text
                     objworksheet.Cells(row, 3) = ListView1.Items(i).SubItems(1).Text
                     objworksheet.Cells(row, 4) = ListView1.Items(i).SubItems(2).Text
-                    objworksheet.Cells(row, 5) = ListView1.Items(i).SubItems(3).Text
+                    objworksheet.Cells(row, 5) = "'" & ListView1.Items(i).SubItems(3).Text
                     objworksheet.Cells(row, 6) = "'" & ListView1.Items(i).SubItems(4).Text
                     objworksheet.Cells(row, 7) = ListView1.Items(i).SubItems(5).Text
                     objworksheet.Cells(row, 8) = ListView1.Items(i).SubItems(6).Text
@@ -959,7 +965,7 @@ Public Class FinishingBalance
                 objworksheet.Cells(row - 1, 1) = ""
                 objworksheet.Cells(row - 2, 1) = ""
                 Try
-                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalanceFromdattodat__" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                    ObjWorkBook.SaveAs(Application.StartupPath & "\Common Files" & "\XL_Report\AllFinishinfgBalanceFromdattodat__" & Format(Date.Now, "d_M_yyyy H_m_s"))
                     releaseObject(ObjExcel)
                     releaseObject(ObjWorkBook)
                     releaseObject(objworksheet)
@@ -1025,9 +1031,9 @@ Public Class FinishingBalance
         cmbfromdat.Visible = False
         cmbtodat.Visible = False
         If radid.Checked = True Then
+            Dim read As MySqlDataReader = Nothing
             Try
                 Dim cmd As MySqlCommand
-                Dim read As MySqlDataReader
                 Dim query As String
                 query = "select tablename from finishingtype where finishingname=@finishingname"
                 cmd = New MySqlCommand(query, con)
@@ -1053,6 +1059,7 @@ Public Class FinishingBalance
             Finally
                 ' Closes con1 on both paths so the next report can Open it.
                 con1.Close()
+                If read IsNot Nothing Then read.Close()
             End Try
         End If
     End Sub
