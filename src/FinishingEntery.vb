@@ -20,11 +20,12 @@ Public Class FinishingEntery
     ''' </summary>
     Function loadAll() As Boolean
         'load ID
+        Dim r9, r10, r11, r12, r13 As MySqlDataReader
         Try
             txtid.Items.Clear()
             Dim sqlqry9 As String = "select fid from finisher order by fid "
             Dim mycmd9 As New MySqlCommand(sqlqry9, con)
-            Dim r9 As MySqlDataReader = mycmd9.ExecuteReader
+            r9 = mycmd9.ExecuteReader
             While r9.Read
                 txtid.Items.Add(r9.GetString(0))
             End While
@@ -33,7 +34,7 @@ Public Class FinishingEntery
             txtquality.Items.Clear()
             Dim sqlqry10 As String = "select quality from quality order by quality "
             Dim mycmd10 As New MySqlCommand(sqlqry10, con)
-            Dim r10 As MySqlDataReader = mycmd10.ExecuteReader
+            r10 = mycmd10.ExecuteReader
             While r10.Read
                 txtquality.Items.Add(r10.GetString(0))
             End While
@@ -42,7 +43,7 @@ Public Class FinishingEntery
             txtcolor.Items.Clear()
             Dim sqlqry11 As String = "select color from color order by color "
             Dim mycmd11 As New MySqlCommand(sqlqry11, con)
-            Dim r11 As MySqlDataReader = mycmd11.ExecuteReader
+            r11 = mycmd11.ExecuteReader
             While r11.Read
                 txtcolor.Items.Add(r11.GetString(0))
             End While
@@ -51,7 +52,7 @@ Public Class FinishingEntery
             txtdesign.Items.Clear()
             Dim sqlqry12 As String = "select design from design order by design "
             Dim mycmd12 As New MySqlCommand(sqlqry12, con)
-            Dim r12 As MySqlDataReader = mycmd12.ExecuteReader
+            r12 = mycmd12.ExecuteReader
             While r12.Read
                 txtdesign.Items.Add(r12.GetString(0))
             End While
@@ -60,13 +61,17 @@ Public Class FinishingEntery
             txtshape.Items.Clear()
             Dim sqlqry13 As String = "select shape from shape order by shape "
             Dim mycmd13 As New MySqlCommand(sqlqry13, con)
-            Dim r13 As MySqlDataReader = mycmd13.ExecuteReader
+            r13 = mycmd13.ExecuteReader
             While r13.Read
                 txtshape.Items.Add(r13.GetString(0))
             End While
             r13.Close()
 
         Catch ex As Exception
+            For Each rd As MySqlDataReader In New MySqlDataReader() {r9, r10, r11, r12, r13}
+                If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            Next
+            MsgBox("Error while loading lists: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
 
@@ -81,7 +86,7 @@ Public Class FinishingEntery
             End While
             r.Close()
         Catch ex As Exception
-
+            MsgBox("Error while loading finishing types: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
 
@@ -90,8 +95,8 @@ Public Class FinishingEntery
     End Sub
 
     ''' <summary>
-    ''' Saves one finishing entry in two inserts: a row in the contractor's Finishing table, then a
-    ''' row in rawstock. The result is always Nothing; callers only rely on the message boxes it
+    ''' Saves one finishing entry: after the checks a carpetno row, then a row in the contractor's
+    ''' Finishing table and a row in rawstock. The result is always Nothing; callers only rely on the message boxes it
     ''' shows.
     ''' </summary>
     Function save_Data() As Boolean
@@ -103,6 +108,15 @@ Public Class FinishingEntery
             GoTo x
         Else
             Try
+                Dim sq As String = "insert into carpetno values(@bale)"
+                Dim cmdxx As New MySqlCommand(sq, con)
+                cmdxx.Parameters.AddWithValue("@bale", txtbale.Text)
+                cmdxx.ExecuteNonQuery()
+            Catch ex As Exception
+                MsgBox("Error while saving carpet No.")
+            End Try
+            Dim trans As MySqlTransaction = Nothing
+            Try
                 ' The finishing type's tablename picks the target table. It is converted to
                 ' Integer, so it must be numeric. For example, tablename "3" makes the insert go
                 ' to Finishing3.
@@ -112,9 +126,14 @@ Public Class FinishingEntery
                 Dim myrd1 As MySqlDataReader = mycmd1.ExecuteReader
                 ' An unknown finishing name gives no row, so GetString throws and the Catch below
                 ' shows the insert error.
-                myrd1.Read()
-                Dim tbl As Integer = myrd1.GetString(0)
-                myrd1.Close()
+                Dim tbl As Integer
+                Try
+                    myrd1.Read()
+                    tbl = myrd1.GetString(0)
+                Finally
+                    myrd1.Close()
+                End Try
+                trans = con.BeginTransaction()
 
                 Dim STATUS As String = "1"
                 Dim meter As String = "M"
@@ -130,6 +149,7 @@ Public Class FinishingEntery
                 ' fills three of them.
                 Dim sql As String = "insert into Finishing" & tbl & " values(@osno,@id,@bale,@status,@meter,@remarks,@dat,@challan,'0','0','0','0',@rate,'0',@dat,@penalty,@dat)"
                 Dim mycmd As New MySqlCommand(sql, con)
+                mycmd.Transaction = trans
                 mycmd.Parameters.AddWithValue("@osno", txtosno.Text)
                 mycmd.Parameters.AddWithValue("@id", txtid.Text)
                 mycmd.Parameters.AddWithValue("@bale", txtbale.Text)
@@ -141,12 +161,13 @@ Public Class FinishingEntery
                 mycmd.Parameters.AddWithValue("@challan", txtcahallan.Text)
                 mycmd.Parameters.AddWithValue("@rate", txtrate.Text)
                 mycmd.Parameters.AddWithValue("@penalty", txtpanlty.Text)
-                ' The two inserts are separate commands with no transaction. If the rawstock
-                ' insert fails, the Finishing row already written stays.
+                ' The two inserts share one transaction. If the rawstock insert fails, the
+                ' Finishing row is rolled back.
                 mycmd.ExecuteNonQuery()
 
                 Dim sql2 As String = "insert into rawstock(osno,baleno,quality,design,siz,color,shape,instock,len,rejected,remarks,recdat) values(@osno,@bale,@quality,@design,@size,@color,@shape,@status,@meter,@type,@remarks,@dat)"
                 Dim mycmd2 As New MySqlCommand(sql2, con)
+                mycmd2.Transaction = trans
                 mycmd2.Parameters.AddWithValue("@osno", txtosno.Text)
                 mycmd2.Parameters.AddWithValue("@bale", txtbale.Text)
                 mycmd2.Parameters.AddWithValue("@quality", txtquality.Text)
@@ -160,9 +181,11 @@ Public Class FinishingEntery
                 mycmd2.Parameters.AddWithValue("@remarks", txtremarks.Text)
                 mycmd2.Parameters.AddWithValue("@dat", cmbdat.Text)
                 mycmd2.ExecuteNonQuery()
+                trans.Commit()
 
                 MsgBox("Date Saved successfully", MsgBoxStyle.Information, "Saved")
             Catch ex As Exception
+                If trans IsNot Nothing Then trans.Rollback()
                 MsgBox("Error while insert data or Bale No is already exist", MsgBoxStyle.Critical, "Error")
             End Try
         End If
@@ -171,19 +194,10 @@ x:
     End Function
 
     ''' <summary>
-    ''' The carpetno insert runs before save_Data, so before its blank check and Yes/No prompt.
-    ''' Answering No or hitting a blank field leaves this row inserted. If this insert fails, only a
-    ''' message is shown and save_Data still runs.
+    ''' save_Data inserts the carpetno row only after its blank check and Yes/No prompt. If that
+    ''' insert fails, only a message is shown and the save still goes on.
     ''' </summary>
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
-        Try
-            Dim sq As String = "insert into carpetno values(@bale)"
-            Dim cmdxx As New MySqlCommand(sq, con)
-            cmdxx.Parameters.AddWithValue("@bale", txtbale.Text)
-            cmdxx.ExecuteNonQuery()
-        Catch ex As Exception
-            MsgBox("Error while saving carpet No.")
-        End Try
         Call save_Data()
         txtbale.Focus()
     End Sub
@@ -336,7 +350,7 @@ x:
                 End While
 
 
-                If redr41.GetString(1) = Nothing Then
+                If Not redr41.HasRows Then
                     MsgBox("Collection No.'" & cmbcolectn.Text & "' does not exist.", MsgBoxStyle.Exclamation, "Not Exist")
                     cmbcolectn.Text = ""
                     redr41.Close()
@@ -583,6 +597,7 @@ rv:
         Dim t As String
         Do While reader4.Read
             Dim j As Integer = 0
+            s = "0"
             Dim x = reader4.GetString(0)
 
             For k As Integer = 1 To x.Length
