@@ -214,9 +214,9 @@ Partial Public Class finishingProcess
 
                 Dim v As Integer = ListView1.Items.Count
                 Dim rstr As String
-                ' This branch picks the rate table by FinsrRat and reads the rate from column 3 or
-                ' 4. The tempstock branch picks it by CheckBox2 and reads column 0 of the ratein
-                ' query. If several rate rows match, the last one read wins.
+                ' This branch picks the rate table by FinsrRat and reads the ratein unit from
+                ' column 3 or 4. The tempstock branch picks it by CheckBox2 and reads the ratein
+                ' column too. If several rate rows match, the last one read wins.
                 If Not FinsrRat.Checked Then
                     rstr = "select * from finishingrate where qulty=@qulty and fintype=@fintype "
                 Else
@@ -244,8 +244,8 @@ Partial Public Class finishingProcess
                 reader2.Close()
                 If srate <> Nothing Or srate <> "" Then
                     ' When a rate is found, the area is computed again from the size in column 6
-                    ' and replaces the value in column 7 of the last row.
-                    calculateArea(ListView1.Items(u - 1).SubItems(6).Text, srate) ''area calculation here''
+                    ' in the rate's unit and replaces the value in column 7 of the last row.
+                    calculateArea(ListView1.Items(u - 1).SubItems(6).Text, unitName(srate)) ''area calculation here''
                     ListView1.Items(v - 1).SubItems(7).Text = Format(cAREA, "0.00")
 
                     If Not CheckBox2.Checked Then
@@ -283,10 +283,17 @@ Partial Public Class finishingProcess
             ck = 0
 
             Dim reader16 As MySqlDataReader
+            Dim t8 As String = ""
+            Dim t10 As String = ""
+            Dim t12 As Object = Nothing
             reader16 = swf.ExecuteReader
+            Try
             While reader16.Read
                 stor_tbl = "tempstock"
                 ry = True
+                t8 = reader16.GetString(8)
+                t10 = reader16.GetString(10)
+                t12 = reader16.GetValue(12)
                 ListView1.Items.Add(reader16.GetString(1))
                 ListView1.Items(u).SubItems.Add(reader16.GetString(0))
                 ListView1.Items(u).SubItems.Add(reader16.GetString(2))
@@ -336,7 +343,7 @@ Partial Public Class finishingProcess
             If ry Then
                 Dim siztyp As String
                 siztyp = ""
-                siztyp = reader16.GetString(8)
+                siztyp = t8
                 siztyp = Trim(siztyp)
                 If siztyp = "Meter" Or siztyp = "M" Then
                     siztyp = "Meter"
@@ -350,16 +357,16 @@ Partial Public Class finishingProcess
                 End If
                 ListView1.Items(u).SubItems.Add(Format(cAREA, "0.00"))
                 ListView1.Items(u).SubItems.Add(rt)
-                ListView1.Items(u).SubItems.Add(reader16.GetString(10))
+                ListView1.Items(u).SubItems.Add(t10)
 
                 If Not CheckBox2.Checked Then
-                    ListView1.Items(u).SubItems.Add(reader16.GetString(8))
+                    ListView1.Items(u).SubItems.Add(t8)
                 Else
-                    ListView1.Items(u).SubItems.Add(reader16.GetString(8))
+                    ListView1.Items(u).SubItems.Add(t8)
                 End If
                 ListView1.Items(u).SubItems.Add("tempstock")
                 ListView1.Items(u).SubItems.Add("-")
-                ListView1.Items(u).SubItems.Add(reader16.GetValue(12))
+                ListView1.Items(u).SubItems.Add(t12)
 
 
                 siztyp = ""
@@ -368,7 +375,9 @@ Partial Public Class finishingProcess
                 tr = 1
                 Label31.Text = u
             End If
+            Finally
             reader16.Close()
+            End Try
 
             If ck <> 0 Then
                 Dim srate As String
@@ -390,11 +399,15 @@ Partial Public Class finishingProcess
                     Dim reader2 As MySqlDataReader
                     reader2 = sq.ExecuteReader
                     While reader2.Read
-                        srate = reader2.GetString(0)
+                        If Not CheckBox2.Checked Then
+                            srate = reader2.GetString(0)
+                        Else
+                            srate = reader2.GetString(4)
+                        End If
                     End While
                     reader2.Close()
                     If srate <> "" Then
-                        calculateArea(ListView1.Items(u - 1).SubItems(6).Text, srate) ''area calculation here''
+                        calculateArea(ListView1.Items(u - 1).SubItems(6).Text, unitName(srate)) ''area calculation here''
                         ListView1.Items(v - 1).SubItems(7).Text = Format(cAREA, "0.00")
                         ListView1.Items(v - 1).SubItems(10).Text = srate
                     End If
@@ -425,6 +438,17 @@ Partial Public Class finishingProcess
 
         End If
 
+    End Function
+
+    Private Function unitName(ByVal s As String) As String
+        Select Case Trim(s)
+            Case "M", "Meter" : Return "Meter"
+            Case "F", "Feet" : Return "Feet"
+            Case "Y", "Yard" : Return "Yard"
+            Case "P", "Piece" : Return "Piece"
+            Case "I", "Inch" : Return "Inch"
+        End Select
+        Return Trim(s)
     End Function
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
