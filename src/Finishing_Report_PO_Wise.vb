@@ -88,7 +88,7 @@ Public Class Finishing_Report_PO_Wise
             Catch ex As Exception
                 ListView1.Items(s).SubItems(6 + l).Text = "-"
 
-                readercanc.Close()
+                If readercanc IsNot Nothing Then readercanc.Close()
 
             End Try
 
@@ -127,6 +127,7 @@ Public Class Finishing_Report_PO_Wise
         readercanc = canc.ExecuteReader()
 
 
+        Try
         While readercanc.Read()
 
             ' Rows are fetched for the whole key and filtered here, and only rows where both
@@ -146,6 +147,7 @@ Public Class Finishing_Report_PO_Wise
 
                 Dim QueryCanc1 As String
                 Dim readercanc1 As MySqlDataReader
+                Dim osnoValue As Object = readercanc("osno")
 
                 Try
                     ' con is still busy with readercanc, and a MySQL connection allows one open
@@ -159,7 +161,7 @@ Public Class Finishing_Report_PO_Wise
                 QueryCanc1 = "select *  from finishing1 where osno=@osno and baleno=@baleno  "
 
                 canc1 = New MySqlCommand(QueryCanc1, con1)
-                canc1.Parameters.AddWithValue("@osno", cmbbuyerId.Text)
+                canc1.Parameters.AddWithValue("@osno", osnoValue)
                 canc1.Parameters.AddWithValue("@baleno", readercanc.GetString(1))
                 readercanc1 = canc1.ExecuteReader()
 
@@ -177,7 +179,7 @@ Public Class Finishing_Report_PO_Wise
                 QueryCanc1 = "select *  from finishing2 where osno=@osno and baleno=@baleno  "
 
                 canc1 = New MySqlCommand(QueryCanc1, con1)
-                canc1.Parameters.AddWithValue("@osno", cmbbuyerId.Text)
+                canc1.Parameters.AddWithValue("@osno", osnoValue)
                 canc1.Parameters.AddWithValue("@baleno", readercanc.GetString(1))
                 readercanc1 = canc1.ExecuteReader()
 
@@ -193,7 +195,7 @@ Public Class Finishing_Report_PO_Wise
                 QueryCanc1 = "select *  from finishing3 where osno=@osno and baleno=@baleno  "
 
                 canc1 = New MySqlCommand(QueryCanc1, con1)
-                canc1.Parameters.AddWithValue("@osno", cmbbuyerId.Text)
+                canc1.Parameters.AddWithValue("@osno", osnoValue)
                 canc1.Parameters.AddWithValue("@baleno", readercanc.GetString(1))
                 readercanc1 = canc1.ExecuteReader()
 
@@ -210,7 +212,7 @@ Public Class Finishing_Report_PO_Wise
                 QueryCanc1 = "select *  from finishing4 where osno=@osno and baleno=@baleno  "
 
                 canc1 = New MySqlCommand(QueryCanc1, con1)
-                canc1.Parameters.AddWithValue("@osno", cmbbuyerId.Text)
+                canc1.Parameters.AddWithValue("@osno", osnoValue)
                 canc1.Parameters.AddWithValue("@baleno", readercanc.GetString(1))
                 readercanc1 = canc1.ExecuteReader()
 
@@ -226,7 +228,7 @@ Public Class Finishing_Report_PO_Wise
                 QueryCanc1 = "select *  from finishing5 where osno=@osno and baleno=@baleno  "
 
                 canc1 = New MySqlCommand(QueryCanc1, con1)
-                canc1.Parameters.AddWithValue("@osno", cmbbuyerId.Text)
+                canc1.Parameters.AddWithValue("@osno", osnoValue)
                 canc1.Parameters.AddWithValue("@baleno", readercanc.GetString(1))
                 readercanc1 = canc1.ExecuteReader()
 
@@ -242,7 +244,7 @@ Public Class Finishing_Report_PO_Wise
                 QueryCanc1 = "select *  from finishing6 where osno=@osno and baleno=@baleno  "
 
                 canc1 = New MySqlCommand(QueryCanc1, con1)
-                canc1.Parameters.AddWithValue("@osno", cmbbuyerId.Text)
+                canc1.Parameters.AddWithValue("@osno", osnoValue)
                 canc1.Parameters.AddWithValue("@baleno", readercanc.GetString(1))
                 readercanc1 = canc1.ExecuteReader()
 
@@ -259,7 +261,7 @@ Public Class Finishing_Report_PO_Wise
                 QueryCanc1 = "select *  from packingdetail where orderno=@orderno and CarpetNo=@carpetno  "
 
                 canc1 = New MySqlCommand(QueryCanc1, con1)
-                canc1.Parameters.AddWithValue("@orderno", cmbbuyerId.Text)
+                canc1.Parameters.AddWithValue("@orderno", osnoValue)
                 canc1.Parameters.AddWithValue("@carpetno", readercanc.GetString(1))
                 readercanc1 = canc1.ExecuteReader()
 
@@ -278,8 +280,9 @@ Public Class Finishing_Report_PO_Wise
                 s = s + 1
             End If
         End While
-
-        readercanc.Close()
+        Finally
+            readercanc.Close()
+        End Try
 
     End Function
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -307,7 +310,7 @@ Public Class Finishing_Report_PO_Wise
             s = New MySqlCommand(Queryds, con)
             r = s.ExecuteReader()
             While r.Read
-                If r.GetString(0) <> "" Then
+                If Not r.IsDBNull(0) AndAlso r.GetString(0) <> "" Then
                     Me.ComboBox1.Items.Add(r.GetString(0))
                 End If
 
@@ -390,10 +393,9 @@ Public Class Finishing_Report_PO_Wise
 
 
             Try
-                ' The name uses day, month and year without padding and a 12-hour clock with hour
-                ' and minute. Two reports saved in the same minute, or twelve hours apart at the
-                ' same minute, get the same name.
-                ExcelWkBk.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ fini_report_po_" + Format(Date.Now, "d_M_yyyy h_m"))
+                ' The name uses day, month and year without padding and a 24-hour clock with hour
+                ' and minute. Two reports saved in the same minute get the same name.
+                ExcelWkBk.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ fini_report_po_" + Format(Date.Now, "d_M_yyyy H_m"))
                 releaseObject(ExcelApp)
                 releaseObject(ExcelWkBk)
                 releaseObject(ExcelWkSht)
@@ -401,6 +403,13 @@ Public Class Finishing_Report_PO_Wise
             End Try
         Catch ex As Exception
             MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
+            If ExcelApp IsNot Nothing Then
+                ExcelApp.DisplayAlerts = False
+                ExcelApp.Quit()
+            End If
+            releaseObject(ExcelWkSht)
+            releaseObject(ExcelWkBk)
+            releaseObject(ExcelApp)
         End Try
     End Function
     Private Sub releaseObject(ByVal obj As Object)
