@@ -20,6 +20,7 @@ Public Class Finishingtype
             ' This runs outside the Try, so a query failure here reaches the caller.
             Dim rdr As MySqlDataReader = cmd.ExecuteReader()
             rdr.Read()
+            Dim inserted As Boolean = False
             Try
 
                 ' On an empty finishingtype table, max() returns NULL and CInt throws. The catch
@@ -33,6 +34,7 @@ Public Class Finishingtype
                 Dim cmd2 As MySqlCommand = New MySqlCommand(str2, TORVAVIK.components.con)
                 cmd2.Parameters.AddWithValue("@finishname", txtfinisname.Text)
                 cmd2.ExecuteNonQuery()
+                inserted = True
 
                 Dim str4 As String = "create table Finishing" & (count + 1) & " (osno varchar(50),id varchar(50),baleno varchar(50),instock int,len varchar(50),remarks varchar(50),issuedat varchar(50),challan varchar(50),lenoption varchar(50),suboption varchar(50),len1 varchar(50),len2 varchar(50) ,rate1 float,rate2 float,rdat varchar(10),penalty float,dd varchar(10) )"
                 Dim cmd4 As MySqlCommand = New MySqlCommand(str4, TORVAVIK.components.con)
@@ -43,18 +45,22 @@ Public Class Finishingtype
                 ' The reader must be closed before another command can run on the same connection.
                 rdr.Close()
 
-                ' Any failure in here is swallowed, and the success message still shows.
+                ' Any failure in here is reported, and the success message is not shown.
                 Try
-                    Dim str2 As String = "insert into finishingtype values(@finishname,'" & (count + 1) & "')"
-                    Dim cmd2 As MySqlCommand = New MySqlCommand(str2, TORVAVIK.components.con)
-                    cmd2.Parameters.AddWithValue("@finishname", txtfinisname.Text)
-                    cmd2.ExecuteNonQuery()
+                    If Not inserted Then
+                        Dim str2 As String = "insert into finishingtype values(@finishname,'" & (count + 1) & "')"
+                        Dim cmd2 As MySqlCommand = New MySqlCommand(str2, TORVAVIK.components.con)
+                        cmd2.Parameters.AddWithValue("@finishname", txtfinisname.Text)
+                        cmd2.ExecuteNonQuery()
+                    End If
 
                     Dim str4 As String = "create table Finishing" & (count + 1) & " (osno varchar(50),id varchar(50),baleno varchar(50),instock int,len varchar(50),remarks varchar(50),issuedat varchar(50),challan varchar(50),lenoption varchar(50),suboption varchar(50),len1 varchar(50),len2 varchar(50) ,rate1 float,rate2 float,rdat varchar(10),penalty float,dd varchar(10) )"
                     Dim cmd4 As MySqlCommand = New MySqlCommand(str4, TORVAVIK.components.con)
                     cmd4.ExecuteNonQuery()
                 Catch ex2 As Exception
-
+                    MsgBox(ex2.Message, MsgBoxStyle.Critical, "Error")
+                    load_data()
+                    Return False
                 End Try
             End Try
             load_data()
@@ -83,7 +89,7 @@ Public Class Finishingtype
             rdr.Close()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
 
@@ -96,6 +102,7 @@ Public Class Finishingtype
         ' ShowDialog blocks until the editor closes.
         fform.ShowDialog()
         fform.Focus()
+        fform.Dispose()
         load_data()
     End Sub
 
@@ -103,6 +110,7 @@ Public Class Finishingtype
         Dim fform As Editfinishingtype = New Editfinishingtype
         fform.ShowDialog()
         fform.Focus()
+        fform.Dispose()
         load_data()
     End Sub
 
