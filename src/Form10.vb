@@ -69,6 +69,7 @@ Public Class Form10
         cmd = New MySqlCommand(sql, con)
         cmd.Parameters.AddWithValue("@invno", ComboBox1.Text)
         read = cmd.ExecuteReader
+        Try
         While read.Read
             Dim bz As New Class1
             bz.Companynm = CompanyNam
@@ -148,7 +149,8 @@ Public Class Form10
                 con1.Close()
             Catch ex As Exception
                 con1.Close()
-                read1.Close()
+                If read1 IsNot Nothing Then read1.Close()
+                found = False
             End Try
 
             ' With no purchase row, the cost uses the packing detail size, unit and rate. This
@@ -199,7 +201,9 @@ Public Class Form10
             netamt = 0
             sunit = ""
         End While
+        Finally
         read.Close()
+        End Try
         BindingSource.DataSource = bldatlst
         ReportViewer1.RefreshReport()
     End Function
@@ -251,6 +255,7 @@ Public Class Form10
             cmd = New MySqlCommand(sql, con)
             cmd.Parameters.AddWithValue("@invno", invlist.Item(i))
             read = cmd.ExecuteReader
+            Try
             While read.Read
                 Dim bz As New Class1
                 bz.Companynm = CompanyNam
@@ -322,6 +327,7 @@ Public Class Form10
                 Catch ex As Exception
                     con1.Close()
                     read1.Close()
+                    found = False
                 End Try
 
                 If found = False Then
@@ -364,7 +370,9 @@ Public Class Form10
                 netamt = 0
                 sunit = ""
             End While
+            Finally
             read.Close()
+            End Try
         Next i
         BindingSource.DataSource = bldatlst
         ReportViewer1.RefreshReport()
