@@ -137,6 +137,7 @@ Public Class Form101
         cmd = New MySqlCommand(query, con)
         cmd.Parameters.AddWithValue("@slipno", ComboBox1.Text)
         rdr = cmd.ExecuteReader
+        Try
         While rdr.Read
             con3.Open()
             query = "select len,quantity from issueorder where slipno=@slipno "
@@ -295,6 +296,13 @@ Public Class Form101
 
         End If
         rdr.Close()
+        Finally
+            rdr.Close()
+            con1.Close()
+            con2.Close()
+            con3.Close()
+            con4.Close()
+        End Try
 
     End Function
 
@@ -306,13 +314,14 @@ Public Class Form101
         Dim sDA As Double = 0
 
         Dim cmd, cmda, cmdb As MySqlCommand
+        Dim rdr As MySqlDataReader = Nothing
         Try
             ' This gives one row per slip in the challan, so a challan that spans several slips
             ' lists each slip's receipts in turn.
             Dim query As String = "select distinct(challan),slipno from  recieved where challan=@challan"
             cmd = New MySqlCommand(query, con)
             cmd.Parameters.AddWithValue("@challan", ComboBox1.Text)
-            Dim rdr, rdr1, rdr2 As MySqlDataReader
+            Dim rdr1, rdr2 As MySqlDataReader
             rdr = cmd.ExecuteReader
             While rdr.Read
 
@@ -402,6 +411,11 @@ Public Class Form101
             rdr.Close()
         Catch ex As Exception
             MsgBox("Error While Reading Data", MsgBoxStyle.Exclamation, "Read Error")
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            con1.Close()
+            con2.Close()
+            con3.Close()
         End Try
     End Function
 
@@ -654,6 +668,7 @@ Public Class Form101
         DateTimePicker2.Visible = False
         DateTimePicker3.Visible = False
         loadContractor()
+        Button4.Visible = False
 
         headerId()
 
@@ -721,8 +736,9 @@ Public Class Form101
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
+        Dim rdr As MySqlDataReader = Nothing
+        Dim rd1 As MySqlDataReader = Nothing
         Try
-            Dim rdr As MySqlDataReader
             Dim query As String
             Dim cmd As MySqlCommand
             If rbSlip.Checked Then
@@ -752,7 +768,6 @@ Public Class Form101
                 cmd = New MySqlCommand(query, con)
                 cmd.Parameters.AddWithValue("@slipno", ComboBox1.Text)
 
-                Dim rd1 As MySqlDataReader
 
                 rd1 = cmd.ExecuteReader
                 rd1.Read()
@@ -784,7 +799,6 @@ Public Class Form101
                 query = "select dd from issueorder where slipno=@slipno "
                 cmd = New MySqlCommand(query, con1)
                 cmd.Parameters.AddWithValue("@slipno", rdr.GetValue(1))
-                Dim rd1 As MySqlDataReader
 
                 rd1 = cmd.ExecuteReader
                 rd1.Read()
@@ -809,6 +823,10 @@ Public Class Form101
             End If
         Catch ex As Exception
 
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            If rd1 IsNot Nothing Then rd1.Close()
+            con1.Close()
         End Try
 
     End Sub
@@ -890,7 +908,7 @@ Public Class Form101
             Try
                 ' The timestamp goes down to the second, so saves a second or more apart get
                 ' different names.
-                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Recieving_Report_slip_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Recieving_Report_slip_" & Format(Date.Now, "d_M_yyyy H_m_s"))
 
 
                 releaseObject(xlApp)
@@ -953,7 +971,7 @@ Public Class Form101
             Next
             xlApp.Application.Visible = True
             Try
-                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Recieving_Report_Challan_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Recieving_Report_Challan_" & Format(Date.Now, "d_M_yyyy H_m_s"))
 
 
                 releaseObject(xlApp)
@@ -1005,7 +1023,7 @@ Public Class Form101
             Next
             xlApp.Application.Visible = True
             Try
-                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Recieving_Report_id_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Recieving_Report_id_" & Format(Date.Now, "d_M_yyyy H_m_s"))
 
 
                 releaseObject(xlApp)
