@@ -29,7 +29,7 @@ Public Class Form47
                 Me.Close()
             End If
         Catch ex As Exception
-
+            MsgBox("Image could not be saved: " + ex.Message)
         End Try
 
     End Sub
@@ -41,7 +41,9 @@ Public Class Form47
 
         fileDialog.Filter = "Image Files|*.jpg"
         If (fileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
-            pbox.Image = Image.FromFile(fileDialog.FileName)
+            Dim oldImage As Image = pbox.Image
+            pbox.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(fileDialog.FileName)))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 End Class
