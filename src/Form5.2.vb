@@ -75,13 +75,13 @@ Partial Public Class Form5
                 End If
                 ' Stock is lowered only when CheckBox2 is clear, and only in single-entry mode.
                 ' Errors here are swallowed, so the success message still shows.
+                Dim arduprage As MySqlDataReader = Nothing
                 Try
                     If CheckBox2.Checked = False Then
                         Dim reduceqty As String = "select quantity from materials where material=@material and submaterial=@submaterial"
                         Dim c2 As MySqlCommand = New MySqlCommand(reduceqty, con)
                         c2.Parameters.AddWithValue("@material", ComboBox4.Text)
                         c2.Parameters.AddWithValue("@submaterial", ComboBox2.Text)
-                        Dim arduprage As MySqlDataReader
                         arduprage = c2.ExecuteReader()
                         Dim reduceqty2 As Decimal
                         While (arduprage.Read())
@@ -103,7 +103,7 @@ Partial Public Class Form5
                         c4.ExecuteNonQuery()
                     End If
                 Catch ex As Exception
-
+                    If arduprage IsNot Nothing Then arduprage.Close()
                 End Try
                 MsgBox("Record saved successfully", MsgBoxStyle.Information, "Saved")
             Else
@@ -166,13 +166,13 @@ Partial Public Class Form5
     Function challan()
         Dim challanquery = "select gpno from dyngissu"
         Dim c1 As MySqlCommand = New MySqlCommand(challanquery, con)
-        Dim reader As MySqlDataReader
+        Dim reader As MySqlDataReader = Nothing
         Dim challanno As Integer = 0
         Try
             reader = c1.ExecuteReader()
             While (reader.Read())
                 challanno = reader.GetValue(0)
-                TextBox1.AutoCompleteCustomSource.Add(0)
+                TextBox1.AutoCompleteCustomSource.Add(CStr(challanno))
             End While
 
             reader.Close()
@@ -181,7 +181,7 @@ Partial Public Class Form5
         Catch ex As Exception
             TextBox1.Text = 1
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Function
     ''' <summary>
@@ -291,7 +291,7 @@ Partial Public Class Form5
         End Try
     End Function
     Public Function load_Chalan() As Boolean
-        ComboBox2.Items.Clear()
+        ComboBox3.Items.Clear()
         Try
             ComboBox3.Text = ""
             Dim pchno As Integer
@@ -477,8 +477,8 @@ Partial Public Class Form5
                 ListView2.Items(i).SubItems.Add(Format(receiveqty(i), "0.000"))
                 ListView2.Items(i).SubItems.Add(Format(Qty(i), "0.000"))
                 ListView2.Items(i).SubItems.Add(address(i))
+                TextBox2.Text = odr.GetString(2)
             End While
-            TextBox2.Text = odr.GetString(2)
             odr.Close()
         Next
         ' Reached only when no item exists for this gpno, because tmp is then empty.
@@ -557,7 +557,7 @@ Partial Public Class Form5
     End Sub
 
     Private Sub ComboBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles ComboBox3.KeyDown
-        Dim odr As MySqlDataReader
+        Dim odr As MySqlDataReader = Nothing
         If e.KeyCode = Keys.Enter Then
             If ComboBox3.Text = "" Then
                 MsgBox("Please select Gpno")
@@ -586,7 +586,7 @@ Partial Public Class Form5
                 odr.Close()
 
             Catch ex As Exception
-                odr.Close()
+                If odr IsNot Nothing Then odr.Close()
             End Try
 
             ComboBox4.Focus()
@@ -598,7 +598,7 @@ Partial Public Class Form5
     ''' dyrrawmaterial.
     ''' </summary>
     Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim reader As MySqlDataReader
+        Dim reader As MySqlDataReader = Nothing
         Try
             ComboBox4.Items.Clear()
 
@@ -615,7 +615,7 @@ Partial Public Class Form5
             reader.Close()
 
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -624,7 +624,7 @@ Partial Public Class Form5
     ''' through the catch.
     ''' </summary>
     Function load_gpno()
-        Dim odr As MySqlDataReader
+        Dim odr As MySqlDataReader = Nothing
         Try
             ComboBox3.Items.Clear()
             Dim query As String
@@ -641,7 +641,7 @@ Partial Public Class Form5
             odr.Close()
 
         Catch ex As Exception
-            odr.Close()
+            If odr IsNot Nothing Then odr.Close()
         End Try
     End Function
 
