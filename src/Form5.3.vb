@@ -29,6 +29,7 @@ Partial Public Class Form5
             Command1.Parameters.AddWithValue("@material", Me.ComboBox4.Text)
             Dim Cmdread1 As MySqlDataReader
             Cmdread1 = Command1.ExecuteReader()
+            Try
 
             While Cmdread1.Read()
                 ' Only the last matching row survives this loop; with no row, Arcq stays 0. The "*
@@ -41,7 +42,9 @@ Partial Public Class Form5
             ' TextBox4 is never empty here, because its TextChanged handler puts 0 back. So the
             ' balance is the amount still available minus the amount typed in.
             Labbalance.Text = CDbl(Labquantity.Text) - CDbl(TextBox4.Text)
-            Cmdread1.Close()
+            Finally
+                Cmdread1.Close()
+            End Try
 
             ComboBox2.Items.Clear()
 
@@ -264,6 +267,7 @@ Partial Public Class Form5
 
                 ' Tcq becomes the text before the first ".", "X" or "x". For example, "5.3X8"
                 ' gives "5" and "160x230" gives "160".
+                Tcq = Trim(Arcq)
                 For ival As Integer = 1 To Arcq.Length
                     If Mid(Arcq, ival, 1) = "." Or Mid(Arcq, ival, 1) = "X" Or Mid(Arcq, ival, 1) = "x" Then
                         Tcq = Trim(Mid(Arcq, 1, ival - 1))
@@ -273,7 +277,7 @@ Partial Public Class Form5
                 ' A leading figure up to 28 sends the size to calculateArea as "Feet", and
                 ' anything larger as "Meter". In the examples above, "5" goes as Feet and "160" as
                 ' Meter.
-                If Tcq <= 28 Then
+                If Val(Tcq) <= 28 Then
                     TORVAVIK.components.calculateArea(Arcq, "Feet")
                 Else
                     TORVAVIK.components.calculateArea(Arcq, "Meter")
@@ -361,20 +365,19 @@ Partial Public Class Form5
                 'End listview3 filling
                 issued = False
                 If cnt = 0 Then
-                    ' The key is material & "X" & submaterial, and it is later split at the first
-                    ' "X". A material name containing a capital X would therefore split in the
-                    ' wrong place.
-                    material_list.Add(Cmdread.GetString(2) & "X" & Cmdread.GetString(3))
+                    ' The key is material & a null character & submaterial, and it is later split at
+                    ' the first null character.
+                    material_list.Add(Cmdread.GetString(2) & vbNullChar & Cmdread.GetString(3))
                     cnt = cnt + 1
                 Else
                     For j = 0 To material_list.Count - 1
-                        If material_list(j) = (Cmdread.GetString(2) & "X" & Cmdread.GetString(3)) Then
+                        If material_list(j) = (Cmdread.GetString(2) & vbNullChar & Cmdread.GetString(3)) Then
                             issued = True
                             Exit For
                         End If
                     Next
                     If issued = False Then
-                        material_list.Add(Cmdread.GetString(2) & "X" & Cmdread.GetString(3))
+                        material_list.Add(Cmdread.GetString(2) & vbNullChar & Cmdread.GetString(3))
                     End If
 
                 End If
@@ -403,17 +406,17 @@ Partial Public Class Form5
                     'End listview3 filling
                     issued = False
                     If cnt = 0 Then
-                        material_list.Add(Cmdread.GetString(2) & "X" & Cmdread.GetString(3))
+                        material_list.Add(Cmdread.GetString(2) & vbNullChar & Cmdread.GetString(3))
                         cnt = cnt + 1
                     Else
                         For j = 0 To material_list.Count - 1
-                            If material_list(j) = (Cmdread.GetString(2) & "X" & Cmdread.GetString(3)) Then
+                            If material_list(j) = (Cmdread.GetString(2) & vbNullChar & Cmdread.GetString(3)) Then
                                 issued = True
                                 Exit For
                             End If
                         Next
                         If issued = False Then
-                            material_list.Add(Cmdread.GetString(2) & "X" & Cmdread.GetString(3))
+                            material_list.Add(Cmdread.GetString(2) & vbNullChar & Cmdread.GetString(3))
                         End If
 
                     End If
@@ -440,7 +443,7 @@ Partial Public Class Form5
         For x1 = 0 To material_list.Count - 1
             For x = 1 To material_list(x1).Length
 
-                If Mid(material_list(x1), x, 1) = "X" Then
+                If Mid(material_list(x1), x, 1) = vbNullChar Then
                     st_material1 = Mid(material_list(x1), 1, x - 1)
                     st_material2 = Mid(material_list(x1), x + 1)
                     Exit For
@@ -467,7 +470,7 @@ Partial Public Class Form5
             ListView2.Items(ListView2.Items.Count - 1).SubItems.Add(Format(Total, "0.000"))
             'End fill data in listview2 
             'Start add returnable color column to listview2
-            Dim vcmd1 As MySqlDataReader
+            Dim vcmd1 As MySqlDataReader = Nothing
             Try
 
                 If RadioButton3.Checked = True Then
@@ -495,7 +498,7 @@ Partial Public Class Form5
                 End While
                 vcmd1.Close()
             Catch ex As Exception
-                vcmd1.Close()
+                If vcmd1 IsNot Nothing Then vcmd1.Close()
                 ListView2.Items(ListView2.Items.Count - 1).SubItems.Add("")
             End Try
 
@@ -580,7 +583,10 @@ Partial Public Class Form5
         Loop
         readcmd.Close()
         ' For example, items of 40 and 60 give a total of 100, and a received 90 splits into 36
-        ' and 54. A total of zero makes this Decimal division throw DivideByZeroException.
+        ' and 54. A total of zero gives a share of zero.
+        If Total = 0 Then
+            Return Third_qntiy
+        End If
         Per_Third = ((num * 100) / Total)
         ' The total is queried again and TextBox5 parsed again for every item.
         tuler = CDec(TextBox5.Text)
