@@ -47,7 +47,7 @@ Partial Public Class Form5
             Try
                 ' The timestamp has minute resolution, so two exports in the same minute produce
                 ' the same name.
-                xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Mat_Req_" & Microsoft.VisualBasic.Format(DateTime.Now, "d_M_yyyy h_m"))
+                xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Mat_Req_" & Microsoft.VisualBasic.Format(DateTime.Now, "d_M_yyyy H_m"))
                 ' Releasing drops only the .NET references. Excel and the workbook stay open and
                 ' visible.
                 releaseObject(xlapp)
@@ -79,9 +79,10 @@ Partial Public Class Form5
     End Sub
 
     Public Function loadChallan() As Boolean
-        ' Only Items is cleared. AutoCompleteCustomSource keeps the challan numbers added for
-        ' earlier dyers.
+        ' Items and AutoCompleteCustomSource are both cleared, so only this dyer's challan
+        ' numbers are offered.
         cmbchallan.Items.Clear()
+        cmbchallan.AutoCompleteCustomSource.Clear()
 
         Dim sql As String = "select distinct(gpno) from dyngissuprog where dyrname=@dyrname"
         Dim cmd As MySqlCommand = New MySqlCommand(sql, con)
@@ -115,7 +116,7 @@ Partial Public Class Form5
     ''' ListView1, adding grand and item-colour totals.
     ''' </summary>
     Public Function print_if_list_empty() As Boolean
-        Dim xlapp As Excel.Application
+        Dim xlapp As Excel.Application = Nothing
         Dim xlworkbook As Excel.Workbook
         Dim xlworksheet As Excel.Worksheet
 
@@ -133,11 +134,15 @@ Partial Public Class Form5
             cmd.Parameters.AddWithValue("@dyrname", cmbid.Text)
             cmd.Parameters.AddWithValue("@gpno", cmbchallan.Text)
             Dim reader As MySqlDataReader = cmd.ExecuteReader()
+            Try
             While reader.Read
                 ' Only the last matching row's dates are kept. With no matching row, DelvDate
                 ' stays Nothing and the cell reads just "Date: ".
                 DelvDate = reader.GetString(0) & " Delevery Date: " & reader.GetString(1)
             End While
+            Finally
+                reader.Close()
+            End Try
             xlworksheet.Cells(4, 1) = "Date: " & DelvDate
             ' This reader must be closed before the next ExecuteReader on the same connection,
             ' because Connector/NET allows one open reader per connection.
@@ -155,6 +160,7 @@ Partial Public Class Form5
             Dim clrlst = New List(Of String)
             Dim qtylst = New List(Of Decimal)
             Dim GrandTtl As Decimal = 0.0
+            Try
             While reader.Read()
                 ' A leading apostrophe makes Excel store the value as text, so item and colour
                 ' codes are not turned into numbers.
@@ -172,6 +178,9 @@ Partial Public Class Form5
                 GrandTtl = GrandTtl + reader.GetString(2)
                 i = i + 1
             End While
+            Finally
+                reader.Close()
+            End Try
             '------grand total
             xlworksheet.Cells(i, 3) = "Total:"
             ' Three decimals are always shown; 12.5 prints as 12.500.
@@ -266,7 +275,7 @@ Partial Public Class Form5
                 ' The name has minute resolution, so a second export in the same minute targets
                 ' the same file. Any SaveAs failure is ignored here, and Excel stays open for the
                 ' user.
-                xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Mat_twst_report_" & Microsoft.VisualBasic.Format(DateTime.Now, "d_M_yyyy h_m"))
+                xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Mat_twst_report_" & Microsoft.VisualBasic.Format(DateTime.Now, "d_M_yyyy H_m"))
                 releaseObject(xlapp)
                 releaseObject(xlworkbook)
                 releaseObject(xlworksheet)
@@ -274,6 +283,14 @@ Partial Public Class Form5
 
             End Try
         Catch ex As Exception
+            If xlapp IsNot Nothing Then
+                Try
+                    xlapp.DisplayAlerts = False
+                    xlapp.Quit()
+                Catch
+                End Try
+                releaseObject(xlapp)
+            End If
             MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
         End Try
 
@@ -409,8 +426,9 @@ Partial Public Class Form5
         Dim i As System.Windows.Forms.ListView.SelectedIndexCollection
         i = ListView2.SelectedIndices
         Dim item_index As Integer
-        ' If nothing is selected, item_index stays 0 and the fields are filled from the first row.
+        ' If nothing is selected, the fields are left as they are.
         ' SelectedIndexChanged also fires when the selection is cleared.
+        If i.Count = 0 Then Exit Sub
         For Each item As Integer In i
             item_index = item
 
