@@ -76,7 +76,7 @@ Partial Public Class Form5
                 MsgBox("Please Select Raw Mat. !")
                 Exit Sub
             End If
-            If TextBox4.Text = "" Or TextBox4.Text = 0 Then
+            If TextBox4.Text = "" OrElse TextBox4.Text = 0 Then
                 MsgBox("Please Enter Quantity !")
                 Exit Sub
             End If
@@ -101,12 +101,12 @@ Partial Public Class Form5
         ' Order matters: show_qnty reads issueqnty after update_raw has added this issue, so
         ' Labquantity already reflects it.
         sendlistview()
-        update_raw()
-        show_qnty()
+        If update_raw() = False Then Exit Sub
+        Dim shown As Boolean = show_qnty()
         save_data()
         Labbalance.Text = ""
-        Labbalance.Text = CDbl(Labquantity.Text) - CDbl(TextBox4.Text)
-        ' Cleared only after the balance above has been computed from it.
+        If shown Then Labbalance.Text = Labquantity.Text
+        ' Cleared only after the steps above have used it.
         TextBox4.Text = 0
         If CheckBox1.Checked = False Then
             ComboBox4.Focus()
@@ -119,7 +119,7 @@ Partial Public Class Form5
     ''' Example: stored 40, TextBox4 10, new issueqnty 50.
     ''' </summary>
     Function update_raw() As Boolean
-        ' Any exception is discarded, and nothing here runs in a transaction. If the loop fails
+        ' Any exception is shown and False is returned; nothing here runs in a transaction. If the loop fails
         ' partway, the rows already updated stay updated.
         Try
             If CheckBox1.Checked = False Then
@@ -133,10 +133,13 @@ Partial Public Class Form5
                 ' If no row matches, p stays 0 and the update below changes nothing. If several
                 ' rows match, the last one read decides p.
                 Dim p As Decimal = 0
-                Do While dbr.Read
-                    p = dbr.GetValue(0) * 1 + CDbl(TextBox4.Text) * 1
-                Loop
-                dbr.Close()
+                Try
+                    Do While dbr.Read
+                        p = dbr.GetValue(0) * 1 + CDbl(TextBox4.Text) * 1
+                    Loop
+                Finally
+                    dbr.Close()
+                End Try
                 Dim qrystring1 As String = "update dyrrawmaterial set issueqnty=@issueqnty where dyrname=@dyrname and pchno=@pchno and material=@material"
                 Dim cmd1 As New MySqlCommand(qrystring1, con)
                 ' The total is written back as text.
@@ -157,10 +160,13 @@ Partial Public Class Form5
                     Dim dbr As MySqlDataReader
                     dbr = cmd.ExecuteReader
                     Dim p As Decimal = 0
-                    Do While dbr.Read
-                        p = dbr.GetValue(0) * 1 + CDbl(TextBox4.Text) * 1
-                    Loop
-                    dbr.Close()
+                    Try
+                        Do While dbr.Read
+                            p = dbr.GetValue(0) * 1 + CDbl(TextBox4.Text) * 1
+                        Loop
+                    Finally
+                        dbr.Close()
+                    End Try
                     Dim qrystring2 As String = "update dyrrawmaterial set issueqnty=@issueqnty where dyrname=@dyrname and pchno=@pchno and material=@material"
                     Dim cmd2 As New MySqlCommand(qrystring2, con)
                     cmd2.Parameters.AddWithValue("@issueqnty", CStr(p))
@@ -171,13 +177,15 @@ Partial Public Class Form5
                 Next
             End If
 
-
+            Return True
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Return False
         End Try
     End Function
     ''' <summary>
     ''' Remaining stock is quantity minus issueqnty. Example: quantity 100, issueqnty 50, so
-    ''' Labquantity shows 50. Errors are discarded, so the labels can keep their earlier values.
+    ''' Labquantity shows 50. Errors are shown and False is returned, so the labels can keep their earlier values.
     ''' </summary>
     Function show_qnty() As Boolean
         Try
@@ -217,7 +225,10 @@ Partial Public Class Form5
                 Labquantity.Text = p * 1
                 Labbalance.Text = CDbl(Labquantity.Text) - CDbl(TextBox4.Text)
             End If
+            Return True
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Return False
         End Try
     End Function
     ''' <summary>
@@ -227,6 +238,7 @@ Partial Public Class Form5
     ''' </summary>
     Function sendlistview() As Boolean
         If CheckBox1.Checked = False Then
+            i = ListView1.Items.Count
             ListView1.Items.Add(ComboBox4.Text)
             ' Relies on i being the index of the row added just above.
             ListView1.Items(i).SubItems.Add(ComboBox2.Text)
