@@ -56,11 +56,11 @@ Public Class Form6
     End Sub
     'auto generte gp no
     Public Function autogenerate() As Boolean
-        Dim rdr As MySqlDataReader
+        Dim rdr As MySqlDataReader = Nothing
         Dim s As String
         Dim chno As Integer
-        ' chno ends as the gpno of the last row the server returns, not a maximum. With no rows it
-        ' stays 0, and any error, such as a gpno that is not an integer, shows 1 instead.
+        ' chno ends as the highest gpno the server returns, and the next number is shown. With no
+        ' rows it shows 1, and any error, such as a gpno that is not an integer, shows 1 as well.
         If RadioButton1.Checked = True Then
             s = "select distinct(gpno) from dyngrec2"
         Else
@@ -71,14 +71,14 @@ Public Class Form6
         Try
             rdr = cmd_.ExecuteReader
             While rdr.Read
-                chno = rdr.GetValue(0)
+                If CInt(rdr.GetValue(0)) > chno Then chno = CInt(rdr.GetValue(0))
             End While
             rdr.Close()
-            TextBox1.Text = chno
+            TextBox1.Text = chno + 1
         Catch ex As Exception
             TextBox1.Text = "1"
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
 
     End Function
@@ -181,12 +181,18 @@ Public Class Form6
                 rdr_.Close()
             Catch ex1 As Exception
             End Try
+            ListView2.Items.Clear()
+            MsgBox("Error while loading item lines '" & ex.Message & "'")
         End Try
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         ' Overwrites the row picked last in ListView1_SelectedIndexChanged and checks it so the
-        ' save includes it. With an empty list the indexer throws.
+        ' save includes it. Nothing is written while no row is selected.
+        If ListView1.SelectedIndices.Count = 0 OrElse j >= ListView1.Items.Count Then
+            MsgBox("Please select list item !")
+            Exit Sub
+        End If
         ListView1.Items(j).SubItems(4).Text = TextBox4.Text
         ListView1.Items(j).SubItems(5).Text = TextBox6.Text
         ListView1.Items(j).SubItems(6).Text = TextBox7.Text
@@ -657,6 +663,7 @@ Public Class Form6
         lstadd.Clear()
 
 
+        Try
         Str_ = "select distinct(item) from dyngissuprog where gpno=@gpno"
         cmd_ = New MySqlCommand(Str_, con)
         cmd_.Parameters.AddWithValue("@gpno", ComboBox1.Text)
@@ -766,12 +773,13 @@ Public Class Form6
 
                 con1.Close()
 
-                ' Received and balance both show 0 when no receipt exists. Otherwise balance is
-                ' issued minus received, e.g. 50.000 issued and 20.000 received gives 30.000.
+                ' Received shows 0 and balance the full issued quantity when no receipt exists.
+                ' Otherwise balance is issued minus received, e.g. 50.000 issued and 20.000
+                ' received gives 30.000.
                 If (sumrec = 0) Then
 
                     ListView1.Items(x).SubItems.Add(0.0)
-                    ListView1.Items(x).SubItems.Add(0.0)
+                    ListView1.Items(x).SubItems.Add(Format(recqnty, "0.000"))
                 Else
                     ListView1.Items(x).SubItems.Add(Format(sumrec, "0.000"))
                     ListView1.Items(x).SubItems.Add(Format(recqnty - sumrec, "0.000"))
@@ -795,6 +803,10 @@ Public Class Form6
             End While
             rdr_.Close()
         Next j
+        Finally
+            If rdr_ IsNot Nothing AndAlso Not rdr_.IsClosed Then rdr_.Close()
+            If con1.State = System.Data.ConnectionState.Open Then con1.Close()
+        End Try
 
         ListView1.Visible = True
         ListView1.Focus()
@@ -819,6 +831,7 @@ Public Class Form6
         lstadd.Clear()
 
 
+        Try
         Str_ = "select distinct(item) from dyngissu2 where gpno=@gpno"
         cmd_ = New MySqlCommand(Str_, con)
         cmd_.Parameters.AddWithValue("@gpno", ComboBox1.Text)
@@ -920,7 +933,7 @@ Public Class Form6
                 If (sumrec = 0) Then
 
                     ListView1.Items(x).SubItems.Add(0.0)
-                    ListView1.Items(x).SubItems.Add(0.0)
+                    ListView1.Items(x).SubItems.Add(Format(recqnty, "0.000"))
                 Else
                     ListView1.Items(x).SubItems.Add(Format(sumrec, "0.000"))
                     ListView1.Items(x).SubItems.Add(Format(recqnty - sumrec, "0.000"))
@@ -938,6 +951,10 @@ Public Class Form6
             End While
             rdr_.Close()
         Next j
+        Finally
+            If rdr_ IsNot Nothing AndAlso Not rdr_.IsClosed Then rdr_.Close()
+            If con1.State = System.Data.ConnectionState.Open Then con1.Close()
+        End Try
 
         ListView1.Visible = True
         ListView1.Focus()
@@ -1031,8 +1048,11 @@ Public Class Form6
         If e.KeyCode = Keys.Enter Then
             ComboBox1.Items.Clear()
             Dim rdr As MySqlDataReader
-            ' Always searches twisting issues, whatever mode is selected.
+            ' Searches the issue table of the selected mode.
             Dim s As String = "select distinct(gpno) from dyngissuprog where dyrname=@dyrname "
+            If RadioButton1.Checked = True Then
+                s = "select distinct(gpno) from dyngissu2 where dyrname=@dyrname "
+            End If
             Dim cmd_ As MySqlCommand = New MySqlCommand(s, con)
             cmd_.Parameters.AddWithValue("@dyrname", TextBox2.Text)
             rdr = cmd_.ExecuteReader
@@ -1082,8 +1102,9 @@ Public Class Form6
         End Try
     End Sub
     Public Function PrinttoExcel() As Boolean
+        Dim xlApp As Excel.Application = Nothing
         Try
-            Dim xlApp As New Excel.Application
+            xlApp = New Excel.Application
             Dim xlWorkBook As Excel.Workbook
             Dim xlWorkSheet As Excel.Worksheet
             ' The template must exist under the startup folder and contain a sheet named sheet1.
@@ -1112,10 +1133,8 @@ Public Class Form6
                 j += 1
             Next
             Try
-                ' The file name carries the current time down to the second on a 12-hour clock
-                ' with no AM/PM, so the same clock time in the morning and afternoon of one day
-                ' gives the same name.
-                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_" & "Print_Dyeing_" & Format(DateTime.Now, "d_M_yyyy_h_m_s"))
+                ' The file name carries the current time down to the second on a 24-hour clock.
+                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_" & "Print_Dyeing_" & Format(DateTime.Now, "d_M_yyyy_H_m_s"))
                 ' A failed SaveAs jumps past these release calls.
                 releaseObject(xlApp)
                 releaseObject(xlWorkBook)
@@ -1123,6 +1142,14 @@ Public Class Form6
             Catch ex As Exception
             End Try
         Catch ex As Exception
+            If xlApp IsNot Nothing Then
+                Try
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                Catch
+                End Try
+                releaseObject(xlApp)
+            End If
             MsgBox("Error in Transfarring data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
         End Try
     End Function
@@ -1137,7 +1164,7 @@ Public Class Form6
             End If
 
             Dim cmd_ As New MySqlCommand
-            Dim rdr_ As MySqlDataReader
+            Dim rdr_ As MySqlDataReader = Nothing
             Dim Str_ As String
             Dim x As Integer = 0
             ListView1.Items.Clear()
@@ -1164,7 +1191,7 @@ Public Class Form6
                 End While
                 rdr_.Close()
             Catch ex As Exception
-                rdr_.Close()
+                If rdr_ IsNot Nothing Then rdr_.Close()
             End Try
             TextBox2.Focus()
         End If
@@ -1183,7 +1210,7 @@ Public Class Form6
             End If
 
             Dim cmd_ As New MySqlCommand
-            Dim rdr_ As MySqlDataReader
+            Dim rdr_ As MySqlDataReader = Nothing
             Dim Str_ As String
             Dim x As Integer = 0
             ListView1.Items.Clear()
@@ -1209,7 +1236,7 @@ Public Class Form6
                 End While
                 rdr_.Close()
             Catch ex As Exception
-                rdr_.Close()
+                If rdr_ IsNot Nothing Then rdr_.Close()
             End Try
             TextBox2.Focus()
         End If
