@@ -37,6 +37,7 @@ Partial Public Class Form7
 
         Dim reader5 As MySqlDataReader
         reader5 = com5.ExecuteReader
+        Try
 
         Do While reader5.Read
             ' Fields 9 and 10 of sheetdetails give the first and last piece number of the line.
@@ -210,9 +211,18 @@ Partial Public Class Form7
             Next
         Loop
 
-
-
-        reader5.Close()
+        Catch
+            owb.Close(False)
+            oxl.Quit()
+            releaseObject(osheet)
+            releaseObject(owb)
+            releaseObject(oxl)
+            Throw
+        Finally
+            reader5.Close()
+            con1.Close()
+            con2.Close()
+        End Try
 
 
         ' Excel is shown before the save, so the report stays open for the user.
@@ -222,7 +232,7 @@ Partial Public Class Form7
         Try
             ' The timestamp in the name keeps each run from overwriting the last. The template
             ' under ReportToExcel is opened, not saved over.
-            owb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            owb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(oxl)
             releaseObject(owb)
             releaseObject(osheet)
@@ -283,6 +293,7 @@ Partial Public Class Form7
             com5 = New MySqlCommand(strSql1, con)
             com5.Parameters.AddWithValue("@osno", totodrno(i))
             reader = com5.ExecuteReader
+            Try
             While reader.Read
                 ' Same inclusive piece range as in the single-order report: fields 9 and 10 of
                 ' sheetdetails.
@@ -442,9 +453,20 @@ Partial Public Class Form7
 
                 Next
             End While
+            Catch
+                owb.Close(False)
+                oxl.Quit()
+                releaseObject(osheet)
+                releaseObject(owb)
+                releaseObject(oxl)
+                Throw
+            Finally
             ' Closed before the next order's query on con, which carries one open reader at a
             ' time.
             reader.Close()
+            con1.Close()
+            con2.Close()
+            End Try
 
         Next
 
@@ -453,7 +475,7 @@ Partial Public Class Form7
         ' Release object references.
 
         Try
-            owb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            owb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(oxl)
             releaseObject(owb)
             releaseObject(osheet)
