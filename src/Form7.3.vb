@@ -53,6 +53,7 @@ Partial Public Class Form7
         ' This reader on con stays open for the whole loop, so the per-carpet queries below run on
         ' con1 and con2. A MySQL connection allows only one open reader at a time.
         reader = cmd.ExecuteReader
+        Try
 
         Do While reader.Read
             fromcrp = reader.GetString(9)
@@ -222,17 +223,19 @@ Partial Public Class Form7
                 ispacked = False
             Next
         Loop
-
-        reader.Close()
+        Finally
+            reader.Close()
+            TORVAVIK.components.con1.Close()
+            TORVAVIK.components.con2.Close()
+        End Try
 
         ' The workbook is shown before saving, so it stays open in Excel after this call.
         xlexcel.Application.Visible = True
 
         Try
 
-            ' The name uses a 12-hour hour with no AM/PM marker and no zero padding. Two exports
-            ' at the same clock time twelve hours apart on the same day get the same name.
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_ordbal" & Format(DateTime.Now, "d_M_yyyy_h_m_s"), , , , , , Excel.XlSaveAsAccessMode.xlNoChange)
+            ' The name uses a 24-hour hour with no zero padding.
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_ordbal" & Format(DateTime.Now, "d_M_yyyy_H_m_s"), , , , , , Excel.XlSaveAsAccessMode.xlNoChange)
 
             ' Any exception from SaveAs is ignored by the empty Catch, and these release calls are
             ' then skipped.
@@ -304,6 +307,7 @@ Partial Public Class Form7
             cmd = New MySqlCommand(str, TORVAVIK.components.con)
             cmd.Parameters.AddWithValue("@osno", ordno(i))
             reader = cmd.ExecuteReader
+            Try
 
             Do While reader.Read
                 fromcrp = reader.GetString(9)
@@ -461,9 +465,12 @@ Partial Public Class Form7
                     ispacked = False
                 Next
             Loop
-
+            Finally
             ' The reader must be closed before the next order opens a new one on con.
             reader.Close()
+            TORVAVIK.components.con1.Close()
+            TORVAVIK.components.con2.Close()
+            End Try
         Next
 
         xlexcel.Application.Visible = True
@@ -471,7 +478,7 @@ Partial Public Class Form7
         Try
 
             ' Errors from SaveAs are ignored, and the release calls below are then skipped.
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_ordbal" & Format(DateTime.Now, "d_M_yyyy_h_m_s"), , , , , , Excel.XlSaveAsAccessMode.xlNoChange)
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_ordbal" & Format(DateTime.Now, "d_M_yyyy_H_m_s"), , , , , , Excel.XlSaveAsAccessMode.xlNoChange)
 
             releaseObject(xlexcel)
             releaseObject(xlWorkBook)
