@@ -33,6 +33,7 @@ Partial Public Class Form7
         da = New MySqlCommand(str, con)
         da.Parameters.AddWithValue("@osno", txtodrno.Text)
         Dim dr As MySqlDataReader = da.ExecuteReader
+        Try
         While (dr.Read())
             a = False
             ' con1 and con2 exist because a MySQL connection can hold only one open reader, and dr
@@ -118,6 +119,7 @@ Partial Public Class Form7
                     xlWorks.Cells(r, 11) = "READY"
                     xlWorks.Cells(r, 14) = dr3.GetString(0)
                 End If
+                r = Math.Max(r, r2)
                 con2.Close()
             Else
                 dr2.Close()
@@ -137,14 +139,18 @@ Partial Public Class Form7
             sino2 = ""
             a = False
         End While
-        dr.Close()
+        Finally
+            dr.Close()
+            con1.Close()
+            con2.Close()
+        End Try
         ' Excel is made visible before saving, so the user keeps the workbook open after the COM
         ' references are released.
         xlApp.Visible = True
         Try
             ' The timestamp in the file name makes each run save a new file and leaves the
             ' template in ReportToExcel unchanged.
-            xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(xlApp)
             releaseObject(xlWorkb)
             releaseObject(xlWorks)
@@ -208,6 +214,7 @@ Partial Public Class Form7
             da = New MySqlCommand(str1, con)
             da.Parameters.AddWithValue("@osno", ar(x))
             Dim dr As MySqlDataReader = da.ExecuteReader
+            Try
             While dr.Read
                 a = False
                 con1.Open()
@@ -307,12 +314,16 @@ Partial Public Class Form7
                 sino2 = ""
                 a = False
             End While
+            Finally
             dr.Close()
+            con1.Close()
+            con2.Close()
+            End Try
 
         Next
         xlApp.Visible = True
         Try
-            xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(xlApp)
             releaseObject(xlWorkb)
             releaseObject(xlWorks)
@@ -362,6 +373,7 @@ Partial Public Class Form7
         Dim des As New List(Of String)
         Dim str As String
         Dim tnos As New List(Of String)
+        Try
 
         xlWorks.Cells(1, 1) = CompanyNam
 
@@ -504,15 +516,27 @@ Partial Public Class Form7
             r = r + 1
 
         Next
+        Catch
+            xlWorkb.Close(False)
+            xlApp.Quit()
+            releaseObject(xlWorks)
+            releaseObject(xlWorkb)
+            releaseObject(xlApp)
+            Throw
+        End Try
 
         xlApp.Visible = True
         Try
-            xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(xlApp)
             releaseObject(xlWorkb)
             releaseObject(xlWorks)
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+            releaseObject(xlApp)
+            releaseObject(xlWorkb)
+            releaseObject(xlWorks)
         End Try
 
     End Function
