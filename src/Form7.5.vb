@@ -43,7 +43,8 @@ Partial Public Class Form7
             reader.Close()
 
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
+            MsgBox(ex.Message)
 
         End Try
 
@@ -92,6 +93,7 @@ Partial Public Class Form7
 
     Public Function printIV_byrcode()
         Dim sta_bale As New List(Of Integer)
+        Dim order_bales As New List(Of List(Of Integer))
 
         Dim cmd1 As MySqlCommand
         Dim cmd2 As MySqlCommand
@@ -111,6 +113,7 @@ Partial Public Class Form7
         ' the template itself is not changed.
         Dim oBook As Excel.Workbook = oExcel.Workbooks.Open(System.Windows.Forms.Application.StartupPath & "\Common Files\ReportToExcel\Ordbal_reportII.xls")
         Dim oSheet As Excel.Worksheet = oBook.Worksheets("sheet1")
+        Try
 
         'headings
         oSheet.Cells(1, 1) = CompanyNam
@@ -150,6 +153,7 @@ Partial Public Class Form7
         rea1.Close()
 
         For j As Integer = 0 To Order_No_array.Count - 1
+            order_bales.Add(New List(Of Integer))
 
             'For main data get start
 
@@ -170,12 +174,14 @@ Partial Public Class Form7
                 eb = rea1.GetString(10)
                 For k As Integer = sb To eb
                     sta_bale.Add(k)
+                    order_bales(j).Add(k)
                     ' chek is reset for every bale so a match from an earlier bale does not carry
                     ' over.
                     chek = 0
                     ' A MySqlConnection can hold only one open reader, and rea1 is still open on
                     ' con. So each bale's ordersheet lookup needs a second connection, and the
                     ' airno lookup needs a third.
+                    Try
                     con1.Open()
                     result_Query = "select * from  ordersheet where osno=@osno"
                     cmd2 = New MySqlCommand(result_Query, con1)
@@ -224,10 +230,12 @@ Partial Public Class Form7
 
                     ' Both connections are closed for every bale because the next bale opens them
                     ' again, and opening an already open MySqlConnection throws.
-                    rea2.Close()
-                    rea3.Close()
+                    Finally
+                    If rea2 IsNot Nothing Then rea2.Close()
+                    If rea3 IsNot Nothing Then rea3.Close()
                     con1.Close()
                     con2.Close()
+                    End Try
                 Next
             End While
             rea1.Close()
@@ -247,13 +255,14 @@ Partial Public Class Form7
 
         For j As Integer = 0 To Order_No_array.Count - 1
             Try
-                ' The bale range runs from the first to the last bale collected over all orders.
-                ' If no bales were collected, this index throws and the outer Catch skips the
-                ' whole pass without a message.
-                Dim fstbale As Integer = sta_bale(0)
-                Dim lstbale As Integer = sta_bale(sta_bale.Count - 1)
+                ' The bale range runs from the first to the last bale collected for this order.
+                ' If no bales were collected for it, this index throws and the outer Catch skips
+                ' this order without a message.
+                Dim fstbale As Integer = order_bales(j)(0)
+                Dim lstbale As Integer = order_bales(j)(order_bales(j).Count - 1)
 
                 For k As Integer = fstbale To lstbale
+                    If Not order_bales(j).Contains(k) Then Continue For
                     chek = 0
                     slip_no = ""
                     rbf = 0
@@ -291,7 +300,6 @@ Partial Public Class Form7
                                     ' Moving k forward skips the bales this issue has already
                                     ' written, so each bale gets one row.
                                     k = k + 1
-                                    j = j + 1
                                 End If
 
                             Next
@@ -324,10 +332,11 @@ Partial Public Class Form7
 
         For j As Integer = 0 To Order_No_array.Count - 1
             Try
-                Dim fstbale As Integer = sta_bale(0)
-                Dim lstbale As Integer = sta_bale(sta_bale.Count - 1)
+                Dim fstbale As Integer = order_bales(j)(0)
+                Dim lstbale As Integer = order_bales(j)(order_bales(j).Count - 1)
 
                 For k As Integer = fstbale To lstbale
+                    If Not order_bales(j).Contains(k) Then Continue For
                     Dim stbale As Integer
                     Dim endbale As Integer
 
@@ -390,7 +399,6 @@ Partial Public Class Form7
                                 If rbf = 1 Or b = rbf Then
 
                                 Else
-                                    j = j + 1
                                     k = k + 1
                                 End If
 
@@ -422,10 +430,11 @@ Partial Public Class Form7
 
         For j As Integer = 0 To Order_No_array.Count - 1
             Try
-                Dim fstbale As Integer = sta_bale(0)
-                Dim lstbale As Integer = sta_bale(sta_bale.Count - 1)
+                Dim fstbale As Integer = order_bales(j)(0)
+                Dim lstbale As Integer = order_bales(j)(order_bales(j).Count - 1)
 
                 For k As Integer = fstbale To lstbale
+                    If Not order_bales(j).Contains(k) Then Continue For
 
                     Dim stbale As Integer
                     Dim endbale As Integer
@@ -481,15 +490,15 @@ Partial Public Class Form7
                                         oSheet.Cells(row, 16) = 0
 
                                         row = row + 1
-                                        If quantity = 1 Or st = quantity Then
+                                        If quantity = 1 Or st = stbale + quantity - 1 Then
 
                                         Else
-                                            j = j + 1
                                             k = k + 1
                                         End If
 
                                     Else
                                         row = row + 1
+                                        If Not (quantity = 1 Or st = stbale + quantity - 1) Then k = k + 1
                                     End If
 
                                     rea3.Close()
@@ -521,19 +530,32 @@ Partial Public Class Form7
 
 
 
+        Catch
+            If rea1 IsNot Nothing Then rea1.Close()
+            oBook.Close(False)
+            oExcel.Quit()
+            releaseObject(oExcel)
+            releaseObject(oBook)
+            releaseObject(oSheet)
+            Throw
+        End Try
+
         'excel end
         oExcel.Application.Visible = True
 
         '---------EXCEL START--------
         Try
             ' The timestamp suffix gives each saved report its own name under XL_report.
-            oBook.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_report\Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            oBook.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_report\Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(oExcel)
             releaseObject(oBook)
             releaseObject(oSheet)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            releaseObject(oExcel)
+            releaseObject(oBook)
+            releaseObject(oSheet)
         End Try
         '---------EXCEL END----------
 
