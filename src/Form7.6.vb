@@ -32,6 +32,7 @@ Partial Public Class Form7
         cmd1.Parameters.AddWithValue("@osno", txtodrno.Text)
         RD10 = cmd1.ExecuteReader
         Dim bale1, bale2 As Integer
+        Try
         While RD10.Read
             ' Columns 9 and 10 hold the first and last bale of the sheet, converted to
             ' Integer. If the first is greater than the last, the sheet adds no rows.
@@ -90,6 +91,19 @@ Partial Public Class Form7
                 con2.Close()
             Next
         End While
+        Catch
+            If RD11 IsNot Nothing Then RD11.Close()
+            If RD12 IsNot Nothing Then RD12.Close()
+            con1.Close()
+            con2.Close()
+            RD10.Close()
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlWorkSheet)
+            releaseObject(xlWorkBook)
+            releaseObject(xlApp)
+            Throw
+        End Try
         RD10.Close()
         Dim b1 As Integer = 0
         ' Failures in the passes are swallowed so the partly filled sheet is still shown and
@@ -283,7 +297,7 @@ Partial Public Class Form7
                                         xlWorkSheet.Cells(j, 16) = 0
                                         j = j + 1
 
-                                        If b2 = 1 Or kj = b2 Then
+                                        If b2 = 1 Or kj = b1a + b2 - 1 Then
 
                                         Else
                                             i = i + 1
@@ -291,6 +305,7 @@ Partial Public Class Form7
 
                                     Else
                                         j = j + 1
+                                        If Not (b2 = 1 Or kj = b1a + b2 - 1) Then i = i + 1
                                     End If
                                     RD12.Close()
                                     con3.Close()
@@ -320,15 +335,16 @@ Partial Public Class Form7
         Try
 
 
-            ' The timestamp uses unpadded day, month and 12-hour hour fields, so each save in
+            ' The timestamp uses unpadded day, month and 24-hour hour fields, so each save in
             ' a different second gets a new name.
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_h_m_s"))
-            ' The COM objects are released after saving so Excel is not held by this process.
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_H_m_s"))
+        Catch ex As Exception
+
+        Finally
+            ' The COM objects are released after the save attempt so Excel is not held by this process.
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
-        Catch ex As Exception
-
         End Try
     End Function
 End Class
