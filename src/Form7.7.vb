@@ -39,6 +39,7 @@ Partial Public Class Form7
         com = New MySqlCommand(qry, con)
         com.Parameters.AddWithValue("@osno", txtodrno.Text)
         reader = com.ExecuteReader
+        Try
         While reader.Read
             rear = reader.GetString(9)
             condition = reader.GetString(10)
@@ -101,7 +102,18 @@ Partial Public Class Form7
                 con2.Close()
             Next
         End While
-        reader.Close()
+        Catch
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlWorkSheet)
+            releaseObject(xlWorkBook)
+            releaseObject(xlApp)
+            Throw
+        Finally
+            reader.Close()
+            con1.Close()
+            con2.Close()
+        End Try
 
         ' step1 || ISSUEORDER
         Dim qua1 As Integer
@@ -297,12 +309,16 @@ Partial Public Class Form7
                                         ' once it is on a packing list.
                                         xlWorkSheet.Cells(rowscount, 16) = 0
                                         rowscount = rowscount + 1
-                                        If qua1 = 1 Or j = qua1 Then
+                                        If qua1 = 1 Or j = BALEno + qua1 - 1 Then
                                         Else
                                             i = i + 1
                                         End If
                                     Else
                                         rowscount = rowscount + 1
+                                        If qua1 = 1 Or j = BALEno + qua1 - 1 Then
+                                        Else
+                                            i = i + 1
+                                        End If
                                     End If
                                     reader2.Close()
                                     con3.Close()
@@ -330,13 +346,16 @@ Partial Public Class Form7
         ' The workbook is made visible before saving so it stays open on screen for the user.
         xlApp.Application.Visible = True
         Try
-            ' The name gets an unpadded timestamp in which h is the 12-hour hour. Any SaveAs
-            ' failure is swallowed.
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_h_m_s"), Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Excel.XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
+            ' The name gets an unpadded timestamp in which H is the 24-hour hour.
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_H_m_s"), Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Excel.XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
         Catch ex As Exception
+            MsgBox(ex.Message)
+            releaseObject(xlApp)
+            releaseObject(xlWorkBook)
+            releaseObject(xlWorkSheet)
         End Try
 
     End Function
