@@ -47,6 +47,7 @@ Partial Public Class Form7
         Dim breader, reader2 As MySqlDataReader
         Dim rowMAST As Integer
         Dim start, stp As Integer
+        Try
         While reader.Read
             ' Columns 9 and 10 of the sheetdetails row hold the first and last bale number. Select
             ' * makes these ordinals depend on the table's column order, and both must hold whole
@@ -229,7 +230,7 @@ Partial Public Class Form7
                             xlWorkSheet.Cells(j, 11) = "PACKED"
                             xlWorkSheet.Cells(j, 15) = mastrd.GetString(0)
                             xlWorkSheet.Cells(j, 16) = 0
-                            colr = "PACKED"
+                            colyrn = "PACKED"
                             packlistnostart = mastrd.GetString(0)
                             packlistnoend = 0
                             Exit While
@@ -252,6 +253,7 @@ Partial Public Class Form7
                 j = j + 1
                 slipno = ""
                 orderdet = False
+                Sumqt = 0
 
                 Try
                     con1.Open()
@@ -309,6 +311,17 @@ Partial Public Class Form7
             Next
 
         End While
+        Catch ex As Exception
+            reader.Close()
+            con1.Close()
+            con2.Close()
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlWorkSheet)
+            releaseObject(xlWorkBook)
+            releaseObject(xlApp)
+            Throw
+        End Try
         reader.Close()
         ' The workbook is shown before SaveAs, so the report stays on screen even if saving fails.
         ' Errors in saving and releasing are caught.
@@ -316,7 +329,7 @@ Partial Public Class Form7
         Try
             ' The timestamp has no leading zeros, so each run gets a separate file name down to
             ' the second.
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Ordbal_reportII" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
