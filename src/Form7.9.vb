@@ -11,8 +11,9 @@ Partial Public Class Form7
     ''' </summary>
     Function load_pobal()
         Dim Excel As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.ApplicationClass
-        Dim exlBooks As Microsoft.Office.Interop.Excel.Workbook
-        Dim exlSheets As Microsoft.Office.Interop.Excel.Worksheet
+        Dim exlBooks As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim exlSheets As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+        Try
         ' The template is only opened; SaveAs below writes the filled copy under a new name, so
         ' the template file itself stays unchanged.
         exlBooks = Excel.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel" & "\Report Open PO Balance.xls")
@@ -156,14 +157,21 @@ Partial Public Class Form7
         ' The workbook is made visible before saving, so the user sees it even if SaveAs fails.
         Excel.Application.Visible = True
         Try
-            ' h is 12-hour and no field is padded, so 14:07:09 becomes 2_7_9 in the name. The
-            ' objects are released only when the save succeeds.
-            exlBooks.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_Print_Dyeing_" & Format(DateTime.Now, "d_M_yyyy_h_m_s"))
-            releaseObject(Excel)
-            releaseObject(exlBooks)
-            releaseObject(exlSheets)
+            ' H is 24-hour and no field is padded, so 14:07:09 becomes 14_7_9 in the name.
+            exlBooks.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_Print_Dyeing_" & Format(DateTime.Now, "d_M_yyyy_H_m_s"))
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        End Try
+        Finally
+            ' The objects are released whether or not the report completes; an Excel that was
+            ' never shown is closed first.
+            If Not Excel.Visible Then
+                Excel.DisplayAlerts = False
+                Excel.Quit()
+            End If
+            releaseObject(Excel)
+            If exlBooks IsNot Nothing Then releaseObject(exlBooks)
+            If exlSheets IsNot Nothing Then releaseObject(exlSheets)
         End Try
     End Function
     ''' <summary>
@@ -172,8 +180,9 @@ Partial Public Class Form7
     ''' </summary>
     Function load_pobalsz()
         Dim Excel As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.ApplicationClass
-        Dim exlBooks As Microsoft.Office.Interop.Excel.Workbook
-        Dim exlSheets As Microsoft.Office.Interop.Excel.Worksheet
+        Dim exlBooks As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim exlSheets As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+        Try
         exlBooks = Excel.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel" & "\Report Open PO Balance.xls")
         exlSheets = exlBooks.Worksheets("sheet1")
         Dim rw_sh1 As Integer = 5
@@ -330,12 +339,18 @@ Partial Public Class Form7
         Next
         Excel.Application.Visible = True
         Try
-            exlBooks.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_Print_Dyeing_" & Format(DateTime.Now, "d_M_yyyy_h_m_s"))
-            releaseObject(Excel)
-            releaseObject(exlBooks)
-            releaseObject(exlSheets)
+            exlBooks.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_Print_Dyeing_" & Format(DateTime.Now, "d_M_yyyy_H_m_s"))
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        End Try
+        Finally
+            If Not Excel.Visible Then
+                Excel.DisplayAlerts = False
+                Excel.Quit()
+            End If
+            releaseObject(Excel)
+            If exlBooks IsNot Nothing Then releaseObject(exlBooks)
+            If exlSheets IsNot Nothing Then releaseObject(exlSheets)
         End Try
     End Function
 End Class
