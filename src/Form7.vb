@@ -277,6 +277,7 @@ Partial Public Class Form7
         cmd = New MySqlCommand(selqry, con)
         cmd.Parameters.AddWithValue("@osno", txtodrno.Text)
         Dim dr As MySqlDataReader = cmd.ExecuteReader
+        Try
         While dr.Read
             fl = False
             ' Both branches below close con1 and con2 before the next row, so these Open calls
@@ -364,14 +365,18 @@ Partial Public Class Form7
             slipno = ""
             fl = False
         End While
-        dr.Close()
+        Finally
+            dr.Close()
+            con1.Close()
+            con2.Close()
+        End Try
 
         ' Excel is shown before saving, so the user sees the sheet even if saving fails.
         xlApp.Application.Visible = True
         Try
 
             ' The time stamp down to the second keeps repeated runs from reusing a file name.
-            xlWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            xlWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_Print_Dyeing_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(xlApp)
             releaseObject(xlWB)
             releaseObject(xlSht)
