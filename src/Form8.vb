@@ -2,9 +2,12 @@ Imports Microsoft.Office.Interop
 Public Class Form8
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim xlApp As New Excel.Application
-        Dim xlWorkBook As Excel.Workbook
+        Dim xlWorkBook As Excel.Workbook = Nothing
+        Dim xlWorkSheet As Excel.Worksheet = Nothing
+        Dim rdr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
+        Dim rdr1 As MySql.Data.MySqlClient.MySqlDataReader = Nothing
+        Try
         xlWorkBook = xlApp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\export_report.xls")
-        Dim xlWorkSheet As Excel.Worksheet
         xlWorkSheet = xlWorkBook.Worksheets("sheet1")
 
         xlApp.Application.Visible = True
@@ -13,8 +16,6 @@ Public Class Form8
         Dim com As New MySql.Data.MySqlClient.MySqlCommand
         Dim com1 As New MySql.Data.MySqlClient.MySqlCommand
         Dim sqlstr As String
-        Dim rdr As MySql.Data.MySqlClient.MySqlDataReader
-        Dim rdr1 As MySql.Data.MySqlClient.MySqlDataReader
         Dim plno As String = ""
         sqlstr = "select distinct(PackingListNo) from  packingdetail where OrderNo=@OrderNo"
         com = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, con)
@@ -35,19 +36,21 @@ Public Class Form8
             While rdr.Read
                 Exit While
             End While
+            If rdr.HasRows Then
             Dim cltname As String = rdr.GetString(4)
             Dim txtb As TextBox
             txtb = New TextBox()
             txtb.Multiline = True
             txtb.Text = cltname
             For ii As Integer = 0 To txtb.Lines.Length - 1
-                xlWorkSheet.Cells(8, 1) = txtb.Lines(ii).ToString
+                xlWorkSheet.Cells(8 + ii, 1) = txtb.Lines(ii).ToString
             Next
             xlWorkSheet.Cells(12, 7) = rdr.GetString(15)
 
             xlWorkSheet.Cells(13, 7) = rdr.GetString(13)
             xlWorkSheet.Cells(14, 7) = rdr.GetString(12)
             xlWorkSheet.Cells(15, 7) = ""
+            End If
             rdr.Close()
         End If
 
@@ -81,6 +84,7 @@ Public Class Form8
             While rdr1.Read
                 Exit While
             End While
+            If rdr1.HasRows Then
             xlWorkSheet.Cells(7, 7) = rdr1.GetString(2)
             xlWorkSheet.Cells(7, 8) = rdr1.GetString(3)
             xlWorkSheet.Cells(8, 7) = Me.txtodrno.Text & " dt. " & rdr1.GetString(3)
@@ -97,6 +101,7 @@ Public Class Form8
             ElseIf rdr1.GetString(0) = "P" Then
                 typ = "Peice"
 
+            End If
             End If
 
 
@@ -132,13 +137,18 @@ Public Class Form8
             ' SaveAs writes a new file, so the template stays unchanged. The timestamp fields are
             ' not zero-padded.
             xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Print_Print_Dyeing_" _
-                            & Format(Date.Now, "d_M_yyyy_h_m_s"), _
+                            & Format(Date.Now, "d_M_yyyy_H_m_s"), _
             AccessMode:=Excel.XlSaveAsAccessMode.xlNoChange)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Finally
+            If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
+            If rdr1 IsNot Nothing AndAlso Not rdr1.IsClosed Then rdr1.Close()
+            If con1.State <> System.Data.ConnectionState.Closed Then con1.Close()
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
-        Catch ex As Exception
-
         End Try
     End Sub
     ''' <summary>
@@ -161,7 +171,7 @@ Public Class Form8
         txtodrno.Items.Clear()
         Dim com As New MySql.Data.MySqlClient.MySqlCommand
         Dim sqlstr As String
-        Dim rdr As MySql.Data.MySqlClient.MySqlDataReader
+        Dim rdr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             sqlstr = "select distinct(osno) from  sheetdetails"
             com = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, con)
@@ -174,7 +184,7 @@ Public Class Form8
             End While
             rdr.Close()
         Catch ex As Exception
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Function
     Private Sub Form8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
