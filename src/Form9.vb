@@ -16,7 +16,14 @@ Public Class Form9
         Dim exbook As Excel.Workbook
         Dim exsheet As Excel.Worksheet
         Dim b As Integer
-        exbook = exapp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\Deldate_rep.xls")
+        Try
+            exbook = exapp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\Deldate_rep.xls")
+        Catch ex As Exception
+            MsgBox("Error in opening the report template.", MsgBoxStyle.Critical, "Error")
+            exapp.Quit()
+            releaseObject(exapp)
+            Return False
+        End Try
         exsheet = exbook.Worksheets("sheet1")
         ' Rows 1 and 2 hold the company name and address.
         exsheet.Cells(1, 1) = TORVAVIK.components.CompanyNam
@@ -39,12 +46,13 @@ Public Class Form9
         exapp.Application.Visible = True
         Try
             ' The timestamp in the file name stops each export from overwriting the last one.
-            exbook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Deldate_rep" & Format(DateTime.Now, "d_M_yyyy_h_m_s"))
+            exbook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Deldate_rep" & Format(DateTime.Now, "d_M_yyyy_H_m_s"))
+        Catch ex As Exception
+            MsgBox("Error in saving the report.", MsgBoxStyle.Critical, "Error")
+        Finally
             releaseObject(exapp)
             releaseObject(exbook)
             releaseObject(exsheet)
-        Catch ex As Exception
-
         End Try
 
     End Function
@@ -77,16 +85,16 @@ Public Class Form9
             End While
             reader.Close()
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Function
     Function loadosno()
         ComboBox1.Items.Clear()
         ComboBox1.Text = ""
+        Dim reader As MySqlDataReader = Nothing
         Try
             Dim cmd As MySqlCommand
             Dim query
-            Dim reader As MySqlDataReader
 
             query = "select distinct(osno) from ordersheet order by osno"
             cmd = New MySqlCommand(query, con)
@@ -98,6 +106,7 @@ Public Class Form9
             End While
             reader.Close()
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
             MsgBox("Error in retriving Contractr's id from database.", MsgBoxStyle.Critical, "Error")
         End Try
     End Function
@@ -204,7 +213,7 @@ Public Class Form9
                             End If
 
                         Catch ex As Exception
-                            reader1.Close()
+                            If reader1 IsNot Nothing Then reader1.Close()
                             con1.Close()
                         End Try
                     End If
@@ -212,7 +221,8 @@ Public Class Form9
             End While
             reader.Close()
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
+            MsgBox("Error in loading the list from database.", MsgBoxStyle.Critical, "Error")
         End Try
     End Function
 
