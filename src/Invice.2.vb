@@ -46,7 +46,9 @@ Partial Public Class Invice
         cmd1 = New MySqlCommand(strsql, con)
         cmd1.Parameters.AddWithValue("@pac", Pac_No)
         Dim r As MySqlDataReader
+        Dim unit As String
         r = cmd1.ExecuteReader()
+        Try
         ' The result of Read is not checked, so a packing list with no general row makes the
         ' GetString calls below throw.
         r.Read()
@@ -59,16 +61,18 @@ Partial Public Class Invice
             myws.Cells.Item(24, 5) = "FOB"
             myws.Cells.Item(25, 5) = "EURO"
         End Try
-        myws.Cells.Item(3, 5) = r.GetString(4)
-        Dim unit As String
-        unit = r.GetString(5)
-        r.Close()
+            myws.Cells.Item(3, 5) = r.GetString(4)
+            unit = r.GetString(5)
+        Finally
+            r.Close()
+        End Try
         strsql = "select * from packinginfo where packingListNo=@pac"
         cmd1 = New MySqlCommand(strsql, con)
         cmd1.Parameters.AddWithValue("@pac", Pac_No)
         r = cmd1.ExecuteReader()
-        r.Read()
         Dim addr As String
+        Try
+        r.Read()
         addr = r.GetString(4)
 
         ' The hidden multiline TextBox splits stored text on line breaks, so each address line
@@ -116,7 +120,9 @@ Partial Public Class Invice
             myws.Cells.Item(24 + row_cell, 3) = x.Lines(row_cell).ToString
         Next
 
-        r.Close()
+        Finally
+            r.Close()
+        End Try
 
         qty_strs = New String(2000) {}
 
@@ -178,13 +184,13 @@ Partial Public Class Invice
             cmd4 = New MySqlCommand(strsql, con3)
             cmd4.Parameters.AddWithValue("@pac", Pac_No)
             cmd4.Parameters.AddWithValue("@quality", combine_quality_rate(c1))
-            Dim r4 As MySqlDataReader
-            r4 = cmd4.ExecuteReader()
+            Dim r4 As MySqlDataReader = Nothing
             Try
+                r4 = cmd4.ExecuteReader()
                 While r4.Read
                     current_rate = 0
                     curr_point = 0
-                    Dim r3 As MySqlDataReader
+                    Dim r3 As MySqlDataReader = Nothing
                     Try
                         con1.Open()
                         current_rate = 0
@@ -216,11 +222,10 @@ Partial Public Class Invice
                         con1.Close()
 
                     Catch ex As Exception
-                        r3.Close()
+                        If r3 IsNot Nothing Then r3.Close()
                         con1.Close()
+                        Throw
                     End Try
-                    ' After a failure inside the group, the partial counts are still written as a
-                    ' sheet row.
                     combine_points.Add(curr_point)
                     myws.Cells.Item(29 + i, 1) = combine_quality_rate(c1)
                     myws.Cells.Item(29 + i, 3) = curr_point
@@ -241,8 +246,9 @@ Partial Public Class Invice
                     curr_meter = 0
                 End While
             Catch ex As Exception
+                MsgBox("Invoice lines for quality " & combine_quality_rate(c1) & " are incomplete: " & ex.Message)
             Finally
-                r4.Close()
+                If r4 IsNot Nothing Then r4.Close()
                 con3.Close()
             End Try
         Next
@@ -312,7 +318,7 @@ Partial Public Class Invice
             myws.Cells.Item(49, 1) = "Against Form H"
         End If
 
-        ' Any failure while recording is swallowed and con1 closed, so the sheet is still
+        ' Any failure while recording is reported and con1 closed, so the sheet is still
         ' completed and saved.
         Try
             con1.Open()
@@ -334,6 +340,7 @@ Partial Public Class Invice
                     r2.Close()
                 Catch ex As Exception
                     r2.Close()
+                    Throw
                 End Try
                 If check_order = False Then
                     Try
@@ -375,6 +382,7 @@ Partial Public Class Invice
 
         Catch ex As Exception
             con1.Close()
+            MsgBox("The invoice could not be recorded: " & ex.Message)
 
         End Try
         ' The words line uses the total after charges and deductions, not the plain line sum.
@@ -387,10 +395,10 @@ Partial Public Class Invice
         myws.Cells.Item(54, 1) = "Net Wt. " + TextBox8.Text + " Kgs."
 
         Try
-            ' The name includes hour to second with a 12-hour clock, so saves at the same clock
-            ' time in the morning and evening of one day share a name. If this save fails, the
+            ' The name includes hour to second with a 24-hour clock, so each second of a day
+            ' gives a distinct name. If this save fails, the
             ' fallback name uses the packing list number and the date only.
-            myi_x.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_" & Format(DateTime.Now, "hh_mm_ss_d_M_yyyy"))
+            myi_x.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_" & Format(DateTime.Now, "HH_mm_ss_d_M_yyyy"))
 
         Catch ex As Exception
             Try
