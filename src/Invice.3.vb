@@ -39,6 +39,10 @@ Partial Public Class Invice
         da.Parameters.AddWithValue("@pac", Pac_No)
         dr7 = da.ExecuteReader
         Dim dr7str As String
+        Dim lbl_m_f As String
+        Dim consignee As String
+        Dim dr6 As MySqlDataReader = Nothing
+        Try
         dr7.Read()
 
         ' If either column cannot be read as a string, both cells fall back to FOB and EURO
@@ -51,17 +55,15 @@ Partial Public Class Invice
             xlWorkSheet.Cells(25, 5) = "EURO"
         End Try
         xlWorkSheet.Cells(3, 5) = dr7.GetString(4)
-        Dim lbl_m_f As String = dr7.GetString(5)
+        lbl_m_f = dr7.GetString(5)
         dr7.Close()
 
 
         sql = "select * from packinginfo where packingListNo=@pac"
         da = New MySqlCommand(sql, con)
         da.Parameters.AddWithValue("@pac", Pac_No)
-        Dim dr6 As MySqlDataReader
         dr6 = da.ExecuteReader
         Dim line1 As Integer
-        Dim consignee As String
         dr6.Read()
         consignee = dr6.GetString(4)
 
@@ -126,6 +128,16 @@ Partial Public Class Invice
             xlWorkSheet.Cells(24 + lrow, 3) = tb.Lines(lrow).ToString
         Next
         dr6.Close()
+        Catch ex As Exception
+            If Not dr7.IsClosed Then dr7.Close()
+            If dr6 IsNot Nothing AndAlso Not dr6.IsClosed Then dr6.Close()
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlApp)
+            releaseObject(xlWorkBook)
+            releaseObject(xlWorkSheet)
+            Throw
+        End Try
 
 
         Dim str1 As String
@@ -274,9 +286,10 @@ Partial Public Class Invice
                             con1.Close()
                         Catch ex As Exception
 
-                            dr1.Close()
+                            If dr1 IsNot Nothing Then dr1.Close()
 
                             con1.Close()
+                            Throw
                         End Try
 
 
@@ -306,6 +319,8 @@ Partial Public Class Invice
 
 
                 Catch ex As Exception
+                    dr8.Close()
+                    Throw
                 Finally
                     con3.Close()
                 End Try
@@ -402,6 +417,7 @@ Partial Public Class Invice
                     dr8.Close()
                 Catch ex As Exception
                     dr8.Close()
+                    Throw
                 End Try
 
 
@@ -449,11 +465,12 @@ Partial Public Class Invice
                 End If
             End If
 
-            ' Any failure while checking or recording is swallowed, and the workbook is still
-            ' completed and saved.
+            ' Any failure while checking or recording is reported to the user, and the workbook is
+            ' still completed and saved.
             con1.Close()
         Catch ex As Exception
             con1.Close()
+            MessageBox.Show("The invoice could not be recorded: " & ex.Message)
         End Try
 
         Dim ttl As String
