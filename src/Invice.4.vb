@@ -42,6 +42,7 @@ Partial Public Class Invice
         cmd = New MySqlCommand(sql, con)
         cmd.Parameters.AddWithValue("@pac", Pac_No)
         dr = cmd.ExecuteReader
+        Try
         dr.Read()
 
         ' GetString throws when column 6 or 7 is NULL or missing, so the sheet falls back to FOB
@@ -58,12 +59,15 @@ Partial Public Class Invice
         ' Unit code for the list. It is turned into Meter or Feet further down before it is passed
         ' to calculateArea.
         findCateKg = dr.GetString(5)
-        dr.Close()
+        Finally
+            dr.Close()
+        End Try
 
         sql = "select * from packinginfo where packingListNo=@pac"
         cmd = New MySqlCommand(sql, con)
         cmd.Parameters.AddWithValue("@pac", Pac_No)
         dr = cmd.ExecuteReader()
+        Try
         dr.Read()
         ph_cn = dr.GetString(4)
 
@@ -126,7 +130,9 @@ Partial Public Class Invice
             xlWorkSheet.Cells(24 + kk, 3) = tex1.Lines(kk).ToString
         Next
 
-        dr.Close()
+        Finally
+            dr.Close()
+        End Try
         ReDim d(2000)
         ReDim b(2000)
         ReDim amt(2000)
@@ -228,8 +234,9 @@ Partial Public Class Invice
                         dr2.Close()
                         con1.Close()
                     Catch ex As Exception
-                        dr2.Close()
+                        If dr2 IsNot Nothing Then dr2.Close()
                         con1.Close()
+                        Throw
                     End Try
                     packedQty.Add(idpacked)
 
@@ -249,6 +256,8 @@ Partial Public Class Invice
                 Loop
                 dr3.Close()
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Function
             Finally
                 con3.Close()
             End Try
@@ -331,6 +340,7 @@ Partial Public Class Invice
                     dr1.Close()
                 Catch ex As Exception
                     dr1.Close()
+                    Throw
                 End Try
 
                 If isJobWork = False Then
@@ -374,6 +384,7 @@ Partial Public Class Invice
             con1.Close()
         Catch ex As Exception
             con1.Close()
+            MessageBox.Show(ex.Message)
         End Try
 
 
