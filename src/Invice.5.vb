@@ -46,6 +46,7 @@ Partial Public Class Invice
         cmd = New MySqlCommand(str, con)
         cmd.Parameters.AddWithValue("@pac", Pac_No)
         read = cmd.ExecuteReader
+        Try
         ' Only one packinginfo row is expected; extra rows overwrite the same header cells, and no
         ' row leaves the template header untouched.
         While read.Read
@@ -90,7 +91,9 @@ Partial Public Class Invice
             Next
 
         End While
-        read.Close()
+        Finally
+            read.Close()
+        End Try
         Dim lbl As Short
         Dim bale1 As Integer
         cnt2 = 0
@@ -98,6 +101,7 @@ Partial Public Class Invice
         cmd = New MySqlCommand(str, con)
         cmd.Parameters.AddWithValue("@pac", Pac_No)
         read = cmd.ExecuteReader
+        Try
         While read.Read
             ' cnt2 works as a first-row flag; with the ORDER BY this keeps the lowest bale number.
             If cnt2 = 0 Then
@@ -107,9 +111,11 @@ Partial Public Class Invice
             ' qty counts distinct bales, while the later loop counts every packingdetail row as a
             ' piece.
             qty = qty + 1
+            Baleno = read.GetString(0)
         End While
-        Baleno = read.GetString(0)
-        read.Close()
+        Finally
+            read.Close()
+        End Try
         oSheet.Cells(32, 1) = bale1
         oSheet.Cells(34, 1) = Baleno
         Dim CarpetNo, carpet1 As String
@@ -124,8 +130,8 @@ Partial Public Class Invice
                 cnt2 = cnt2 + 1
                 carpet1 = read.GetString(0)
             End If
+            CarpetNo = read.GetString(0)
         End While
-        CarpetNo = read.GetString(0)
         read.Close()
         oSheet.Cells(36, 1) = carpet1
         oSheet.Cells(38, 1) = CarpetNo
