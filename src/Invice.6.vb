@@ -63,6 +63,7 @@ Partial Public Class Invice
         cmd = New MySqlCommand(strQuery, con)
         cmd.Parameters.AddWithValue("@pac", Pac_No)
         R = cmd.ExecuteReader
+        Try
         R.Read()
         Try
             ' GetString throws on a NULL column; the catch leaves these two cells as they are in
@@ -158,6 +159,17 @@ Partial Public Class Invice
             oSheet.Cells(19 + i, 5) = OText.Lines(i).ToString
         Next
         R1.Close()
+        Catch ex As Exception
+            R.Close()
+            If R1 IsNot Nothing Then R1.Close()
+            Me.Cursor = Cursors.Default
+            oBook.Close(False)
+            oExcel.Quit()
+            releaseObject(oSheet)
+            releaseObject(oBook)
+            releaseObject(oExcel)
+            Throw
+        End Try
         'for product detail loading
 
         Dim I2 As Integer = 0
@@ -230,7 +242,7 @@ Partial Public Class Invice
                         oSheet.Cells(24 + HI, 8) = R1.GetString(12)
                         ' The rate is stored as text and converted here; a rate that isn't numeric
                         ' throws, and the catch below drops the rest of this bale, its total row
-                        ' included.
+                        ' included, and tells the user.
                         oSheet.Cells(24 + HI, 9) = (R1.GetString(12) * cAREA)
 
                         ' The grand total adds each line amount rounded to two decimals, while
@@ -250,7 +262,7 @@ Partial Public Class Invice
                     tot_AMT = tot_AMT
                     HI = HI + 1
                 Catch ex As Exception
-
+                    MsgBox("Invoice lines of bale " & R.GetString(0) & " are incomplete: " & ex.Message)
                 Finally
                     R1.Close()
 
@@ -277,8 +289,8 @@ Partial Public Class Invice
         vv = tot_AMT
 
         Try
-            ' Any failure while recording, including the insert, is ignored: the workbook is still
-            ' filled and shown.
+            ' Any failure while recording, including the insert, is reported, and the workbook is
+            ' still filled and shown.
             con1.Open()
             If CheckBox5.Checked = True Then
                 Dim bale_count1 As Integer = 0
@@ -295,6 +307,7 @@ Partial Public Class Invice
                     R.Close()
                 Catch ex As Exception
                     R.Close()
+                    Throw
                 End Try
 
                 ' The invoice row is inserted only when none exists yet for Inv_No, so generating
@@ -325,7 +338,7 @@ Partial Public Class Invice
                     cmd.Parameters.AddWithValue("@inv", Inv_No)
                     cmd.Parameters.AddWithValue("@pcs", CStr(pCS_count))
                     cmd.Parameters.AddWithValue("@bales", CStr(bale_count1))
-                    cmd.Parameters.AddWithValue("@area", CStr(tot_AREA))
+                    cmd.Parameters.AddWithValue("@area", CStr(ttot_area))
                     cmd.Parameters.AddWithValue("@amt", CStr(tot_AMT))
                     cmd.Parameters.AddWithValue("@buyer", buyer_code)
                     cmd.Parameters.AddWithValue("@odr", odrno_dat)
@@ -341,6 +354,7 @@ Partial Public Class Invice
             con1.Close()
         Catch ex As Exception
             con1.Close()
+            MessageBox.Show(ex.Message)
         End Try
 
         Dim vv1 As String
@@ -375,7 +389,7 @@ Partial Public Class Invice
         Try
             ' If this save fails, the fallback name uses the packing list number and the day. If
             ' that also fails, the workbook stays unsaved but is still shown.
-            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_" & Format(Date.Now, "hh_mm_ss_dd_MM_yyyy"))
+            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_" & Format(Date.Now, "HH_mm_ss_dd_MM_yyyy"))
         Catch ex As Exception
             Try
                 oBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_" & Pac_No & "_" & Format(Date.Now, "d_M_yyyy"))
@@ -501,7 +515,12 @@ Partial Public Class Invice
         indexes = ListView2.SelectedIndices
 
         ' The empty loop only leaves index at the last selected position, so with several rows
-        ' selected the last one wins; with none selected index stays 0 and the first row is read.
+        ' selected the last one wins; with none selected the packing list number is emptied, so
+        ' the export asks for a selection.
+        If indexes.Count = 0 Then
+            Pac_No = ""
+            Exit Sub
+        End If
         For Each index In indexes
 
         Next
