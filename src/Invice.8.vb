@@ -45,8 +45,9 @@ Partial Public Class Invice
         cmd.Parameters.AddWithValue("@buyer", If(buyer_code, ""))
         dr = cmd.ExecuteReader
 
-        ' GetString throws when column 4, 2, 18 or 16 is NULL, ending the loop with the reader
-        ' still open.
+        ' GetString throws when column 4, 2, 18 or 16 is NULL, ending the loop; the reader is
+        ' closed and Excel quit before the error is passed on.
+        Try
         Do While (dr.Read())
             gde1 = dr.GetString(4)
             tbx.Text = gde1
@@ -64,6 +65,12 @@ Partial Public Class Invice
             For i = 0 To tbx.Lines.Length - 1
             Next
         Loop
+        Catch
+            dr.Close()
+            xcw.Close(False)
+            xcm.Quit()
+            Throw
+        End Try
         ' The connection is shared; another command on it cannot run while this reader stays open.
         dr.Close()
 
@@ -113,6 +120,7 @@ Partial Public Class Invice
         cmd.Parameters.AddWithValue("@buyer", If(buyer_code, ""))
         dr = cmd.ExecuteReader
 
+        Try
         Do While (dr.Read())
             gde1 = dr.GetString(4)
             tbx.Text = gde1
@@ -130,6 +138,12 @@ Partial Public Class Invice
             For i = 0 To tbx.Lines.Length - 1
             Next
         Loop
+        Catch
+            dr.Close()
+            xcw.Close(False)
+            xcm.Quit()
+            Throw
+        End Try
         dr.Close()
 
         Try
@@ -172,6 +186,7 @@ Partial Public Class Invice
         cmd.Parameters.AddWithValue("@buyer", If(buyer_code, ""))
         dr = cmd.ExecuteReader
 
+        Try
         Do While (dr.Read())
             gde1 = dr.GetString(4)
             tbx.Text = gde1
@@ -189,6 +204,12 @@ Partial Public Class Invice
             For i = 0 To tbx.Lines.Length - 1
             Next
         Loop
+        Catch
+            dr.Close()
+            xcw.Close(False)
+            xcm.Quit()
+            Throw
+        End Try
         dr.Close()
         Try
 
@@ -240,8 +261,9 @@ Partial Public Class Invice
     End Sub
 
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
-        ' Hides the document panel without showing Panel1 again.
+        ' Hides the document panel and shows Panel1 again.
         Panel15.Visible = False
+        Panel1.Visible = True
     End Sub
 
 
