@@ -54,18 +54,24 @@ Partial Public Class Invice
             oSheet.Cells(24, 5) = "FOB"
             oSheet.Cells(25, 5) = "EURO"
         End Try
-        oSheet.Cells(3, 5) = BDR4.GetString(4)
-        ' A code of "M" or "F" is expanded below. Any other value reaches calculateArea unchanged.
-        Dim MeterFeet As String = BDR4.GetString(5) 'Meter Feet
-        BDR4.Close()
+        Dim MeterFeet As String
+        Try
+            oSheet.Cells(3, 5) = BDR4.GetString(4)
+            ' A code of "M" or "F" is expanded below. Any other value reaches calculateArea unchanged.
+            MeterFeet = BDR4.GetString(5) 'Meter Feet
+        Finally
+            BDR4.Close()
+        End Try
 
         bcom3 = New MySqlCommand("select * from packinginfo where packingListNo=@pac", con) : bcom3.Parameters.AddWithValue("@pac", If(Pac_No, ""))
         bdr3 = bcom3.ExecuteReader : bdr3.Read()
-        Dim fabrication As String = bdr3.GetString(4)
+        Dim fabrication As String
         ' The multiline TextBox only splits stored text into lines, so each line goes into its own
         ' row below the start cell.
-        Dim txt As New TextBox : txt.Multiline = True : txt.Text = fabrication
+        Dim txt As New TextBox : txt.Multiline = True
         Dim add, i As Integer : add = 0
+        Try
+        fabrication = bdr3.GetString(4) : txt.Text = fabrication
         '==================================================================
         For i = add To txt.Lines.Length - 1
             oSheet.Cells(10 + i, 1) = txt.Lines(i).ToString()
@@ -104,7 +110,9 @@ Partial Public Class Invice
         For i = add To txt.Lines.Length - 1
             oSheet.Cells(24 + i, 3) = txt.Lines(i).ToString()
         Next
-        bdr3.Close()
+        Finally
+            bdr3.Close()
+        End Try
         '===================================================================
         Dim son(2000), quality(2000), rate(2000), total As String
         Dim cnt As Integer = 0
@@ -185,8 +193,8 @@ Partial Public Class Invice
             oSheet.Cells(29 + i, 6) = "=(D" & 29 + i & "*E" & 29 + i & ")"
             sf = sf + (r * list_areaINR(i))
         Next
-        ' The amount in words at the end is built from this pre-adjustment total. The recorded
-        ' amount (sf) also includes the deductions and charges applied below.
+        ' total is taken again after the deductions and charges below, so the amount in words
+        ' matches the recorded amount (sf).
         total = sf
         ' TextBox1 is always subtracted, and TextBox2 and TextBox3 are always added. Checked items
         ' fill upward so the last one always lands on row 45. With none checked, nothing is
@@ -236,6 +244,7 @@ Partial Public Class Invice
             oSheet.Cells(45, 6) = TextBox3.Text
             sf = sf + TextBox3.Text
         End If
+        total = sf
 
 
         ' Row 49 column A gets the note only when checked and is otherwise left as the template
@@ -246,7 +255,7 @@ Partial Public Class Invice
         Dim sql As String
 
         ' Recording uses con1 for the insert, while all reads stay on con. Any failure here is
-        ' swallowed, so the workbook is still filled and saved.
+        ' reported, and the workbook is still filled and saved.
         Try
             con1.Open()
             If CheckBox5.Checked = True Then
@@ -261,6 +270,7 @@ Partial Public Class Invice
                     End While : bdr2.Close()
                 Catch f As Exception
                     bdr2.Close()
+                    Throw
                 End Try
                 ' The invoice is recorded only once. If any row already exists for this invoice
                 ' number, nothing is inserted.
@@ -297,6 +307,7 @@ Partial Public Class Invice
             con1.Close()
         Catch ex As Exception
             con1.Close()
+            MessageBox.Show(ex.Message)
         End Try
 
         Dim str As String = TextNumber(total)
