@@ -96,6 +96,7 @@ Partial Public Class Invice_new
             readval = Mycmd.ExecuteReader()
             Dim TotArea As Decimal = 0.0
 
+            Try
             While readval.Read = True
                 TotArea = 0.0
                 Pcs = 0
@@ -143,8 +144,9 @@ Partial Public Class Invice_new
 
                     con1.Close()
                 Catch ex As Exception
-                    readerval1.Close()
+                    If readerval1 IsNot Nothing Then readerval1.Close()
                     con1.Close()
+                    Throw
                 End Try
                 JListSiz.Add(Pcs)
 
@@ -172,7 +174,9 @@ Partial Public Class Invice_new
                 TotalPar = TotalPar + 1
                 TotalArea = 0.0
             End While
+            Finally
             readval.Close()
+            End Try
         Next
 
         str = MyprArea
