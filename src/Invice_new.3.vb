@@ -51,6 +51,7 @@ Partial Public Class Invice_new
         cmd.Parameters.AddWithValue("@PackingListNo", Me.Pac_No)
         dr_m2 = cmd.ExecuteReader
 
+        Try
         ' If several packinginfo rows match, each later row overwrites the same cells.
         While dr_m2.Read
 
@@ -105,7 +106,9 @@ Partial Public Class Invice_new
         End While
 
 
-        dr_m2.Close()
+        Finally
+            dr_m2.Close()
+        End Try
         Dim bl As Integer
         Dim bl1 As Integer
         bl = 0
@@ -119,6 +122,7 @@ Partial Public Class Invice_new
         i2 = 0
         i1 = 0
         Dim frmbal, tobal As Integer
+        Try
         While dr_m2.Read
             ' bl makes sure only the first row in sort order is kept as the opening bale.
             If bl = 0 Then
@@ -128,9 +132,11 @@ Partial Public Class Invice_new
             End If
 
             i1 = i1 + 1
+            tobal = dr_m2.GetString(0)
         End While
-        tobal = dr_m2.GetString(0)
-        dr_m2.Close()
+        Finally
+            dr_m2.Close()
+        End Try
         xlWorkSheet.Cells(32, 1) = frmbal
         xlWorkSheet.Cells(34, 1) = tobal
 
@@ -150,8 +156,8 @@ Partial Public Class Invice_new
                 fromCaepetNo = dr_m2.GetString(0)
 
             End If
+            toCarpetNo = dr_m2.GetString(0)
         End While
-        toCarpetNo = dr_m2.GetString(0)
         dr_m2.Close()
         xlWorkSheet.Cells(36, 1) = fromCaepetNo
         xlWorkSheet.Cells(38, 1) = toCarpetNo
@@ -517,7 +523,11 @@ Partial Public Class Invice_new
         Dim index As Integer = 0
         indexes = ListView2.SelectedIndices
         ' The empty loop leaves index at the last selected item. When the selection is cleared the
-        ' loop does not run, index stays 0, and the first row's values are taken.
+        ' packing list number is emptied, so the export asks for a selection.
+        If indexes.Count = 0 Then
+            Me.Pac_No = ""
+            Exit Sub
+        End If
         For Each index In indexes
         Next
         ' Sub-items are read as 0 packing list, 1 invoice, 2 buyer code and 3 order number/date.
