@@ -28,6 +28,7 @@ Partial Public Class Invice_new
         prtr.Parameters.AddWithValue("@pacno", Pac_No)
         prtr.Parameters.AddWithValue("@bcode", buyer_code)
         pdr = prtr.ExecuteReader
+        Try
         ' Only the first matching packing row is used; the Exit While at the end of the loop stops
         ' after one pass.
         While pdr.Read
@@ -63,7 +64,7 @@ Partial Public Class Invice_new
                 con1.Close()
             Catch ex As Exception
                 con1.Close()
-                bdr.Close()
+                If bdr IsNot Nothing Then bdr.Close()
             End Try
 
             ' The packinginfo column numbers depend on that table's column order, since the query
@@ -106,14 +107,21 @@ Partial Public Class Invice_new
             Next
             Exit While
         End While
-
-        pdr.Close()
+        Catch ex As Exception
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlApp)
+            releaseObject(xlWorkBook)
+            releaseObject(xlWorkSheet)
+            Throw
+        Finally
+            pdr.Close()
+        End Try
 
         Try
-            ' The stamp has minute resolution and "h" is the 12-hour clock, so morning and
-            ' afternoon runs at the same clock time get the same name. If SaveAs throws, the
-            ' workbook goes to a fixed fallback name.
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr_" & Format(Date.Now, "d_M_yyyy h_m"))
+            ' The stamp has minute resolution on the 24-hour clock, so morning and afternoon runs
+            ' get different names. If SaveAs throws, the workbook goes to a fixed fallback name.
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr_" & Format(Date.Now, "d_M_yyyy H_m"))
         Catch ex As Exception
             xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinst_B")
         End Try
@@ -151,7 +159,7 @@ Partial Public Class Invice_new
             End While
             bdr.Close()
         Catch ex As Exception
-            bdr.Close()
+            If bdr IsNot Nothing Then bdr.Close()
         End Try
 
         Dim xlApp As Excel.Application
@@ -166,6 +174,7 @@ Partial Public Class Invice_new
         prtr.Parameters.AddWithValue("@pacno", Pac_No)
         prtr.Parameters.AddWithValue("@bcode", buyer_code)
         pdr = prtr.ExecuteReader
+        Try
         While pdr.Read
             adr = pdr.GetString(4)
             sql1 = pdr.GetString(2)
@@ -223,8 +232,16 @@ Partial Public Class Invice_new
             Next
             Exit While
         End While
-
-        pdr.Close()
+        Catch ex As Exception
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlApp)
+            releaseObject(xlWorkBook)
+            releaseObject(xlWorkSheet)
+            Throw
+        Finally
+            pdr.Close()
+        End Try
         ' This query reuses con, which only works because pdr was closed just before.
         Try
             sql4 = "select distinct(city) from buyer where bcode=@bcode"
@@ -262,10 +279,11 @@ Partial Public Class Invice_new
             xlWorkSheet.Cells(26, 3) = iamount
         Catch ex As Exception
             bdr.Close()
+            MessageBox.Show(ex.Message)
         End Try
 
         Try
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstrprint_" & Format(Date.Now, "d_M_yyyy h_m"))
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstrprint_" & Format(Date.Now, "d_M_yyyy H_m"))
         Catch ex As Exception
             xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstprint_B")
         End Try
@@ -301,6 +319,7 @@ Partial Public Class Invice_new
         pdr = prtr.ExecuteReader
         ' This loop has no Exit While, so every matching row overwrites the same cells and the
         ' last row's values remain.
+        Try
         While pdr.Read
             adr = pdr.GetString(4)
             buyaddr.Text = adr
@@ -323,14 +342,22 @@ Partial Public Class Invice_new
 
             For y = 0 To buyaddr.Lines.Length - 1
 
-                xlWorkSheet.Cells(14 + y, 1) = pdr.GetString(4)
+                xlWorkSheet.Cells(14 + y, 1) = buyaddr.Lines(y).ToString
             Next
         End While
-
-        pdr.Close()
+        Catch ex As Exception
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlApp)
+            releaseObject(xlWorkBook)
+            releaseObject(xlWorkSheet)
+            Throw
+        Finally
+            pdr.Close()
+        End Try
 
         Try
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr2_" & Format(Date.Now, "d_M_yyyy h_m"))
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr2_" & Format(Date.Now, "d_M_yyyy H_m"))
         Catch ex As Exception
             xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinst2_B")
         End Try
