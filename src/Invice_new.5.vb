@@ -19,10 +19,13 @@ Partial Public Class Invice_new
         Dim txt As New TextBox
         txt.Multiline = True
         Dim xlApp As Excel.Application = New Excel.Application
+        Dim xlBook As Excel.Workbook = Nothing
+        Dim xlSheet As Excel.Worksheet = Nothing
+        Try
         ' The template is found relative to the program folder, so it must ship under Common
         ' Files\ReportToExcel beside the executable.
-        Dim xlBook As Excel.Workbook = xlApp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\Letter to bank.xls")
-        Dim xlSheet As Excel.Worksheet = xlBook.Worksheets("sheet1")
+        xlBook = xlApp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\Letter to bank.xls")
+        xlSheet = xlBook.Worksheets("sheet1")
 
         ' Both filters are bound as parameters, so packing list and buyer values never become part
         ' of the SQL text.
@@ -33,6 +36,7 @@ Partial Public Class Invice_new
         ' This runs on the shared components.con connection. Connector/NET allows only one open
         ' reader per connection, so this one must be closed before anything else uses it.
         reader = cmd.ExecuteReader()
+        Try
         While reader.Read()
             ' Columns are read by position from select *, so reordering packinginfo columns shifts
             ' 4, 2, 18 and 16. GetString throws on a NULL value.
@@ -51,8 +55,10 @@ Partial Public Class Invice_new
             For idx = 0 To txt.Lines.Length - 1
             Next
         End While
+        Finally
         ' The reader is closed before the save so the shared connection is free again.
         reader.Close()
+        End Try
         Try
             ' The date has no leading zeros, so the ninth of March becomes 9_3 and the year. If
             ' this save throws, the copy goes to a fixed _B name instead, which later fallbacks
@@ -64,9 +70,15 @@ Partial Public Class Invice_new
         ' Excel is shown before the references go to releaseObject, so the saved workbook stays
         ' open for the user.
         xlApp.Application.Visible = True
+        Catch
+            If xlBook IsNot Nothing Then xlBook.Close(False)
+            xlApp.Quit()
+            Throw
+        Finally
         releaseObject(xlApp)
-        releaseObject(xlBook)
-        releaseObject(xlSheet)
+        If xlBook IsNot Nothing Then releaseObject(xlBook)
+        If xlSheet IsNot Nothing Then releaseObject(xlSheet)
+        End Try
     End Function
 
     ''' <summary>
@@ -89,6 +101,7 @@ Partial Public Class Invice_new
         cmd.Parameters.AddWithValue("@PackingListNo", Pac_No)
         cmd.Parameters.AddWithValue("@BuyerCode", buyer_code)
         reader = cmd.ExecuteReader()
+        Try
         While reader.Read()
             str = reader.GetString(4)
             txt.Text = str
@@ -104,6 +117,12 @@ Partial Public Class Invice_new
             For idx = 0 To txt.Lines.Length - 1
             Next
         End While
+        Catch
+            reader.Close()
+            xlBook.Close(False)
+            xlApp.Quit()
+            Throw
+        End Try
         reader.Close()
         Try
             xlBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Annexure_" & Format(Now, "d_M_yyyy"), , , , , , Excel.XlSaveAsAccessMode.xlNoChange)
@@ -136,6 +155,7 @@ Partial Public Class Invice_new
         cmd.Parameters.AddWithValue("@PackingListNo", Pac_No)
         cmd.Parameters.AddWithValue("@BuyerCode", buyer_code)
         reader = cmd.ExecuteReader()
+        Try
         While reader.Read()
             str = reader.GetString(4)
             txt.Text = str
@@ -151,6 +171,12 @@ Partial Public Class Invice_new
             For idx = 0 To txt.Lines.Length - 1
             Next
         End While
+        Catch
+            reader.Close()
+            xlBook.Close(False)
+            xlApp.Quit()
+            Throw
+        End Try
         reader.Close()
         Try
             xlBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\Bill of exchange" & Format(Now, "d_M_yyyy"), , , , , , Excel.XlSaveAsAccessMode.xlNoChange)
