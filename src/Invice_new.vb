@@ -52,6 +52,7 @@ Partial Public Class Invice_new
         command = New MySqlCommand(str, con)
         Dim dr As MySqlDataReader
         dr = command.ExecuteReader
+        Try
         While dr.Read
             ' Rows whose first column compares equal to Nothing, as an empty string does, are
             ' skipped and do not advance r.
@@ -89,7 +90,9 @@ Partial Public Class Invice_new
 
             End If
         End While
-        dr.Close()
+        Finally
+            dr.Close()
+        End Try
     End Function
 
 
