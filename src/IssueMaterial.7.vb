@@ -51,7 +51,7 @@ Partial Public Class Issuematerial
             End While
             rs.Close()
         Catch ex As Exception
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
         End Try
         Try
             Dim a2 As String
@@ -66,30 +66,34 @@ Partial Public Class Issuematerial
             End While
             rs.Close()
         Catch ex As Exception
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             ' If the slip query fails, the slip box falls back to 1.
             txtslipno.Text = 1
         End Try
     End Function
 
     ''' <summary>
-    ''' Reloads sub-materials for the chosen material. The list is cleared, but the autocomplete
-    ''' source is only added to.
+    ''' Reloads sub-materials for the chosen material. The list and the autocomplete source are
+    ''' cleared first.
     ''' </summary>
     Private Sub cmbmaterial_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbmaterial.SelectedIndexChanged
+        Dim dr As MySqlDataReader = Nothing
         Try
             Dim a As String = "select distinct submaterial from materials where material=@material order by submaterial"
             Dim objcmd As New MySqlCommand(a, con)
             objcmd.Parameters.AddWithValue("@material", cmbmaterial.Text)
-            Dim dr As MySqlDataReader = objcmd.ExecuteReader()
+            dr = objcmd.ExecuteReader()
             cmbsubmaterial.Items.Clear()
+            cmbsubmaterial.AutoCompleteCustomSource.Clear()
             While dr.Read
                 cmbsubmaterial.Items.Add(dr.GetString(0))
                 cmbsubmaterial.AutoCompleteCustomSource.Add(dr.GetString(0))
             End While
             dr.Close()
 
-        Catch
+        Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -113,6 +117,7 @@ Partial Public Class Issuematerial
         Dim f As New Creatematerial
         f.ShowDialog()
         f.Focus()
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -139,7 +144,7 @@ Partial Public Class Issuematerial
                 End While
                 rs.Close()
             Catch ex As Exception
-                rs.Close()
+                If rs IsNot Nothing Then rs.Close()
             End Try
             Try
                 Dim a2 As String
@@ -149,6 +154,7 @@ Partial Public Class Issuematerial
                 rs = mcmd.ExecuteReader
                 txtordno.Text = ""
                 txtordno.Items.Clear()
+                txtordno.AutoCompleteCustomSource.Clear()
                 While rs.Read
                     txtordno.Items.Add(rs.GetString(0))
                     txtordno.AutoCompleteCustomSource.Add(rs.GetString(0))
@@ -159,7 +165,7 @@ Partial Public Class Issuematerial
                 txtordno.Text = "-"
                 rs.Close()
             Catch ex As Exception
-                rs.Close()
+                If rs IsNot Nothing Then rs.Close()
             End Try
 
             LoadSlipData()
@@ -185,6 +191,7 @@ Partial Public Class Issuematerial
             Try
                 Dim a1 As String
                 txtslipno.Items.Clear()
+                txtslipno.AutoCompleteCustomSource.Clear()
                 txtslipno.Text = ""
                 a1 = "select distinct(slipno) from issueorder where id=@id order by slipno"
                 mcmd = New MySqlCommand(a1, con)
@@ -196,7 +203,7 @@ Partial Public Class Issuematerial
                 End While
                 rs.Close()
             Catch ex As Exception
-                rs.Close()
+                If rs IsNot Nothing Then rs.Close()
             End Try
             LoadSlipData_byid()
 
@@ -274,7 +281,9 @@ Partial Public Class Issuematerial
                 Exit Sub
             End If
         Catch ex As Exception
-            rs1.Close()
+            If rs1 IsNot Nothing Then rs1.Close()
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         Panel14.Visible = False
         ' The button caption selects the mode and must match "&Add" or "&Update" exactly,
@@ -305,6 +314,7 @@ Partial Public Class Issuematerial
         Dim sss As New Issuematerial
         sss.ShowDialog()
         sss.Focus()
+        sss.Dispose()
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
@@ -318,6 +328,7 @@ Partial Public Class Issuematerial
             Dim frm As New DebitCreditMaterials
             frm.ShowDialog()
             frm.Focus()
+            frm.Dispose()
         ElseIf result = vbNo Then
             Exit Sub
 
@@ -331,6 +342,7 @@ Partial Public Class Issuematerial
             Dim frm As New Material_report
             frm.ShowDialog()
             frm.Focus()
+            frm.Dispose()
         ElseIf result = vbNo Then
             Exit Sub
         End If
@@ -409,7 +421,7 @@ Partial Public Class Issuematerial
             txtqlty.Visible = False
             txtdesgn.Visible = False
             txtcolor.Visible = False
-            txtsiz.Visible = True
+            txtsiz.Visible = False
             cmbmaterial.Visible = True
             cmbsubmaterial.Visible = True
             txtremarks.Visible = True
@@ -481,6 +493,7 @@ Partial Public Class Issuematerial
         Dim k As New Gatepass
         k.ShowDialog()
         k.Focus()
+        k.Dispose()
     End Sub
 
     ''' <summary>
