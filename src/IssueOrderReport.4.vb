@@ -60,8 +60,10 @@ Partial Public Class issueorderReport
                 cmd2.Parameters.AddWithValue("@osno", total.GetValue(0))
                 Dim reader2 As MySqlDataReader = cmd2.ExecuteReader
                 While reader2.Read
-                    lists.Add(reader2.GetValue(0))
-                    lists2.Add(reader2.GetValue(1))
+                    If Not lists.Contains(CInt(reader2.GetValue(0))) Then
+                        lists.Add(reader2.GetValue(0))
+                        lists2.Add(reader2.GetValue(1))
+                    End If
                 End While
                 reader2.Close()
                 con3.Close()
@@ -83,6 +85,7 @@ Partial Public Class issueorderReport
                         ' query. Sub-items then go design, colour, size, quality, which is why the
                         ' column indexes are out of select order.
                         Me.list.Items.Add(lists2(k))
+                        i = Me.list.Items.Count - 1
                         Me.list.Items(i).SubItems.Add(reader.GetValue(1))
                         Me.list.Items(i).SubItems.Add(reader.GetValue(3))
                         Me.list.Items(i).SubItems.Add(reader.GetValue(0))
@@ -105,6 +108,7 @@ Partial Public Class issueorderReport
                         cmd.Parameters.AddWithValue("@tno", lists(k).ToString())
                         cmd.Parameters.AddWithValue("@id", txtId.Text)
                         total1 = cmd.ExecuteReader
+                        actualCsheet = 0
                         While total1.Read
                             ' Issued pieces are summed over every issueorder row for this order,
                             ' lot and identifier.
@@ -201,7 +205,7 @@ Partial Public Class issueorderReport
                     reader.Close()
                     i += 1
                 Next
-                For skipped As Integer = 0 To quan - 1
+                For skipped As Integer = 0 To quan - 2
                     total.Read()
                 Next
             End While
@@ -217,6 +221,7 @@ Partial Public Class issueorderReport
 
             con1.Close()
             con2.Close()
+            con3.Close()
         End Try
         ' The spacer row holds eleven cells, one item and ten sub-items, to match the data rows'
         ' column count.
@@ -334,6 +339,7 @@ Partial Public Class issueorderReport
                     reader = cmd.ExecuteReader()
                     While reader.Read
                         Me.list.Items.Add(total.GetValue(0))
+                        i = Me.list.Items.Count - 1
                         Me.list.Items(i).SubItems.Add(reader.GetValue(1))
                         Me.list.Items(i).SubItems.Add(reader.GetValue(3))
                         Me.list.Items(i).SubItems.Add(reader.GetValue(0))
@@ -354,6 +360,7 @@ Partial Public Class issueorderReport
                         cmd.Parameters.AddWithValue("@tno", lists(k).ToString())
                         cmd.Parameters.AddWithValue("@id", txtId.Text)
                         total1 = cmd.ExecuteReader
+                        actualCsheet = 0
                         While total1.Read
                             actualCsheet += total1.GetValue(0)
                             bal = total1.GetValue(1)
@@ -446,6 +453,7 @@ Partial Public Class issueorderReport
 
                 con1.Close()
                 con2.Close()
+                con3.Close()
             Catch ex As Exception
 
             End Try
