@@ -51,16 +51,17 @@ Partial Public Class Issuematerial
             ' DISTINCT in the query keeps each material name once in the list.
             Dim sql As String = "select distinct material from materials order by material"
             Dim cmd As New MySqlCommand(sql, con)
-            Dim rd As MySqlDataReader = cmd.ExecuteReader
+            Using rd As MySqlDataReader = cmd.ExecuteReader
             While rd.Read
                 ' A NULL material makes GetString throw. Control then jumps to the empty Catch,
-                ' which skips the remaining rows and the Close below.
+                ' which skips the remaining rows; the Using still closes the reader.
                 cmbmaterial.Items.Add(rd.GetString(0))
                 cmbmaterial.AutoCompleteCustomSource.Add(rd.GetString(0))
             End While
             ' The reader must be closed before the next command runs on con. One connection allows
             ' only one open reader at a time.
             rd.Close()
+            End Using
 
         Catch ex As Exception
 
@@ -77,10 +78,12 @@ Partial Public Class Issuematerial
             Dim com As New MySqlCommand(sql, con)
             Dim rdr As MySqlDataReader
             rdr = com.ExecuteReader
+            Using rdr
             While rdr.Read
                 txtremarks.AutoCompleteCustomSource.Add(rdr.GetString(0))
             End While
             rdr.Close()
+            End Using
         Catch ex As Exception
 
         End Try
