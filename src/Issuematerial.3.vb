@@ -10,12 +10,12 @@ Partial Public Class Issuematerial
         ' in the dropdown. Any error, such as a failed query, is swallowed and leaves the list
         ' empty or partly filled.
         cmbsubmaterial.Items.Clear()
+        Dim rs As MySqlDataReader = Nothing
         Try
 
 
             Dim cmd As MySqlCommand
             Dim query As String
-            Dim rs As MySqlDataReader
             query = "select distinct submaterial from materials order by submaterial"
             cmd = New MySqlCommand(query, con)
             rs = cmd.ExecuteReader
@@ -25,6 +25,7 @@ Partial Public Class Issuematerial
             Loop
             rs.Close()
         Catch ex As Exception
+            If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         End Try
     End Function
 
@@ -62,6 +63,7 @@ Partial Public Class Issuematerial
             ' for the id just picked.
             txtordno.Text = ""
             txtordno.Items.Clear()
+            txtordno.AutoCompleteCustomSource.Clear()
             Do While rs.Read
                 txtordno.Items.Add(rs.GetString(0))
                 txtordno.AutoCompleteCustomSource.Add(rs.GetString(0))
@@ -69,7 +71,7 @@ Partial Public Class Issuematerial
             rs.Close()
 
         Catch ex As Exception
-            rs.Close()
+            If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         End Try
     End Sub
 
@@ -503,8 +505,7 @@ Partial Public Class Issuematerial
         cmd = New MySqlCommand(query, con)
         cmd.Parameters.AddWithValue("@osno", txtordno.Text)
         rs = cmd.ExecuteReader()
-        rs.Read()
-        Sqr_Cir = rs.GetValue(0)
+        If rs.Read() Then Sqr_Cir = rs.GetValue(0)
         rs.Close()
 
         Dim a As Integer
