@@ -62,19 +62,19 @@ Partial Public Class Issuematerial
                 ListView2.Items(ListView2.Items.Count - 1).SubItems.Add(Format(readdata.GetValue(4) * ListView1.Items(i).SubItems(4).Text, "0.000"))
                 f = False
                 ' The duplicate list keeps each material/submaterial pair once, in first-seen
-                ' order, joined with "X". It drives one total row per pair.
+                ' order, joined with a null character. It drives one total row per pair.
                 If h = 0 Then
-                    duplicate.Add(readdata.GetString(2) & "X" & readdata.GetString(3))
+                    duplicate.Add(readdata.GetString(2) & vbNullChar & readdata.GetString(3))
                     h = h + 1
                 Else
                     For j = 0 To duplicate.Count - 1
-                        If duplicate.Item(j) = readdata.GetString(2) & "X" & readdata.GetString(3) Then
+                        If duplicate.Item(j) = readdata.GetString(2) & vbNullChar & readdata.GetString(3) Then
                             f = True
                             Exit For
                         End If
                     Next
                     If f = False Then
-                        duplicate.Add(readdata.GetString(2) & "X" & readdata.GetString(3))
+                        duplicate.Add(readdata.GetString(2) & vbNullChar & readdata.GetString(3))
                     End If
                 End If
 
@@ -105,17 +105,17 @@ Partial Public Class Issuematerial
                     ListView2.Items(ListView2.Items.Count - 1).SubItems.Add(Format(readdata.GetValue(4) * ListView1.Items(i).SubItems(4).Text, "0.000"))
                     f = False
                     If h = 0 Then
-                        duplicate.Add(readdata.GetString(2) & "X" & readdata.GetString(3))
+                        duplicate.Add(readdata.GetString(2) & vbNullChar & readdata.GetString(3))
                         h = h + 1
                     Else
                         For j = 0 To duplicate.Count - 1
-                            If duplicate.Item(j) = readdata.GetString(2) & "X" & readdata.GetString(3) Then
+                            If duplicate.Item(j) = readdata.GetString(2) & vbNullChar & readdata.GetString(3) Then
                                 f = True
                                 Exit For
                             End If
                         Next
                         If f = False Then
-                            duplicate.Add(readdata.GetString(2) & "X" & readdata.GetString(3))
+                            duplicate.Add(readdata.GetString(2) & vbNullChar & readdata.GetString(3))
                         End If
                     End If
 
@@ -137,10 +137,10 @@ Partial Public Class Issuematerial
 
 
         For a = 0 To duplicate.Count - 1
-            ' The key is split at its first "X". The text before it is the material and the rest
+            ' The key is split at its first null character. The text before it is the material and the rest
             ' is the submaterial.
             For b = 1 To duplicate.Item(a).Length
-                If Mid(duplicate.Item(a), b, 1) = "X" Then
+                If Mid(duplicate.Item(a), b, 1) = vbNullChar Then
                     aa = Mid(duplicate.Item(a), 1, b - 1)
                     bb = Mid(duplicate.Item(a), b + 1)
                     Exit For
@@ -171,7 +171,7 @@ Partial Public Class Issuematerial
             ' matching rows.
             Dim u As Decimal = 0
             Dim cb As Decimal = 0
-            ' A failed query is swallowed. The summary row is still added, with whatever was
+            ' A failed query is reported. The summary row is still added, with whatever was
             ' summed before the failure.
             Try
                 u = 0
@@ -202,7 +202,8 @@ Partial Public Class Issuematerial
                 ' Assigning the formatted string back rounds the sum to two decimals.
                 u = Format(u, "0.00")
             Catch ex As Exception
-
+                If readdata IsNot Nothing AndAlso Not readdata.IsClosed Then readdata.Close()
+                MsgBox(ex.Message)
             End Try
             Try
                 If txtslipno.Text <> "" Then
@@ -227,7 +228,8 @@ Partial Public Class Issuematerial
                 readdata.Close()
                 cb = Format(cb, "0.00")
             Catch ex As Exception
-
+                If readdata IsNot Nothing AndAlso Not readdata.IsClosed Then readdata.Close()
+                MsgBox(ex.Message)
             End Try
             Dim targetqty As Decimal = 0
             Dim sstock As MySqlCommand = New MySqlCommand
@@ -250,14 +252,14 @@ Partial Public Class Issuematerial
 
 
             Catch ex As Exception
-                readdata2.Close()
+                If readdata2 IsNot Nothing Then readdata2.Close()
             End Try
             ' ListView4 columns are material, submaterial, required total, stock, issued, credited
             ' and an empty cell.
             If ListView4.Items.Count = 0 Then
                 ListView4.Items.Add(aa)
                 ListView4.Items(0).SubItems.Add(bb)
-                ListView4.Items(0).SubItems.Add(Format(ll, "0.0"))
+                ListView4.Items(0).SubItems.Add(Format(ll, "0.00"))
                 ListView4.Items(0).SubItems.Add(Format(targetqty, "0.00"))
                 ListView4.Items(0).SubItems.Add(Format(u, "0.00"))
                 ListView4.Items(0).SubItems.Add(Format(cb, "0.00"))
