@@ -79,14 +79,14 @@ Partial Public Class Issuematerial
                 ' material/submaterial/column-7 pair, so the two must always grow together. mini
                 ' only records that the first pair has been stored.
                 If mini = 0 Then
-                    m.Add(rdrstk.GetString(2) & "X" & rdrstk.GetString(3))
+                    m.Add(rdrstk.GetString(2) & vbNullChar & rdrstk.GetString(3))
                     weight.Add(rdrstk.GetString(7))
                     mini = mini + 1
                 Else
                     chk = False
 
                     For mx As Integer = 0 To m.Count - 1
-                        If m(mx) = rdrstk.GetString(2) & "X" & rdrstk.GetString(3) Then
+                        If m(mx) = rdrstk.GetString(2) & vbNullChar & rdrstk.GetString(3) Then
                             If weight(mx) = rdrstk.GetString(7) Then
                                 chk = True
                                 Exit For
@@ -95,7 +95,7 @@ Partial Public Class Issuematerial
                     Next
 
                     If chk = False Then
-                        m.Add(rdrstk.GetString(2) & "X" & rdrstk.GetString(3))
+                        m.Add(rdrstk.GetString(2) & vbNullChar & rdrstk.GetString(3))
                         weight.Add(rdrstk.GetString(7))
                     End If
                     chk = False
@@ -117,7 +117,7 @@ Partial Public Class Issuematerial
         For y = 0 To m.Count - 1
             Dim len As Integer = m(y).Length
             For mini = 1 To len
-                If Mid(m(y), mini, 1) = "X" Then
+                If Mid(m(y), mini, 1) = vbNullChar Then
                     ref = Mid(m(y), 1, mini - 1)
                     re = Mid(m(y), mini + 1)
                     re_weight = weight(y)
@@ -186,6 +186,7 @@ Partial Public Class Issuematerial
                 ' The round trip through Format rounds to two places, e.g. 3.456 becomes 3.46.
                 Issued_qty_m = Format(Issued_qty_m, "0.00")
             Catch ex As Exception
+                If rdrstk IsNot Nothing AndAlso Not rdrstk.IsClosed Then rdrstk.Close()
             End Try
 
 
@@ -219,6 +220,7 @@ Partial Public Class Issuematerial
                 rdrstk.Close()
                 creditted_qty_m = Format(creditted_qty_m, "0.00")
             Catch ex As Exception
+                If rdrstk IsNot Nothing AndAlso Not rdrstk.IsClosed Then rdrstk.Close()
             End Try
             Dim command As New MySqlCommand
             Dim rd As MySqlDataReader
@@ -237,12 +239,12 @@ Partial Public Class Issuematerial
                 Loop
                 rd.Close()
             Catch ex As Exception
-                rd.Close()
+                If rd IsNot Nothing Then rd.Close()
             End Try
             If ListView4.Items.Count = 0 Then
                 ListView4.Items.Add(ref)
                 ListView4.Items(0).SubItems.Add(re)
-                ListView4.Items(0).SubItems.Add(Format(charlie, "0.0"))
+                ListView4.Items(0).SubItems.Add(Format(charlie, "0.00"))
                 ListView4.Items(0).SubItems.Add(Format(Purchase_lot_qty_m, "0.00"))
                 ListView4.Items(0).SubItems.Add(Format(Issued_qty_m, "0.00"))
                 ListView4.Items(0).SubItems.Add(Format(creditted_qty_m, "0.00"))
@@ -382,12 +384,11 @@ Partial Public Class Issuematerial
                 command.Parameters.AddWithValue("@submaterial", ListView4.Items(cnt).SubItems(1).Text)
                 rd = command.ExecuteReader
                 Do While rd.Read
+                    ListView4.Items(cnt).SubItems(3).Text = rd.GetString(0)
                 Loop
-
-                ListView4.Items(cnt).SubItems(3).Text = rd.GetString(0)
                 rd.Close()
             Catch ex As Exception
-                rd.Close()
+                If rd IsNot Nothing Then rd.Close()
 
             End Try
         Next
