@@ -128,6 +128,7 @@ Partial Public Class Issueorder
             TORVAVIK.components.con1.Open()
             Try
                 isWeaving = CStr(False)
+                warp = Nothing
                 mapSql = "select mapshad from issueorder where osno=@osno and tno=@tno and slipno=@slipno"
                 mapCmd = New MySqlCommand(mapSql, TORVAVIK.components.con1)
                 mapCmd.Parameters.AddWithValue("@osno", reader.GetValue(0))
@@ -135,8 +136,8 @@ Partial Public Class Issueorder
                 mapCmd.Parameters.AddWithValue("@slipno", cmbchallan.Text)
                 mapReader = mapCmd.ExecuteReader()
                 If mapReader.Read() Then
-                    ' warp is never reset, so a received row with no issueorder match keeps the
-                    ' previous row's warp and its weaving flag.
+                    ' warp is reset for every received row, so a row with no issueorder match
+                    ' has no warp and is not weaving.
                     warp = mapReader.GetString(0)
                 End If
                 If warp = weavingName Then isWeaving = CStr(True)
@@ -178,16 +179,17 @@ Partial Public Class Issueorder
                 While sheetReader.Read()
                     unitCode = CStr(reader.GetValue(3))
                     orderRow = New repVendorOrderSheet()
-                    serialNo = 1
+                    serialNo = serialNo + 1
                     orderRow.SerialNo = serialNo
                     orderRow.CompanyName = TORVAVIK.components.CompanyNam
                     orderRow.CompanyAddress = TORVAVIK.components.CompanyAddress1
                     orderRow.IssueQuality = sheetReader.GetString(0)
                     orderRow.Design = sheetReader.GetString(1)
+                    baleCode = Nothing
                     Try
                         ' baleCode is the text before the first "-" of the bale number: "B12-3"
-                        ' gives "B12". If reading the bale number fails, baleCode keeps the value
-                        ' from the previous row, or stays Nothing on the first row.
+                        ' gives "B12". If reading the bale number fails, baleCode stays
+                        ' Nothing.
                         baleNo = reader.GetString(4)
                         baleParts = baleNo.Split("-"c)
                         Try
@@ -305,6 +307,7 @@ Partial Public Class Issueorder
                 sheetReader.Close()
                 TORVAVIK.components.con1.Close()
             Catch ex As Exception
+                TORVAVIK.components.con2.Close()
                 TORVAVIK.components.con1.Close()
             End Try
         End While
@@ -357,6 +360,7 @@ Partial Public Class Issueorder
             ' entries are merged in the next loop.
             For k = 0 To groupDesigns.Count - 1
                 TORVAVIK.components.con3.Open()
+                Try
                 requirementSql = "select quantity,material,submaterial from materialsetting2 where quality=@quality and design=@design"
                 requirementCmd = New MySqlCommand(requirementSql, TORVAVIK.components.con3)
                 requirementCmd.Parameters.AddWithValue("@quality", groupQualities(k))
@@ -368,7 +372,9 @@ Partial Public Class Issueorder
                     materialQuantities.Add(CDec(CDbl(requirementReader.GetString(0)) * CDbl(groupTotals(k))))
                 End While
                 requirementReader.Close()
+                Finally
                 TORVAVIK.components.con3.Close()
+                End Try
             Next
             ' groupTotals is reused from here on. Its indices now line up with groupMaterials and
             ' groupSubMaterials, not with the design groups.
@@ -406,9 +412,13 @@ Partial Public Class Issueorder
                 materialRow.Material = groupMaterials(row)
                 materialRow.SubMaterial = groupSubMaterials(row)
                 materialRate = 0
-                ' A blank or non-numeric extra percent throws here. This line is outside every
-                ' Try, so the error ends the whole print.
-                extraPercent = CInt(txtexp.Text)
+                ' A blank extra percent counts as 0. A non-numeric one throws here. This line is
+                ' outside every Try, so the error ends the whole print.
+                If txtexp.Text.Trim() = "" Then
+                    extraPercent = 0
+                Else
+                    extraPercent = CInt(txtexp.Text)
+                End If
                 Try
                     TORVAVIK.components.con2.Open()
                     materialRate = 0
@@ -446,9 +456,9 @@ Partial Public Class Issueorder
                     issuedQty = 0
                     Try
                         TORVAVIK.components.con2.Open()
-                        ' DISTINCT runs before the sum, so equal quantities on separate rows count
-                        ' once: rows of 5, 5 and 3 give 8, not 13.
-                        issuedSql = "select distinct(quantity) from issuedmaterial where material=@material and submaterial=@submaterial and  id=@id and slipno=@slipno"
+                        ' Every matching row is summed, so equal quantities on separate rows all
+                        ' count: rows of 5, 5 and 3 give 13.
+                        issuedSql = "select quantity from issuedmaterial where material=@material and submaterial=@submaterial and  id=@id and slipno=@slipno"
                         qtyCmd = New MySqlCommand(issuedSql, TORVAVIK.components.con2)
                         qtyCmd.Parameters.AddWithValue("@material", groupMaterials(row))
                         qtyCmd.Parameters.AddWithValue("@submaterial", groupSubMaterials(row))
@@ -469,7 +479,7 @@ Partial Public Class Issueorder
                         TORVAVIK.components.con2.Open()
                         ' Returned material is matched on the challan column using the slip
                         ' number.
-                        creditSql = "select distinct(quantity) from creditmaterial where material=@material and submaterial=@submaterial and  id=@id and challan=@challan"
+                        creditSql = "select quantity from creditmaterial where material=@material and submaterial=@submaterial and  id=@id and challan=@challan"
                         qtyCmd = New MySqlCommand(creditSql, TORVAVIK.components.con2)
                         qtyCmd.Parameters.AddWithValue("@material", groupMaterials(row))
                         qtyCmd.Parameters.AddWithValue("@submaterial", groupSubMaterials(row))
@@ -495,11 +505,11 @@ Partial Public Class Issueorder
                 materialRow.Wastage = creditQty
                 ' isWeaving holds the text "True" or "False" and is reset for every received row,
                 ' so the last received row decides this formula for every material. For weaving,
-                ' Ply is (issued - required + credited) * rate: issued 10, required 8.5, credited
-                ' 1 and rate 210 give 2.5 * 210 = 525. Otherwise it is (issued - credited) * rate:
+                ' Ply is (issued - required - credited) * rate: issued 10, required 8.5, credited
+                ' 1 and rate 210 give 0.5 * 210 = 105. Otherwise it is (issued - credited) * rate:
                 ' (10 - 1) * 210 = 1890.
                 If CBool(isWeaving) Then
-                    materialRow.Ply = (issuedQty - requiredQty * 1 + creditQty * 1) * materialRate
+                    materialRow.Ply = (issuedQty - requiredQty * 1 - creditQty * 1) * materialRate
                 Else
                     materialRow.Ply = (issuedQty * 1 - creditQty * 1) * materialRate
                 End If
