@@ -25,7 +25,7 @@ Partial Public Class Issueorder
             printIssueOrderRDLC()
             panelprint.Visible = False
         Else
-            ' Any exception on the account-sheet path is swallowed with no message, and panelprint
+            ' Any exception on the account-sheet path is shown in a message, and panelprint
             ' then stays visible.
             Try
                 If Setid() = False Then Return
@@ -34,7 +34,7 @@ Partial Public Class Issueorder
                 printfinIssueOrder2()
                 panelprint.Visible = False
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
 
         End If
@@ -128,6 +128,7 @@ Partial Public Class Issueorder
         Dim bbb = 0
         Dim aa As Double = 0
 
+        Try
         While datareader.Read()
             ' tno is converted to Integer for the @wf parameter, so a non-numeric tno throws here.
             Dim tno55 As Integer = datareader.GetString(1)
@@ -278,6 +279,10 @@ Partial Public Class Issueorder
             con1.Close()
 
         End While
+        Finally
+            datareader.Close()
+            If con1.State = System.Data.ConnectionState.Open Then con1.Close()
+        End Try
         Dim value11 As New List(Of String)
 
         datareader.Close()
@@ -361,11 +366,11 @@ Partial Public Class Issueorder
 
                 todisplay8.Add(dr14.GetString(1))
                 startbale.Add(dr14.GetString(2))
-                ' An entry is added to value15 only when make_color reads successfully. When
+                ' A NULL make_color is added to value15 as an empty string. When
                 ' CheckBox7 is ticked, value15 must have one entry per todisplay8 row for the
                 ' indices to line up.
                 Try
-                    value15.Add(dr14.GetString(3))
+                    value15.Add(If(dr14.IsDBNull(3), "", dr14.GetString(3)))
                 Catch ex As Exception
                 End Try
 
@@ -558,7 +563,7 @@ Partial Public Class Issueorder
             ' The file name carries the time only to the minute, so two runs within the same
             ' minute produce the same name. The COM objects are released whether or not the save
             ' succeeds.
-            workbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ " & "Issuorder_report-_" & (Format(Date.Now, "d_M_yyyy h_m")))
+            workbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ " & "Issuorder_report-_" & (Format(Date.Now, "d_M_yyyy H_m")))
 
             releaseObject(excel)
             releaseObject(workbook)
