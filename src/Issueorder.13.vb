@@ -69,6 +69,7 @@ Partial Public Class Issueorder
         reader_Order3 = cmd_Order3.ExecuteReader
         While reader_Order3.Read
             MyDate = reader_Order3.GetString(0)
+            DeliveryDate = reader_Order3.GetString(1)
             osno = reader_Order3.GetString(2)
         End While
         ExcelWkSht.Cells(3, 8) = " " & MyDate
@@ -131,6 +132,7 @@ Partial Public Class Issueorder
         ' Each query below runs on its own connection (con1, con4, con2) because reader_quantity
         ' stays open on con while they run. A MySQL connection allows only one open reader at a
         ' time.
+        Try
         While reader_quantity.Read
             tno = reader_quantity.GetString(1)
             osno = reader_quantity.GetString(0)
@@ -220,7 +222,7 @@ Partial Public Class Issueorder
                 Try
                     size2 = reader_quantity.GetString(6)
                     ' The size is read as feet.inches on each side of "x". The part after the dot
-                    ' counts as whole inches, not a decimal fraction.
+                    ' counts as whole inches, not a decimal fraction. A side with no dot is whole feet.
                     For pos1 = 1 To size2.Length
                         If Mid(size2, pos1, 1) = "x" Or Mid(size2, pos1, 1) = "X" Then
                             len1 = Mid(size2, 1, pos1 - 1)
@@ -229,6 +231,8 @@ Partial Public Class Issueorder
                         End If
                     Next
 
+                    lenft = len1
+                    lenin = "0"
                     For pos1 = 1 To len1.Length
                         If Mid(len1, pos1, 1) = "." Then
                             lenft = Mid(len1, 1, pos1 - 1)
@@ -239,6 +243,8 @@ Partial Public Class Issueorder
                     ' Example: "5.03" gives 5*12+3 = 63 inches, and "5.10" gives 70.
                     leninch = lenft * 12 + lenin
 
+                    widft = wid1
+                    widin = "0"
                     For pos1 = 1 To wid1.Length
                         If Mid(wid1, pos1, 1) = "." Then
                             widft = Mid(wid1, 1, pos1 - 1)
@@ -368,7 +374,7 @@ Partial Public Class Issueorder
 
                 con2.Close()
                 ' wqty, smtrl, dname and qty are parallel lists, one entry per sheetdetails row.
-                ' dname holds the shape when RadioButton6 is checked and the colour otherwise.
+                ' dname holds the size when RadioButton6 is checked and the colour otherwise.
                 ' They must stay the same length for the grouping loop below.
                 wqty.Add(reader.GetString(0))
                 smtrl.Add(reader.GetString(1))
@@ -382,7 +388,20 @@ Partial Public Class Issueorder
             reader.Close()
             con1.Close()
         End While
-        reader_quantity.Close()
+        Catch ex As Exception
+            ExcelWkBk.Close(False)
+            ExcelApp.Quit()
+            Throw
+        Finally
+            If reader3 IsNot Nothing Then reader3.Close()
+            If reader4 IsNot Nothing Then reader4.Close()
+            If reader10 IsNot Nothing Then reader10.Close()
+            If reader IsNot Nothing Then reader.Close()
+            con2.Close()
+            con4.Close()
+            con1.Close()
+            reader_quantity.Close()
+        End Try
 
 
         ''''************************MATERIAL Intialsing
@@ -395,7 +414,7 @@ Partial Public Class Issueorder
         Dim lst As New List(Of Decimal)
         stock = 0
         fndtrue = False
-        ' Groups rows by (design, colour or shape, quality) and sums qty for each group. lst(k) is
+        ' Groups rows by (design, colour or size, quality) and sums qty for each group. lst(k) is
         ' the total for dmtrlst(k), nows(k) and dlst(k). Example: two rows of the same group with
         ' 10 and 5 give one entry of 15.
         For i = 0 To smtrl.Count - 1
@@ -460,12 +479,12 @@ Partial Public Class Issueorder
             While reader5.Read
                 mlst.Add(reader5.GetString(1))
                 slst.Add(reader5.GetString(2))
-                ' A NULL remarks value makes GetString throw, and then no entry is added. rlst
-                ' only stays index-aligned with mlst when every remark is non-NULL.
+                ' A NULL remarks value makes GetString throw, and then an empty remark is added,
+                ' so rlst stays index-aligned with mlst.
                 Try
                     rlst.Add(reader5.GetString(3))
                 Catch ex As Exception
-
+                    rlst.Add("")
                 End Try
                 qlst.Add(reader5.GetString(0) * lst(j))
             End While
@@ -579,7 +598,7 @@ Partial Public Class Issueorder
                             issueqty = issueqty + reader11.GetString(0)
 
                             If materiald(mtrl) = "Wool" Then
-                                totalReinCost = totalReinCost + issueqty
+                                totalReinCost = totalReinCost + reader11.GetString(0)
                             End If
 
                         End While
@@ -697,7 +716,7 @@ Partial Public Class Issueorder
         Try
 
             ''''''''Save Excel
-            ExcelWkBk.SaveAs(Filename:=Application.StartupPath & "\Common Files\XL_Report\ Issuorder_report-_" & Format(Date.Now, "d_M_yyyy h_m_ss"))
+            ExcelWkBk.SaveAs(Filename:=Application.StartupPath & "\Common Files\XL_Report\ Issuorder_report-_" & Format(Date.Now, "d_M_yyyy H_m_ss"))
             ' The COM references are released on both the success and failure paths. The Excel
             ' window stays open for the user.
             releaseObject(ExcelApp)
