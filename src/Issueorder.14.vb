@@ -37,6 +37,7 @@ Partial Public Class Issueorder
         Dim xlWorkBook As Excel.Workbook
         Dim xlWorkSheet As Excel.Worksheet
         Dim shtid As Microsoft.Office.Interop.Excel.Sheets
+        Try
         ' The template is opened from the Common Files folder under the application's startup
         ' path.
         xlWorkBook = xlApp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel" & "\Job Card.xlsx")
@@ -246,6 +247,8 @@ Partial Public Class Issueorder
                     nat = length
                     att = breadth
 
+                    feet4 = nat
+                    inch11 = "0"
                     Dim ind2 As Integer = 1
                     Dim len1112 As Integer = nat.Length
                     For ind2 = 1 To len1112
@@ -260,6 +263,8 @@ Partial Public Class Issueorder
                     Next
 
                     ttinch = feet4 * 12 + inch11
+                    feet5 = att
+                    inch5 = "0"
                     Dim ind22 As Integer = 1
                     Dim len22s As Integer = att.Length
                     For ind22 = 1 To len22s
@@ -503,10 +508,11 @@ Partial Public Class Issueorder
                 matlistC.Add(r5.GetString(1))
                 submatlistC.Add(r5.GetString(2))
                 Try
-                    ' A NULL remark adds no entry, so remarks3 can have fewer entries than
-                    ' matlistC.
+                    ' A NULL remark adds an empty entry, so remarks3 keeps one entry per
+                    ' matlistC entry.
                     remarks3.Add(r5.GetString(3))
                 Catch ex As Exception
+                    remarks3.Add("")
 
                 End Try
 
@@ -772,14 +778,27 @@ Partial Public Class Issueorder
             Next
         End If
 
+        Catch ex As Exception
+            If r IsNot Nothing AndAlso Not r.IsClosed Then r.Close()
+            TORVAVIK.components.con1.Close()
+            TORVAVIK.components.con2.Close()
+            TORVAVIK.components.con3.Close()
+            TORVAVIK.components.con4.Close()
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlWorkSheet)
+            releaseObject(xlWorkBook)
+            releaseObject(xlApp)
+            Throw
+        End Try
+
         ' Excel is shown before the copy is saved, so the user sees the filled card even if SaveAs
         ' fails.
         xlApp.Application.Visible = True
 
         Try
-            ' The copy is named from the current time. "h" is the 12-hour clock with no AM/PM, so
-            ' runs twelve hours apart in the same minute produce the same name.
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Issuorder_report-_" & Format(Date.Now, "d_M_yyyy h_m"))
+            ' The copy is named from the current time, on the 24-hour clock.
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Issuorder_report-_" & Format(Date.Now, "d_M_yyyy H_m"))
 
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
