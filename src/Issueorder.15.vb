@@ -28,6 +28,7 @@ Partial Public Class Issueorder
         Dim excelapp As New Excel.Application
         Dim excelworkbook As Excel.Workbook = excelapp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\IO2.xls.")
         Dim excelworksheet As Excel.Worksheet = excelworkbook.Worksheets("sheet1")
+        Try
 
         excelworksheet.Cells(4, 1) = CompanyNam
         excelworksheet.Cells(5, 1) = CompanyAddress1
@@ -321,7 +322,7 @@ Partial Public Class Issueorder
                 Try
                     material1.Add(rd03.GetString(3))
                 Catch ex As Exception
-
+                    material1.Add(String.Empty)
                 End Try
 
                 materialPrice.Add(rd03.GetString(0) * price1.Item(a1))
@@ -529,6 +530,18 @@ Partial Public Class Issueorder
         If count > co Then
             co = count
         End If
+        Catch
+            excelworkbook.Close(False)
+            excelapp.Quit()
+            releaseObject(excelworksheet)
+            releaseObject(excelworkbook)
+            releaseObject(excelapp)
+            con1.Close()
+            con2.Close()
+            con3.Close()
+            con4.Close()
+            Throw
+        End Try
 
         ' The workbook is shown before saving, and Excel is never quit, so it stays open for the
         ' user after the COM references are released.
@@ -538,7 +551,7 @@ Partial Public Class Issueorder
 
             ' The file name carries the time only to the minute, so two runs within one minute
             ' target the same name.
-            excelWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Issuorder_report-_" & Format(DateTime.Now, "d_M_yyyy h_m"))
+            excelWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Issuorder_report-_" & Format(DateTime.Now, "d_M_yyyy H_m"))
 
             releaseObject(excelApp)
             releaseObject(excelWorkBook)
@@ -585,6 +598,7 @@ Partial Public Class Issueorder
     ''' </summary>
     Function load_SlipNo() As Boolean
         cmbchallan.Items.Clear()
+        cmbchallan.AutoCompleteCustomSource.Clear()
         Dim sql As String = "select distinct(slipno) from issueorder where id=@id order by slipno"
         Dim cmd As MySqlCommand
         Dim t As MySqlDataReader
