@@ -182,7 +182,7 @@ Partial Public Class Issueorder
             End While
             dr.Close()
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -259,7 +259,13 @@ Partial Public Class Issueorder
             End If
             ' The text must convert to Integer. The due date is that many days after dt. For
             ' example, 30 gives a date 30 days later.
-            Dim days As Integer = TextBox1.Text
+            Dim days As Integer
+            Try
+                days = TextBox1.Text
+            Catch ex As Exception
+                MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
+                Exit Sub
+            End Try
             ddat.Value = DateAdd(DateInterval.Day, days, dt.Value)
 
         End If
@@ -271,6 +277,7 @@ Partial Public Class Issueorder
     Private Sub CheckBox5_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
         If CheckBox5.Checked = True Then
             Dim cmd As New MySqlCommand
+            Dim dr As MySqlDataReader = Nothing
             Try
                 lblOsNo.Text = "Design"
                 txtordersheet.Items.Clear()
@@ -278,7 +285,7 @@ Partial Public Class Issueorder
                 Dim sql As String = "select distinct(design) from sheetdetails order by design"
                 cmd = New MySqlCommand(sql, con)
 
-                Dim dr As MySqlDataReader = cmd.ExecuteReader()
+                dr = cmd.ExecuteReader()
 
                 While dr.Read()
                     txtordersheet.Items.Add(dr.GetString(0))
@@ -287,7 +294,7 @@ Partial Public Class Issueorder
                 End While
                 dr.Close()
             Catch ex As Exception
-
+                If dr IsNot Nothing Then dr.Close()
             End Try
         Else
             LoadOrders()
@@ -339,6 +346,7 @@ Partial Public Class Issueorder
         Dim rate As Decimal = 0
         Dim contId As String = ""
         Dim dr3 As MySqlDataReader = Nothing
+        Dim dr As MySqlDataReader = Nothing
 
 
         t = 0
@@ -356,7 +364,7 @@ Partial Public Class Issueorder
                 cmd = New MySqlCommand(sql1, con)
                 cmd.Parameters.AddWithValue("@id", dr3.GetString(0))
 
-                Dim dr As MySqlDataReader = cmd.ExecuteReader
+                dr = cmd.ExecuteReader
                 c = False
                 While (dr.Read)
                     ' A row counts only when both CheckGreaterMonth calls pass, with the fixed
@@ -409,6 +417,7 @@ Partial Public Class Issueorder
             dr3.Close()
             con4.Close()
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             dr3.Close()
             con4.Close()
         End Try
