@@ -53,12 +53,12 @@ Partial Public Class Issueorder
                 cmd.Parameters.AddWithValue("@osno", txtordersheet2.Text)
                 cmd.Parameters.AddWithValue("@quality", txtquality.Text)
             End If
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
+            Using dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
             While dr.Read
                 txtdesign.Items.Add(dr.GetString(0))
                 txtdesign.AutoCompleteCustomSource.Add(dr.GetString(0))
             End While
-            dr.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -156,12 +156,12 @@ Partial Public Class Issueorder
                 cmd.Parameters.AddWithValue("@quality", txtquality.Text)
                 cmd.Parameters.AddWithValue("@design", txtdesign.Text)
             End If
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
+            Using dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
             While dr.Read
                 txtcolor.Items.Add(dr.GetString(0))
                 txtcolor.AutoCompleteCustomSource.Add(dr.GetString(0))
             End While
-            dr.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -200,12 +200,12 @@ Partial Public Class Issueorder
                 cmd.Parameters.AddWithValue("@design", txtdesign.Text)
                 cmd.Parameters.AddWithValue("@color", txtcolor.Text)
             End If
-            Dim dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
+            Using dr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
             While dr.Read
                 txtsize.Items.Add(dr.GetString(0))
                 txtsize.AutoCompleteCustomSource.Add(dr.GetString(0))
             End While
-            dr.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Function
@@ -470,7 +470,7 @@ Partial Public Class Issueorder
             obcmd.Parameters.AddWithValue("@mapsiz", cmbmapsiz.Text)
             obcmd.ExecuteNonQuery()
 
-        Catch ex As MySql.Data.MySqlClient.MySqlException
+        Catch ex As Exception
             ' On failure the sheet detail and option rows are skipped together, but the issue
             ' order below is still attempted.
             MsgBox("Error While Saving Sheet detail Data!" + Chr(13) + "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
