@@ -112,7 +112,7 @@ Partial Public Class Issueorder
 
             If cmbtyp.Text = "" Then
                 MsgBox("Please Enter Weaving Type ( Weaving or Contrect ) Field .", MsgBoxStyle.Exclamation, "Required")
-                txtquality.Focus()
+                cmbtyp.Focus()
                 Exit Sub
             End If
             If txtdesign.Text = "" Then
@@ -233,7 +233,7 @@ Partial Public Class Issueorder
 
                     ' Splits the map size at its first "X" or "x". Text without an X leaves x1 and
                     ' y1 at 0, giving "0 X 0". Non-numeric parts throw, and the outer Catch ends
-                    ' the save silently.
+                    ' the save and shows the error.
                     If blnFound = False Then
                         n = cmbmapsiz.Text
                         Dim i As Integer
@@ -278,11 +278,11 @@ Partial Public Class Issueorder
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
         ' This is reached only when no validation check exited early, whether the user answered
-        ' Yes or No, or an exception was swallowed.
+        ' Yes or No, or an exception was reported.
         Button22.Enabled = True
     End Sub
     Private Sub txtratt_KeyDown(sender As Object, e As KeyEventArgs) Handles txtratt.KeyDown
@@ -348,11 +348,12 @@ Partial Public Class Issueorder
         Dim a1 As String
 
         Dim c1 As Boolean = False
+        Dim rdr12 As MySqlDataReader = Nothing
         Try
             Dim str12 As String = "select distinct(id) from issueorder where slipno=@slipno"
             Dim cmd12 As MySqlCommand = New MySqlCommand(str12, con)
             cmd12.Parameters.AddWithValue("@slipno", cmbchallan.Text)
-            Dim rdr12 As MySqlDataReader = cmd12.ExecuteReader
+            rdr12 = cmd12.ExecuteReader
             Do While rdr12.Read()
                 c1 = True
                 a1 = rdr12.GetString(0)
@@ -365,6 +366,7 @@ Partial Public Class Issueorder
                 Return False
             End If
         Catch ex As Exception
+            If rdr12 IsNot Nothing Then rdr12.Close()
             Return False
         End Try
         Return True
@@ -483,6 +485,7 @@ Partial Public Class Issueorder
         txtquality.Items.Clear()
         txtquality.Text = ""
         Dim str1 As String
+        Dim rdrq As MySqlDataReader = Nothing
         Try
             If txtordersheet2.Text <> "" Then
                 str1 = "select distinct(quality) from purchase where osno=@osno"
@@ -494,7 +497,7 @@ Partial Public Class Issueorder
 
             Dim cmdq As MySqlCommand = New MySqlCommand(str1, con)
             cmdq.Parameters.AddWithValue("@osno", txtordersheet2.Text)
-            Dim rdrq As MySqlDataReader = cmdq.ExecuteReader
+            rdrq = cmdq.ExecuteReader
             While rdrq.Read()
                 txtquality.Items.Add(rdrq.GetString(0))
 
@@ -504,7 +507,7 @@ Partial Public Class Issueorder
             rdrq.Close()
 
         Catch ex As Exception
-
+            If rdrq IsNot Nothing Then rdrq.Close()
         End Try
     End Function
 
@@ -647,6 +650,7 @@ Partial Public Class Issueorder
                 ListView1save.Items.Clear()
                 len = 0
                 z = 0
+                i = 0
                 Dim strq As String
                 strq = "select * from creditmaterial where id=@id and challan =@challan"
                 Dim cmdq As New MySqlCommand(strq, con)
