@@ -35,12 +35,12 @@ Partial Public Class Issueorder
         If check() = True Then
         ElseIf found_duplicate() = True Then
         Else
-            ' Errors from add_List are discarded, and focus still returns to the material box.
+            ' Errors from add_List are reported, and focus still returns to the material box.
             Try
                 add_List()
 
             Catch ex As Exception
-
+                MsgBox("Error while adding data: " & ex.Message, MsgBoxStyle.Critical, "Error")
             End Try
             cmbmaterial.Focus()
 
@@ -87,6 +87,7 @@ Partial Public Class Issueorder
                 Dim rp As MySqlDataReader = cmdp.ExecuteReader 'declaring a reader
 
                 ' Each material row is compared on its first two columns. A match ends the scan.
+                Try
                 While rp.Read
 
                     s = rp.GetString(0)
@@ -98,7 +99,9 @@ Partial Public Class Issueorder
 
                 End While
 
-                rp.Close()
+                Finally
+                    rp.Close()
+                End Try
                 If ch = 0 Then
 
                     Try
@@ -126,7 +129,10 @@ Partial Public Class Issueorder
                 MsgBox("There are no data for Save Material in List", MsgBoxStyle.Information, "No data")
 
             Else
+                Dim tr As MySqlTransaction = Nothing
+                Dim rdrr As MySqlDataReader = Nothing
                 Try
+                    tr = con.BeginTransaction()
                     For iloop As Integer = 0 To ListView1save.Items.Count - 1
 
                         ' Each list row becomes its own issuedmaterial row. They all share the id,
@@ -143,12 +149,14 @@ Partial Public Class Issueorder
                         cmd112.Parameters.AddWithValue("@remarks", ListView1save.Items(iloop).SubItems(3).Text)
                         cmd112.Parameters.AddWithValue("@rate", ListView1save.Items(iloop).SubItems(4).Text)
 
+                        cmd112.Transaction = tr
                         cmd112.ExecuteNonQuery()
 
                         Dim cmd100 As MySqlCommand = New MySqlCommand("select quantity from materials where material=@material and submaterial=@submaterial", con)
                         cmd100.Parameters.AddWithValue("@material", ListView1save.Items(iloop).Text)
                         cmd100.Parameters.AddWithValue("@submaterial", ListView1save.Items(iloop).SubItems(1).Text)
-                        Dim rdrr As MySqlDataReader = cmd100.ExecuteReader
+                        cmd100.Transaction = tr
+                        rdrr = cmd100.ExecuteReader
                         'declaring a reader
                         Dim G As Decimal
                         ' If several rows match, the last one read sets G.
@@ -166,9 +174,11 @@ Partial Public Class Issueorder
                         cmda.Parameters.AddWithValue("@quantity", subg)
                         cmda.Parameters.AddWithValue("@material", ListView1save.Items(iloop).Text)
                         cmda.Parameters.AddWithValue("@submaterial", ListView1save.Items(iloop).SubItems(1).Text)
+                        cmda.Transaction = tr
                         cmda.ExecuteNonQuery()
 
                     Next
+                    tr.Commit()
                     MsgBox("Record saved", MsgBoxStyle.Information, "Saved")
                     ListView1save.Items.Clear()
                     ' i must match the list count, so it returns to 0 only after the list is
@@ -176,6 +186,9 @@ Partial Public Class Issueorder
                     i = 0
 
                 Catch ex As Exception
+                    ' Rollback fails while the stock reader is still open on con.
+                    If rdrr IsNot Nothing Then rdrr.Close()
+                    If tr IsNot Nothing Then tr.Rollback()
                     MsgBox("Error while insert data", MsgBoxStyle.Critical, "Error")
                 End Try
 
