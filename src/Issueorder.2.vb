@@ -28,7 +28,7 @@ Partial Public Class Issueorder
 
 
         Catch ex As Exception
-
+            MsgBox("Error in loading order sheets.", MsgBoxStyle.Critical, "Error")
         Finally
             drr.Close()
         End Try
@@ -43,10 +43,11 @@ Partial Public Class Issueorder
         cmbsubmaterial.AutoCompleteCustomSource.Clear()
         cmbsubmaterial2.Items.Clear()
         cmbsubmaterial2.AutoCompleteCustomSource.Clear()
+        Dim drr As MySqlDataReader = Nothing
         Try
             Dim sql As String = "select distinct submaterial from materials order by submaterial"
             Dim smd As MySqlCommand = New MySqlCommand(sql, TORVAVIK.components.con)
-            Dim drr As MySqlDataReader = smd.ExecuteReader()
+            drr = smd.ExecuteReader()
 
             While drr.Read()
 
@@ -62,6 +63,8 @@ Partial Public Class Issueorder
 
         Catch ex As Exception
 
+        Finally
+            If drr IsNot Nothing Then drr.Close()
         End Try
     End Function
     ''' <summary>
@@ -73,11 +76,12 @@ Partial Public Class Issueorder
         cmbsubmaterial2.AutoCompleteCustomSource.Clear()
         Dim Wool As String = "WOOL"
         Dim Vis As String = "VISCOSE"
+        Dim drrs As MySqlDataReader = Nothing
         Try
 
             Dim sqls As String = "select distinct submaterial from materials where material = '" & Wool & "' or material = '" & Vis & "' order by submaterial"
             Dim smd As MySqlCommand = New MySqlCommand(sqls, TORVAVIK.components.con)
-            Dim drrs As MySqlDataReader = smd.ExecuteReader()
+            drrs = smd.ExecuteReader()
 
             While drrs.Read()
                 cmbsubmaterial2.Items.Add(drrs.GetString(0))
@@ -87,6 +91,8 @@ Partial Public Class Issueorder
 
         Catch ex As Exception
 
+        Finally
+            If drrs IsNot Nothing Then drrs.Close()
         End Try
     End Function
     ''' <summary>
@@ -96,12 +102,12 @@ Partial Public Class Issueorder
         cmbthrra.Items.Clear()
         cmbthrra.AutoCompleteCustomSource.Clear()
         Dim Waste As String = "CLOTH"
-
+        Dim drrs As MySqlDataReader = Nothing
         Try
 
             Dim sqls As String = "select distinct submaterial from materials where material = '" & Waste & "' order by submaterial"
             Dim smd As MySqlCommand = New MySqlCommand(sqls, TORVAVIK.components.con)
-            Dim drrs As MySqlDataReader = smd.ExecuteReader()
+            drrs = smd.ExecuteReader()
 
             While drrs.Read()
                 cmbthrra.Items.Add(drrs.GetString(0))
@@ -111,6 +117,8 @@ Partial Public Class Issueorder
 
         Catch ex As Exception
 
+        Finally
+            If drrs IsNot Nothing Then drrs.Close()
         End Try
     End Function
     ''' <summary>
@@ -120,12 +128,12 @@ Partial Public Class Issueorder
         cmblucchi.Items.Clear()
         cmblucchi.AutoCompleteCustomSource.Clear()
         Dim Waste As String = "LACHHI"
-
+        Dim drrs As MySqlDataReader = Nothing
         Try
 
             Dim sqls As String = "select distinct submaterial from materials where material = '" & Waste & "' order by submaterial"
             Dim smd As MySqlCommand = New MySqlCommand(sqls, TORVAVIK.components.con)
-            Dim drrs As MySqlDataReader = smd.ExecuteReader()
+            drrs = smd.ExecuteReader()
 
             While drrs.Read()
                 cmblucchi.Items.Add(drrs.GetString(0))
@@ -135,6 +143,8 @@ Partial Public Class Issueorder
 
         Catch ex As Exception
 
+        Finally
+            If drrs IsNot Nothing Then drrs.Close()
         End Try
     End Function
     ''' <summary>
@@ -144,12 +154,12 @@ Partial Public Class Issueorder
         cmbtani.Items.Clear()
         cmbtani.AutoCompleteCustomSource.Clear()
         Dim Waste As String = "TAANI"
-
+        Dim drrs As MySqlDataReader = Nothing
         Try
 
             Dim sqls As String = "select distinct submaterial from materials where material = '" & Waste & "' order by submaterial"
             Dim smd As MySqlCommand = New MySqlCommand(sqls, TORVAVIK.components.con)
-            Dim drrs As MySqlDataReader = smd.ExecuteReader()
+            drrs = smd.ExecuteReader()
 
             While drrs.Read()
                 cmbtani.Items.Add(drrs.GetString(0))
@@ -159,14 +169,17 @@ Partial Public Class Issueorder
 
         Catch ex As Exception
 
+        Finally
+            If drrs IsNot Nothing Then drrs.Close()
         End Try
     End Function
     Function show_material() As Boolean
         cmbmaterial.Items.Clear()
+        Dim drr As MySqlDataReader = Nothing
         Try
             Dim sql As String = "select distinct material from materials order by material"
             Dim smd As MySqlCommand = New MySqlCommand(sql, TORVAVIK.components.con)
-            Dim drr As MySqlDataReader = smd.ExecuteReader()
+            drr = smd.ExecuteReader()
 
             While drr.Read()
                 cmbmaterial.Items.Add(drr.GetString(0))
@@ -177,6 +190,8 @@ Partial Public Class Issueorder
 
         Catch ex As Exception
 
+        Finally
+            If drr IsNot Nothing Then drr.Close()
         End Try
 
     End Function
@@ -227,6 +242,7 @@ Partial Public Class Issueorder
         cmd = New MySqlCommand(sql, TORVAVIK.components.con)
         Dim dr As MySqlDataReader = cmd.ExecuteReader()
         LgSubStrId = 0
+        Try
         Do While dr.Read()
             subStrid = 0 : txtScareted = ""
             strLgSubStr = dr.GetValue(0)
@@ -255,9 +271,11 @@ Partial Public Class Issueorder
                 LgSubStrId = subStrid
             End If
         Loop
-        dr.Close()
-        ' Shows the text of the last row the reader returned.
-        txtLcno.Text = strLgSubStr
+        Finally
+            dr.Close()
+        End Try
+        ' Shows the largest carpet number found, the last one used: the quantity is added to it.
+        txtLcno.Text = LgSubStrId.ToString()
     End Function
 
     ''' <summary>
@@ -273,9 +291,12 @@ Partial Public Class Issueorder
             Dim largevalue As Double
             largevalue = 50000
             Do While dr.Read()
-                ' A slip number that CInt cannot convert ends the scan. The Catch then sets
-                ' txtSlipNo to 1 and leaves txtSubJobOrder unchanged.
-                num = CInt(dr.GetValue(0))
+                ' A slip number that CInt cannot convert is skipped.
+                Try
+                    num = CInt(dr.GetValue(0))
+                Catch
+                    num = 0
+                End Try
                 If num > largevalue Then largevalue = num
             Loop
             dr.Close()
@@ -327,11 +348,11 @@ Partial Public Class Issueorder
             End While
             dr.Close()
         Catch ex As Exception
-            ' Unlike the material and order loaders, this failure is reported to the user rather
+            ' Unlike the material loaders, this failure is reported to the user rather
             ' than ignored.
             MsgBox("Error in loading contractor's id.", MsgBoxStyle.Critical, "Error")
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
