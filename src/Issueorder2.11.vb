@@ -20,7 +20,7 @@ Partial Public Class Issueorder2
 
 
         Catch ex As Exception
-
+            MsgBox("Error in loading order sheets.", MsgBoxStyle.Critical, "Error")
         Finally
             drr.Close()
         End Try
@@ -356,11 +356,11 @@ label:
             End While
             dr.Close()
         Catch ex As Exception
-            ' Unlike the material and order loaders, this failure is reported to the user rather
+            ' Unlike the material loaders, this failure is reported to the user rather
             ' than ignored.
             MsgBox("Error in loading contractor's id.", MsgBoxStyle.Critical, "Error")
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -497,6 +497,7 @@ label:
         cmd = New MySqlCommand(sql, TORVAVIK.components.con)
         Dim dr As MySqlDataReader = cmd.ExecuteReader()
         LgSubStrId = 0
+        Try
         Do While dr.Read()
             subStrid = 0 : txtScareted = ""
             strLgSubStr = dr.GetValue(0)
@@ -525,9 +526,11 @@ label:
                 LgSubStrId = subStrid
             End If
         Loop
-        dr.Close()
-        ' Shows the text of the last row the reader returned.
-        txtLcno.Text = strLgSubStr
+        Finally
+            dr.Close()
+        End Try
+        ' Shows the largest carpet number found, the last one used: the quantity is added to it.
+        txtLcno.Text = LgSubStrId.ToString()
     End Function
 
     Private Sub EnableDisableSubJobOrder()

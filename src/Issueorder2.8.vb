@@ -323,11 +323,12 @@ Partial Public Class Issueorder2
             While dr3.Read
                 qervl.Add(dr3.GetString(1))
                 qervl1.Add(dr3.GetString(2))
-                ' When make_color is NULL, GetString throws and no subtyp entry is added for that
-                ' row.
+                ' When make_color is NULL, GetString throws and an empty subtyp entry is added for
+                ' that row.
                 Try
                     subtyp.Add(dr3.GetString(3))
                 Catch ex As Exception
+                    subtyp.Add(String.Empty)
                 End Try
 
                 qvel.Add(dr3.GetString(0) * atv.Item(i))
@@ -580,7 +581,7 @@ Partial Public Class Issueorder2
         Try
             ' The name is stamped to the minute, so two reports saved in the same minute get the
             ' same name.
-            book.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Issuorder_report-_" & Format(Date.Now, "d_M_yyyy h_m"))
+            book.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Issuorder_report-_" & Format(Date.Now, "d_M_yyyy H_m"))
             ' The release calls run on both the success and failure paths of SaveAs.
             releaseObject(app)
             releaseObject(book)

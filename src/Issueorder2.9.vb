@@ -27,6 +27,7 @@ Partial Public Class Issueorder2
     Function load_SlipNo() As Boolean
 
         cmbchallan.Items.Clear()
+        cmbchallan.AutoCompleteCustomSource.Clear()
         Dim str = "select distinct(slipno) from issueorder where id=@id order by slipno"
         Dim cmd As New MySqlCommand(str, con)
         cmd.Parameters.AddWithValue("@id", cmbid.Text)
@@ -172,7 +173,7 @@ Partial Public Class Issueorder2
             dr.Close()
 
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
     
@@ -239,9 +240,14 @@ Partial Public Class Issueorder2
                 Exit Sub
             End If
             Dim val As Integer
-            val = CInt(TextBox1.Text)
+            Try
+                val = CInt(TextBox1.Text)
+            Catch ex As Exception
+                MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
+                Exit Sub
+            End Try
             ' The due date is the issue date plus the number of days typed. A negative number
-            ' moves it earlier, and text that is not a number throws at CInt.
+            ' moves it earlier.
             ddat.Value = DateAdd(DateInterval.Day, val, dt.Value)
         End If
     End Sub
@@ -250,8 +256,8 @@ Partial Public Class Issueorder2
         ' txtordersheet is reused as a design list while CheckBox5 is checked.
         If CheckBox5.Checked Then
             Dim cmd As New MySqlCommand
+            Dim dr As MySqlDataReader = Nothing
             Try
-                Dim dr As MySqlDataReader
                 lblOsNo.Text = "Design"
                 txtordersheet.Items.Clear()
                 txtordersheet.Text = ""
@@ -265,6 +271,7 @@ Partial Public Class Issueorder2
                 dr.Close()
 
             Catch ex As Exception
+                If dr IsNot Nothing Then dr.Close()
             End Try
         Else
             LoadOrders()
@@ -306,7 +313,7 @@ Partial Public Class Issueorder2
         Dim cmd2 As New MySqlCommand
 
         Dim dr1 As MySqlDataReader
-      
+        Dim dr2 As MySqlDataReader = Nothing
         Dim tot, tot_length As Decimal
         tot = 0
         tot_length = 0
@@ -347,7 +354,6 @@ Partial Public Class Issueorder2
 
                 cmd = New MySqlCommand(str1, con)
                 cmd.Parameters.AddWithValue("@id", dr1.GetString(0))
-                Dim dr2 As MySqlDataReader
                 dr2 = cmd.ExecuteReader
                 flag = False
                 Do While (dr2.Read = True)
@@ -405,6 +411,7 @@ Partial Public Class Issueorder2
             con4.Close()
 
         Catch ex As Exception
+            If dr2 IsNot Nothing AndAlso Not dr2.IsClosed Then dr2.Close()
             dr1.Close()
             con4.Close()
         End Try

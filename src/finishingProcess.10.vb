@@ -236,7 +236,7 @@ Partial Public Class finishingProcess
             ' With no matching rate row, columns 7 and 10 are left as they were.
             If l2qli <> Nothing Or l2qli <> "" Then
 
-                calculateArea(Me.TextBox3.Text, l2qli)
+                calculateArea(Me.TextBox3.Text, unitName(l2qli))
 
                 ' calculateArea leaves its result in cAREA, shown with two decimals, e.g. 5.5
                 ' becomes "5.50".

@@ -325,9 +325,9 @@ Partial Public Class finishingProcess
                 ' With no rate row, calculateArea uses the value already in column 10. Otherwise
                 ' sr is used and stored there.
                 If sr = Nothing Or sr = "" Then
-                    calculateArea(ListView1.Items(slno - 1).SubItems(6).Text, ListView1.Items(slno - 1).SubItems(10).Text)
+                    calculateArea(ListView1.Items(slno - 1).SubItems(6).Text, unitName(ListView1.Items(slno - 1).SubItems(10).Text))
                 Else
-                    calculateArea(ListView1.Items(slno - 1).SubItems(6).Text, sr)
+                    calculateArea(ListView1.Items(slno - 1).SubItems(6).Text, unitName(sr))
                     ListView1.Items(slno - 1).SubItems(10).Text = sr
                 End If
                 ListView1.Items(slno - 1).SubItems(7).Text = Format(cAREA, "0.00")

@@ -141,9 +141,9 @@ Partial Public Class finishingProcess
                     ' With no matching rate row, the rate already on the row (column 10, copied
                     ' from lishMain) is used instead.
                     If fs = Nothing Or fs = "" Then
-                        calculateArea(ListView1.Items(iissue).SubItems(6).Text, ListView1.Items(iissue).SubItems(10).Text)
+                        calculateArea(ListView1.Items(iissue).SubItems(6).Text, unitName(ListView1.Items(iissue).SubItems(10).Text))
                     Else
-                        calculateArea(ksz, fs)
+                        calculateArea(ksz, unitName(fs))
                         ListView1.Items(iissue).SubItems(10).Text = fs
                     End If
 

@@ -276,7 +276,7 @@ Partial Public Class finishingProcess
             ' Both tests match the same values, so the area and rate are set only when a rate was
             ' found; otherwise the row keeps its earlier area and rate.
             If rate5 <> Nothing Or rate5 <> "" Then
-                calculateArea(TextBox3.Text, rate5)
+                calculateArea(TextBox3.Text, unitName(rate5))
                 ' carea is read right after calculateArea and shown with two decimals.
                 ListView1.Items(tr - 1).SubItems(7).Text = Format(carea, "0.00")
                 ListView1.Items(tr - 1).SubItems(10).Text = rate5

@@ -38,6 +38,7 @@ Partial Public Class Invice
 
         ' If several packinginfo rows match, each row writes the same cells, so the last row read
         ' wins.
+        Try
         While addICD.Read
             icdnsgn = addICD.GetString(4)
             TFshpins_Print.Text = icdnsgn
@@ -73,7 +74,7 @@ Partial Public Class Invice
 
             Catch ex As Exception
                 con1.Close()
-                dnSgnitmd.Close()
+                If dnSgnitmd IsNot Nothing Then dnSgnitmd.Close()
             End Try
 
             TFshpins_Print.Text = addICD.GetString(18)
@@ -108,14 +109,23 @@ Partial Public Class Invice
                 wsSHEETS_Shpinst.Cells(36 + i, 6) = TFshpins_Print.Lines(i).ToString
             Next i
         End While
-        addICD.Close()
+        Catch ex As Exception
+            wbEXCL_Shpins.Close(False)
+            appEXl_Shpins.Quit()
+            releaseObject(appEXl_Shpins)
+            releaseObject(wbEXCL_Shpins)
+            releaseObject(wsSHEETS_Shpinst)
+            Throw
+        Finally
+            addICD.Close()
+        End Try
 
 
         ' The timestamp has minute resolution, so two runs in the same minute target the same
         ' name. Any SaveAs failure falls back to a fixed name.
         Try
 
-            wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr_" & Format(Date.Now, "d_M_yyyy h_m"))
+            wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr_" & Format(Date.Now, "d_M_yyyy H_m"))
         Catch ex As Exception
             wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinst_B")
         End Try
@@ -164,7 +174,7 @@ Partial Public Class Invice
             DATE_PK.Close()
 
         Catch ex As Exception
-            DATE_PK.Close()
+            If DATE_PK IsNot Nothing Then DATE_PK.Close()
 
         End Try
 
@@ -178,6 +188,7 @@ Partial Public Class Invice
         addICD = readpkg.ExecuteReader
 
         ' Each matching packinginfo row overwrites the same cells, so the last row wins.
+        Try
         While addICD.Read
             icdnsgn = addICD.GetString(4)
             shipngsgn = addICD.GetString(2)
@@ -243,9 +254,17 @@ Partial Public Class Invice
             Next i
 
         End While
-
-        ' addICD must be closed before the city and invoice queries run on the same con.
-        addICD.Close()
+        Catch ex As Exception
+            wbEXCL_Shpins.Close(False)
+            appEXl_Shpins.Quit()
+            releaseObject(appEXl_Shpins)
+            releaseObject(wbEXCL_Shpins)
+            releaseObject(wsSHEETS_Shpinst)
+            Throw
+        Finally
+            ' addICD must be closed before the city and invoice queries run on the same con.
+            addICD.Close()
+        End Try
 
         Try
 
@@ -293,12 +312,13 @@ Partial Public Class Invice
 
         Catch ex As Exception
             DATE_PK.Close()
+            MessageBox.Show(ex.Message)
 
         End Try
         Try
 
 
-            wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstrprint_" & Format(Date.Now, "d_M_yyyy h_m"))
+            wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstrprint_" & Format(Date.Now, "d_M_yyyy H_m"))
         Catch ex As Exception
             wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstprint_B")
         End Try
@@ -336,6 +356,7 @@ Partial Public Class Invice
         readpkg.Parameters.AddWithValue("@BuyerCode", buyer_code)
         addICD = readpkg.ExecuteReader
 
+        Try
         While addICD.Read
             icdnsgn = addICD.GetString(4)
             TFshpins_Print.Text = icdnsgn
@@ -359,16 +380,25 @@ Partial Public Class Invice
             TFshpins_Print.Text = addICD.GetString(16)
             For i = 0 To TFshpins_Print.Lines.Length - 1
 
-                wsSHEETS_Shpinst.Cells(14 + i, 1) = addICD.GetString(4)
+                wsSHEETS_Shpinst.Cells(14 + i, 1) = TFshpins_Print.Lines(i).ToString
             Next i
         End While
-        addICD.Close()
+        Catch ex As Exception
+            wbEXCL_Shpins.Close(False)
+            appEXl_Shpins.Quit()
+            releaseObject(appEXl_Shpins)
+            releaseObject(wbEXCL_Shpins)
+            releaseObject(wsSHEETS_Shpinst)
+            Throw
+        Finally
+            addICD.Close()
+        End Try
 
         Try
 
             ' Same minute-resolution name as the other reports, with a fixed fallback name if
             ' SaveAs fails.
-            wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr2_" & Format(Date.Now, "d_M_yyyy h_m"))
+            wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinstr2_" & Format(Date.Now, "d_M_yyyy H_m"))
         Catch ex As Exception
             wbEXCL_Shpins.SaveAs(Application.StartupPath & "\Common Files\XL_report\shpinst2_B")
         End Try

@@ -82,6 +82,7 @@ Partial Public Class Issueorder
         submateriallist = New List(Of String)
         materialquantity = New List(Of Decimal)
         slip = 0
+        sno = 1
         q = 0
         area = 0
         typeofpay = "Weaving"
@@ -102,9 +103,9 @@ Partial Public Class Issueorder
             Try
                 ' typs is a String, so True and False are stored as the text "True" and
                 ' "False", and If typs converts that text back. Only the first mapshad row
-                ' counts. When no row matches, tra keeps its value from the previous received
-                ' row.
+                ' counts. When no row matches, tra is Nothing for this received row.
                 typs = False
+                tra = Nothing
                 mars = "select mapshad from issueorder where osno=@osno and tno=@tno and slipno=@slipno"
                 Dim mapcmd As New MySqlCommand(mars, con1)
                 mapcmd.Parameters.AddWithValue("@osno", ALEXT.GetValue(0).ToString())
@@ -188,18 +189,17 @@ Partial Public Class Issueorder
                     ' unit.
                     hell = ALEXT.GetValue(3)
                     Dim qs1 As New repVendorOrderSheet
-                    sno = 1
 
                     qs1.SerialNo = sno
                     qs1.IssueQuality = lp.GetString(0)
                     qs1.Design = lp.GetString(1)
 
+                    asrd = Nothing
                     Try
                         Dim baleno As String = ALEXT.GetString(4)
                         Dim ssss() As String
                         ' Only the part of baleno before the first "-" is shown. If baleno is
-                        ' null, the exception is swallowed and asrd keeps the previous row's
-                        ' value.
+                        ' null, the exception is swallowed and asrd stays Nothing.
                         ssss = baleno.Split("-"c)
                         Try
                             asrd = ssss(0)
@@ -562,10 +562,9 @@ Partial Public Class Issueorder
                     Try
                         con2.Open()
 
-                        ' DISTINCT collapses equal quantities, so two issues of 5 of the same
-                        ' material add up to 5, not 10. The creditmaterial query below behaves
-                        ' the same way.
-                        Dim qry As String = "select distinct(quantity) from issuedmaterial where material=@material and  id=@id and slipno=@slipno"
+                        ' Every matching row is summed, so two issues of 5 of the same material
+                        ' add up to 10. The creditmaterial query below behaves the same way.
+                        Dim qry As String = "select quantity from issuedmaterial where material=@material and  id=@id and slipno=@slipno"
                         ccmm2 = New MySqlCommand(qry, con2)
                         ccmm2.Parameters.AddWithValue("@material", materiallist0.Item(idx))
                         ccmm2.Parameters.AddWithValue("@id", cmbid.Text)
@@ -590,7 +589,7 @@ Partial Public Class Issueorder
 
                         ' Returned material is looked up by challan, which is compared with
                         ' the card number, not by slipno.
-                        Dim qry1 As String = "select distinct(quantity) from creditmaterial where material=@material and  id=@id and challan=@challan"
+                        Dim qry1 As String = "select quantity from creditmaterial where material=@material and  id=@id and challan=@challan"
                         ccmm2 = New MySqlCommand(qry1, con2)
                         ccmm2.Parameters.AddWithValue("@material", materiallist0.Item(idx))
                         ccmm2.Parameters.AddWithValue("@id", cmbid.Text)
@@ -622,10 +621,10 @@ Partial Public Class Issueorder
                 engsta.BalanceQuantity = qtyy
                 engsta.Wastage = wast
                 ' bge holds the previous material's rounded RequirementQuantity, or 0 on the
-                ' first row. For Weaving cards the value is (issued - bge + returned) x rate;
+                ' first row. For Weaving cards the value is (issued - bge - returned) x rate;
                 ' otherwise it is (issued - returned) x rate.
                 If typs Then
-                    engsta.Ply = (((qtyy - (bge * 1)) + (wast * 1)) * xy)
+                    engsta.Ply = (((qtyy - (bge * 1)) - (wast * 1)) * xy)
                 Else
                     engsta.Ply = (((qtyy * 1) - (wast * 1)) * xy)
                 End If

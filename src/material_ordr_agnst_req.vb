@@ -199,7 +199,7 @@ Public Class material_ordr_agnst_req
             txtordno.Text = 0
             MsgBox("Error in loading Challan no.", MsgBoxStyle.Critical, "Error")
         Finally
-            dr23.Close()
+            If dr23 IsNot Nothing Then dr23.Close()
         End Try
 
     End Function
@@ -333,7 +333,7 @@ Public Class material_ordr_agnst_req
         Catch ex As Exception
             txtordno.Text = 1
         Finally
-            dr23.Close()
+            If dr23 IsNot Nothing Then dr23.Close()
         End Try
 
     End Function
