@@ -133,7 +133,7 @@ Public Class AllStockReport
             Try
                 ' The name is built from the report title and the time to the minute, so two saves
                 ' in the same minute get the same name.
-                oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label1.Text & "_" & Format(Date.Now, "d_M_yyyy h_m"))
+                oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label1.Text & "_" & Format(Date.Now, "d_M_yyyy H_m"))
                 releaseObject(oXL)
                 releaseObject(oWB)
                 releaseObject(oSheet)

@@ -50,7 +50,7 @@ Public Class Gatepass
             p_rno += 1
         End While
         objrdr.Close()
-        oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\gatepass_" & cmbchallan.Text & "_" & Format(Date.Now, "d_M_yyyy h_m"))
+        oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\gatepass_" & cmbchallan.Text & "_" & Format(Date.Now, "d_M_yyyy H_m"))
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click

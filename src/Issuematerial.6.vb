@@ -555,9 +555,9 @@ Partial Public Class Issuematerial
 
             Try
 
-                ' The d_M_yyyy h_m format avoids characters that file names do not allow. Two
+                ' The d_M_yyyy H_m format avoids characters that file names do not allow. Two
                 ' prints in the same minute get the same name.
-                oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label9.Text & "_" & Format(Date.Now, "d_M_yyyy h_m"))
+                oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label9.Text & "_" & Format(Date.Now, "d_M_yyyy H_m"))
 
                 ' Excel stays open and visible for the user. Only the references held here are
                 ' released.

@@ -277,7 +277,7 @@ Public Class Loom_Report
 
             ' The file name carries the day and the minute. Two runs within the same minute
             ' produce the same name.
-            MyWorkbook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ loom_visit_report-_" & Format(Date.Now, "d_M_yyyy h_m"))
+            MyWorkbook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ loom_visit_report-_" & Format(Date.Now, "d_M_yyyy H_m"))
             ' Quit is never called, so the Excel window stays open for the user after the
             ' references are released. The Catch releases the same objects when SaveAs fails.
             releaseObject(MyExcelApp)
@@ -475,7 +475,7 @@ Public Class Loom_Report
         MyExcelApp.Visible = True
         Try
 
-            MyWorkbook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ loom_visit_reportdet-_" & Format(Date.Now, "d_M_yyyy h_m"))
+            MyWorkbook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ loom_visit_reportdet-_" & Format(Date.Now, "d_M_yyyy H_m"))
             releaseObject(MyExcelApp)
             releaseObject(MyWorkbook)
             releaseObject(MyWorksheet)
@@ -700,7 +700,7 @@ Public Class Loom_Report
         MyExcelApp.Visible = True
         Try
 
-            MyWorkbook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ loom_visit_report-_" & Format(Date.Now, "d_M_yyyy h_m"))
+            MyWorkbook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ loom_visit_report-_" & Format(Date.Now, "d_M_yyyy H_m"))
             releaseObject(MyExcelApp)
             releaseObject(MyWorkbook)
             releaseObject(MyWorksheet)

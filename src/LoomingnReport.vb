@@ -103,7 +103,7 @@ Public Class LoomingnReport
         con2.Close()
         xlapp.Visible = True
         ' The time stamp uses underscores because slashes and colons cannot appear in a file name.
-        xlwbook.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\LoomReport_" & Format(DateTime.Now, "d_M_yyyy h_m_s"), , , , , , XlSaveAsAccessMode.xlNoChange)
+        xlwbook.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\LoomReport_" & Format(DateTime.Now, "d_M_yyyy H_m_s"), , , , , , XlSaveAsAccessMode.xlNoChange)
         releaseObject(xlapp)
         releaseObject(xlwbook)
         releaseObject(xlsheet)

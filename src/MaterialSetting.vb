@@ -1197,10 +1197,9 @@ Public Class MaterialSetting
         End Try
         Try
 
-            ' hh is the 12-hour clock, so runs at the same clock time in the morning and afternoon
-            ' of one day give the same name. The fallback uses the date only, so every fallback
-            ' save on one day targets the same name.
-            wbXl.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_mat_Seting_" & Format(Date.Now, "hh_mm_ss_d_M_yyyy"))
+            ' The fallback uses the date only, so every fallback save on one day targets the
+            ' same name.
+            wbXl.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_mat_Seting_" & Format(Date.Now, "HH_mm_ss_d_M_yyyy"))
         Catch
             Try
                 wbXl.SaveAs(Application.StartupPath & "\Common Files\XL_report\Invoice_mat_Seting_" & Format(Date.Now, "d_M_yyyy"))

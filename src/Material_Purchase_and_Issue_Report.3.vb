@@ -114,7 +114,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
             ' Excel is shown and never closed here, so the user keeps the workbook open. A failed
             ' save is ignored.
             oExcel.Application.Visible = True
-            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Mat_Pur_" & Format(Date.Now, "dd_MM_yyyy hh_mm_ss"))
+            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & " Mat_Pur_" & Format(Date.Now, "dd_MM_yyyy HH_mm_ss"))
         Catch ex As Exception
 
         End Try

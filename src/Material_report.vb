@@ -1099,9 +1099,9 @@ end2:
             Next
 
             Try
-                ' The file name starts with a space. The timestamp stops at minutes and h is the
-                ' 12-hour hour, so exports at 2:07 and 14:07 on the same day get the same name.
-                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" + " Mat_Report_" & Format(Date.Now, "d_M_yyyy h_m"))
+                ' The file name starts with a space. The timestamp stops at minutes, on the 24-hour
+                ' clock.
+                xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" + " Mat_Report_" & Format(Date.Now, "d_M_yyyy H_m"))
                 releaseObject(xlApp)
                 releaseObject(xlWorkBook)
                 releaseObject(xlWorkSheet)

@@ -351,7 +351,7 @@ Partial Public Class OrderIssRecReport
         Try
             ' The timestamp uses underscores because slashes and colons are not allowed in file
             ' names.
-            xlWorkBook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\" & "Iss_orddtl_" + Format(Date.Now, "d_M_yyyy h_m_s"))
+            xlWorkBook.SaveAs(Application.StartupPath + "\Common Files\XL_Report\" & "Iss_orddtl_" + Format(Date.Now, "d_M_yyyy H_m_s"))
             ' The workbook is not closed and Excel is not quit, so the report stays open in the
             ' visible window. Only the references held here are released.
             releaseObject(xlApp)

@@ -1154,7 +1154,7 @@ Public Class OrderNotRecoeved
                 Try
                     ' The filled copy is saved under XL_report with the current time in its name;
                     ' the template file itself is not saved over.
-                    oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\Allordersummery_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+                    oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\Allordersummery_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
                     releaseObject(oXL)
                     releaseObject(oWB)
                     releaseObject(oSheet)
@@ -1228,7 +1228,7 @@ Public Class OrderNotRecoeved
 
                 oXL.Application.Visible = True
                 Try
-                    oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\Allordersummery_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+                    oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\Allordersummery_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
                     releaseObject(oXL)
                     releaseObject(oWB)
                     releaseObject(oSheet)
@@ -1291,7 +1291,7 @@ Public Class OrderNotRecoeved
 
                 oXL.Application.Visible = True
                 Try
-                    oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\AllordersummeryDateupTo_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+                    oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\AllordersummeryDateupTo_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
                     releaseObject(oXL)
                     releaseObject(oWB)
                     releaseObject(oSheet)
@@ -1353,7 +1353,7 @@ Public Class OrderNotRecoeved
 
             oXL.Application.Visible = True
             Try
-                oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\AllordersummeryFromDateToDate_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+                oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\AllordersummeryFromDateToDate_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
                 releaseObject(oXL)
                 releaseObject(oWB)
                 releaseObject(oSheet)

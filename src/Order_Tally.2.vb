@@ -853,7 +853,7 @@ Partial Public Class Order_Tally
         Try
             ' The timestamp in the name keeps each run from overwriting an earlier copy. A
             ' failed save is ignored, and the workbook stays open and visible.
-            xlwk.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ " + "ordertally-" + SLip + "_" + Format(DateTime.Now, "d_M_yyyy h_m_s"))
+            xlwk.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ " + "ordertally-" + SLip + "_" + Format(DateTime.Now, "d_M_yyyy H_m_s"))
         Catch ex As Exception
         End Try
         'releasing process

@@ -1240,7 +1240,7 @@ Partial Public Class Order_Tally
 
         Try
             ' A failed save is ignored. The workbook stays open in the visible Excel window.
-            vWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ ordertally-" & slip & "_" & Format(DateTime.Now, "d_M_yyyy h_m_s"))
+            vWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ ordertally-" & slip & "_" & Format(DateTime.Now, "d_M_yyyy H_m_s"))
         Catch ex As Exception
         End Try
 

@@ -701,10 +701,9 @@ Partial Public Class Order_Tally
         ExcelApp.Application.Visible = True
 
         Try
-            ' The file name starts with a space after the folder separator. The h in the timestamp
-            ' is 12-hour, so two runs twelve hours apart at the same minute and second get the
-            ' same name.
-            ExcelBooks.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ " + "ordertally" + "-" & slip & "_" & Format(DateTime.Now, "d_M_yyyy h_m_s"))
+            ' The file name starts with a space after the folder separator. The H in the timestamp
+            ' is 24-hour.
+            ExcelBooks.SaveAs(Application.StartupPath + "\Common Files\XL_Report\ " + "ordertally" + "-" & slip & "_" & Format(DateTime.Now, "d_M_yyyy H_m_s"))
         Catch ex As Exception
 
         End Try

@@ -305,8 +305,8 @@ Public Class Order_and_Material_Report
         Try
 
 
-            ' h is a 12-hour field with no padding and no AM/PM, so 21:05 gives "9_5".
-            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ " & "Order_Material_Report-_" & Format(DateTime.Now, "d_M_yyyy h_m"))
+            ' H is a 24-hour field with no padding, so 21:05 gives "21_5".
+            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ " & "Order_Material_Report-_" & Format(DateTime.Now, "d_M_yyyy H_m"))
             releaseObject(oExcel)
             releaseObject(oBook)
             releaseObject(oSheet)

@@ -413,11 +413,11 @@ Partial Public Class Payment_summery0
         exApp.Application.Visible = True
         Try
             ' The workbook is saved under a new, time-stamped name, so the template file itself
-            ' stays unchanged. The stamp is day, month, year, 12-hour hour, minute and second,
+            ' stays unchanged. The stamp is day, month, year, 24-hour hour, minute and second,
             ' without leading zeros.
             exBook.SaveAs(Application.StartupPath & _
                           "\Common Files\XL_report\Print_Party_Ledger" & _
-                Format(Date.Now, "d_M_yyyy_h_m_s"))
+                Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(exApp)
             releaseObject(exBook)
             releaseObject(exSheets)

@@ -381,7 +381,7 @@ Partial Public Class Payment_summery2
 
         Try
             ' The time-stamped name keeps exports from overwriting each other, down to the second.
-            wbXL.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Party_Ledger" & Format(DateTime.Now, "d_M_yyyy_h_m_s"))
+            wbXL.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Print_Party_Ledger" & Format(DateTime.Now, "d_M_yyyy_H_m_s"))
 
             ' The release calls are skipped when SaveAs throws.
             releaseObject(appXL)

@@ -352,7 +352,7 @@ Partial Public Class Purchasecarpet
             Next
         Next
         oXL.Application.Visible = True
-        oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label1.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label1.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
     End Sub
 
     ' Events with nothing to do.

@@ -95,7 +95,7 @@ Partial Public Class StockDetail
         Me.lblLoad.Text = "Done."
         ' The time down to the second is part of the name, so separate runs do not save over each
         ' other.
-        exlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Stock_Report_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        exlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Stock_Report_" & Format(Date.Now, "d_M_yyyy H_m_s"))
         releaseObject(ExcelObj)
         releaseObject(exlw)
         releaseObject(exlS1)
@@ -164,7 +164,7 @@ Partial Public Class StockDetail
         Msg = "G" & rowvar - 1
         ExcelObj.Application.Visible = True
         Me.lblLoad.Text = "Done."
-        exlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Stock_Report_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        exlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Stock_Report_" & Format(Date.Now, "d_M_yyyy H_m_s"))
         releaseObject(ExcelObj)
         releaseObject(exlw)
         releaseObject(exlS1)

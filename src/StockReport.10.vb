@@ -175,7 +175,7 @@ Partial Public Class StockReport
         ' Excel stays open after the references are released.
         xlAPP.Application.Visible = True
         ''save file
-        xlwrkbk.SaveAs(Application.StartupPath & "\" & "Common Files\" & "XL_Report\" & Label24.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        xlwrkbk.SaveAs(Application.StartupPath & "\" & "Common Files\" & "XL_Report\" & Label24.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
         releaseObject(xlAPP)
         releaseObject(xlwrkbk)
         releaseObject(xlsheet)

@@ -563,6 +563,6 @@ Partial Public Class StockReport
         sht.Cells(i + 1, 7) = "Area:"
         sht.Cells(i + 1, 8) = cost1
         app.Application.Visible = True
-        wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label2.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label2.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
     End Function
 End Class

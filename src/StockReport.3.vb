@@ -164,7 +164,7 @@ Partial Public Class StockReport
         Try
             ' Underscores stand in for the usual date and time separators, which cannot appear in
             ' a file name.
-            xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+            xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
             ' The COM objects are released so the Excel process is not held open by this code.
             releaseObject(xlapp)
             releaseObject(xlworkbook)

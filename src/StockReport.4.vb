@@ -296,7 +296,7 @@ Partial Public Class StockReport
             Try
                 ' Saving into XL_Report leaves the template in ReportToExcel unchanged.
                 ' Underscores in the time format keep '/' and ':' out of the file name.
-                wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
 
                 releaseObject(app) 'releasing the excel object
                 releaseObject(wb) 'releasing the workbook object

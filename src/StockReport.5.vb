@@ -509,7 +509,7 @@ Partial Public Class StockReport
 
                 ' Underscores take the place of the usual date and time separators, which cannot
                 ' appear in a file name. The name is Label29's text plus the current time.
-                xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(DateTime.Now, "d_M_yyyy h_m_s"))
+                xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(DateTime.Now, "d_M_yyyy H_m_s"))
                 ' Release only runs after a successful SaveAs. A failed save is swallowed with no
                 ' message, and the COM references stay held.
                 releaseObject(xlapp)

@@ -309,7 +309,7 @@ Partial Public Class StockReport
         Try
             ' Underscores replace the usual date and time separators because slashes and colons
             ' cannot appear in a file name. The fields have no leading zeros.
-            wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label7.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+            wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label7.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
             releaseObject(app)
             releaseObject(wb)
             releaseObject(ws)

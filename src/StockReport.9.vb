@@ -192,7 +192,7 @@ Partial Public Class StockReport
 
         Try
             ' The date parts are not zero-padded, so the file names do not sort in time order.
-            xlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Me.Label14.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+            xlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Me.Label14.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
             releaseObject(xlt)
             releaseObject(xlw)
             releaseObject(xls)
@@ -302,7 +302,7 @@ Partial Public Class StockReport
         xls.Cells(colno + 2, 7) = st_totalArea
         xlt.Application.Visible = True
         Try
-            xlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Me.Label19.Text & "_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+            xlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Me.Label19.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
             releaseObject(xlt)
             releaseObject(xlw)
             releaseObject(xls)

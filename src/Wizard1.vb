@@ -325,7 +325,7 @@ Public Class Wizard1
         Try
             ' Underscores keep characters that are not allowed in file names, such as '/' and ':',
             ' out of the saved workbook's name.
-            date1 = Format(DateTime.Now, "d_M_yyyy h_m")
+            date1 = Format(DateTime.Now, "d_M_yyyy H_m")
             WB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard1_" & date1)
             ' The COM objects are released so the Excel process is not kept alive by this form.
             releaseObject(APP)

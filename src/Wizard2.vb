@@ -376,7 +376,7 @@ Public Class Wizard2
 
         Try
             ' Underscores are used because slashes and colons are not allowed in file names.
-            oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard2_" & Format(Date.Now, "d_M_yyyy h_m"))
+            oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard2_" & Format(Date.Now, "d_M_yyyy H_m"))
             releaseObject(oXL)
             releaseObject(oWb)
             releaseObject(oSheet)

@@ -455,7 +455,7 @@ Public Class Wizard3
         Try
 
             'Enter File name and Path to save
-            wbXl.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard3_" & Format(DateTime.Now, "d_M_yyyy h_m"))
+            wbXl.SaveAs(System.Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard3_" & Format(DateTime.Now, "d_M_yyyy H_m"))
             ' Errors in saving and releasing are swallowed; the workbook stays open in the visible
             ' Excel window either way.
             releaseObject(appXL)

@@ -333,9 +333,9 @@ Public Class Wizard4
         End Try
         ' save changes
         Try
-            ' The file name has minute resolution on a 12-hour clock, so saves in the same minute,
-            ' or twelve hours apart on the same day, produce the same name.
-            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard4_" & Format(DateTime.Now, "d_M_yyyy h_m"), Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, excel.XlSaveAsAccessMode.xlNoChange, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing)
+            ' The file name has minute resolution on a 24-hour clock, so saves in the same minute
+            ' produce the same name.
+            oBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Carpet_Stock_Wizard4_" & Format(DateTime.Now, "d_M_yyyy H_m"), Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, excel.XlSaveAsAccessMode.xlNoChange, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing)
             ' release references
             releaseObject(oExcel)
             releaseObject(oBook)

@@ -200,7 +200,7 @@ Public Class allorderreport
 
             Try
                 ' The timestamp gives each save its own file name, down to the second.
-                xlwb.SaveAs(Application.StartupPath() & "\Common Files\XL_report\allorderreportbybuyercode__" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+                xlwb.SaveAs(Application.StartupPath() & "\Common Files\XL_report\allorderreportbybuyercode__" & Format(Date.Now, "d_M_yyyy_H_m_s"))
                 releaseObject(xlapp)
                 releaseObject(xlwb)
                 releaseObject(xlws)

@@ -59,9 +59,8 @@ Partial Public Class finishingProcess
                 Try
 
                     ' The file name carries the time to the second so each export gets its own
-                    ' file. Because h is the 12-hour hour, a time of 15:05:09 gives "3_5_9", the
-                    ' same as 03:05:09.
-                    xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\fin_details_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+                    ' file. H is the 24-hour hour, so a time of 15:05:09 gives "15_5_9".
+                    xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\fin_details_" & Format(Date.Now, "d_M_yyyy H_m_s"))
                     ' The COM references are released only after SaveAs has run. Excel itself
                     ' stays open for the user.
                     releaseObject(xlApp)

@@ -172,7 +172,7 @@ Partial Public Class finishingProcess
             worksheet.Cells(lishMain.Items.Count + 9, 2) = "Total"
             worksheet.Cells(lishMain.Items.Count + 9, 5) = "Quantity:"
             worksheet.Cells(lishMain.Items.Count + 9, 6) = lishMain.Items.Count
-            workbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Stock_" & tablName & "_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+            workbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Stock_" & tablName & "_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
             releaseObject(app)
             releaseObject(workbook)
             releaseObject(worksheet)

@@ -60,7 +60,7 @@ Partial Public Class finishingProcess
             ' Any failure to save is ignored here. The release calls run only after a save
             ' succeeds. The file name carries the time only to the minute.
             Try
-                workbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ finishing_Report_Recieve_" & Format(Date.Now, "d_M_yyyy h_m"), , , , , _
+                workbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ finishing_Report_Recieve_" & Format(Date.Now, "d_M_yyyy H_m"), , , , , _
                 , excel.XlSaveAsAccessMode.xlNoChange, , , , , )
                 releaseObject(app)
                 releaseObject(workbook)

@@ -311,7 +311,7 @@ Partial Public Class finishing_Details01
             xlSheet.Cells(r + 1 + k, 6) = tot(2 * k)
             xlSheet.Cells(r + 1 + k, 7) = Format(tot(2 * k + 1), "0.00")
          Next
-         xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Sale_bill_" & txtchallan.Text & "_" & Format(Date.Now, "d_M_yyyy_h_m_s"))
+         xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Sale_bill_" & txtchallan.Text & "_" & Format(Date.Now, "d_M_yyyy_H_m_s"))
       Catch ex As Exception
          MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
       End Try

@@ -77,7 +77,7 @@ Public Class iss_rec_report
                     xlWorkSheet1.Cells(9 + s, 2 + c) = ListView1.Items(s).SubItems(c).Text
                 Next
             Next
-            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\fin_iss_rec_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+            xlWorkBook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\fin_iss_rec_" & Format(Date.Now, "d_M_yyyy H_m_s"))
         Catch ex As Exception
             MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
         End Try

@@ -24,7 +24,7 @@ Partial Public Class issueorderReport
                 Next
             Next
         Next
-        xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Issued_Order_Report_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        xlWorkb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Issued_Order_Report_" & Format(Date.Now, "d_M_yyyy H_m_s"))
         xlApp.Visible = True
     End Sub
 

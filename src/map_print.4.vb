@@ -1059,7 +1059,7 @@ Partial Public Class map_print
         ' XL_Report with a timestamped name, so the template in ReportToExcel is not
         ' overwritten.
         oexcel.Visible = True
-        obook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Fin_Bill_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        obook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Fin_Bill_" & Format(Date.Now, "d_M_yyyy H_m_s"))
         releaseObject(oexcel)
         releaseObject(obook)
         releaseObject(osheet)

@@ -1444,9 +1444,9 @@ lp9:
         ' Excel is made visible before saving, and the workbook is left open for the user.
         xlApp.Visible = True
         ' The copy is saved under XL_Report with the run time in its name, as day_month_year
-        ' hour_minute_second with no padding and 12-hour hours. The template file itself is not
+        ' hour_minute_second with no padding and 24-hour hours. The template file itself is not
         ' overwritten.
-        xlWorkBook1.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Fin_Bill_" & Format(DateTime.Now, "d_M_yyyy h_m_s"))
+        xlWorkBook1.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Fin_Bill_" & Format(DateTime.Now, "d_M_yyyy H_m_s"))
 
         releaseObject(xlApp)
         releaseObject(xlWorkBook1)

@@ -586,7 +586,7 @@ loc_1:
 
         ' The date and time use underscores because slashes and colons are not allowed in Windows
         ' file names.
-        xlbooks.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Fin_Bill_" & Format(Date.Now, "d_M_yyyy h_m_s"))
+        xlbooks.SaveAs(Application.StartupPath & "\Common Files\XL_Report\Fin_Bill_" & Format(Date.Now, "d_M_yyyy H_m_s"))
         releaseObject(xlapp)
         releaseObject(xlbooks)
         releaseObject(xlsheet)

@@ -1031,9 +1031,9 @@ Partial Public Class map_print
         ' Excel is shown before saving; it is never quit here, so the workbook stays open for the
         ' user.
         exlapp.Visible = True
-        ' Time parts have no leading zeros and use a 12-hour clock without AM/PM, so 2:05:07 in
-        ' the afternoon becomes 2_5_7.
-        exlwkbk.SaveAs(Application.StartupPath + "\Common Files\XL_Report\Fin_Bill_" & Format(DateTime.Now, "d_M_yyyy h_m_s"))
+        ' Time parts have no leading zeros and use a 24-hour clock, so 2:05:07 in
+        ' the afternoon becomes 14_5_7.
+        exlwkbk.SaveAs(Application.StartupPath + "\Common Files\XL_Report\Fin_Bill_" & Format(DateTime.Now, "d_M_yyyy H_m_s"))
 
         releaseObject(exlapp)
         releaseObject(exlwkbk)

@@ -127,7 +127,7 @@ Public Class material_ag_req_print
             Try
                 ' The name is stamped only to the minute, so two prints in the same minute use the
                 ' same file name.
-                xlWb.SaveAs(Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\material_order_" & Format(Now, "d_M_yyyy h_m"))
+                xlWb.SaveAs(Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\material_order_" & Format(Now, "d_M_yyyy H_m"))
                 ' Excel is never quit, so the saved workbook stays open for the user.
                 releaseObject(xlApp)
                 releaseObject(xlWb)

@@ -794,9 +794,9 @@ ENDDD1:
             Next
 
             Try
-                ' The file name is "Mat_Req_" plus the current time in "d_M_yyyy h_m" form, so two
+                ' The file name is "Mat_Req_" plus the current time in "d_M_yyyy H_m" form, so two
                 ' saves in the same minute get the same name.
-                oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Mat_Req_" & Format(Date.Now, "d_M_yyyy h_m"))
+                oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Mat_Req_" & Format(Date.Now, "d_M_yyyy H_m"))
 
                 ' The COM objects are released only after SaveAs succeeds.
                 releaseObject(oXL)

@@ -51,7 +51,7 @@ Public Class purchase_mat_bill
         dr.Close()
         XLSht.Cells(count + 1, 5) = "Total"
         XLSht.Cells(count + 1, 6) = amount
-        xlWb.SaveAs(Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\purchase_order_" & cmbordno.Text & "_" & Format(Now, "d_M_yyyy h_m"))
+        xlWb.SaveAs(Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\purchase_order_" & cmbordno.Text & "_" & Format(Now, "d_M_yyyy H_m"))
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click

@@ -43,7 +43,7 @@ Public Class twistng_dyng_report
                 oSheet.Cells(r + 4, c + 1) = ListView1.Items(r).SubItems(c).Text
             Next
         Next
-        oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\twst_dyng_report_" & Format(Date.Now, "d_M_yyyy h_m"))
+        oWb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\twst_dyng_report_" & Format(Date.Now, "d_M_yyyy H_m"))
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
