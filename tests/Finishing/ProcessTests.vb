@@ -155,6 +155,21 @@ Namespace Finishing
         End Sub
 
         <Fact>
+        Public Sub ACarpetInMetersGetsItsAreaInTheUnitOfTheRate()
+            Dim k = Key()
+            Dim f = Ready(k)
+            Db.Exec("insert into rawstock values(@p0,@p1,@p2,'D','5.6x8.2','RED','RECT','1','M','NO','R','01/01/2025',0)", "OS" & k, "M" & k, "Q" & k)
+            f.listIssue.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            f.cmbFinId.Text = "F" & k
+            f.ComboBox1.Text = "M" & k
+            Handler(f, "ComboBox1_KeyDown", New KeyEventArgs(Keys.Enter))
+            ' The rate is per square foot: 5'6" x 8'2".
+            Assert.Equal("F", f.ListView1.Items(0).SubItems(10).Text)
+            Assert.Equal("44.92", f.ListView1.Items(0).SubItems(7).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub IssueNeedsCarpetsAndAFinisher()
             Dim k = Key()
             Dim f = Ready(k)

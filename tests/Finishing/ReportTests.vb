@@ -47,6 +47,34 @@ Namespace Finishing
         End Sub
 
         <Fact>
+        Public Sub TheBalanceListsAPieceInFinishedStockAfterOneInRawStock()
+            Dim k = Key()
+            FinData.NewType("T" & k)
+            FinData.Entered("T" & k, "F" & k, "B" & k)
+            FinData.Entered("T" & k, "F" & k, "C" & k)
+            Db.Exec("insert into finishedstock select *, '1' from rawstock where baleno=@p0", "C" & k)
+            Db.Exec("delete from rawstock where baleno=@p0", "C" & k)
+            Dim f = Open(Of FinishingBalance)()
+            f.cmbfinishingtype.Text = "T" & k
+            f.radall.Checked = True
+            f.btnall.PerformClick()
+            Assert.Equal("QF", f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "C" & k).SubItems(4).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AnEntryAnsweredNoStoresNoCarpetNo()
+            Dim k = Key()
+            Dim f = Open(Of FinishingEntery)()
+            f.cmbfinishingname.Text = "T" & k
+            f.txtbale.Text = "B" & k
+            Dialogs.Answer("No")
+            f.btnsave.PerformClick()
+            Assert.Equal(0L, Db.Scalar("select count(*) from carpetno where carpetno=@p0", "B" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub TheReportNeedsAProcessType()
             Dim r = Open(Of iss_rec_report)()
             Dialogs.Answer()

@@ -58,6 +58,19 @@ Namespace Masters
         End Sub
 
         <Fact>
+        Public Sub DeletesTheSelectedGradeAfterItsRemarkWasRetyped()
+            Dim k = Key()
+            Grade(k).Close()
+            Dim f = Login(k, "ADMIN")
+            f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = "Q" & k).Selected = True
+            f.txtqnty.Text = "New " & k
+            Dialogs.Answer("Yes", "OK")
+            f.btndelete.PerformClick()
+            Assert.Equal(0L, Db.Scalar("select count(*) from grade where quality=@p0", "Q" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub AUserWhoIsNotAdminMayNotEdit()
             Dim f = Login(Key(), "USER")
             Assert.Equal("You Are Not Authorized", Dialogs.Last())

@@ -99,13 +99,51 @@ Namespace Masters
             f.txtquality.SelectedItem = "Q" & k
             f.txtrate.Text = "30"
             f.cmbratein.Text = "Sq.Meter"
-            Dim listed = False
-            ' After a save the form reopens itself (ShowDialog) with the rates listed.
-            Modal.OnShown(Of ContracterRat)(Sub(r) listed = r.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.SubItems(1).Text = "Q" & k))
+            ' After a save this window lists the rate; a copy of it opened meanwhile gets closed.
+            Dim t = CloseOthers(Of ContracterRat)(f)
             Dialogs.Answer("Yes", "OK")
             f.btnsave.PerformClick()
-            Assert.True(listed)
+            t.Stop()
+            Assert.Contains(f.ListView1.Items.Cast(Of ListViewItem)(), Function(i) i.SubItems(1).Text = "Q" & k)
             Assert.Equal("30", Db.Scalar("select rate from contractrate where cid='GRADE (A)' and quality=@p0", "Q" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub UpdatesAContractorUnderANewIdTwice()
+            Dim k = Key()
+            Saved(k)
+            TORVAVIK.components.Contractor_Id = "C" & k
+            TORVAVIK.components.contractor_update = True
+            Dim f = Open(Of Contractor)()
+            f.txtcid.Focus()
+            f.txtcid.Text = "E" & k
+            f.txtname.Focus()
+            Application.DoEvents()
+            Dialogs.Answer("Yes", "OK")
+            f.btnsave.PerformClick()
+            Assert.Equal("Weaver " & k, Db.Scalar("select nam from contractor where cid=@p0", "E" & k))
+            Assert.Equal(0L, Db.Scalar("select count(*) from contractrate where cid=@p0", "C" & k))
+            f.txtname.Text = "Renamed"
+            Dialogs.Answer("Yes", "OK")
+            f.btnsave.PerformClick()
+            Assert.Equal("Renamed", Db.Scalar("select nam from contractor where cid=@p0", "E" & k))
+            Assert.Equal(1L, Db.Scalar("select count(*) from contractrate where cid=@p0", "E" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ARateWithoutCommissionIsNotAdded()
+            TORVAVIK.components.contractor_update = False
+            TORVAVIK.components.contractordetail = False
+            Dim f = Open(Of Contractor)()
+            f.txtquality.Text = "Q1"
+            f.txtrate.Text = "12.5"
+            f.txtcommission.Text = ""
+            Dialogs.Answer()
+            Handler(f, "txtcommission_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("Rate and commission must be numbers", Dialogs.Last())
+            Assert.Equal(0, f.ListView1.Items.Count)
             f.Close()
         End Sub
 

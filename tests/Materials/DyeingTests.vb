@@ -104,5 +104,62 @@ Namespace Materials
             Assert.Equal(15D, Stock("Y" & k, "MK" & k))
             ed.Close()
         End Sub
+
+        <Fact>
+        Public Sub ListsAnIssueMadeAfterEnteringAnotherPurchaseChallan()
+            Dim k = Key()
+            Dim f = Open(Of Form5)()
+            f.RadioButton1.Checked = True
+            f.TextBox1.Text = CStr(New Random().Next(100000, 999999))
+            f.TextBox2.Text = "D" & k
+            f.ComboBox4.Text = "Y" & k
+            f.ComboBox2.Text = "S1"
+            f.ComboBox1.Text = "OS1"
+            f.TextBox5.Text = "MK" & k
+            f.TextBox4.Text = "10"
+            f.Button1.PerformClick()
+            f.ComboBox3.Text = "PC" & k
+            Handler(f, "ComboBox3_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.TextBox4.Text = "5"
+            f.Button1.PerformClick()
+            Assert.Equal("Y" & k & " 5", f.ListView1.Items(0).Text & " " & f.ListView1.Items(0).SubItems(2).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AReceiptGetsAnUnusedGatePassAndTheWholeIssueAsBalance()
+            Dim k = Key()
+            Dim gp = CStr(New Random().Next(100000, 999999))
+            Db.Exec("insert into dyngissuprog values(@p0,'01/04/2026',@p1,@p2,'Red',20,@p3,'10/04/2026','2')", "D" & k, gp, "Y" & k, "A" & k)
+            Db.Exec("insert into dyngrec values(@p0,@p1,'01/04/2026',@p2,'P','I','Red','L','1','1')", "D" & k, gp, "C" & k)
+            Dim f = Open(Of Form6)()
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from dyngrec where gpno=@p0", f.TextBox1.Text)))
+            f.ComboBox1.Text = gp
+            f.Button1.PerformClick()
+            Assert.Equal("20.000", f.ListView1.Items(0).SubItems(4).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub FindsADyersDyeingProgrammesByName()
+            Dim k = Key()
+            Dim gp = CStr(New Random().Next(100000, 999999))
+            Db.Exec("insert into dyngissu2 values(@p0,'01/04/2026',@p1,@p2,'Red','20',@p3,'10/04/2026')", "D" & k, gp, "Y" & k, "MK" & k)
+            Dim f = Open(Of Form6)()
+            f.RadioButton1.Checked = True
+            f.TextBox2.Text = "D" & k
+            Handler(f, "TextBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(gp, CStr(f.ComboBox1.Items(0)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub EditingAReceiptLineBeforeAnyIsListedIsRefused()
+            Dim f = Open(Of Form6)()
+            f.RadioButton1.Checked = True
+            f.Button7.PerformClick()
+            Assert.Equal("Please select list item !", Dialogs.Last())
+            f.Close()
+        End Sub
     End Class
 End Namespace

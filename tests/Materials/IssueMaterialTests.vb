@@ -58,6 +58,27 @@ Namespace Materials
         End Sub
 
         <Fact>
+        Public Sub ShowsTheRequirementOfAnOrderNumber()
+            Dim k = Key()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "C" & k, "OS" & k, "SL" & k)
+            Db.Exec("insert into sheetdetails(osno,quality,design,color,tno) values(@p0,@p1,'D1','Red',1)", "OS" & k, "Q" & k)
+            Db.Exec("insert into materialsetting2 values(@p0,'D1',@p1,'S1',0.125,'Sq.Ft.','5.0X8.0','M1','0')", "Q" & k, "FLAX" & k)
+            Dim f = Open(Of Issuematerial)()
+            f.txtslipno.Text = "SL" & k
+            ' An order number without rows shows nothing.
+            f.txtordno.Text = "NO" & k
+            Handler(f, "txtordno_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(0, f.ListView4.Items.Count)
+            f.txtordno.Text = "OS" & k
+            For Each shade In {True, False}
+                f.CheckBox2.Checked = shade
+                Handler(f, "txtordno_KeyDown", New KeyEventArgs(Keys.Enter))
+                Assert.Equal("FLAX" & k & " S1 10.00", String.Join(" ", f.ListView4.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(3).Select(Function(c) c.Text)))
+            Next
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub AnIssueWithoutSlipNoIsRefused()
             Dim k = Key()
             Db.Exec("insert into contractor values(@p0,'Weaver','St','','','','','','','','','','','','','','')", "C" & k)
@@ -104,6 +125,31 @@ Namespace Materials
             ed.btndelete.PerformClick()
             Assert.Equal(0L, CLng(Db.Scalar("select count(*) from creditmaterial where challan=@p0", "RC" & k)))
             Assert.Equal(20D, Stock("R" & k))
+            ed.Close()
+        End Sub
+
+        <Fact>
+        Public Sub EditsTheMaterialOfAReturn()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','25','Kg.'),(@p1,'S1','10','Kg.')", "R" & k, "N" & k)
+            Db.Exec("insert into creditmaterial values(@p0,'SL1','01/04/2026',@p1,'S1','5','','OS1',@p2,'G1','0')", "C" & k, "R" & k, "RC" & k)
+            Db.Exec("insert into users(username,password,type) values(@p0,'pw','ADMIN')", "A" & k)
+            Dim ed = Open(Of Edit_Credit_Mat)()
+            ' Choosing the id lists its challans only.
+            ed.cmbid.Text = "C" & k
+            Assert.Equal({"RC" & k}, ed.cmbslip.Items.Cast(Of String)())
+            ed.cmbslip.Text = "RC" & k
+            ed.cmbchn.Text = "G1"
+            ed.ListView1save.Items(0).Selected = True
+            ed.Button1.PerformClick()
+            ed.txtusername.Text = "A" & k
+            ed.txtpassword.Text = "pw"
+            ed.Button17.PerformClick()
+            ed.txtmaterial.Text = "N" & k
+            Dialogs.Answer("Yes")
+            ed.btnissue.PerformClick()
+            Assert.Equal("N" & k, Db.Scalar("select material from creditmaterial where challan=@p0", "RC" & k))
+            Assert.Equal({20D, 15D}, {Stock("R" & k), Stock("N" & k)})
             ed.Close()
         End Sub
     End Class

@@ -86,5 +86,21 @@ Namespace Materials
             Assert.Equal("WOOL" & k & " W1 0.25 Sq.Ft.", String.Join(" ", r.ItemArray))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub ChoosingAnotherSizeDropsTheRowPickedBefore()
+            Dim k = Key()
+            Db.Exec("insert into materialsetting2 values(@p0,'D1','M1','S1',1,'Sq.Ft.','5.0X8.0','0','0'),(@p0,'D1','M2','S1',2,'Sq.Ft.','6.0X9.0','0','0')", "Q" & k)
+            Dim f = Open(Of Editmaterialsetting)()
+            f.cmbquality.Text = "Q" & k
+            f.cmbdesign.Text = "D1"
+            f.cmbcolor.Text = "5.0X8.0"
+            f.listcollist.Items(0).Selected = True
+            f.cmbcolor.Text = "6.0X9.0"
+            Dialogs.Answer("Yes")
+            f.btnupdate.PerformClick()
+            Assert.Equal("M2", Db.Scalar("select material from materialsetting2 where quality=@p0 and color='6.0X9.0'", "Q" & k))
+            f.Close()
+        End Sub
     End Class
 End Namespace

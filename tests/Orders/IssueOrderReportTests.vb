@@ -50,6 +50,19 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub ShowsALotIssuedOnTwoSlipsOnceAndTheNextOrder()
+            Dim k = Issued()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'M','5','6','01/04/2026','F')", "W" & k, "O" & k, "T" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',3,'1',@p2,'M','1','3','01/04/2026','F')", "W" & k, "P" & k, "U" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D2','Rect.','Blue','3','',3,1,'1','3','3','2.000',0,@p1,'10.00')", "P" & k, "Q" & k)
+            Dim f = Open(Of issueorderReport)()
+            f.txtId.Text = "W" & k
+            f.Button3.PerformClick()
+            Assert.Equal({"S" & k, "U" & k, "", ""}, f.list.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub ShowWithoutAWeaverIdAsksForIt()
             Dim f = Open(Of issueorderReport)()
             f.txtId.Text = ""

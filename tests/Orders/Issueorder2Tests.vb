@@ -29,5 +29,14 @@ Namespace Orders
             Assert.Equal("4", Db.Scalar("select endbale from issueorder where slipno=@p0", "S" & k))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub OpeningProposesTheLargestCarpetNo()
+            ' Digits past an Integer's range are dropped, so no other row's number beats this one.
+            Db.Exec("insert into carpetno values(@p0)", "CN1999999999 " & Key())
+            Dim f = Open(Of Issueorder2)()
+            Assert.Equal("1999999999", f.txtLcno.Text)
+            f.Close()
+        End Sub
     End Class
 End Namespace

@@ -116,6 +116,54 @@ Namespace Orders
             f.Close()
         End Sub
 
+        ' Stock M<k>/SM<k> holds 10; the yarn list has one line of 3 for weaver W<k>, slip S<k>.
+        Private Shared Function YarnLine(k As String) As Issueorder
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,@p1,'10','Kg.')", "M" & k, "SM" & k)
+            Dim f = Open(Of Issueorder)()
+            f.txtid2.SelectedItem = "W" & k
+            f.txtSlipNo2.Text = "S" & k
+            f.cmbmaterial.SelectedItem = "M" & k
+            f.cmbsubmaterial.Text = "SM" & k
+            f.txtqnty.Text = "3"
+            f.Button20.PerformClick()
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub AYarnSaveThatFailsOnALaterLineSavesNothing()
+            Dim k = OrderSheet()
+            Dim f = YarnLine(k)
+            f.txtqnty.Text = "2 kg"
+            Dialogs.Answer("Yes")
+            f.Button20.PerformClick()
+            Assert.Equal(2, f.ListView1save.Items.Count)
+            Dialogs.Answer()
+            f.Button18.PerformClick()
+            Assert.Equal("Error while insert data", Dialogs.Last())
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from issuedmaterial where id=@p0", "W" & k)))
+            Assert.Equal("10", Db.Scalar("select quantity from materials where material=@p0", "M" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ReturnedYarnShowsAllItsColumnsAfterALineWasAdded()
+            Dim k = OrderSheet()
+            Db.Exec("insert into creditmaterial(id,material,submaterial,quantity,remarks,dat,challan) values(@p0,@p1,@p2,'4','---','01/03/2026',@p3)", "W" & k, "M" & k, "SM" & k, "S" & k)
+            Dim f = YarnLine(k)
+            f.Button21.PerformClick()
+            Assert.Equal({"M" & k, "SM" & k, "4"}, f.ListView1save.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(3).Select(Function(c) c.Text).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub DaysThatAreNotANumberAskForTheDays()
+            Dim f = Open(Of Issueorder)()
+            f.TextBox1.Text = "30 days"
+            Handler(f, "TextBox1_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("Please Enter No. Of Days", Dialogs.Last())
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub DeletesALineOfAnIssuedSlip()
             Dim k = OrderSheet()
@@ -214,6 +262,30 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub TheJobCardNumbersItsCarpetsAndSumsEveryYarnIssueAndReturn()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode,mapshad) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','F','Weaving')", "W" & k, "O" & k, "S" & k)
+            ' Two carpets received; yarn M<k> issued twice at 5 (rate 10) and returned twice at 1.
+            For Each b In {"1", "2"}
+                Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'1','01/04/2026','CH1','1','0','---','12','5.0X8.0','01/04/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k, b)
+                Db.Exec("insert into issuedmaterial values(@p0,@p1,@p2,'1','01/03/2026',@p3,'SM','5','','10',0)", "W" & k, "O" & k, "S" & k, "M" & k)
+                Db.Exec("insert into creditmaterial(id,material,submaterial,quantity,remarks,dat,challan) values(@p0,@p1,'SM','1','---','01/03/2026',@p2)", "W" & k, "M" & k, "S" & k)
+            Next
+            Dim f = Open(Of Issueorder)()
+            f.btnPrint.PerformClick()
+            f.RadioButton6.Checked = True
+            f.cmbchallan.Text = "S" & k
+            f.Button12.PerformClick()
+            Dim viewer = TORVAVIK.My.MyProject.Forms.frmVendorOrdersheetIssueOrder
+            Assert.Equal({1, 2}, CType(viewer.repVendorOrderSheetBindingSource.DataSource, List(Of repVendorOrderSheet)).Select(Function(r) r.SerialNo).ToArray())
+            Dim m = CType(viewer.repMaterialRequirementBindingSource.DataSource, List(Of repMaterialRequirement)).Single()
+            ' Weaving card: issued 10, returned 2, Ply (10 - 2) x 10.
+            Assert.Equal({10D, 2D, 80D}, {m.BalanceQuantity, m.Wastage, m.Ply})
+            viewer.Close()
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub PrintsTheWeaverAccountOfASlip()
             Dim k = OrderSheet()
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
@@ -226,6 +298,36 @@ Namespace Orders
             Assert.StartsWith("[CARD]", text)
             Assert.Contains(" S" & k, text)
             Assert.Contains("Q" & k, text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheWeaverAccountShowsTheDeliveryDateAndTheWoolTotal()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','21/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            For Each q In {"2", "3"}
+                Db.Exec("insert into issuedmaterial values(@p0,@p1,@p2,'1','01/03/2026','Wool',@p3,@p4,'','10',0)", "W" & k, "O" & k, "S" & k, "Y" & k, q)
+            Next
+            Dim f = Open(Of Issueorder)()
+            f.btnPrint.PerformClick()
+            f.RadioButton8.Checked = True
+            f.cmbchallan.Text = "S" & k
+            f.Button12.PerformClick()
+            Dim text = Report(" Issuorder_report")
+            Assert.Contains(" 21/04/2026", text)
+            Assert.Contains(vbTab & "5.000 Kg.", text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub OpeningProposesTheLastCarpetNoAndASubJobOrder()
+            Dim k = OrderSheet()
+            ' A slip with letters, and a carpet no. whose digits past an Integer's range are dropped.
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into carpetno values(@p0)", "CN1999999999 " & k)
+            Dim f = Open(Of Issueorder)()
+            Assert.Equal("1999999999", f.txtLcno.Text)
+            Assert.True(CDbl(f.txtSubJobOrder.Text) > 50000)
             f.Close()
         End Sub
     End Class

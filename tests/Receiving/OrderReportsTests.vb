@@ -124,6 +124,46 @@ Namespace Receiving
         End Sub
 
         <Fact>
+        Public Sub BuyerConfirmationWritesEveryLineOfTheConsignee()
+            Dim d As New ReceivingData
+            Db.Exec("insert into packingdetail(carpetno, orderno, packinglistno) values(@p1, @p0, @p1)", d.Osno, "PL" & d.K)
+            Db.Exec("insert into packinginfo(packinglistno, consignee, portofloading, portofdischarge, termofpayment) values(@p0, @p1, 'L', 'D', 'T')", "PL" & d.K, "Buyer " & d.K & vbCrLf & "Street " & d.K)
+            Dim f = Open(Of Form8)()
+            f.txtodrno.Text = d.Osno
+            f.Button1.PerformClick()
+            Assert.Contains("Buyer " & d.K, Report("Print_Print_Dyeing_"))
+            Assert.Contains("Street " & d.K, Report("Print_Print_Dyeing_"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub BuyerConfirmationOfAPackingListWithoutInfoIsStillWritten()
+            Dim d As New ReceivingData
+            Db.Exec("insert into packingdetail(carpetno, orderno, packinglistno) values(@p1, @p0, @p1)", d.Osno, "PL" & d.K)
+            Dim f = Open(Of Form8)()
+            f.txtodrno.Text = d.Osno
+            f.Button1.PerformClick()
+            Assert.Contains("Q" & d.K, Report("Print_Print_Dyeing_"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AContractorListAfterASlipCannotBeExportedAsASlip()
+            Dim d As New ReceivingData
+            d.Received()
+            Dim f = Open(Of Form101)()
+            f.rbSlip.Checked = True
+            f.rbId.Checked = True
+            f.ComboBox1.SelectedItem = d.Id
+            f.rbUpto.Checked = True
+            f.DateTimePicker1.Value = New Date(2026, 12, 31)
+            f.Button1.PerformClick()
+            Assert.Equal(d.Slip, f.ListView1.Items(0).SubItems(1).Text)
+            f.Button4.PerformClick()
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub BazarRegisterOfAWeaver()
             Dim d As New ReceivingData
             d.Received()
