@@ -97,15 +97,7 @@ Namespace Orders
         <Fact>
         Public Sub IssuesYarnToAWeaver()
             Dim k = OrderSheet()
-            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,@p1,'10','Kg.')", "M" & k, "SM" & k)
-            Dim f = Open(Of Issueorder)()
-            f.txtid2.SelectedItem = "W" & k
-            f.txtordersheet2.Text = "O" & k
-            f.txtSlipNo2.Text = "S" & k
-            f.cmbmaterial.SelectedItem = "M" & k
-            f.cmbsubmaterial.Text = "SM" & k
-            f.txtqnty.Text = "3"
-            f.Button20.PerformClick()
+            Dim f = YarnLine(k)
             Assert.Equal(1, f.ListView1save.Items.Count)
             Dialogs.Answer()
             f.Button18.PerformClick()
@@ -116,11 +108,12 @@ Namespace Orders
             f.Close()
         End Sub
 
-        ' Stock M<k>/SM<k> holds 10; the yarn list has one line of 3 for weaver W<k>, slip S<k>.
+        ' Stock M<k>/SM<k> holds 10; the yarn list has one line of 3 for weaver W<k>, order O<k>, slip S<k>.
         Private Shared Function YarnLine(k As String) As Issueorder
             Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,@p1,'10','Kg.')", "M" & k, "SM" & k)
             Dim f = Open(Of Issueorder)()
             f.txtid2.SelectedItem = "W" & k
+            f.txtordersheet2.Text = "O" & k
             f.txtSlipNo2.Text = "S" & k
             f.cmbmaterial.SelectedItem = "M" & k
             f.cmbsubmaterial.Text = "SM" & k
