@@ -104,12 +104,12 @@ Partial Public Class Issueorder
                     Dim cmd3 As New MySqlCommand(q, con)
                     cmd3.Parameters.AddWithValue("@mat", mat2)
                     cmd3.Parameters.AddWithValue("@sub", mater)
-                    Dim rdr3 As MySqlDataReader = cmd3.ExecuteReader
-                    Do While rdr3.Read()
-                        quantlu = rdr3.GetString(0)
-                    Loop
+                    Using rdr3 As MySqlDataReader = cmd3.ExecuteReader
+                        Do While rdr3.Read()
+                            quantlu = rdr3.GetString(0)
+                        Loop
 
-                    rdr3.Close()
+                    End Using
                     ' For example, a stock of 120.5 with 20 issued writes 100.5. Nothing stops the
                     ' result going below zero.
                     remain = CDec(quantlu * 1) - CDec(quant * 1)
@@ -124,10 +124,11 @@ Partial Public Class Issueorder
 
             Catch ex As Exception
                 MsgBox("Error while inserting data ", MsgBoxStyle.Information, "Error")
+                Exit Function
             End Try
 
-            ' This Try is separate from the insert, so the row is listed even when the database
-            ' write failed. The column order is material, sub-material, quantity, reason, rate.
+            ' This Try is separate from the insert; a failed write leaves the method before the
+            ' row is listed. The column order is material, sub-material, quantity, reason, rate.
             ' found_duplicate reads the first two columns.
             Try
                 ListView1save.Items.Add(mat2)
@@ -177,12 +178,12 @@ Partial Public Class Issueorder
                     Dim cmd3 As New MySqlCommand(q, con)
                     cmd3.Parameters.AddWithValue("@mat", mat2)
                     cmd3.Parameters.AddWithValue("@sub", mater)
-                    Dim rdr3 As MySqlDataReader = cmd3.ExecuteReader
-                    Do While rdr3.Read()
-                        quantlu = rdr3.GetString(0)
-                    Loop
+                    Using rdr3 As MySqlDataReader = cmd3.ExecuteReader
+                        Do While rdr3.Read()
+                            quantlu = rdr3.GetString(0)
+                        Loop
 
-                    rdr3.Close()
+                    End Using
                     remain = CDec(quantlu * 1) - CDec(quant * 1)
                     q = "update materials set quantity=@qty where material=@mat and submaterial=@sub"
                     Dim sq4 As New MySqlCommand(q, con)
@@ -195,6 +196,7 @@ Partial Public Class Issueorder
 
             Catch ex As Exception
                 MsgBox("Error while inserting data ", MsgBoxStyle.Information, "Error")
+                Exit Function
             End Try
 
             Try
@@ -244,12 +246,12 @@ Partial Public Class Issueorder
                     Dim cmd3 As New MySqlCommand(q, con)
                     cmd3.Parameters.AddWithValue("@mat", mat2)
                     cmd3.Parameters.AddWithValue("@sub", mater)
-                    Dim rdr3 As MySqlDataReader = cmd3.ExecuteReader
-                    Do While rdr3.Read()
-                        quantlu = rdr3.GetString(0)
-                    Loop
+                    Using rdr3 As MySqlDataReader = cmd3.ExecuteReader
+                        Do While rdr3.Read()
+                            quantlu = rdr3.GetString(0)
+                        Loop
 
-                    rdr3.Close()
+                    End Using
                     remain = CDec(quantlu * 1) - CDec(quant * 1)
                     q = "update materials set quantity=@qty where material=@mat and submaterial=@sub"
                     Dim sq4 As New MySqlCommand(q, con)
@@ -262,6 +264,7 @@ Partial Public Class Issueorder
 
             Catch ex As Exception
                 MsgBox("Error while inserting data ", MsgBoxStyle.Information, "Error")
+                Exit Function
             End Try
 
             Try
@@ -307,12 +310,12 @@ Partial Public Class Issueorder
                     Dim cmd3 As New MySqlCommand(q, con)
                     cmd3.Parameters.AddWithValue("@mat", mat2)
                     cmd3.Parameters.AddWithValue("@sub", mater)
-                    Dim rdr3 As MySqlDataReader = cmd3.ExecuteReader
-                    Do While rdr3.Read()
-                        quantlu = rdr3.GetString(0)
-                    Loop
+                    Using rdr3 As MySqlDataReader = cmd3.ExecuteReader
+                        Do While rdr3.Read()
+                            quantlu = rdr3.GetString(0)
+                        Loop
 
-                    rdr3.Close()
+                    End Using
                     remain = CDec(quantlu * 1) - CDec(quant * 1)
                     q = "update materials set quantity=@qty where material=@mat and submaterial=@sub"
                     Dim sq4 As New MySqlCommand(q, con)
@@ -325,6 +328,7 @@ Partial Public Class Issueorder
 
             Catch ex As Exception
                 MsgBox("Error while inserting data ", MsgBoxStyle.Information, "Error")
+                Exit Function
             End Try
 
             Try
@@ -340,8 +344,8 @@ Partial Public Class Issueorder
 
 
         End If
-        ' This message appears even when every material was skipped or failed, because the
-        ' per-material errors are caught above.
+        ' This message appears even when every material was skipped. A failed material leaves the
+        ' method above, so it is not reached then.
         If chk_matret.Checked = True Then
             MsgBox("Record saved to Return material", MsgBoxStyle.Information, "Saved")
         ElseIf chkmatsetg.Checked = True Then
@@ -439,7 +443,7 @@ Partial Public Class Issueorder
 
     Private Sub cmbmaterial_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbmaterial.KeyDown
         If e.KeyCode = Keys.Enter Then
-            cmbmaterial.Focus()
+            cmbsubmaterial.Focus()
         End If
     End Sub
 
@@ -451,18 +455,19 @@ Partial Public Class Issueorder
 
             Dim cmd As New MySqlCommand(str, con)
             cmd.Parameters.AddWithValue("@mat", cmbmaterial.Text)
-            Dim rdr As MySqlDataReader = cmd.ExecuteReader()
-            cmbsubmaterial.Items.Clear()
-            Do While rdr.Read()
-                cmbsubmaterial.Items.Add(rdr.GetString(0))
-                ' The autocomplete source is never cleared, so entries from earlier materials stay
-                ' offered.
-                cmbsubmaterial.AutoCompleteCustomSource.Add(rdr.GetString(0))
-            Loop
-            rdr.Close()
+            Using rdr As MySqlDataReader = cmd.ExecuteReader()
+                cmbsubmaterial.Items.Clear()
+                cmbsubmaterial.AutoCompleteCustomSource.Clear()
+                Do While rdr.Read()
+                    cmbsubmaterial.Items.Add(rdr.GetString(0))
+                    ' The autocomplete source is refilled together with the list for the chosen
+                    ' material.
+                    cmbsubmaterial.AutoCompleteCustomSource.Add(rdr.GetString(0))
+                Loop
+            End Using
 
         Catch ex As Exception
-
+            MsgBox("Error while reading data ", MsgBoxStyle.Information, "Error")
         End Try
     End Sub
 
