@@ -99,10 +99,11 @@ Partial Public Class Issueorder
             Dim flagc As Boolean = False
             Dim qnt As Integer = 0
             Dim k As Integer = 0
+            Dim poNo, issueDat, delvDat As String
 
             Try
                 While readerec.Read()
-                    txt.Add(readerec.GetString(6))
+                    If flagc = False Then txt.Add(readerec.GetString(6))
 
 
                     length.Add(readerec.GetString(6))
@@ -115,9 +116,12 @@ Partial Public Class Issueorder
                         stbale = readerec.GetString(7)
                         flagc = True
                     End If
+                    enbale = readerec.GetString(8)
+                    poNo = readerec.GetString(1)
+                    issueDat = readerec.GetString(2)
+                    delvDat = readerec.GetString(9)
                     k += 1
                 End While
-                enbale = readerec.GetString(8)
 
                 list.Items.Add(qnt)
                 ' VB array bounds are upper limits, so this allocates (qnt + 1) by 3 elements and
@@ -143,9 +147,9 @@ Partial Public Class Issueorder
                 list.Items(b).SubItems.Add("")
                 list.Items(b).SubItems.Add("")
 
-                list.Items(b).SubItems(13).Text = readerec.GetString(1)
-                list.Items(b).SubItems.Add(readerec.GetString(2))
-                list.Items(b).SubItems.Add(readerec.GetString(9))
+                list.Items(b).SubItems(13).Text = poNo
+                list.Items(b).SubItems.Add(issueDat)
+                list.Items(b).SubItems.Add(delvDat)
                 readerec.Close()
             Catch ex As Exception
             Finally
@@ -210,13 +214,15 @@ Partial Public Class Issueorder
 
 
             Dim fetch As String
-            ' This query has no per-line key, so every line takes its rate and commission from the
-            ' first matching row.
-            fetch = "select * from isumasterrate where osno=@osno and slipno=@slipno"
+            ' Quality and design come from sub-items 3 and 4, filled by the sheetdetails loop
+            ' above, so each line reads its own rate row.
+            fetch = "select * from isumasterrate where osno=@osno and slipno=@slipno and qlty=@qlty and design=@design"
 
             Dim cmd3 As New MySqlCommand(fetch, con)
             cmd3.Parameters.AddWithValue("@osno", l)
             cmd3.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
+            cmd3.Parameters.AddWithValue("@qlty", list.Items(b).SubItems(3).Text)
+            cmd3.Parameters.AddWithValue("@design", list.Items(b).SubItems(4).Text)
             Dim reader3 As MySqlDataReader = cmd3.ExecuteReader()
             reader3.Read()
             Try
@@ -329,6 +335,7 @@ Partial Public Class Issueorder
 
                 reader.Close()
             Catch ex As Exception
+                MsgBox("Some lines of this slip could not be read: " & ex.Message, MsgBoxStyle.Exclamation, "Incomplete slip")
             Finally
                 reader.Close()
             End Try
@@ -348,6 +355,7 @@ Partial Public Class Issueorder
                 cmdec.Parameters.AddWithValue("@osno", listOsno(i))
                 cmdec.Parameters.AddWithValue("@startbale", CStr(listTNo(i)))
                 Dim readerec As MySqlDataReader = cmdec.ExecuteReader()
+                Try
                 readerec.Read()
                 list.Items.Add(readerec.GetString(3))
 
@@ -372,6 +380,9 @@ Partial Public Class Issueorder
                 list.Items(i).SubItems.Add(readerec.GetString(9))
                 list.Items(i).SubItems.Add(readerec.GetString(3))
                 readerec.Close()
+                Finally
+                    readerec.Close()
+                End Try
 
 
             Next
@@ -504,7 +515,11 @@ Partial Public Class Issueorder
             ' to the contractor ID.
             If CheckBox9.Checked = False Then
 
-                data()
+                Try
+                    data()
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Information, "Slip")
+                End Try
 
             Else
 
