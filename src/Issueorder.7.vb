@@ -8,14 +8,16 @@ Partial Public Class Issueorder
         End If
         Dim rows As Integer = 0
         Dim sstr As String = ""
+        Dim failed As Boolean = False
         For II As Integer = 0 To Me.list.Items.Count - 1
             If Me.list.Items(II).Checked = True Then
                 rows = list.Items(II).SubItems(1).Text.Length
                 sstr = list.Items(II).SubItems(1).Text
                 ' Each step below runs as its own statement with no shared transaction. A failed
-                ' step shows a message and the later steps for the same row still run.
-                Dim startstr As String
-                Dim endstr As String
+                ' issue order update skips the row's later steps; any other failed step shows a
+                ' message and the later steps for the same row still run.
+                Dim startstr As String = Nothing
+                Dim endstr As String = Nothing
                 ' Splits the bale text at its first "-" or "X". For "12-20" the start is "12" and
                 ' the end is "20". With neither separator, both stay Nothing and are saved as
                 ' empty strings.
@@ -47,6 +49,8 @@ Partial Public Class Issueorder
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("unable to save data in issue order", MsgBoxStyle.Information)
+                    failed = True
+                    Continue For
                 End Try
                 Try
                     ' Rate and commission are keyed by slip, order sheet, weaver id, quality and
@@ -64,6 +68,7 @@ Partial Public Class Issueorder
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("unable to save data in issue master rate", MsgBoxStyle.Information)
+                    failed = True
                 End Try
                 Dim str1 As String = "select isueqnty from sheetdetails where tno=@tno and osno=@osno"
                 Dim peilist As Integer = 0
@@ -72,8 +77,8 @@ Partial Public Class Issueorder
                 Dim cmd1 As MySqlCommand
                 Dim dr1 As MySqlDataReader
                 cmd1 = New MySqlCommand(str1, Global.TORVAVIK.components.con)
-                cmd1.Parameters.AddWithValue("@tno", list.Items(ind).SubItems(12).Text)
-                cmd1.Parameters.AddWithValue("@osno", list.Items(ind).SubItems(13).Text)
+                cmd1.Parameters.AddWithValue("@tno", list.Items(II).SubItems(12).Text)
+                cmd1.Parameters.AddWithValue("@osno", list.Items(II).SubItems(13).Text)
                 ' The stored sheet quantity is read before the sheet update, so the change can be
                 ' applied as a difference. If no sheetdetails row matches, GetValue throws.
                 dr1 = cmd1.ExecuteReader
@@ -95,13 +100,14 @@ Partial Public Class Issueorder
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("unable to save data in sheetdetails", MsgBoxStyle.Information)
+                    failed = True
                 End Try
                 Dim st As Integer = 0
 
-                ' Recounts from every issueorder row for this sheet and tno rather than adjusting,
+                ' Recounts from every issueorder row for this sheet rather than adjusting,
                 ' so the order sheet total is rebuilt from the rows written above. Each quantity
                 ' string is converted to Integer when added.
-                Dim str8 As String = "select quantity from issueorder where osno=@osno and tno=@tno"
+                Dim str8 As String = "select quantity from issueorder where osno=@osno"
                 Dim cmd3 As MySqlCommand
                 Dim dr3 As MySqlDataReader
                 cmd3 = New MySqlCommand(str8, Global.TORVAVIK.components.con)
@@ -113,7 +119,7 @@ Partial Public Class Issueorder
                 Loop
                 dr3.Close()
                 Try
-                    ' The total is written by osno alone, even though it was summed for one tno.
+                    ' The total is written by osno alone, summed over all of its tnos.
                     str = "update ordersheet set issueqnty=@issueqnty where osno=@osno "
                     Dim cmd As MySqlCommand
                     cmd = New MySqlCommand(str, Global.TORVAVIK.components.con)
@@ -122,14 +128,17 @@ Partial Public Class Issueorder
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("unable to save data in ordersheet", MsgBoxStyle.Information)
+                    failed = True
                 End Try
 
             End If
 
         Next
-        ' This message shows whether or not any step above failed. The list is then emptied, so
+        ' This message is skipped when any update failed. The list is then emptied, so
         ' the rows must be reloaded before another edit.
-        MsgBox("Stock Updated Successfully.", MsgBoxStyle.Information, "Update")
+        If Not failed Then
+            MsgBox("Stock Updated Successfully.", MsgBoxStyle.Information, "Update")
+        End If
         list.Items.Clear()
     End Function
 
