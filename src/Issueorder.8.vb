@@ -68,6 +68,12 @@ Partial Public Class Issueorder
                 End If
             Next
         Next
+        Dim totalRate As Decimal
+        If Not Decimal.TryParse(txtTotalRate.Text, totalRate) Then
+            MsgBox("Please Enter Total Rate.", MsgBoxStyle.Exclamation, "Total Rate")
+            txtTotalRate.Focus()
+            Exit Function
+        End If
         Dim index1 As Integer
         index1 = List1.Items.Count
         For i = 0 To list.Items.Count - 1
@@ -151,16 +157,16 @@ Partial Public Class Issueorder
                 Next
             End If
         Next
-        ' Exit For is needed: RemoveAt shifts later rows, while the loop bound was fixed at the
+        ' The loop counts down: RemoveAt shifts later rows, while the loop bound was fixed at the
         ' start.
-        For k As Integer = 0 To list.Items.Count - 1
+        For k As Integer = list.Items.Count - 1 To 0 Step -1
             If list.Items(k).Checked Then
                 list.Items.RemoveAt(k)
-                Exit For
             End If
 
         Next
         txtLcno.Text = txtBaleNo.Text
+        Return True
     End Function
 
     Private Sub List1_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles List1.MouseDoubleClick
@@ -185,17 +191,16 @@ Partial Public Class Issueorder
     ''' Reverses an issued carpet, but only while nothing has been received for it. It checks issued
     ''' material, then received quantity, then lowers sheetdetails, deletes the issueorder row, the
     ''' trackbale and carpetno rows and the isudetails row, and lowers ordersheet. Each write has
-    ''' its own Try, so a failed step does not stop the later ones, and steps already run stay
-    ''' applied.
+    ''' its own Try. A failed sheetdetails or issueorder step stops the delete; a later failed
+    ''' step does not stop the ones after it. Steps already run stay applied.
     ''' </summary>
     Private Sub btnPdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPdelete.Click
 
 
         If MsgBox("Are you sure to Delete This Carpet?", MsgBoxStyle.YesNo, "Delete Data") = MsgBoxResult.No Then
         Else
-            ' The message shows only when both fields are blank; one filled field is enough to go
-            ' on.
-            If txtSlipNo.Text = "" And txtId.Text = "" Then
+            ' The message shows when either field is blank; both must be filled to go on.
+            If txtSlipNo.Text = "" Or txtId.Text = "" Then
                 MsgBox("SlipNo or Id is blank,please select it")
             Else
                 Dim fond As Boolean = False
@@ -275,10 +280,13 @@ Partial Public Class Issueorder
                         scqq.Parameters.AddWithValue("@osno", list.Items(ind).SubItems(13).Text)
                         scqq.Parameters.AddWithValue("@tno", list.Items(ind).SubItems(12).Text)
                         sdrq = scqq.ExecuteReader
-                        While sdrq.Read()
-                            i3 = sdrq.GetString(0)
-                        End While
-                        sdrq.Close()
+                        Try
+                            While sdrq.Read()
+                                i3 = sdrq.GetString(0)
+                            End While
+                        Finally
+                            sdrq.Close()
+                        End Try
                         st = "update sheetdetails set isueqnty=@qnty where osno=@osno and tno=@tno"
 
                         cmdd = New MySqlCommand(st, con)
@@ -291,6 +299,7 @@ Partial Public Class Issueorder
                         cmdd.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox("unable to Delete data in sheetdetails", MsgBoxStyle.Information)
+                        Exit Sub
                     End Try
                     Try
                         Dim qr10 As String
@@ -307,15 +316,17 @@ Partial Public Class Issueorder
                         scmd16.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox("unable to Delete data in issue order", MsgBoxStyle.Information)
+                        Exit Sub
                     End Try
                     Dim j1, j2 As Integer
                     Try
 
                         ' txtpBale holds "changed-original". Text before the first "-" goes to j2
                         ' and text after it to j1, e.g. "105-87" gives j2 = 105 and j1 = 87. Both
-                        ' parts must convert to Integer, otherwise the exception is swallowed and
-                        ' neither delete runs. Without a "-", both stay 0 and the deletes match 0.
+                        ' parts must convert to Integer, otherwise a message is shown and neither
+                        ' delete runs. Without a "-", the deletes are skipped.
                         Dim cbrr As String = txtpBale.Text
+                        If InStr(cbrr, "-") = 0 Then Exit Try
                         For i = 1 To cbrr.Length
                             If Mid(cbrr, i, 1) = "-" Then
                                 j2 = Mid(cbrr, 1, i - 1)
@@ -343,7 +354,7 @@ Partial Public Class Issueorder
                         cmd6.ExecuteNonQuery()
 
                     Catch ex As Exception
-
+                        MsgBox("unable to Delete data in trackbale", MsgBoxStyle.Information)
                     End Try
 
                     Try
@@ -360,16 +371,16 @@ Partial Public Class Issueorder
 
                         scmd17.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        MsgBox("unable to Delete data in isudetails", MsgBoxStyle.Information)
                     End Try
 
+                    Dim osRead As Boolean = False
                     Try
                         Dim qr12 As String
                         Dim scmd18 As MySqlCommand
                         Dim sdr8 As MySqlDataReader
 
-                        ' i3 is reset here, so a failed read leaves 0 and the update below writes
-                        ' the negative of txtPqnty.
+                        ' i3 is reset here; the update below runs only when this read succeeds.
                         i3 = 0
                         qr12 = "select issueqnty from ordersheet where osno=@osno"
                         scmd18 = New MySqlCommand(qr12, con)
@@ -379,8 +390,9 @@ Partial Public Class Issueorder
                             i3 = sdr8.GetString(0)
                         End While
                         sdr8.Close()
+                        osRead = True
                     Catch ex As Exception
-
+                        MsgBox("unable to read data in ordersheet", MsgBoxStyle.Information)
                     End Try
 
                     Try
@@ -394,7 +406,7 @@ Partial Public Class Issueorder
                         ' sheetdetails was.
                         cmd19.Parameters.AddWithValue("@qnty", CStr(i3 - txtPqnty.Text))
                         cmd19.Parameters.AddWithValue("@osno", list.Items(ind).SubItems(13).Text)
-                        cmd19.ExecuteNonQuery()
+                        If osRead Then cmd19.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox("unable to Delete data in ordersheet", MsgBoxStyle.Information)
                     End Try
@@ -525,7 +537,7 @@ Partial Public Class Issueorder
                         sdr2.Close()
                         con1.Close()
                     Catch ex As Exception
-                        sdr2.Close()
+                        If sdr2 IsNot Nothing Then sdr2.Close()
                         con1.Close()
                     End Try
                     If found = False Then
@@ -540,7 +552,8 @@ Partial Public Class Issueorder
             sdr.Close()
             Return True
         Catch ex As Exception
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Function
 
