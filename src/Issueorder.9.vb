@@ -96,11 +96,15 @@ Partial Public Class Issueorder
             reader.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         Finally
             reader.Close()
+            If reader1 IsNot Nothing Then reader1.Close()
+            If con1.State = System.Data.ConnectionState.Open Then con1.Close()
         End Try
         'gettign collection no
-        For a As Integer = 0 To feetl.Count - 1
+        ' avrL1 gains its entry last, so it counts only the rows read whole.
+        For a As Integer = 0 To avrL1.Count - 1
             Dim colno As String
             Dim cmd1 As New MySqlCommand("select collectionno from collection where quality=@quality and design=@design and color=@color", con)
             cmd1.Parameters.AddWithValue("@quality", qltyL(a))
@@ -139,7 +143,7 @@ Partial Public Class Issueorder
                 Catch ex As Exception
                     list.Items(a).SubItems.Add(sizeL(a))
                 Finally
-                    khapReader.Close()
+                    If khapReader IsNot Nothing Then khapReader.Close()
                 End Try
 
             End If
