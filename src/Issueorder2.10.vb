@@ -138,12 +138,12 @@ Partial Public Class Issueorder2
 
             msgRet = MsgBox("Are you sure to save data?", MsgBoxStyle.YesNo, "Conformation")
             ' Nothing is saved unless the user answers Yes. Errors from SaveDataorder are
-            ' swallowed by the Catch.
+            ' shown by the Catch.
             If msgRet = MsgBoxResult.Yes Then
                 Call SaveDataorder()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Save Error")
         End Try
     End Sub
 
@@ -165,9 +165,9 @@ Partial Public Class Issueorder2
         rdr = cmd.ExecuteReader
         Try
             While rdr.Read
-                ' With no ORDER BY, temp ends as whichever row the server returns last. A
+                ' temp keeps the highest value read, whatever order the rows arrive in. A
                 ' non-numeric value throws, is caught, and resets temp to 0.
-                temp = rdr.GetString(0)
+                temp = Math.Max(temp, CInt(rdr.GetString(0)))
 
             End While
             rdr.Close()
@@ -175,7 +175,7 @@ Partial Public Class Issueorder2
             rdr.Close()
             temp = 0
         End Try
-        ' No rows or a failed conversion gives 0, so txttno becomes 1; a last tno of 7 gives 8.
+        ' No rows or a failed conversion gives 0, so txttno becomes 1; a highest tno of 7 gives 8.
         temp2 = temp + 1
         txttno.Text = temp2
     End Function
@@ -194,9 +194,9 @@ Partial Public Class Issueorder2
         rdr = cmd.ExecuteReader
         Try
             While rdr.Read
-                ' maxnum keeps the last row returned. If a later row fails to convert, the value
-                ' from the row before it is kept.
-                maxnum = rdr.GetString(0)
+                ' maxnum keeps the highest value read. If a row fails to convert, the highest value
+                ' read before it is kept.
+                maxnum = Math.Max(maxnum, CInt(rdr.GetString(0)))
             End While
             rdr.Close()
         Catch ex As Exception
@@ -204,7 +204,7 @@ Partial Public Class Issueorder2
         Finally
             rdr.Close()
         End Try
-        ' For example, a last endbale of 120 puts 121 in both boxes, and an empty table gives 1.
+        ' For example, a highest endbale of 120 puts 121 in both boxes, and an empty table gives 1.
         ' txtqunt_LostFocus then moves endbal on by the quantity.
         temp = maxnum + 1
         strtbal.Text = temp
@@ -341,8 +341,8 @@ Partial Public Class Issueorder2
 
         For i = 1 To strSize.Length
             If Mid(strSize, i, 1) = "x" Or Mid(strSize, i, 1) = "X" Then
-                ' An x at the very start or end gives an empty side, and empty sides are not
-                ' rejected.
+                ' An x at the very start or end gives an empty side, and empty sides are
+                ' rejected below.
                 first_size = Trim(Mid(strSize, 1, i - 1))
                 second_size = Trim(Mid(strSize, i + 1))
                 find_x = True
@@ -351,6 +351,10 @@ Partial Public Class Issueorder2
         Next
         temp = 0
         If find_x = True Then
+            If first_size = "" Or second_size = "" Then
+                MsgBox("Please Enter Valid Size!", MsgBoxStyle.Critical, "Size Error")
+                Return False
+            End If
 
             For i = 1 To strSize.Length
                 If Mid(strSize, i, 1) = "x" Or Mid(strSize, i, 1) = "X" Then
@@ -380,9 +384,15 @@ Partial Public Class Issueorder2
                     temp = temp + 1
                 End If
             Next
+        Else
+            For i = 1 To strSize.Length
+                If Mid(strSize, i, 1) = "." Then
+                    temp = temp + 1
+                End If
+            Next
         End If
-        ' temp holds the dot count of the second side here. Without an x it is still 0, so input
-        ' with no x always passes.
+        ' temp holds the dot count of the second side here. Without an x it holds the dot count
+        ' of the whole entry.
         If temp > 1 Then
             MsgBox("Please Enter Valid Size!", MsgBoxStyle.Critical, "Size Error")
             Return False
