@@ -99,6 +99,9 @@ Partial Public Class Issueorder2
             Dim firstFlag As Boolean
             Dim qnty As Integer
             Dim n As Integer
+            Dim poNo As String = ""
+            Dim poDat As String = ""
+            Dim poDd As String = ""
 
             qnty = 0
             firstFlag = False
@@ -106,20 +109,23 @@ Partial Public Class Issueorder2
             Try
                 While myReader2.Read()
 
-                    ordLength.Add(myReader2.GetString(6))
                     length.Add(myReader2.GetString(6))
                     ' Quantity is the sum over all rows for this tno, for example 3 + 2 gives 5.
                     qnty = qnty + myReader2.GetValue(3)
                     ' The start bale comes from the first row read for this tno.
                     If firstFlag = False Then
+                        ordLength.Add(myReader2.GetString(6))
                         stbale = myReader2.GetString(7)
                         firstFlag = True
 
                     End If
+                    enbale = myReader2.GetString(8)
+                    poNo = myReader2.GetString(1)
+                    poDat = myReader2.GetString(2)
+                    poDd = myReader2.GetString(9)
                     n = n + 1
                 End While
 
-                enbale = myReader2.GetString(8)
                 list.Items.Add(qnty)
                 ' ReDim discards earlier contents and sizes the array (qnty + 1) by 3, so qnty 5
                 ' gives 6 x 3.
@@ -141,9 +147,9 @@ Partial Public Class Issueorder2
                 list.Items(i).SubItems.Add("") '13
                 ' Placeholders 1 to 13 are added first so that SubItems(13) exists before its text
                 ' is set.
-                list.Items(i).SubItems(13).Text = myReader2.GetString(1) '13
-                list.Items(i).SubItems.Add(myReader2.GetString(2)) '14
-                list.Items(i).SubItems.Add(myReader2.GetString(9)) '15
+                list.Items(i).SubItems(13).Text = poNo '13
+                list.Items(i).SubItems.Add(poDat) '14
+                list.Items(i).SubItems.Add(poDd) '15
                 myReader2.Close()
             Catch ex As Exception
             Finally
@@ -204,13 +210,15 @@ Partial Public Class Issueorder2
 
         For i = 0 To tno.Count() - 1
 
-            ' The query does not filter on tno, so every row gets the rate and commission of the
-            ' first matching record.
-            constr = "select * from isumasterrate where osno=@osno and slipno=@slipno"
+            ' The query matches on the quality and design shown in cells 3 and 4 of each row.
+            constr = "select * from isumasterrate where osno=@osno and slipno=@slipno" & _
+                     " and qlty=@qlty and design=@design"
 
             Dim cmd4 As MySqlCommand = New MySqlCommand(constr, con)
             cmd4.Parameters.AddWithValue("@osno", osno)
             cmd4.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
+            cmd4.Parameters.AddWithValue("@qlty", list.Items(i).SubItems(3).Text)
+            cmd4.Parameters.AddWithValue("@design", list.Items(i).SubItems(4).Text)
             Dim myReader5 As MySqlDataReader = cmd4.ExecuteReader()
             myReader5.Read()
             Try
@@ -308,8 +316,8 @@ Partial Public Class Issueorder2
                 osno.Add(myReader.GetString(0))
                 tno.Add(myReader.GetString(1))
                 design.Add(myReader.GetString(2))
-                ' The string is converted to Integer. A non-numeric value throws into the Catch
-                ' and stops collecting the remaining rows.
+                ' The string is converted to Integer. A non-numeric value throws into the Catch,
+                ' which says the slip is incomplete, and stops collecting the remaining rows.
                 sttbale.Add(myReader.GetString(3))
                 pmode.Add(myReader.GetString(4))
 
@@ -317,12 +325,13 @@ Partial Public Class Issueorder2
 
             myReader.Close()
         Catch ex As Exception
+            MsgBox("Some lines of this slip could not be read: " & ex.Message, MsgBoxStyle.Exclamation, "Incomplete slip")
         Finally
             myReader.Close()
         End Try
 
         i = 0
-        ' This loop has no Try, so a missing row makes GetString throw out of data() and into the
+        ' This loop has no Catch, so a missing row makes GetString throw out of data() and into the
         ' caller.
         For i = 0 To tno.Count() - 1
 
@@ -336,6 +345,7 @@ Partial Public Class Issueorder2
             ' startbale is matched as text, so its format must agree with the stored value.
             cmd2.Parameters.AddWithValue("@startbale", CStr(sttbale(i)))
             Dim myReader2 As MySqlDataReader = cmd2.ExecuteReader()
+            Try
             myReader2.Read()
             list.Items.Add(myReader2.GetString(3))
             list.Items(i).SubItems.Add(sttbale(i) & "-" & myReader2.GetString(8)) '1
@@ -356,6 +366,9 @@ Partial Public Class Issueorder2
             list.Items(i).SubItems.Add(myReader2.GetString(2)) '14
             list.Items(i).SubItems.Add(myReader2.GetString(9)) '15
             myReader2.Close()
+            Finally
+                myReader2.Close()
+            End Try
 
         Next
 
@@ -393,19 +406,19 @@ Partial Public Class Issueorder2
                 list.Items(i).SubItems(7).Text = myReader3.GetString(3) 'RefNo.'7
 
                 If design(i) = "M" Then
-                    CalculateArea(list.Items(Me.i).SubItems(6).Text, "Meter")
+                    CalculateArea(list.Items(i).SubItems(6).Text, "Meter")
                     list.Items(i).SubItems(8).Text = cAREA 'Area
                 ElseIf design(i) = "F" Then
-                    CalculateArea(list.Items(Me.i).SubItems(6).Text, "Feet")
+                    CalculateArea(list.Items(i).SubItems(6).Text, "Feet")
                     list.Items(i).SubItems(8).Text = cAREA 'Area
                 ElseIf design(i) = "Y" Then
-                    CalculateArea(list.Items(Me.i).SubItems(6).Text, "Yard")
+                    CalculateArea(list.Items(i).SubItems(6).Text, "Yard")
                     list.Items(i).SubItems(8).Text = cAREA 'Area
                 ElseIf design(i) = "I" Then
-                    CalculateArea(list.Items(Me.i).SubItems(6).Text, "Inch")
+                    CalculateArea(list.Items(i).SubItems(6).Text, "Inch")
                     list.Items(i).SubItems(8).Text = cAREA 'Area
                 ElseIf design(i) = "P" Then
-                    CalculateArea(list.Items(Me.i).SubItems(6).Text, "Piece")
+                    CalculateArea(list.Items(i).SubItems(6).Text, "Piece")
                     list.Items(i).SubItems(8).Text = cAREA 'Area
                 End If
 
@@ -456,7 +469,12 @@ Partial Public Class Issueorder2
 
         If e.KeyCode = Keys.Enter Then
             ' data() fills list first. CreateAddListHeaders only prepares the columns of List1.
-            data()
+            Try
+                data()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Information, "Slip")
+                Exit Sub
+            End Try
             CreateAddListHeaders()
 
             isSlipNo = True
