@@ -22,6 +22,7 @@ Partial Public Class Issueorder2
         Dim s1 As String = ""
         Dim sb As String
         Dim eb As String
+        Dim failed As Boolean = False
 
 
         For x As Integer = 0 To list.Items.Count - 1
@@ -29,9 +30,10 @@ Partial Public Class Issueorder2
                 len = list.Items(x).SubItems(1).Text.Length
 
                 s1 = list.Items(x).SubItems(1).Text
+                sb = Nothing
+                eb = Nothing
                 ' Splits the bale range at the first "-" or "X", so "12-15" gives sb "12" and eb
-                ' "15". With neither character present, sb and eb keep whatever they held from an
-                ' earlier row, or Nothing, which is sent as "".
+                ' "15". With neither character present, sb and eb stay Nothing, which is sent as "".
                 For i = 1 To len
                     If Mid(list.Items(x).SubItems(1).Text, i, 1) = "-" Or Mid(list.Items(x).SubItems(1).Text, i, 1) = "X" Then
                         sb = Mid(list.Items(x).SubItems(1).Text, 1, i - 1)
@@ -42,8 +44,9 @@ Partial Public Class Issueorder2
 nxt11:
                 'update issue order table
                 Try
-                    ' Each table is updated in its own Try. A failure shows a message and the loop
-                    ' goes on, and updates that already ran stay applied.
+                    ' Each table is updated in its own Try. A failure here skips the row's later
+                    ' steps; any other failure shows a message and the loop goes on. Updates that
+                    ' already ran stay applied.
                     Dim st As String = "update issueorder set quantity=@quantity,startbale=@startbale,endbale=@endbale,dat=@dat,dd=@dd,paymode=@paymode,len=@len where slipno=@slipno and tno=@tno and osno=@osno and id=@id"
                     Dim c As New MySqlCommand(st, con)
                     ' Column map of list: 0 quantity, 3 qlty, 4 design, 6 paymode, 9 knots and
@@ -79,6 +82,8 @@ nxt11:
 
                 Catch ex As Exception
                     MsgBox("unable to save data in issue order", MsgBoxStyle.Information)
+                    failed = True
+                    Continue For
 
 
                 End Try
@@ -101,6 +106,7 @@ nxt11:
 
                 Catch ex As Exception
                     MsgBox("unable to save data in issue master rate", MsgBoxStyle.Information)
+                    failed = True
 
 
                 End Try
@@ -115,14 +121,15 @@ nxt11:
                     c2.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("unable to save data in sheetdetails", MsgBoxStyle.Information)
+                    failed = True
 
 
                 End Try
                 '-------------issue qty from issueorder store in ordersheet-------------
                 Dim sum As Integer = 0
-                ' Sums quantity over every issueorder row for this osno and tno across all slips,
+                ' Sums quantity over every issueorder row for this osno across all tno and slips,
                 ' so ordersheet receives the total issued, not just this slip's share.
-                Dim str2 As String = "select quantity from issueorder where osno=@osno and tno=@tno"
+                Dim str2 As String = "select quantity from issueorder where osno=@osno"
                 Dim d1 As New MySqlCommand(str2, con)
                 d1.Parameters.AddWithValue("@osno", list.Items(x).SubItems(13).Text)
                 d1.Parameters.AddWithValue("@tno", list.Items(x).SubItems(12).Text)
@@ -135,7 +142,7 @@ nxt11:
 
                 Try
                     ' ordersheet is matched on osno only. When several checked rows share an osno,
-                    ' the value left is the sum for the last one processed.
+                    ' each writes the same total for that osno.
                     Dim str3 As String = "update ordersheet set issueqnty=@issueqnty where osno=@osno"
                     Dim c3 As New MySqlCommand(str3, con)
                     c3.Parameters.AddWithValue("@issueqnty", CStr(sum))
@@ -144,16 +151,19 @@ nxt11:
 
                 Catch ex As Exception
                     MsgBox("unable to save data in ordersheet", MsgBoxStyle.Information)
+                    failed = True
                 End Try
             End If
 
 
         Next
 
-        ' This is shown after the loop whatever the per-table messages said, and the list is then
-        ' cleared.
-        MsgBox("Stock Updated Successfully.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Update")
-        list.Items.Clear()
+        ' This is shown after the loop only when no table update failed, and the list is then
+        ' cleared. Otherwise the list is kept so the rows can be updated again.
+        If Not failed Then
+            MsgBox("Stock Updated Successfully.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Update")
+            list.Items.Clear()
+        End If
     End Function
 
     Private Sub btnupdate_Click(sender As System.Object, e As System.EventArgs) Handles btnupdate.Click
@@ -467,6 +477,13 @@ nxtr1wr:
         Next
 
 
+        Dim totalRate As Decimal
+        If Not Decimal.TryParse(txtTotalRate.Text, totalRate) Then
+            MsgBox("Please Enter Total Rate.", vbExclamation, "Total Rate")
+            txtTotalRate.Focus()
+            Exit Function
+        End If
+
         ' id is the index the new List1 row will get. It is not advanced inside the loop, so this
         ' relies on only one row being checked, which btnadd checks before calling.
         Dim id As Integer = List1.Items.Count
@@ -564,6 +581,7 @@ nxtr1wr:
             End If
         Next
         txtLcno.Text = txtBaleNo.Text
+        Return True
     End Function
 
     Private Sub List1_MouseDoubleClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles List1.MouseDoubleClick
