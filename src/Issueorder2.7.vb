@@ -77,12 +77,14 @@ Partial Public Class Issueorder2
                 cmd.Parameters.AddWithValue("@tno", list.Items(ind).SubItems(12).Text)
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                If Not reader.IsClosed Then reader.Close()
                 MsgBox("unable to Delete data in sheetdetails", MsgBoxStyle.Information)
+                Exit Sub
             End Try
             'try deleting from the order issue table
             Try
-                ' Each step sits in its own Try and there is no transaction. A failure only shows
-                ' a message or is ignored, and the later steps still run.
+                ' Each step sits in its own Try and there is no transaction. A failure here shows
+                ' a message and stops the handler before the later steps.
                 sql = "delete from issueorder where slipno=@slipno and tno=@tno and osno=@osno and id=@id and dd=@dd"
                 cmd = New MySql.Data.MySqlClient.MySqlCommand(sql, con)
                 cmd.Parameters.AddWithValue("@slipno", Me.txtSlipNo.Text)
@@ -93,6 +95,7 @@ Partial Public Class Issueorder2
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox("unable to Delete data in issue order", MsgBoxStyle.Information)
+                Exit Sub
             End Try
 
 
@@ -103,8 +106,9 @@ Partial Public Class Issueorder2
                 Dim ab, x As Integer
                 ' txtpBale is read as "changed-original" and split at the first hyphen, for
                 ' example "12 - 345" gives 12 and 345. Non-numeric parts fail the Integer
-                ' conversion, and the bale and carpet deletes below are then skipped. With no
-                ' hyphen at all, both values stay 0.
+                ' conversion, and a message says the bale and carpet records stay. With no
+                ' hyphen at all, the bale and carpet deletes below are skipped.
+                If InStr(track, "-") = 0 Then Exit Try
                 For i = 1 To track.Length
                     If (Mid(track, i, 1)) = "-" Then
                         ab = Mid(track, 1, i - 1)
@@ -126,7 +130,7 @@ Partial Public Class Issueorder2
                 cmd.Parameters.AddWithValue("@carpetno", CStr(x))
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                MsgBox("unable to Delete data in trackbale", MsgBoxStyle.Information)
             End Try
 
             'remove from the materialtable
@@ -141,8 +145,10 @@ Partial Public Class Issueorder2
                 cmd.Parameters.AddWithValue("@id", Me.txtId.Text)
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                MsgBox("unable to Delete data in isudetails", MsgBoxStyle.Information)
             End Try
             'try adjusting in ordersheeeeeet
+            Dim osRead As Boolean = False
             Try
                 reco = 0
                 sql = "select issueqnty from ordersheet where osno=@osno"
@@ -154,8 +160,10 @@ Partial Public Class Issueorder2
                     reco = (reader.GetString(0))
                 Loop
                 reader.Close()
+                osRead = True
             Catch ex As Exception
-
+                If Not reader.IsClosed Then reader.Close()
+                MsgBox("unable to read data in ordersheet", MsgBoxStyle.Information)
             End Try
             Try
                 sql = "update ordersheet set issueqnty=@issueqnty where osno=@osno "
@@ -164,7 +172,7 @@ Partial Public Class Issueorder2
                 ' used for sheetdetails.
                 cmd.Parameters.AddWithValue("@issueqnty", CStr(reco - Me.txtPqnty.Text))
                 cmd.Parameters.AddWithValue("@osno", list.Items(ind).SubItems(13).Text)
-                cmd.ExecuteNonQuery()
+                If osRead Then cmd.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox("unable to Delete data in ordersheet", MsgBoxStyle.Information)
             End Try
@@ -271,7 +279,7 @@ Partial Public Class Issueorder2
                         drd_check_amendment.Close()
                         con1.Close()
                     Catch ex As Exception
-                        drd_check_amendment.Close()
+                        If drd_check_amendment IsNot Nothing Then drd_check_amendment.Close()
                         con1.Close()
                     End Try
                     ' One matching received row is enough to count the order as deposited.
@@ -288,7 +296,8 @@ Partial Public Class Issueorder2
         Catch ex As Exception
             ' After an exception the function reaches End Function without a Return, so it returns
             ' False.
-            drd_order_status.Close()
+            If drd_order_status IsNot Nothing Then drd_order_status.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Function
     Private Sub txtqltchng_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtqltchng.TextChanged
@@ -392,8 +401,8 @@ Partial Public Class Issueorder2
         Try
             Dim ourqnty, issuequnty As Integer
             Do While reader.Read
-                ' GetInt16 throws above 32767. The empty Catch then stops reading, and only the
-                ' rows collected so far are shown.
+                ' GetInt16 throws above 32767. The Catch then shows the error and stops reading,
+                ' and only the rows collected so far are shown.
                 ourqnty = reader.GetInt16(5)
                 issuequnty = reader.GetInt16(7)
 
@@ -446,6 +455,8 @@ Partial Public Class Issueorder2
             reader.Close()
 
         Catch ex As Exception
+            If con1.State <> System.Data.ConnectionState.Closed Then con1.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         Finally
             reader.Close()
 
@@ -453,7 +464,7 @@ Partial Public Class Issueorder2
 
 
         ' list was cleared at the start, so list.Items(i) is the item added in this pass.
-        For i As Integer = 0 To quant.Count - 1
+        For i As Integer = 0 To commL.Count - 1
             Dim cmcol As MySql.Data.MySqlClient.MySqlCommand
             Dim rcol As MySql.Data.MySqlClient.MySqlDataReader
             Dim colid As String
@@ -500,7 +511,7 @@ Partial Public Class Issueorder2
                 Catch ex As Exception
                     list.Items(i).SubItems.Add(sizeL(i))
                 Finally
-                    siz_reader.Close()
+                    If siz_reader IsNot Nothing Then siz_reader.Close()
                 End Try
             End If
             list.Items(i).SubItems.Add(sizeList(i))
