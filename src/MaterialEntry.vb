@@ -168,13 +168,14 @@ Public Class MaterialEntry
 
         Me.cmbsubmaterial.Items.Clear()
         Dim query As String = "select distinct(submaterial) from materials where material=@material"
+        Dim reader As MySqlDataReader = Nothing
 
         Try
             Dim comd As MySqlCommand
             comd = New MySqlCommand(query, con)
             comd.Parameters.AddWithValue("@material", Me.txtmaterial.Text)
             Me.cmbsubmaterial.Items.Clear()
-            Dim reader As MySqlDataReader = comd.ExecuteReader
+            reader = comd.ExecuteReader
             While reader.Read()
                 Me.cmbsubmaterial.Items.Add(reader.GetString(0))
 
@@ -184,6 +185,8 @@ Public Class MaterialEntry
 
             reader.Close()
         Catch ex As Exception
+        Finally
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
