@@ -6,7 +6,7 @@ Imports Microsoft.Office.Interop
 ''' </summary>
 Public Class MaterialSetting
     ''' <summary>
-    ''' Number of rows that came from the database in the last read_set. save_Data inserts only rows
+    ''' Number of list rows already stored, set by read_set and the listings. save_Data inserts only rows
     ''' from this index on and treats earlier rows as already stored.
     ''' </summary>
     Dim gcount As Integer = 0
@@ -184,8 +184,10 @@ Public Class MaterialSetting
             Dim da As MySqlDataReader
             da = cmd.ExecuteReader
             While da.Read
-                cmbsubmat.Items.Add(da.GetString(0))
-                cmbsubmat.AutoCompleteCustomSource.Add(da.GetString(0))
+                If Not da.IsDBNull(0) Then
+                    cmbsubmat.Items.Add(da.GetString(0))
+                    cmbsubmat.AutoCompleteCustomSource.Add(da.GetString(0))
+                End If
             End While
             da.Close()
         Catch ex As Exception
@@ -348,10 +350,13 @@ Public Class MaterialSetting
                     s2.Parameters.AddWithValue("@wastage", listcollist.Items(y).SubItems(4).Text)
                     s2.ExecuteNonQuery()
                 End If
+                ' Rows already inserted are not inserted again on the next save.
+                gcount = y + 1
             Next
             MsgBox("Data saved sucessfuly", MsgBoxStyle.Information, "Data Saved")
             ' The list is cleared only after every insert has succeeded.
             listcollist.Items.Clear()
+            gcount = 0
             load_Cmbcolor()
             load_Cmbsubmat()
             btnsave.Enabled = False
@@ -388,8 +393,10 @@ Public Class MaterialSetting
             Dim da As MySqlDataReader
             da = cmd.ExecuteReader
             While da.Read
-                cmbsubmat.Items.Add(da.GetString(0))
-                cmbsubmat.AutoCompleteCustomSource.Add(da.GetString(0))
+                If Not da.IsDBNull(0) Then
+                    cmbsubmat.Items.Add(da.GetString(0))
+                    cmbsubmat.AutoCompleteCustomSource.Add(da.GetString(0))
+                End If
             End While
             da.Close()
         Catch ex As Exception
@@ -598,9 +605,10 @@ Public Class MaterialSetting
             End If
 
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
 
         End Try
+        gcount = listcollist.Items.Count
     End Function
 
     Private Sub txtqlty_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtqlty.KeyDown
@@ -717,9 +725,10 @@ Public Class MaterialSetting
             End If
 
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
 
         End Try
+        gcount = listcollist.Items.Count
     End Function
 
     Private Sub txtdsgn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtdsgn.KeyDown
@@ -837,7 +846,7 @@ Public Class MaterialSetting
             End If
 
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
 
         End Try
     End Function
@@ -886,11 +895,13 @@ Public Class MaterialSetting
     ''' </summary>
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         listcollist.Items.Clear()
+        gcount = 0
 
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         listcollist.Items.Clear()
+        gcount = 0
 
     End Sub
 
@@ -917,7 +928,7 @@ Public Class MaterialSetting
             End While
             da.Close()
         Catch ex As Exception
-            da.Close()
+            If da IsNot Nothing Then da.Close()
         End Try
     End Function
 
@@ -990,9 +1001,14 @@ Public Class MaterialSetting
                 Exit Sub
             End If
             Dim sampl_wt, p2, p1 As Decimal
-            ' CDec throws on text that is not a number, and nothing here catches it.
-            p1 = CDec(TextBox1.Text)
-            p2 = CDec(TextBox2.Text)
+            ' CDec throws on text that is not a number, and the calculation is then skipped.
+            Try
+                p1 = CDec(TextBox1.Text)
+                p2 = CDec(TextBox2.Text)
+            Catch ex As Exception
+                MsgBox("Please enter percent Quantity.", MsgBoxStyle.Information, "Qnty Required.")
+                Exit Sub
+            End Try
             sampl_wt = 0
             sampl_wt = (p2 * p1) / 100
             sampl_wt = Format(sampl_wt, "0.000")
@@ -1061,8 +1077,8 @@ Public Class MaterialSetting
         shXL.Cells(2, 1) = CompanyAddress1
         shXL.Cells(3, 1) = "Material Setting Report"
         ' Only quality alone, design alone, size alone, or quality with design get their own
-        ' query. Every other mix falls to the last branch, which filters by all three fields, so
-        ' an empty field there matches only rows with an empty value.
+        ' query. Every other mix falls to the last branch, which filters by size, and by quality
+        ' and design only where they are given.
         If txtqlty.Text <> "" And txtdsgn.Text = "" And txtcolor.Text = "" Then
             ST = "select distinct(quality) from " & table & " where quality=@quality"
         ElseIf txtqlty.Text = "" And txtdsgn.Text <> "" And txtcolor.Text = "" Then
@@ -1072,7 +1088,7 @@ Public Class MaterialSetting
         ElseIf txtqlty.Text <> "" And txtdsgn.Text <> "" And txtcolor.Text = "" Then
             ST = "select distinct(quality) from " & table & " where quality=@quality and design=@design"
         Else
-            ST = "select distinct(quality) from " & table & " where quality=@quality  and design=@design and color=@color"
+            ST = "select distinct(quality) from " & table & " where (@quality='' or quality=@quality) and (@design='' or design=@design) and color=@color"
         End If
         cmd = New MySqlCommand(ST, con)
         cmd.Parameters.AddWithValue("@quality", txtqlty.Text)
@@ -1094,7 +1110,7 @@ Public Class MaterialSetting
                     ElseIf txtqlty.Text <> "" And txtdsgn.Text <> "" And txtcolor.Text = "" Then
                         ST1 = "select distinct(design) from " & table & " where quality=@quality and design=@design"
                     Else
-                        ST1 = "select distinct(design) from " & table & " where quality=@quality  and design=@design and color=@color"
+                        ST1 = "select distinct(design) from " & table & " where quality=@quality and (@design='' or design=@design) and color=@color"
 
                     End If
                     cmd1 = New MySqlCommand(ST1, con1)
