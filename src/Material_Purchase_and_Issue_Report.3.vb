@@ -19,8 +19,8 @@ Partial Public Class Material_Purchase_and_Issue_Report
     End Structure
 
     ''' <summary>
-    ''' Fills the report template beside the executable and saves a timestamped copy. Open is
-    ''' outside any Try, so a missing template raises to the caller.
+    ''' Fills the report template beside the executable and saves a timestamped copy. If Open
+    ''' fails, Excel is quit and the error raises to the caller.
     ''' </summary>
     Function print() As Boolean
         Dim oExcel As Excel.Application
@@ -29,7 +29,13 @@ Partial Public Class Material_Purchase_and_Issue_Report
         Dim i, y, c As Integer
         Dim tot As Double = 0.0
         oExcel = New Excel.Application
-        oBook = oExcel.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\mat_pur_iss_report.xls")
+        Try
+            oBook = oExcel.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\mat_pur_iss_report.xls")
+        Catch
+            oExcel.Quit()
+            releaseObject(oExcel)
+            Throw
+        End Try
         oSheet = oBook.Worksheets("sheet1")
         ' Data rows start at row 7, under the headings in row 6.
         y = 7
