@@ -65,6 +65,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
 
                 DR = da2.ExecuteReader
                 cmbitem.Items.Clear()
+                cmbitem.AutoCompleteCustomSource.Clear()
                 While DR.Read
                     cmbitem.Items.Add(DR.GetString(0))
                     cmbitem.AutoCompleteCustomSource.Add(DR.GetString(0))
@@ -73,7 +74,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
                 ' allows only one open reader per connection.
                 DR.Close()
             Catch ex As Exception
-                DR.Close()
+                If DR IsNot Nothing Then DR.Close()
             End Try
             Try
                 ' Sub-materials are read over con2, which this block opens itself and closes on
@@ -85,6 +86,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
 
                 DR = da2.ExecuteReader
                 cmbsubitem.Items.Clear()
+                cmbsubitem.AutoCompleteCustomSource.Clear()
                 While DR.Read
                     cmbsubitem.Items.Add(DR.GetString(0))
                     cmbsubitem.AutoCompleteCustomSource.Add(DR.GetString(0))
@@ -93,7 +95,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
                 DR.Close()
                 con2.Close()
             Catch ex As Exception
-                DR.Close()
+                If DR IsNot Nothing Then DR.Close()
                 con2.Close()
             End Try
         End If
@@ -130,7 +132,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
             End While
             DR.Close()
         Catch ex As Exception
-            DR.Close()
+            If DR IsNot Nothing Then DR.Close()
         End Try
 
     End Sub
@@ -158,7 +160,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
             DR.Close()
 
         Catch ex As Exception
-            DR.Close()
+            If DR IsNot Nothing Then DR.Close()
         End Try
 
     End Function
@@ -192,13 +194,14 @@ Partial Public Class Material_Purchase_and_Issue_Report
 
             DR = da2.ExecuteReader
             cmbitem.Items.Clear()
+            cmbitem.AutoCompleteCustomSource.Clear()
             While DR.Read
                 cmbitem.Items.Add(DR.GetString(0))
                 cmbitem.AutoCompleteCustomSource.Add(DR.GetString(0))
             End While
             DR.Close()
         Catch ex As Exception
-            DR.Close()
+            If DR IsNot Nothing Then DR.Close()
         End Try
         Try
             Dim sql As String = "select distinct(design) from finiss order by design"
@@ -207,6 +210,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
 
             DR = da2.ExecuteReader
             cmbsubitem.Items.Clear()
+            cmbsubitem.AutoCompleteCustomSource.Clear()
             While DR.Read
                 cmbsubitem.Items.Add(DR.GetString(0))
                 cmbsubitem.AutoCompleteCustomSource.Add(DR.GetString(0))
@@ -215,7 +219,7 @@ Partial Public Class Material_Purchase_and_Issue_Report
             DR.Close()
 
         Catch ex As Exception
-            DR.Close()
+            If DR IsNot Nothing Then DR.Close()
         End Try
 
     End Function
