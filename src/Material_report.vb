@@ -689,7 +689,7 @@ end2:
                             Try
                                 stock_qty = stock_qty + dr1.GetValue(0)
                             Catch ex As Exception
-                                stock_qty = 0
+                                MsgBox("Quantity for challan " & dr.GetString(0) & " could not be read: " & ex.Message)
                             End Try
                         End While
                         dr1.Close()
@@ -757,18 +757,23 @@ end2:
                     con1.Open()
                     stock_qty = 0
 
-                    quer = "select quantity from creditmaterial where dat=@dat and material=@material and challan=@challan"
+                    If ComboBox5.Text = "" Then
+                        quer = "select quantity from creditmaterial where dat=@dat and material=@material and challan=@challan"
+                    Else
+                        quer = "select quantity from creditmaterial where dat=@dat and material=@material and challan=@challan and id=@id"
+                    End If
                     da1 = New MySqlCommand(quer, con1)
                     da1.Parameters.AddWithValue("@dat", item_ar(array))
                     da1.Parameters.AddWithValue("@material", cmbodrno.Text)
                     da1.Parameters.AddWithValue("@challan", dr.GetString(0))
+                    da1.Parameters.AddWithValue("@id", ComboBox5.Text)
                     dr1 = da1.ExecuteReader
                     Try
                         While dr1.Read
                             Try
                                 stock_qty = stock_qty + dr1.GetValue(0)
                             Catch ex As Exception
-                                stock_qty = 0
+                                MsgBox("Quantity for challan " & dr.GetString(0) & " could not be read: " & ex.Message)
                             End Try
                         End While
                         dr1.Close()
@@ -780,11 +785,16 @@ end2:
 
                     Try
                         con1.Open()
-                        quer = "select * from creditmaterial where dat=@dat and material=@material and challan=@challan"
+                        If ComboBox5.Text = "" Then
+                            quer = "select * from creditmaterial where dat=@dat and material=@material and challan=@challan"
+                        Else
+                            quer = "select * from creditmaterial where dat=@dat and material=@material and challan=@challan and id=@id"
+                        End If
                         da1 = New MySqlCommand(quer, con1)
                         da1.Parameters.AddWithValue("@dat", item_ar(array))
                         da1.Parameters.AddWithValue("@material", cmbodrno.Text)
                         da1.Parameters.AddWithValue("@challan", dr.GetString(0))
+                        da1.Parameters.AddWithValue("@id", ComboBox5.Text)
                         dr1 = da1.ExecuteReader
                         While dr1.Read
                             ListView3.Items.Add(dr1.GetString(8))
@@ -1042,7 +1052,7 @@ end2:
     ''' <summary>
     ''' Opens the Mat_Report.xls template, writes the title and filter labels, and copies ListView3
     ''' into the sheet. It then saves a copy under Common Files\XL_Report. Any exception, including
-    ''' a missing template or sheet, is caught with no message to the user.
+    ''' a missing template or sheet, is caught and its message shown to the user.
     ''' </summary>
     Function print() As Boolean
 
@@ -1105,9 +1115,14 @@ end2:
                 releaseObject(xlApp)
                 releaseObject(xlWorkBook)
                 releaseObject(xlWorkSheet)
+                Return True
             Catch ex As Exception
+                MsgBox(ex.Message)
+                Return False
             End Try
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Return False
         End Try
     End Function
 
