@@ -68,6 +68,9 @@ Partial Public Class OrderIssRecReport
             dsr = ""
             ListView3.Items.Add(rdr.GetString(2))
             dsr = rdr.GetString(7)
+            tqly = ""
+            tdesign = ""
+            sslipno = ""
             ' con1 is opened per row and closed on both the success and the Catch path, so it can
             ' be opened again for the rate lookup below.
             con1.Open()
@@ -81,8 +84,8 @@ Partial Public Class OrderIssRecReport
                 v = True
             End While
 
-            ' If any read here fails, the Catch pads the row with five dashes. This keeps later
-            ' columns at the same index as in rows that succeeded.
+            ' If any read here fails, the Catch pads the row with dashes up to the area column.
+            ' This keeps later columns at the same index as in rows that succeeded.
             Try
                 ListView3.Items.Item(tll).SubItems.Add(rrd.GetString(14))
                 ListView3.Items.Item(tll).SubItems.Add(rrd.GetString(2))
@@ -128,11 +131,9 @@ Partial Public Class OrderIssRecReport
                 rrd.Close()
                 con1.Close()
             Catch ex As Exception
-                ListView3.Items.Item(tll).SubItems.Add("-")
-                ListView3.Items.Item(tll).SubItems.Add("-")
-                ListView3.Items.Item(tll).SubItems.Add("-")
-                ListView3.Items.Item(tll).SubItems.Add("-")
-                ListView3.Items.Item(tll).SubItems.Add("-")
+                Do While ListView3.Items.Item(tll).SubItems.Count < 7
+                    ListView3.Items.Item(tll).SubItems.Add("-")
+                Loop
 
                 rrd.Close()
                 con1.Close()
@@ -256,6 +257,7 @@ Partial Public Class OrderIssRecReport
         cmd.Parameters.AddWithValue("@osno", cmbodrno.Text)
         rdr = cmd.ExecuteReader
 
+        Try
         While rdr.Read
             ' With no radio button checked, received column 12 must fall in the range.
             ' RadioButton1 also needs column 5 in the range, and column 12 between Datfrom and
@@ -329,7 +331,7 @@ Partial Public Class OrderIssRecReport
 
             ListView3.Items.Item(tll).SubItems.Add("-")
             ' npcs keeps the piece count for the amount calculation below.
-            npcs = rdr.GetString(7)
+            If IsNumeric(rdr.GetString(7)) Then npcs = rdr.GetString(7)
             ListView3.Items.Item(tll).SubItems.Add(rdr.GetString(8))
             ListView3.Items.Item(tll).SubItems.Add("-")
 
@@ -338,19 +340,19 @@ Partial Public Class OrderIssRecReport
             tqly = ""
             design = ""
             ssslipno = ""
+            pcsio = ""
             ddf = "select * from sheetdetails where osno=@osno and tno=@tno"
             cm = New MySqlCommand(ddf, con1)
             cm.Parameters.AddWithValue("@osno", rdr.GetString(1))
             cm.Parameters.AddWithValue("@tno", rdr.GetString(4))
             rd = cm.ExecuteReader
             While rd.Read
+                tqly = rd.GetString(14)
+                design = rd.GetString(2)
+                pcsio = rd.GetString(4)
             End While
-            tqly = rd.GetString(14)
-            design = rd.GetString(2)
             ' The rate lookup for a received item uses the slip number from received column 2.
             ssslipno = rdr.GetString(2)
-
-            pcsio = rd.GetString(4)
             rd.Close()
             ListView3.Items.Item(tll).SubItems(1).Text = tqly
             ListView3.Items.Item(tll).SubItems(2).Text = pcsio
@@ -383,9 +385,9 @@ Partial Public Class OrderIssRecReport
                 rd.Close()
                 con1.Close()
             Catch ex As Exception
-                ' When no rate is found, rate, weaving amount and total all show "0". An extra "0"
-                ' cell takes the place of the Ch.No value.
-                ListView3.Items.Item(tll).SubItems.Add("0")
+                ' When no rate is found, rate, weaving amount and total all show "0". A "0" cell
+                ' takes the place of the Ch.No value only when the Try failed before adding it.
+                If ListView3.Items.Item(tll).SubItems.Count < 12 Then ListView3.Items.Item(tll).SubItems.Add("0")
                 ListView3.Items.Item(tll).SubItems(8).Text = "0"
                 ListView3.Items.Item(tll).SubItems(10).Text = "0"
                 ListView3.Items.Item(tll).SubItems(7).Text = "0"
@@ -398,17 +400,24 @@ Partial Public Class OrderIssRecReport
 
             ' Pieces go into ttarea, area into tweig1, weight into weig2, weaving amount into
             ' ttwt, penalty into tweig3 and total into tweig2.
-            tweig1 = tweig1 + ListView3.Items.Item(tll).SubItems(5).Text
+            Try
+                tweig1 = tweig1 + ListView3.Items.Item(tll).SubItems(5).Text
+            Catch ex As Exception
+            End Try
             tweig2 = tweig2 + ListView3.Items.Item(tll).SubItems(10).Text
             tweig3 = tweig3 + ListView3.Items.Item(tll).SubItems(9).Text
             weig2 = weig2 + ListView3.Items.Item(tll).SubItems(6).Text
-            ttarea = ttarea + ListView3.Items.Item(tll).SubItems(4).Text
+            If IsNumeric(ListView3.Items.Item(tll).SubItems(4).Text) Then ttarea = ttarea + ListView3.Items.Item(tll).SubItems(4).Text
             ttwt = ttwt + ListView3.Items.Item(tll).SubItems(8).Text
 
             tll = tll + 1
             tnoitem = tnoitem + 1
         End While
-        rdr.Close()
+        Finally
+            rdr.Close()
+            If rd IsNot Nothing Then rd.Close()
+            con1.Close()
+        End Try
 
         ' The total row lines up with the Rec.Date header: pieces at 4, area at 5, weight at 6,
         ' weaving amount at 8, penalty at 9 and total at 10.
