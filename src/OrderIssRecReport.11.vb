@@ -106,27 +106,35 @@ Partial Public Class OrderIssRecReport
                     con2.Close()
 
                 Catch ex As Exception
-                    ' Closing here lets the next row's con2.Open succeed. A failed lookup leaves
-                    ' totReAmount at whatever was summed so far.
+                    ' con2 and the outer reader are closed and the error is passed on, so a
+                    ' failed lookup stops the report instead of leaving a partial received sum.
                     con2.Close()
+                    RDR.Close()
+                    Throw
                 End Try
                 Dim totIssueAmount As Integer
-                con2.Open()
-                totIssueAmount = 0
-                str = "select quantity from issueorder where id=@id and slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
-                cm1 = New MySqlCommand(str, con2)
-                cm1.Parameters.AddWithValue("@id", RDR.GetString(0))
-                cm1.Parameters.AddWithValue("@slipno", RDR.GetString(5))
-                cm1.Parameters.AddWithValue("@osno", cmbodrno.Text)
-                cm1.Parameters.AddWithValue("@tno", RDR.GetString(4))
-                cm1.Parameters.AddWithValue("@dat", alChallanNo.Item(j))
-                Dim RDR8 As MySqlDataReader
-                RDR8 = cm1.ExecuteReader
-                Do While RDR8.Read
-                    totIssueAmount = totIssueAmount + RDR8.GetString(0)
-                Loop
-                RDR8.Close()
-                con2.Close()
+                Try
+                    con2.Open()
+                    totIssueAmount = 0
+                    str = "select quantity from issueorder where id=@id and slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
+                    cm1 = New MySqlCommand(str, con2)
+                    cm1.Parameters.AddWithValue("@id", RDR.GetString(0))
+                    cm1.Parameters.AddWithValue("@slipno", RDR.GetString(5))
+                    cm1.Parameters.AddWithValue("@osno", cmbodrno.Text)
+                    cm1.Parameters.AddWithValue("@tno", RDR.GetString(4))
+                    cm1.Parameters.AddWithValue("@dat", alChallanNo.Item(j))
+                    Dim RDR8 As MySqlDataReader
+                    RDR8 = cm1.ExecuteReader
+                    Do While RDR8.Read
+                        totIssueAmount = totIssueAmount + RDR8.GetString(0)
+                    Loop
+                    RDR8.Close()
+                    con2.Close()
+                Catch ex As Exception
+                    con2.Close()
+                    RDR.Close()
+                    Throw
+                End Try
                 ' Outstanding balance, e.g. issued 10 and received 4 gives 6. Only an exact zero
                 ' drops the row, so a negative balance is still listed.
                 ttlReAmount = totIssueAmount - totReAmount
@@ -135,6 +143,9 @@ Partial Public Class OrderIssRecReport
                 End If
                 ListView3.Items.Add(RDR.GetString(2))
                 supprize = RDR.GetString(7)
+                itid = ""
+                itmname = ""
+                slp = ""
                 con1.Open()
                 temp = "select * from sheetdetails where osno=@osno and tno=@tno"
                 cmd = New MySqlCommand(temp, con1)
@@ -192,13 +203,11 @@ Partial Public Class OrderIssRecReport
                     rdr5.Close()
                     con1.Close()
                 Catch
-                    ' Dashes make the totals below fail to convert, so this row adds nothing to
-                    ' them.
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
+                    ' Dashes fill the row up to the area column, so later columns keep their
+                    ' places; they fail to convert, so this row adds nothing to the totals below.
+                    Do While ListView3.Items(i).SubItems.Count < 7
+                        ListView3.Items(i).SubItems.Add("-")
+                    Loop
                     ' Closing con1 here lets the rate lookup below reopen it.
                     rdr5.Close()
                     con1.Close()
