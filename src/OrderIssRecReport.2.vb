@@ -69,6 +69,9 @@ Partial Public Class OrderIssRecReport
                 End If
             End If
             chkid = ""
+            strQ = ""
+            strD = ""
+            strS = ""
             ListView3.Items.Add(dr.GetString(2))
             chkid = dr.GetString(7)
             ' A second connection is needed because con is busy with the open reader dr, and a
@@ -128,11 +131,9 @@ Partial Public Class OrderIssRecReport
                 dr1.Close()
                 con1.Close()
             Catch ex As Exception
-                ListView3.Items(j).SubItems.Add("-")
-                ListView3.Items(j).SubItems.Add("-")
-                ListView3.Items(j).SubItems.Add("-")
-                ListView3.Items(j).SubItems.Add("-")
-                ListView3.Items(j).SubItems.Add("-")
+                Do While ListView3.Items(j).SubItems.Count < 7
+                    ListView3.Items(j).SubItems.Add("-")
+                Loop
                 ' Both paths close dr1 and con1; otherwise the con1.Open for the rate lookup below
                 ' would throw.
                 dr1.Close()
@@ -180,7 +181,7 @@ Partial Public Class OrderIssRecReport
             itm = itm + 1
             ' In the issued layout, index 6 is the area cell and index 5 the pieces cell. A pieces
             ' cell that does not convert is left out of OKT by the empty catch.
-            areaTot = areaTot + ListView3.Items(j).SubItems(6).Text
+            If ListView3.Items(j).SubItems(6).Text <> "-" Then areaTot = areaTot + ListView3.Items(j).SubItems(6).Text
             Try
                 OKT = OKT + ListView3.Items(j).SubItems(5).Text
             Catch ex As Exception
@@ -252,6 +253,7 @@ Partial Public Class OrderIssRecReport
         cmd = New MySqlCommand(str, con)
         cmd.Parameters.AddWithValue("@id", ComboBox5.Text)
         dr = cmd.ExecuteReader()
+        Try
         Do While dr.Read
             ' With neither radio button checked, only column 12 is filtered. RadioButton1 also
             ' requires column 12 to fall between Datfrom and column 5. RadioButton2 requires
@@ -320,9 +322,9 @@ Partial Public Class OrderIssRecReport
             ' rate lookup fills them, together with index 10 (Tot.Amt.) added below.
             ListView3.Items(j).SubItems.Add("-")
             ListView3.Items(j).SubItems.Add("-")
-            ' Pieces must be integer text, because PAL is an Integer and is used as the multiplier
-            ' in the amount.
-            PAL = dr.GetString(7)
+            ' PAL is an Integer and is used as the multiplier in the amount; pieces that are not
+            ' numeric leave it at 0.
+            If IsNumeric(dr.GetString(7)) Then PAL = dr.GetString(7)
             ListView3.Items(j).SubItems.Add(dr.GetString(8))
             ListView3.Items(j).SubItems.Add("-")
             con1.Open()
@@ -335,10 +337,10 @@ Partial Public Class OrderIssRecReport
             cmd1.Parameters.AddWithValue("@tno", dr.GetString(4))
             dr1 = cmd1.ExecuteReader()
             Do While dr1.Read
+                slipno = dr1.GetString(4)
+                strQ = dr1.GetString(14)
+                strD = dr1.GetString(2)
             Loop
-            slipno = dr1.GetString(4)
-            strQ = dr1.GetString(14)
-            strD = dr1.GetString(2)
             strS = dr.GetString(2)
             dr1.Close()
 
@@ -373,7 +375,7 @@ Partial Public Class OrderIssRecReport
                 dr1.Close()
                 con1.Close()
             Catch ex As Exception
-                ListView3.Items(j).SubItems.Add("0")
+                If ListView3.Items(j).SubItems.Count < 12 Then ListView3.Items(j).SubItems.Add("0")
                 ListView3.Items(j).SubItems(8).Text = "0"
                 ListView3.Items(j).SubItems(10).Text = "0"
                 ListView3.Items(j).SubItems(7).Text = "0"
@@ -387,18 +389,22 @@ Partial Public Class OrderIssRecReport
             ' Totals read cells by index, so these must match the header: 5 Area, 10 Tot.Amt., 9
             ' Penality, 6 Weight, 4 Pcs. and 8 Wev.Amt. The catch above writes "0" into the amount
             ' cells so they still convert.
-            areaTot = areaTot + ListView3.Items(j).SubItems(5).Text
+            If ListView3.Items(j).SubItems(5).Text <> "-" Then areaTot = areaTot + ListView3.Items(j).SubItems(5).Text
             Tamt = Tamt + ListView3.Items(j).SubItems(10).Text
             ToTamt = ToTamt + ListView3.Items(j).SubItems(9).Text
             amtper = amtper + ListView3.Items(j).SubItems(6).Text
-            OKT = OKT + ListView3.Items(j).SubItems(4).Text
+            If IsNumeric(ListView3.Items(j).SubItems(4).Text) Then OKT = OKT + ListView3.Items(j).SubItems(4).Text
             AMTw = AMTw + ListView3.Items(j).SubItems(8).Text
 
             j = j + 1
             itm = itm + 1
 4:
         Loop
-        dr.Close()
+        Finally
+            dr.Close()
+            If dr1 IsNot Nothing Then dr1.Close()
+            con1.Close()
+        End Try
         ListView3.Items.Add("Total.")
         ListView3.Items(j).BackColor = Color.LightSkyBlue
         ListView3.Items(j).SubItems.Add(CStr(itm) & "  Items")
