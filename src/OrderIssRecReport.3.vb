@@ -81,9 +81,9 @@ Partial Public Class OrderIssRecReport
                 End If
                 paymnt = ""
                 Try
-                    ' Reset per issued line. If the received lookup fails, ddqty stays at what
-                    ' was summed so far, and with no match the whole issued quantity counts as
-                    ' pending.
+                    ' Reset per issued line. With no match the whole issued quantity counts as
+                    ' pending. If a lookup fails, con2 and rd1 are closed and the error is passed
+                    ' on.
                     ddqty = 0
                     Try
 
@@ -108,6 +108,7 @@ Partial Public Class OrderIssRecReport
                         con2.Close()
                     Catch ex As Exception
                         con2.Close()
+                        Throw
                     End Try
 
                     con2.Open()
@@ -136,7 +137,9 @@ Partial Public Class OrderIssRecReport
                     qbal = aqty_iss - ddqty
 
                 Catch ex As Exception
-
+                    con2.Close()
+                    rd1.Close()
+                    Throw
                 End Try
 
                 If qbal = 0 Then
@@ -148,6 +151,9 @@ Partial Public Class OrderIssRecReport
                     ListView3.Items.Add(dats(iss_indx))
 
                     qt = rd1.GetString(7)
+                    qlty = ""
+                    design = ""
+                    slipno = ""
 
                     'find qlty ans meter
                     con1.Open()
@@ -212,13 +218,14 @@ Partial Public Class OrderIssRecReport
                         rd.Close()
                         con1.Close()
                     Catch ex As Exception
-                        ' Five placeholders stand in for size, pending quantity and area, so
-                        ' later columns keep their positions.
-                        ListView3.Items(index).SubItems.Add("-")
-                        ListView3.Items(index).SubItems.Add("-")
-                        ListView3.Items(index).SubItems.Add("-")
-                        ListView3.Items(index).SubItems.Add("-")
-                        ListView3.Items(index).SubItems.Add("-")
+                        ' Dashes stand in for whichever of quality, design, colour and size are
+                        ' missing, then the pending quantity and an area of 0 follow if not yet
+                        ' added, so later columns keep their positions.
+                        Do While ListView3.Items(index).SubItems.Count < 5
+                            ListView3.Items(index).SubItems.Add("-")
+                        Loop
+                        If ListView3.Items(index).SubItems.Count = 5 Then ListView3.Items(index).SubItems.Add(qbal)
+                        If ListView3.Items(index).SubItems.Count = 6 Then ListView3.Items(index).SubItems.Add("0")
                         rd.Close()
                         con1.Close()
                     End Try
