@@ -69,6 +69,9 @@ Partial Public Class OrderIssRecReport
             ListView3.Items.Add(dr.GetString(2))
 
             tno = dr.GetString(7)
+            quality = ""
+            design = ""
+            qsz = ""
 
             ' The outer reader dr keeps con busy for the whole loop, and a MySql connection allows
             ' only one open reader. Every nested query therefore goes through con1, which must be
@@ -79,7 +82,7 @@ Partial Public Class OrderIssRecReport
             c_id1.Parameters.AddWithValue("@tno", dr.GetString(4))
             dr1 = c_id1.ExecuteReader
             ' The fields are read only after this loop ends. If no sheetdetails row matched, the
-            ' Catch below fills the row with "-" cells instead.
+            ' Catch below fills the row with "-" cells up to the area column instead.
             While (dr1.Read() = True)
                 print = 1
             End While
@@ -124,11 +127,9 @@ Partial Public Class OrderIssRecReport
                 dr1.Close()
                 con1.Close()
             Catch ex As Exception
-                ListView3.Items(i).SubItems.Add("-")
-                ListView3.Items(i).SubItems.Add("-")
-                ListView3.Items(i).SubItems.Add("-")
-                ListView3.Items(i).SubItems.Add("-")
-                ListView3.Items(i).SubItems.Add("-")
+                Do While ListView3.Items(i).SubItems.Count < 7
+                    ListView3.Items(i).SubItems.Add("-")
+                Loop
                 dr1.Close()
                 con1.Close()
             End Try
@@ -245,6 +246,7 @@ nnnn:
         c_id.Parameters.AddWithValue("@id", ComboBox5.Text)
         c_id.Parameters.AddWithValue("@osno", cmbodrno.Text)
         dr = c_id.ExecuteReader
+        Try
         While (dr.Read() = True)
             query = ""
             ' With neither radio button set, the received date in column 12 must fall in range.
@@ -313,7 +315,7 @@ nnnn:
             ListView3.Items(i).SubItems.Add("")
             ListView3.Items(i).SubItems.Add("")
             ' The piece count, used as the multiplier for the amounts.
-            old_qty = dr.GetString(7)
+            If IsNumeric(dr.GetString(7)) Then old_qty = dr.GetString(7)
             ListView3.Items(i).SubItems.Add(dr.GetString(8))
             ListView3.Items(i).SubItems.Add("")
             ' Opened per received row, and closed in both the Try and the Catch below.
@@ -327,10 +329,10 @@ nnnn:
             c_id1.Parameters.AddWithValue("@tno", dr.GetString(4))
             dr1 = c_id1.ExecuteReader
             While (dr1.Read() = True)
+                query = dr1.GetString(4)
+                quality = dr1.GetString(14)
+                design = dr1.GetString(2)
             End While
-            query = dr1.GetString(4)
-            quality = dr1.GetString(14)
-            design = dr1.GetString(2)
             ' The slip number from the received row's column 2 selects the rate row, and the same
             ' value is shown in the Slip No. column.
             qsz = dr.GetString(2)
@@ -364,7 +366,9 @@ nnnn:
                 dr2.Close()
                 con1.Close()
             Catch ex As Exception
-                ListView3.Items(i).SubItems.Add("0")
+                If ListView3.Items(i).SubItems.Count = 11 Then
+                    ListView3.Items(i).SubItems.Add("0")
+                End If
                 ListView3.Items(i).SubItems(8).Text = "0"
                 ListView3.Items(i).SubItems(10).Text = "0"
                 ListView3.Items(i).SubItems(7).Text = "0"
@@ -379,18 +383,24 @@ nnnn:
             ' Each sum follows the header columns: tot_qty takes Area, tot_sqft Tot.Amt.,
             ' tot_weight Penality, tot_wag Weight, reclqty Pcs. and actul_wage Wev.Amt. The totals
             ' row below places them back under the same columns.
-            tot_qty += ListView3.Items(i).SubItems(5).Text
+            Try
+                tot_qty += ListView3.Items(i).SubItems(5).Text
+            Catch ex As Exception
+            End Try
             tot_sqft += ListView3.Items(i).SubItems(10).Text
             tot_weight += ListView3.Items(i).SubItems(9).Text
             tot_wag += ListView3.Items(i).SubItems(6).Text
-            reclqty += ListView3.Items(i).SubItems(4).Text
+            If IsNumeric(ListView3.Items(i).SubItems(4).Text) Then reclqty += ListView3.Items(i).SubItems(4).Text
             actul_wage += ListView3.Items(i).SubItems(8).Text
 
             i += 1
             reclqty_all += 1
 n_print:
         End While
-        dr.Close()
+        Finally
+            dr.Close()
+            con1.Close()
+        End Try
         ListView3.Items.Add("Total.")
         ListView3.Items(i).BackColor = Color.LightSkyBlue
         ListView3.Items(i).SubItems.Add(reclqty_all & "  Items")
