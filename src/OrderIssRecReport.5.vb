@@ -83,8 +83,7 @@ Partial Public Class OrderIssRecReport
                 ' previous row.
                 rq = 0
                 ' con2 is closed on both paths so that the Open below does not meet an already
-                ' open connection. If the query fails, rq keeps whatever had been summed before
-                ' the failure.
+                ' open connection. If the query fails, the error is passed on to the caller.
                 Try
                     Dim drd2 As MySqlDataReader
                     Dim cmd3 As MySqlCommand
@@ -109,28 +108,36 @@ Partial Public Class OrderIssRecReport
                     con2.Close()
                 Catch ex As Exception
                     con2.Close()
+                    drdr.Close()
+                    Throw
                 End Try
-                con2.Open()
-                oq = 0
-                Dim cmd4 As MySqlCommand
-                Dim drd3 As MySqlDataReader
-                Dim ia As String
-                ' All issue lines with the same date, order, tno and slip are summed, so duplicate
-                ' issue lines add together.
-                ia = "select quantity from issueorder where id=@id and dat=@dat and osno=@osno and tno=@tno and slipno=@slipno"
-                cmd4 = New MySqlCommand(ia, con2)
-                cmd4.Parameters.AddWithValue("@id", ComboBox5.Text)
-                cmd4.Parameters.AddWithValue("@dat", dtl(j))
-                cmd4.Parameters.AddWithValue("@osno", cmbodrno.Text)
-                cmd4.Parameters.AddWithValue("@tno", drdr.GetString(4))
-                cmd4.Parameters.AddWithValue("@slipno", drdr.GetString(5))
-                drd3 = cmd4.ExecuteReader
+                Try
+                    con2.Open()
+                    oq = 0
+                    Dim cmd4 As MySqlCommand
+                    Dim drd3 As MySqlDataReader
+                    Dim ia As String
+                    ' All issue lines with the same date, order, tno and slip are summed, so
+                    ' duplicate issue lines add together.
+                    ia = "select quantity from issueorder where id=@id and dat=@dat and osno=@osno and tno=@tno and slipno=@slipno"
+                    cmd4 = New MySqlCommand(ia, con2)
+                    cmd4.Parameters.AddWithValue("@id", ComboBox5.Text)
+                    cmd4.Parameters.AddWithValue("@dat", dtl(j))
+                    cmd4.Parameters.AddWithValue("@osno", cmbodrno.Text)
+                    cmd4.Parameters.AddWithValue("@tno", drdr.GetString(4))
+                    cmd4.Parameters.AddWithValue("@slipno", drdr.GetString(5))
+                    drd3 = cmd4.ExecuteReader
 
-                While drd3.Read
-                    oq = oq + drd3.GetString(0)
-                End While
-                drd3.Close()
-                con2.Close()
+                    While drd3.Read
+                        oq = oq + drd3.GetString(0)
+                    End While
+                    drd3.Close()
+                    con2.Close()
+                Catch ex As Exception
+                    con2.Close()
+                    drdr.Close()
+                    Throw
+                End Try
                 ' Balance is issued minus received for this slip; for example, 50 issued and 35
                 ' received gives 15. A zero balance means the slip is fully received, so no row is
                 ' added and i is not advanced. Negative balances are still listed.
@@ -143,6 +150,9 @@ Partial Public Class OrderIssRecReport
                 ListView3.Items.Add(dtl(j))
 
                 cat = drdr.GetString(7)
+                qlty = ""
+                dsin = ""
+                paym = ""
                 Dim pmod As String
 
                 con1.Open()
@@ -206,11 +216,9 @@ Partial Public Class OrderIssRecReport
                     drdr1.Close()
                     con1.Close()
                 Catch ex As Exception
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
+                    Do While ListView3.Items(i).SubItems.Count < 7
+                        ListView3.Items(i).SubItems.Add("-")
+                    Loop
                     drdr1.Close()
                     con1.Close()
                 End Try
@@ -358,7 +366,10 @@ Partial Public Class OrderIssRecReport
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
         Catch ex As Exception
-
+            MsgBox("The report could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Save Failed")
+            releaseObject(xlApp)
+            releaseObject(xlWorkBook)
+            releaseObject(xlWorkSheet)
         End Try
     End Function
 
