@@ -87,8 +87,7 @@ Partial Public Class OrderIssRecReport
                 cmbodrno.Text = dr.GetString(1)
                 'Recieved Quantity
                 tqq = 0
-                ' If the received lookup fails, tqq keeps whatever it summed so far and the row is
-                ' still processed.
+                ' If the received lookup fails, con2 and dr are closed and the error is passed on.
                 Try
                     con2.Open()
 
@@ -109,27 +108,35 @@ Partial Public Class OrderIssRecReport
 
                 Catch ex As Exception
                     con2.Close()
+                    dr.Close()
+                    Throw
                 End Try
 
-                con2.Open()
+                Try
+                    con2.Open()
 
-                ttq = 0
-                sqldr = "select quantity from issueorder where id=@id and slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
-                cmd1 = New MySqlCommand(sqldr, con2)
-                cmd1.Parameters.AddWithValue("@id", dr.GetString(0))
-                cmd1.Parameters.AddWithValue("@slipno", dr.GetString(5))
-                cmd1.Parameters.AddWithValue("@osno", cmbodrno.Text)
-                cmd1.Parameters.AddWithValue("@tno", dr.GetString(4))
-                cmd1.Parameters.AddWithValue("@dat", lst(J))
-                dr1 = cmd1.ExecuteReader
-                While dr1.Read
+                    ttq = 0
+                    sqldr = "select quantity from issueorder where id=@id and slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
+                    cmd1 = New MySqlCommand(sqldr, con2)
+                    cmd1.Parameters.AddWithValue("@id", dr.GetString(0))
+                    cmd1.Parameters.AddWithValue("@slipno", dr.GetString(5))
+                    cmd1.Parameters.AddWithValue("@osno", cmbodrno.Text)
+                    cmd1.Parameters.AddWithValue("@tno", dr.GetString(4))
+                    cmd1.Parameters.AddWithValue("@dat", lst(J))
+                    dr1 = cmd1.ExecuteReader
+                    While dr1.Read
 
-                    ttq = ttq + dr1.GetString(0)
+                        ttq = ttq + dr1.GetString(0)
 
-                End While
+                    End While
 
-                dr1.Close()
-                con2.Close()
+                    dr1.Close()
+                    con2.Close()
+                Catch ex As Exception
+                    con2.Close()
+                    dr.Close()
+                    Throw
+                End Try
                 ' Outstanding = issued − received, e.g. 10 issued and 4 received gives 6. Rows at
                 ' exactly zero are skipped. Negative results are still listed.
                 iqt = ttq - tqq
@@ -156,11 +163,15 @@ Partial Public Class OrderIssRecReport
 
                 End While
 
-                ' These are declared without an initializer inside the loop, so VB keeps the
-                ' previous row's values when this row's assignments are skipped.
+                ' These are declared without an initializer inside the loop, so VB would keep the
+                ' previous row's values; the rate lookup's keys are cleared for each row.
                 Dim qqty, dqty, slipno, mode, qty As String
+                qqty = ""
+                dqty = ""
+                slipno = ""
 
-                ' A failure anywhere in this block adds five "-" cells and closes dr1 and con1.
+                ' A failure anywhere in this block pads the row with "-" cells up to the area column
+                ' and closes dr1 and con1.
                 Try
 
                     ListView3.Items(i).SubItems.Add(dr1.GetString(14))
@@ -216,11 +227,9 @@ Partial Public Class OrderIssRecReport
                     con1.Close()
 
                 Catch ex As Exception
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
+                    Do While ListView3.Items(i).SubItems.Count < 7
+                        ListView3.Items(i).SubItems.Add("-")
+                    Loop
                     dr1.Close()
                     con1.Close()
                 End Try
