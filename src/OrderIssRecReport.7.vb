@@ -110,6 +110,9 @@ Partial Public Class OrderIssRecReport
                 ch = ""
                 ListView3.Items.Add(dr.GetString(2))
                 ch = dr.GetString(7)
+                quality = ""
+                design = ""
+                slip = ""
 
 
                 ' A second connection is needed because dr is still open on con, and MySql.Data
@@ -170,11 +173,9 @@ Partial Public Class OrderIssRecReport
                     dr1.Close()
                     con1.Close()
                 Catch ex As Exception
-                    ListView3.Items.Item(it).SubItems.Add("-")
-                    ListView3.Items.Item(it).SubItems.Add("-")
-                    ListView3.Items.Item(it).SubItems.Add("-")
-                    ListView3.Items.Item(it).SubItems.Add("-")
-                    ListView3.Items.Item(it).SubItems.Add("-")
+                    Do While ListView3.Items.Item(it).SubItems.Count < 7
+                        ListView3.Items.Item(it).SubItems.Add("-")
+                    Loop
                     dr1.Close()
                     ' con1 must be closed on both paths, since it is opened again just below.
                     con1.Close()
@@ -300,6 +301,7 @@ Partial Public Class OrderIssRecReport
         cmd = New MySql.Data.MySqlClient.MySqlCommand(str, con)
         dr = cmd.ExecuteReader
         Dim p As Integer = 0
+        Try
         While dr.Read
 
 
@@ -384,27 +386,26 @@ Partial Public Class OrderIssRecReport
             ListView3.Items.Item(it).SubItems.Add("-")
             ListView3.Items.Item(it).SubItems.Add("-")
             ' The piece count is converted with CInt, so a fractional value is rounded.
-            p = CInt(dr.GetString(7))
+            If IsNumeric(dr.GetString(7)) Then p = CInt(dr.GetString(7))
             ListView3.Items.Item(it).SubItems.Add(dr.GetString(8))
             ListView3.Items.Item(it).SubItems.Add("-")
             con1.Open()
             quality = ""
             design = ""
             slip = ""
+            ch = ""
             str = "select * from sheetdetails where osno=@osno and tno=@tno"
             cmd1 = New MySql.Data.MySqlClient.MySqlCommand(str, con1)
             cmd1.Parameters.AddWithValue("@osno", dr.GetString(1))
             cmd1.Parameters.AddWithValue("@tno", dr.GetString(4))
             dr1 = cmd1.ExecuteReader
             While dr1.Read
-
-
+                quality = dr1.GetString(14)
+                design = dr1.GetString(2)
+                ch = dr1.GetString(4)
             End While
-            quality = dr1.GetString(14)
-            design = dr1.GetString(2)
             ' The slip number for the rate lookup comes from column 2 of the received row.
             slip = dr.GetString(2)
-            ch = dr1.GetString(4)
             dr1.Close()
             ListView3.Items.Item(it).SubItems.Item(1).Text = quality
             ListView3.Items.Item(it).SubItems.Item(2).Text = ch
@@ -438,7 +439,7 @@ Partial Public Class OrderIssRecReport
                 dr1.Close()
                 con1.Close()
             Catch ex As Exception
-                ListView3.Items.Item(it).SubItems.Add("0")
+                If ListView3.Items.Item(it).SubItems.Count < 12 Then ListView3.Items.Item(it).SubItems.Add("0")
                 ListView3.Items.Item(it).SubItems.Item(8).Text = "0"
                 ListView3.Items.Item(it).SubItems.Item(10).Text = "0"
                 ListView3.Items.Item(it).SubItems.Item(7).Text = "0"
@@ -452,16 +453,20 @@ Partial Public Class OrderIssRecReport
             ListView3.Items.Item(it).SubItems.Add(dr.GetString(2))
             ' Sums go by column index (5, 10, 9, 6, 4, 8); the total row below writes each sum at
             ' that same index.
-            qty = qty + ListView3.Items.Item(it).SubItems(5).Text
+            If ListView3.Items.Item(it).SubItems(5).Text <> "-" Then qty = qty + ListView3.Items.Item(it).SubItems(5).Text
             amt1 = amt1 + ListView3.Items.Item(it).SubItems(10).Text
             stotal = stotal + ListView3.Items.Item(it).SubItems(9).Text
             rate = rate + ListView3.Items.Item(it).SubItems(6).Text
-            weight = weight + ListView3.Items.Item(it).SubItems(4).Text
+            If IsNumeric(ListView3.Items.Item(it).SubItems(4).Text) Then weight = weight + ListView3.Items.Item(it).SubItems(4).Text
             amt = amt + ListView3.Items.Item(it).SubItems(8).Text
             it = it + 1
             pitm = pitm + 1
         End While
-        dr.Close()
+        Finally
+            dr.Close()
+            If dr1 IsNot Nothing Then dr1.Close()
+            con1.Close()
+        End Try
 
         ' Total row cells line up with the receive header: weight at 4, qty at 5, rate at 6, amt
         ' at 8, stotal at 9, amt1 at 10.
