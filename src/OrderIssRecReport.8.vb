@@ -75,6 +75,9 @@ Partial Public Class OrderIssRecReport
             ListView3.Items.Add(mk.GetString(2))
 
             issSlipno = mk.GetString(7)
+            quality = ""
+            size = ""
+            slipno = ""
 
             con1.Open()
             Dim sizequality As String
@@ -90,7 +93,7 @@ Partial Public Class OrderIssRecReport
             End While
 
             ' If the sheetdetails or paymode lookup throws, the row gets dash placeholders instead
-            ' of quality, size, paymode, quantity and area.
+            ' of whichever of quality, size, paymode, quantity and area are still missing.
             Try
                 ListView3.Items(k1).SubItems.Add(msq.GetString(14))
                 ListView3.Items(k1).SubItems.Add(msq.GetString(2))
@@ -141,11 +144,9 @@ Partial Public Class OrderIssRecReport
                 con1.Close()
 
             Catch ex As Exception
-                ListView3.Items(k1).SubItems.Add("-")
-                ListView3.Items(k1).SubItems.Add("-")
-                ListView3.Items(k1).SubItems.Add("-")
-                ListView3.Items(k1).SubItems.Add("-")
-                ListView3.Items(k1).SubItems.Add("-")
+                While ListView3.Items(k1).SubItems.Count < 7
+                    ListView3.Items(k1).SubItems.Add("-")
+                End While
                 msq.Close()
                 con1.Close()
 
@@ -296,6 +297,7 @@ Partial Public Class OrderIssRecReport
         mkdummy = New MySqlCommand(recslp, con)
         mkdummy.Parameters.AddWithValue("@slipno", ComboBox1.Text)
         MrD = mkdummy.ExecuteReader
+        Try
         While MrD.Read
 
             ' With RadioButton1, a row is kept when column 5 passes CheckGreaterMonth against
@@ -369,7 +371,7 @@ Partial Public Class OrderIssRecReport
             ListView3.Items(k1).SubItems.Add("")
             ListView3.Items(k1).SubItems.Add("")
             ' The piece count from column 7 multiplies the amount computed below.
-            itempgs = CInt(MrD.GetString(7))
+            If IsNumeric(MrD.GetString(7)) Then itempgs = CInt(MrD.GetString(7))
             ListView3.Items(k1).SubItems.Add(MrD.GetString(8))
 
             ' Placeholder for Tot.Amt. (10).
@@ -379,6 +381,7 @@ Partial Public Class OrderIssRecReport
             quality = ""
             size = ""
             slipno = ""
+            paymode1 = ""
 
             Dim sizequality As String
             sizequality = "select * from sheetdetails where osno=@osno and tno=@tno"
@@ -389,12 +392,11 @@ Partial Public Class OrderIssRecReport
             Dim msq As MySqlDataReader
             msq = mkdummy1.ExecuteReader
             While msq.Read
-
+                quality = msq.GetString(14)
+                size = msq.GetString(2)
+                paymode1 = msq.GetString(4)
             End While
-            quality = msq.GetString(14)
-            size = msq.GetString(2)
             slipno = MrD.GetString(2)
-            paymode1 = msq.GetString(4)
             msq.Close()
             ListView3.Items(k1).SubItems(1).Text = quality
 
@@ -421,8 +423,8 @@ Partial Public Class OrderIssRecReport
 
 
             Try
-                ' Ch.No is added in both the Try and the Catch, so index 11 always exists before
-                ' Carpet.No. and Slip No. follow.
+                ' Ch.No is added in the Try, or in the Catch when the Try failed before adding it,
+                ' so index 11 always exists before Carpet.No. and Slip No. follow.
                 ListView3.Items(k1).SubItems.Add(MrD.GetString(6))
                 ' The weaving amount uses the unrounded cAREA, so it can differ from the shown
                 ' area times the rate. With cAREA 2.456, rate 100 and 3 pieces, it is 736.8, while
@@ -434,7 +436,9 @@ Partial Public Class OrderIssRecReport
                 msq1.Close()
                 con1.Close()
             Catch ex As Exception
-                ListView3.Items(k1).SubItems.Add("0")
+                If ListView3.Items(k1).SubItems.Count < 12 Then
+                    ListView3.Items(k1).SubItems.Add("0")
+                End If
                 ListView3.Items(k1).SubItems(8).Text = "0"
                 ListView3.Items(k1).SubItems(10).Text = "0"
                 ListView3.Items(k1).SubItems(7).Text = "0"
@@ -449,11 +453,13 @@ Partial Public Class OrderIssRecReport
             ' Each total reads the received row's own cells: 5 area, 10 total amount, 9 penalty, 6
             ' weight, 4 pieces and 8 weaving amount. tpgs is an Integer, so fractional piece
             ' values are rounded when added.
-            Tarea = Tarea + CDbl(ListView3.Items(k1).SubItems(5).Text)
+            If IsNumeric(ListView3.Items(k1).SubItems(5).Text) Then
+                Tarea = Tarea + CDbl(ListView3.Items(k1).SubItems(5).Text)
+            End If
             Tamt = Tamt + CDbl(ListView3.Items(k1).SubItems(10).Text)
             TpenAmt = TpenAmt + CDbl(ListView3.Items(k1).SubItems(9).Text)
             PenAmt = PenAmt + CDbl(ListView3.Items(k1).SubItems(6).Text)
-            tpgs = tpgs + CDbl(ListView3.Items(k1).SubItems(4).Text)
+            If IsNumeric(ListView3.Items(k1).SubItems(4).Text) Then tpgs = tpgs + CDbl(ListView3.Items(k1).SubItems(4).Text)
             Tqty = Tqty + CDbl(ListView3.Items(k1).SubItems(8).Text)
 
             k1 = k1 + 1
@@ -461,7 +467,10 @@ Partial Public Class OrderIssRecReport
             ' and total rows.
             k = k + 1
         End While
-        MrD.Close()
+        Finally
+            MrD.Close()
+            con1.Close()
+        End Try
 
         ' Each total is placed at the subitem index of the column it sums.
         ListView3.Items.Add("Total.")
