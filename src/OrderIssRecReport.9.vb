@@ -80,9 +80,8 @@ Partial Public Class OrderIssRecReport
 
                 soh = 0
                 ' The received and issued lookups run on con2 while dr is still open on con,
-                ' because Connector/NET allows only one open reader per connection. If the
-                ' received lookup fails, soh stays 0 and the whole issued quantity counts as
-                ' pending.
+                ' because Connector/NET allows only one open reader per connection. If a lookup
+                ' fails, con2 and dr are closed and the error is passed on.
                 Try
                     'Code for checking issues slip
 
@@ -102,22 +101,30 @@ Partial Public Class OrderIssRecReport
                     con2.Close()
                 Catch ex As Exception
                     con2.Close()
+                    dr.Close()
+                    Throw
                 End Try
 
-                con2.Open()
-                bqty = 0
-                ssql = "select quantity from issueorder where Slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
-                cmd1 = New MySqlCommand(ssql, con2)
-                cmd1.Parameters.AddWithValue("@slipno", ComboBox1.Text)
-                cmd1.Parameters.AddWithValue("@osno", dr.GetString(1))
-                cmd1.Parameters.AddWithValue("@tno", dr.GetString(4))
-                cmd1.Parameters.AddWithValue("@dat", DateColl.Item(j))
-                dr1 = cmd1.ExecuteReader()
-                While dr1.Read()
-                    bqty += CDbl(dr1.GetString(0))
-                End While
-                dr1.Close()
-                con2.Close()
+                Try
+                    con2.Open()
+                    bqty = 0
+                    ssql = "select quantity from issueorder where Slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
+                    cmd1 = New MySqlCommand(ssql, con2)
+                    cmd1.Parameters.AddWithValue("@slipno", ComboBox1.Text)
+                    cmd1.Parameters.AddWithValue("@osno", dr.GetString(1))
+                    cmd1.Parameters.AddWithValue("@tno", dr.GetString(4))
+                    cmd1.Parameters.AddWithValue("@dat", DateColl.Item(j))
+                    dr1 = cmd1.ExecuteReader()
+                    While dr1.Read()
+                        bqty += CDbl(dr1.GetString(0))
+                    End While
+                    dr1.Close()
+                    con2.Close()
+                Catch ex As Exception
+                    con2.Close()
+                    dr.Close()
+                    Throw
+                End Try
 
                 ' Pending quantity is issued minus received. For example, 10 issued and 4 received
                 ' gives 6. Only an exact zero hides the row, so a negative balance is still
@@ -132,6 +139,9 @@ Partial Public Class OrderIssRecReport
                 ListView3.Items.Add(DateColl.Item(j))
 
                 cv = dr.GetString(7)
+                p = ""
+                m = ""
+                n = ""
 
                 con1.Open()
                 ssql1 = "select * from sheetdetails where osno=@osno and tno=@tno"
@@ -142,8 +152,8 @@ Partial Public Class OrderIssRecReport
                 While dr4.Read()
                     hni = True
                 End While
-                ' If any lookup in this block throws, the Catch pads the row with "-" cells. Those
-                ' cells then fail the numeric conversions in the totals.
+                ' If any lookup in this block throws, the Catch pads the row with "-" cells up to
+                ' the area column. Those cells then fail the numeric conversions in the totals.
                 Try
                     ListView3.Items(i).SubItems.Add(dr4.GetString(14))
                     ListView3.Items(i).SubItems.Add(dr4.GetString(2))
@@ -195,11 +205,9 @@ Partial Public Class OrderIssRecReport
                     dr4.Close()
                     con1.Close()
                 Catch ex As Exception
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
-                    ListView3.Items(i).SubItems.Add("-")
+                    Do While ListView3.Items(i).SubItems.Count < 7
+                        ListView3.Items(i).SubItems.Add("-")
+                    Loop
                     dr4.Close()
                     con1.Close()
                 End Try
