@@ -56,33 +56,42 @@ Partial Public Class OrderIssRecReport
         Dim cmd As New MySqlCommand(sql, con)
         Dim r As MySqlDataReader
         r = cmd.ExecuteReader
-        ' A NULL among the distinct values would make GetString throw and stop the load.
-        Do While r.Read
-            ComboBox5.Items.Add(r.GetString(0))
-            ' The same value also feeds autocomplete, so typing suggests stored ids.
-            ComboBox5.AutoCompleteCustomSource.Add(r.GetString(0))
-        Loop
-        ' Each reader must be closed before the next ExecuteReader, because a MySQL connection
-        ' allows only one open reader at a time.
-        r.Close()
+        Try
+            ' A NULL among the distinct values would make GetString throw and stop the load.
+            Do While r.Read
+                ComboBox5.Items.Add(r.GetString(0))
+                ' The same value also feeds autocomplete, so typing suggests stored ids.
+                ComboBox5.AutoCompleteCustomSource.Add(r.GetString(0))
+            Loop
+        Finally
+            ' Each reader must be closed before the next ExecuteReader, because a MySQL connection
+            ' allows only one open reader at a time.
+            r.Close()
+        End Try
         Dim newsql As String = "select distinct(osno) from issueorder "
         Dim newcmd As New MySqlCommand(newsql, con)
         Dim newr As MySqlDataReader
         newr = newcmd.ExecuteReader
-        Do While newr.Read
-            cmbodrno.Items.Add(newr.GetString(0))
-            cmbodrno.AutoCompleteCustomSource.Add(newr.GetString(0))
-        Loop
-        newr.Close()
+        Try
+            Do While newr.Read
+                cmbodrno.Items.Add(newr.GetString(0))
+                cmbodrno.AutoCompleteCustomSource.Add(newr.GetString(0))
+            Loop
+        Finally
+            newr.Close()
+        End Try
         Dim newsql1 As String = "select distinct(slipno) from issueorder "
         Dim newcmd1 As New MySqlCommand(newsql1, con)
         Dim newr1 As MySqlDataReader
         newr1 = newcmd1.ExecuteReader
-        Do While newr1.Read
-            ComboBox1.Items.Add(newr1.GetString(0))
-            ComboBox1.AutoCompleteCustomSource.Add(newr1.GetString(0))
-        Loop
-        newr1.Close()
+        Try
+            Do While newr1.Read
+                ComboBox1.Items.Add(newr1.GetString(0))
+                ComboBox1.AutoCompleteCustomSource.Add(newr1.GetString(0))
+            Loop
+        Finally
+            newr1.Close()
+        End Try
     End Function
 
 End Class
