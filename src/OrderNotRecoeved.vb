@@ -10,6 +10,7 @@ Public Class OrderNotRecoeved
     ''' </summary>
     Function Show_Data() As Boolean
         Dim Total_Area As Double
+        Dim tr As MySqlDataReader = Nothing
         ListView1.Items.Clear()
         Try
             ' =======================================================================================
@@ -36,7 +37,6 @@ Public Class OrderNotRecoeved
             Dim i As Integer
             Dim tstr As String
             Dim tcmd As MySqlCommand
-            Dim tr As MySqlDataReader
 
             Dim tstr1 As String
             Dim tcmd1 As MySqlCommand
@@ -95,7 +95,7 @@ Public Class OrderNotRecoeved
                     ' 5, so issuedQty is 15. Received rows hold 12, so pendingQty is 3 and the
                     ' line is listed with Quantity 3.
                     pendingQty = issuedQty - receivedQty
-                    i = pendingQty
+                    i = 0
                     If pendingQty > 0 Then
                         ' Cells follow the header order. ID comes from issueorder column 0, OSNO
                         ' from 1, slipno from 5, Issue Date from 2 and DD from 9. Quality, design
@@ -153,7 +153,7 @@ Public Class OrderNotRecoeved
 
                         ElseIf tr.GetString(6) = "Y" Then
                             calculateArea(tr.GetValue(10), "Yard")
-                            ListView1.Items(idx).SubItems.Add(cAREA & "  F")
+                            ListView1.Items(idx).SubItems.Add(cAREA & "  Y")
                             Total_Area = Total_Area + Convert.ToDouble(cAREA)
                         End If
 
@@ -207,6 +207,8 @@ Public Class OrderNotRecoeved
             ListView1.Items(idx).SubItems.Add("")
         Catch ex As Exception
             MsgBox("Error while reading data", MsgBoxStyle.Information, "Error")
+            If tr IsNot Nothing AndAlso Not tr.IsClosed Then tr.Close()
+            con1.Close()
         End Try
 
     End Function
@@ -217,6 +219,7 @@ Public Class OrderNotRecoeved
     ''' </summary>
     Function Show_Data_Sel_OSNO() As Boolean
         Dim Total_Area As Double
+        Dim tr As MySqlDataReader = Nothing
         ListView1.Items.Clear()
         Try
             ' =======================================================================================
@@ -249,7 +252,6 @@ Public Class OrderNotRecoeved
             Dim idxn As Integer
             Dim tstr As String
             Dim tcmd As MySqlCommand
-            Dim tr As MySqlDataReader
 
             Dim tstr1 As String
             Dim tcmd1 As MySqlCommand
@@ -342,6 +344,7 @@ Public Class OrderNotRecoeved
                             ListView1.Items(idx).SubItems.Add(cAREA)
                             Total_Area = Total_Area + Convert.ToDouble(cAREA)
                         End If
+                        ListView1.Items(idx).SubItems.Add(pendingQty)
                         ListView1.Items(idx).SubItems.Add(tr1.GetString(6))
 
 
@@ -382,12 +385,14 @@ Public Class OrderNotRecoeved
 
         Catch ex As Exception
             MsgBox("Error while reading data", MsgBoxStyle.Information, "Error")
+            If tr IsNot Nothing AndAlso Not tr.IsClosed Then tr.Close()
+            con1.Close()
         End Try
 
     End Function
     ''' <summary>
-    ''' The same report for one id. There is no Try here, so any database or conversion error goes
-    ''' up to the Show button handler.
+    ''' The same report for one id. An error in the first query goes up to the Show button handler;
+    ''' errors while listing the slips are caught here.
     ''' </summary>
     Function Show_Data_Sel_id() As Boolean
         Dim idx As Integer
@@ -405,6 +410,7 @@ Public Class OrderNotRecoeved
 
         '====================
         Dim al As New List(Of String)
+        Dim osl As New List(Of String)
 
 
         '===================== 
@@ -415,10 +421,11 @@ Public Class OrderNotRecoeved
         r = cmd.ExecuteReader
         While r.Read
             al.Add(r.GetString(0))
+            osl.Add(r.GetString(1))
 
-            ' tname keeps the osno of the last row read, and that single osno is used for every
-            ' slip below. If no row has this id, al stays empty and only the two trailer rows are
-            ' added.
+            ' tname keeps the osno of the last row read here; the loop below sets it to the osno
+            ' read with each slip. If no row has this id, al stays empty and only the two trailer
+            ' rows are added.
             tname = r.GetString(1)
         End While
         r.Close()
@@ -436,7 +443,9 @@ Public Class OrderNotRecoeved
         Dim tr1 As MySqlDataReader
 
         Dim pendingQty, issuedQty, receivedQty As Integer
+        Try
         For idxn = 0 To al.Count - 1
+            tname = osl(idxn)
             tstr = "select * from issueorder where slipno=@slipno and osno=@osno"
 
 
@@ -526,6 +535,7 @@ Public Class OrderNotRecoeved
                         Total_Area = Total_Area + Convert.ToDouble(cAREA)
                     End If
 
+                    ListView1.Items(idx).SubItems.Add(pendingQty)
                     ListView1.Items(idx).SubItems.Add(tr1.GetString(6))
 
 
@@ -563,6 +573,11 @@ Public Class OrderNotRecoeved
         ListView1.Items(idx).SubItems.Add("Total Area")
         ListView1.Items(idx).SubItems.Add(Total_Area)
         ListView1.Items(idx).SubItems.Add("")
+        Catch ex As Exception
+            MsgBox("Error while reading data", MsgBoxStyle.Information, "Error")
+            If tr IsNot Nothing AndAlso Not tr.IsClosed Then tr.Close()
+            con1.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -572,6 +587,7 @@ Public Class OrderNotRecoeved
     ''' </summary>
     Function Show_Data_DateUpTo() As Boolean
         Dim Total_Area As Double
+        Dim r2 As MySqlDataReader = Nothing
         ListView1.Items.Clear()
         Try
 
@@ -581,15 +597,15 @@ Public Class OrderNotRecoeved
             '     finding slip no from issue order ***************************
 
             Dim cmd1n, cmd As MySqlCommand
-            Dim r1n, r1, r2 As MySqlDataReader
+            Dim r1n, r1 As MySqlDataReader
 
             Dim str As String
             Dim str1n As String
 
             Dim idxn As Integer
             Dim alpn As List(Of String)
-            ' con2 is opened here and closed only at the end of the Try, so it must be closed on
-            ' entry.
+            ' con2 is opened here and closed at the end of the Try or in the Catch, so it must be
+            ' closed on entry.
             con2.Open()
             str1n = "select distinct (dat) from issueorder"              'these are the month get inserted in issue order
             Dim idx, pendingQty, issuedQty, receivedQty As Integer
@@ -712,6 +728,7 @@ Public Class OrderNotRecoeved
                                     Total_Area = Total_Area + Convert.ToDouble(cAREA)
 
                                 End If
+                                ListView1.Items(idx).SubItems.Add(pendingQty)
                                 ListView1.Items(idx).SubItems.Add(r3.GetString(6))
 
 
@@ -755,6 +772,9 @@ Public Class OrderNotRecoeved
             ListView1.Items(idx).SubItems.Add("")
         Catch ex As Exception
             MsgBox("Error while reading data", MsgBoxStyle.Information, "Error")
+            If r2 IsNot Nothing AndAlso Not r2.IsClosed Then r2.Close()
+            con1.Close()
+            con2.Close()
         End Try
 
     End Function
@@ -765,6 +785,7 @@ Public Class OrderNotRecoeved
     ''' </summary>
     Function Show_Data_DateFromToDate() As Boolean
         Dim Total_Area As Double
+        Dim r2 As MySqlDataReader = Nothing
         ListView1.Items.Clear()
         Try
             ' =======================================================================================
@@ -773,7 +794,7 @@ Public Class OrderNotRecoeved
             '     finding slip no from issue order ***************************
 
             Dim cmd1n, cmd As MySqlCommand
-            Dim r1n, r1, r2 As MySqlDataReader
+            Dim r1n, r1 As MySqlDataReader
 
             Dim str As String
             Dim str1n As String
@@ -781,8 +802,8 @@ Public Class OrderNotRecoeved
             Dim idxn As Integer
             Dim alpn As List(Of String)
 
-            ' con2 is opened here and closed only at the end of the Try, so it must be closed on
-            ' entry.
+            ' con2 is opened here and closed at the end of the Try or in the Catch, so it must be
+            ' closed on entry.
             con2.Open()
             str1n = "select distinct (dat) from issueorder"              'these are the month get inserted in issue order
             Dim idx, pendingQty, issuedQty, receivedQty As Integer
@@ -897,12 +918,13 @@ Public Class OrderNotRecoeved
 
                                 ElseIf r2.GetString(6) = "Y" Then
                                     calculateArea(r2.GetValue(10), "Yard")
-                                    ListView1.Items(idx).SubItems.Add(cAREA & "  F")
+                                    ListView1.Items(idx).SubItems.Add(cAREA & "  Y")
                                     Total_Area = Total_Area + Convert.ToDouble(cAREA)
 
                                 End If
 
 
+                                ListView1.Items(idx).SubItems.Add(pendingQty)
                                 ListView1.Items(idx).SubItems.Add(r3.GetString(6))
 
 
@@ -946,6 +968,9 @@ Public Class OrderNotRecoeved
             ListView1.Items(idx).SubItems.Add("")
         Catch ex As Exception
             MsgBox("Error while reading data", MsgBoxStyle.Information, "Error")
+            If r2 IsNot Nothing AndAlso Not r2.IsClosed Then r2.Close()
+            con1.Close()
+            con2.Close()
         End Try
 
     End Function
@@ -1327,7 +1352,7 @@ Public Class OrderNotRecoeved
 
             'Change cell values.
             oSheet.Cells(6, 1) = "Order Not Recieved"
-            oSheet.Cells(7, 2) = "From Date To Date" & cmbfromdat.Text & cmbtodat.Text
+            oSheet.Cells(7, 2) = "From Date " & cmbfromdat.Text & " To Date " & cmbtodat.Text
 
             mrow = 9
 
