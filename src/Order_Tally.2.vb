@@ -57,12 +57,12 @@ Partial Public Class Order_Tally
             IsuRate = ReisueorderR.GetString(4)
             tqty = 1
             Idn = ReisueorderR.GetString(0)
-            ' If this read throws, the empty Catch leaves rsizeunit at the previous row's
-            ' unit.
+            ' If this read throws, the row gets no unit and a zero area.
             Try
                 rsizeunit = ReisueorderR.GetString(6)
             Catch ex As Exception
-
+                rsizeunit = Nothing
+                cAREA = 0
             End Try
             ' A second connection is needed here because ReisueorderR is still open on con,
             ' and Connector/NET allows only one open reader per connection. For the same
@@ -75,8 +75,8 @@ Partial Public Class Order_Tally
             cmd.Parameters.AddWithValue("@tno", IsuRate)
             Dim sheetdetailsR As MySqlDataReader = cmd.ExecuteReader
             sheetdetailsR.Read()
-            CyCot = sheetdetailsR.GetString(14)
             Try
+                CyCot = sheetdetailsR.GetString(14)
                 xlws.Cells(i, 3) = "'" + sheetdetailsR.GetString(14)
                 xlws.Cells(i, 4) = sheetdetailsR.GetString(2)
                 xlws.Cells(i, 5) = sheetdetailsR.GetString(4)
@@ -292,12 +292,12 @@ Partial Public Class Order_Tally
             End If
             ' This appends in step with the new key added above, so recarea(r) stays the total
             ' area for key r.
-            If retest = False Then
+            If recarea.Count < recquality.Count Then
                 recarea.Add(cAREA * recR.GetString(7))
-            Else
+            ElseIf retest Then
                 recarea(reindex) += cAREA * recR.GetString(7)
             End If
-            xlws.Cells(i, 12) = recR.GetString(8)
+            xlws.Cells(i, 12) = recR.GetValue(8).ToString()
             tareac += cAREA * recR.GetString(7)
             Try
                 Tpen = Tpen + recR.GetString(8)
@@ -306,9 +306,8 @@ Partial Public Class Order_Tally
             End Try
             tap += recR.GetString(7)
             i += 1
-            ' Unlike the guarded Tpen sum above, a non-numeric penalty here throws out of
-            ' ShowReport. TOTPEN is the total used in the balance.
-            TOTPEN += recR.GetString(8)
+            ' TOTPEN takes the guarded Tpen sum above and is the total used in the balance.
+            TOTPEN = Tpen
             con1.Close()
         End While
         ' tap is the total received piece count, so 0 means no received rows produced pieces.
