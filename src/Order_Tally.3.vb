@@ -146,12 +146,13 @@ Partial Public Class Order_Tally
 
                     idn = sldr.GetString(0)
                     Dim cn As String = sldr.GetString(8)
-                    ' A null paymode makes GetString throw, and p then keeps the unit code from
-                    ' the previous row.
+                    ' A null unit code makes GetString throw, and the row then gets no unit and a
+                    ' zero area.
                     Try
                         p = sldr.GetString(6)
                     Catch ex As Exception
-
+                        p = Nothing
+                        cAREA = 0
                     End Try
                     ' sldr still holds con open, and a Connector/NET connection serves one open
                     ' reader at a time, so the detail lookup runs on con1. con1 is opened per row
@@ -163,19 +164,20 @@ Partial Public Class Order_Tally
                     cmdselect.Parameters.AddWithValue("@osno", ordno)
                     cmdselect.Parameters.AddWithValue("@tno", wfin)
                     srdr = cmdselect.ExecuteReader
-                    ' The Read result is not checked. With no sheetdetails row, the GetString at
-                    ' the next line throws, so only C.No is written for this row. Area, weight and
-                    ' the totals are then skipped, but the row still advances at the end.
-                    srdr.Read()
+                    ' With no sheetdetails row, quality, design and colour are left blank and the
+                    ' material lookup finds no weight, but area and quantity are still counted.
+                    Dim hasSheet As Boolean = srdr.Read()
 
                     Try
                         vWorkSheet.Cells(roww1, 2) = cn 'os.tno
                         vWorkSheet.Cells(roww1, 3) = sldr.GetString(5) 'slip
                         ' The leading apostrophe makes Excel store the value as text instead of
                         ' converting it.
-                        vWorkSheet.Cells(roww1, 4) = "'" & srdr.GetString(14) 'quality
-                        vWorkSheet.Cells(roww1, 5) = srdr.GetString(2) 'designn
-                        vWorkSheet.Cells(roww1, 6) = srdr.GetString(4) 'color
+                        If hasSheet Then
+                            vWorkSheet.Cells(roww1, 4) = "'" & srdr.GetString(14) 'quality
+                            vWorkSheet.Cells(roww1, 5) = srdr.GetString(2) 'designn
+                            vWorkSheet.Cells(roww1, 6) = srdr.GetString(4) 'color
+                        End If
                         vWorkSheet.Cells(roww1, 7) = sldr.GetString(10) 'size
 
                         vWorkSheet.Cells(roww1, 8) = sldr.GetString(3) 'q
@@ -288,6 +290,7 @@ Partial Public Class Order_Tally
         dr = cmdselect.ExecuteReader
         roww1 = roww1 + 1
         areacostT2 = 0
+        Try
         While dr.Read = True
             If (TORVAVIK.CheckGreaterMonth(Datfrom.Text, dr.GetString(12)) And TORVAVIK.CheckGreaterMonth(dr.GetString(12), Datto.Text)) Then
                 ' Column 13 is the unit code for this received row. It drives the CalculateArea
@@ -307,6 +310,7 @@ Partial Public Class Order_Tally
                 cmdselect.Parameters.AddWithValue("@osno", dr.GetString(1))
                 cmdselect.Parameters.AddWithValue("@tno", dr.GetString(4))
                 Dim dr12 As MySqlDataReader
+                Dim haskey As Boolean = False
                 dr12 = cmdselect.ExecuteReader
                 Try
                     dr12.Read()
@@ -342,6 +346,7 @@ Partial Public Class Order_Tally
                             End If
 
                         End If
+                        haskey = True
                     Catch ex As Exception
 
                     End Try
@@ -408,29 +413,33 @@ Partial Public Class Order_Tally
                 End If
 
                 ' areacost(i) accumulates the received area for key i of the three key lists. A
-                ' new entry is added here only when no existing key matched above.
-                If cpresent = False Then
+                ' new entry is added here only when a new key was added above.
+                If haskey And cpresent = False Then
                     areacost.Add(cAREA * dr.GetString(7))
-                Else
+                ElseIf haskey Then
                     areacost(ooct) = areacost(ooct) + (cAREA * dr.GetString(7))
 
                 End If
 
-                vWorkSheet.Cells(roww1, 12) = dr.GetString(8) 'penalty
+                vWorkSheet.Cells(roww1, 12) = dr.GetValue(8).ToString() 'penalty
                 areacostT2 = areacostT2 + (cAREA * dr.GetString(7))
                 Try
                     ' totwt adds up penalties here, not weights. The received weight total is wtt.
                     totwt = totwt + dr.GetString(8)
+                    totalothercost = totalothercost + dr.GetString(8)
                 Catch ex As Exception
                     totwt = totwt + 0
                 End Try
                 totpcs = totpcs + dr.GetString(7)
 
                 roww1 = roww1 + 1
-                totalothercost = totalothercost + dr.GetString(8)
                 con1.Close()
             End If
         End While
+        Finally
+            con1.Close()
+            dr.Close()
+        End Try
         ' The empty-section message is keyed on pieces, so in-range rows with 0 pieces also
         ' produce it.
         If totpcs = 0 Then
@@ -1184,10 +1193,8 @@ Partial Public Class Order_Tally
 
             Dim qry7 As String = "select * from payments where id=@id  order by slipno"
             cmdselect = New MySqlCommand(qry7, con)
-            ' Payments are filtered by idn, not by ComboBox1.Text. idn holds column 0 of the last
-            ' in-range issued order read above, so it is set only when the Order Issued section
-            ' ran and found a row.
-            cmdselect.Parameters.AddWithValue("@id", idn)
+            ' Payments are filtered by the contractor id in ComboBox1.Text.
+            cmdselect.Parameters.AddWithValue("@id", ComboBox1.Text)
 
             Dim demb As MySqlDataReader
             demb = cmdselect.ExecuteReader
