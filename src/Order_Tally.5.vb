@@ -68,8 +68,10 @@ Partial Public Class Order_Tally
         dr = cmd.ExecuteReader
 
         Dim Mtot_recquantity As Decimal = 0
+        Try
         Do While dr.Read
             Dim mtrstr As String = ""
+            Dim grouped As Boolean = False
             ' The date range is applied in code, per row, through CheckGreaterMonth on column 12.
             ' Rows outside the range add nothing to any total.
             If CheckGreaterMonth(Datfrom.Text, dr.GetString(12)) = True And CheckGreaterMonth(dr.GetString(12), Datto.Text) = True Then
@@ -96,26 +98,31 @@ Partial Public Class Order_Tally
                         ' quality, fabrictitle, reciptbalequality and temp_total are parallel
                         ' lists. Each index is one distinct combination of sheetdetails columns
                         ' 14, 2 and 1, and cl counts the combinations.
+                        Dim qualityCol As String = dr1.GetString(1)
+                        Dim baleCol As String = dr1.GetString(2)
                         If cl = 0 Then
                             mtrstr = tempFabrict
-                            quality.Add(dr1.GetString(1))
+                            quality.Add(qualityCol)
                             fabrictitle.Add(tempFabrict)
-                            reciptbalequality.Add(dr1.GetString(2))
+                            reciptbalequality.Add(baleCol)
                             cl = cl + 1
+                            grouped = True
                         Else
                             For ic = 0 To fabrictitle.Count - 1
                                 If fabrictitle(ic) = tempFabrict And reciptbalequality(ic) = dr1.GetString(2) And quality(ic) = dr1.GetString(1) Then
                                     recIndex = ic
                                     recipt = True
+                                    grouped = True
                                     Exit For
                                 End If
                             Next
                             If recipt = False Then
                                 mtrstr = dr1.GetString(14)
-                                quality.Add(dr1.GetString(1))
+                                quality.Add(qualityCol)
                                 fabrictitle.Add(dr1.GetString(14))
-                                reciptbalequality.Add(dr1.GetString(2))
+                                reciptbalequality.Add(baleCol)
                                 cl = cl + 1
+                                grouped = True
                             End If
                         End If
                     Catch ex As Exception
@@ -169,7 +176,9 @@ Partial Public Class Order_Tally
 
                 ' This depends on recipt and recIndex set above, so temp_total stays index-aligned
                 ' with fabrictitle.
-                If recipt = False Then
+                If grouped = False Then
+                    ' No receipt group was recorded for this row, so temp_total is left as is.
+                ElseIf recipt = False Then
                     temp_total.Add(cAREA * dr.GetString(7))
                 Else
                     temp_total(recIndex) = temp_total(recIndex) + cAREA * dr.GetString(7)
@@ -180,16 +189,19 @@ Partial Public Class Order_Tally
                 'For create summury wise report
                 Try
                     tot_rec_bags = tot_rec_bags + dr.GetString(8)
+                    Fritotal = Fritotal + dr.GetString(8)
                 Catch ex As Exception
                     tot_rec_bags = tot_rec_bags + 0
                 End Try
 
                 tot_bags = tot_bags + dr.GetString(7)
-                Fritotal = Fritotal + dr.GetString(8)
                 con1.Close()
             End If
         Loop
-        dr.Close()
+        Finally
+            dr.Close()
+            If con1.State = System.Data.ConnectionState.Open Then con1.Close()
+        End Try
 
         Dim r4 As New List(Of String)
 
