@@ -39,6 +39,7 @@ Partial Public Class Order_Tally
             ShowReport_byId()
         Else
             indexes = lv.SelectedIndices
+            slip = ""
             ' With several rows selected, slip ends up holding the second column of the last
             ' selected row.
             For Each index In indexes
