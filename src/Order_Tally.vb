@@ -20,6 +20,7 @@ Partial Public Class Order_Tally
     End Sub
     Function load_id()
         ComboBox1.Items.Clear()
+        ComboBox1.AutoCompleteCustomSource.Clear()
         Dim sel As String = "select distinct(id) from issueorder order by id"
         Dim cmd As New MySqlCommand(sel, con)
         Dim dr As MySqlDataReader = cmd.ExecuteReader
@@ -33,6 +34,7 @@ Partial Public Class Order_Tally
             ' Closing the reader frees con for later commands. The picker keeps any ids read
             ' before the error.
             dr.Close()
+            MessageBox.Show(ex.Message)
             Exit Function
         End Try
     End Function
@@ -57,28 +59,37 @@ Partial Public Class Order_Tally
         ' Rows are added at most once per distinct slip, so Value never passes cnt. For example,
         ' 40 slips give a maximum of 40.
         ProgressBar1.Maximum = cnt
-        Do While (dr.Read)
-            ' A second connection is used because dr still holds con open, and a connection serves
-            ' only one open reader at a time.
-            con1.Open()
-            sel = "select id,dat from issueorder where slipno=@slipno "
-            cmd = New MySqlCommand(sel, con1)
-            cmd.Parameters.AddWithValue("@slipno", dr.GetString(0))
-            Dim dr1 As MySqlDataReader = cmd.ExecuteReader
-            ' Only the first id and date found for a slip are shown, so each slip gets one list
-            ' row.
-            If (dr1.Read) Then
-                lv.Items.Add(dr1.GetString(0))
-                ' rowIndex matches the added item only when lv starts empty.
-                lv.Items(rowIndex).SubItems.Add(dr.GetString(0))
-                lv.Items(rowIndex).SubItems.Add(dr1.GetString(1))
-                rowIndex = rowIndex + 1
-                ProgressBar1.Value = rowIndex
-            End If
-            dr1.Close()
-            con1.Close()
-        Loop
-        dr.Close()
+        Try
+            Do While (dr.Read)
+                ' A second connection is used because dr still holds con open, and a connection serves
+                ' only one open reader at a time.
+                con1.Open()
+                Try
+                    sel = "select id,dat from issueorder where slipno=@slipno "
+                    cmd = New MySqlCommand(sel, con1)
+                    cmd.Parameters.AddWithValue("@slipno", dr.GetString(0))
+                    Dim dr1 As MySqlDataReader = cmd.ExecuteReader
+                    Try
+                        ' Only the first id and date found for a slip are shown, so each slip gets one list
+                        ' row.
+                        If (dr1.Read) Then
+                            lv.Items.Add(dr1.GetString(0))
+                            ' rowIndex matches the added item only when lv starts empty.
+                            lv.Items(rowIndex).SubItems.Add(dr.GetString(0))
+                            lv.Items(rowIndex).SubItems.Add(dr1.GetString(1))
+                            rowIndex = rowIndex + 1
+                            ProgressBar1.Value = rowIndex
+                        End If
+                    Finally
+                        dr1.Close()
+                    End Try
+                Finally
+                    con1.Close()
+                End Try
+            Loop
+        Finally
+            dr.Close()
+        End Try
     End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -86,7 +97,7 @@ Partial Public Class Order_Tally
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        loaddata()
+        Me.Invoke(New MethodInvoker(Sub() loaddata()))
     End Sub
 
     Private Sub lv_KeyDown(sender As Object, e As KeyEventArgs) Handles lv.KeyDown
