@@ -62,6 +62,7 @@ Public Class Order_and_Material_Report
         cmd.Parameters.AddWithValue("@osno", osno.Text)
         cmd.Parameters.AddWithValue("@id", cmbid.Text)
         datareader = cmd.ExecuteReader
+        Try
         While datareader.Read
             ' Rows outside the date range are skipped without advancing i, so matching rows sit on
             ' the sheet with no blank rows between them.
@@ -84,7 +85,7 @@ Public Class Order_and_Material_Report
                     datareader1.Close()
                     con1.Close()
                 Catch ex As Exception
-                    datareader1.Close()
+                    If datareader1 IsNot Nothing Then datareader1.Close()
                     con1.Close()
                 End Try
 
@@ -111,7 +112,7 @@ Public Class Order_and_Material_Report
                         datareader1.Close()
                         con1.Close()
                     Catch ex As Exception
-                        datareader1.Close()
+                        If datareader1 IsNot Nothing Then datareader1.Close()
                         con1.Close()
                     End Try
                 ElseIf RadioButton3.Checked = True Then
@@ -133,7 +134,7 @@ Public Class Order_and_Material_Report
                         datareader1.Close()
                         con1.Close()
                     Catch ex As Exception
-                        datareader1.Close()
+                        If datareader1 IsNot Nothing Then datareader1.Close()
                         con1.Close()
                     End Try
                     ' Column 10 of the issue order goes to column 7 and also feeds calculateArea
@@ -220,14 +221,15 @@ Public Class Order_and_Material_Report
                                 End If
                             End If
                         Catch ex As Exception
-
+                            If datareader2 IsNot Nothing Then datareader2.Close()
+                            con2.Close()
                         End Try
 
                     End While
                     datareader1.Close()
                     con1.Close()
                 Catch ex As Exception
-                    datareader1.Close()
+                    If datareader1 IsNot Nothing Then datareader1.Close()
                     con1.Close()
                 End Try
 
@@ -260,7 +262,7 @@ Public Class Order_and_Material_Report
                     con1.Close()
 
                 Catch ex As Exception
-                    datareader1.Close()
+                    If datareader1 IsNot Nothing Then datareader1.Close()
                     con1.Close()
 
                 End Try
@@ -287,7 +289,7 @@ Public Class Order_and_Material_Report
                     con1.Close()
 
                 Catch ex As Exception
-                    datareader1.Close()
+                    If datareader1 IsNot Nothing Then datareader1.Close()
                     con1.Close()
 
                 End Try
@@ -296,8 +298,16 @@ Public Class Order_and_Material_Report
 
             End If
         End While
-
-        datareader.Close()
+        Catch ex As Exception
+            oBook.Close(False)
+            oExcel.Quit()
+            releaseObject(oSheet)
+            releaseObject(oBook)
+            releaseObject(oExcel)
+            Throw
+        Finally
+            datareader.Close()
+        End Try
 
         ' Excel is made visible and is never closed or quit here, so the workbook stays open for
         ' the user after the references are released.
@@ -359,7 +369,7 @@ Public Class Order_and_Material_Report
 
 
         Catch ex As Exception
-
+            If datareader IsNot Nothing Then datareader.Close()
         End Try
         Try
             sql = "select distinct(id) from issueorder order by id"
@@ -374,7 +384,7 @@ Public Class Order_and_Material_Report
 
 
         Catch ex As Exception
-
+            If datareader IsNot Nothing Then datareader.Close()
         End Try
     End Function
 
