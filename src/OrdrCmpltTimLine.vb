@@ -106,13 +106,13 @@ Public Class OrdrCmpltTimLine
         Dim j As Integer
 
         If e.KeyCode = Keys.Enter Then
-            If ComboBox3.Text = "" Then
+            If Not IsNumeric(ComboBox3.Text) Then
                 MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
                 Exit Sub
             End If
 
-            ' CInt throws on non-numeric text and rounds fractions to the nearest even number, so
-            ' "2.5" becomes 2. A negative number moves the finish date before the start.
+            ' CInt rounds fractions to the nearest even number, so "2.5" becomes 2. A negative
+            ' number moves the finish date before the start.
             j = CInt(ComboBox3.Text)
 
             ' The finish pickers are disabled in the designer, so this calculation and load_data
@@ -135,7 +135,7 @@ Public Class OrdrCmpltTimLine
         Dim j As Integer
 
         If e.KeyCode = Keys.Enter Then
-            If ComboBox4.Text = "" Then
+            If Not IsNumeric(ComboBox4.Text) Then
                 MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
                 Exit Sub
             End If
@@ -158,7 +158,7 @@ Public Class OrdrCmpltTimLine
         Dim j As Integer
 
         If e.KeyCode = Keys.Enter Then
-            If ComboBox5.Text = "" Then
+            If Not IsNumeric(ComboBox5.Text) Then
                 MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
                 Exit Sub
             End If
@@ -181,7 +181,7 @@ Public Class OrdrCmpltTimLine
         Dim j As Integer
 
         If e.KeyCode = Keys.Enter Then
-            If ComboBox6.Text = "" Then
+            If Not IsNumeric(ComboBox6.Text) Then
                 MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
                 Exit Sub
             End If
@@ -204,7 +204,7 @@ Public Class OrdrCmpltTimLine
         Dim j As Integer
 
         If e.KeyCode = Keys.Enter Then
-            If ComboBox7.Text = "" Then
+            If Not IsNumeric(ComboBox7.Text) Then
                 MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
                 Exit Sub
             End If
@@ -227,7 +227,7 @@ Public Class OrdrCmpltTimLine
         Dim j As Integer
 
         If e.KeyCode = Keys.Enter Then
-            If ComboBox8.Text = "" Then
+            If Not IsNumeric(ComboBox8.Text) Then
                 MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
                 Exit Sub
             End If
@@ -250,7 +250,7 @@ Public Class OrdrCmpltTimLine
         Dim j As Integer
 
         If e.KeyCode = Keys.Enter Then
-            If ComboBox9.Text = "" Then
+            If Not IsNumeric(ComboBox9.Text) Then
                 MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
                 Exit Sub
             End If
@@ -303,13 +303,14 @@ Public Class OrdrCmpltTimLine
     End Function
 
     ''' <summary>
-    ''' Changing the start date also recomputes the finish date. If the days box is empty, the
-    ''' message box appears instead, including when the user picks a start date before typing days.
+    ''' Changing the start date also recomputes the finish date. If the days box is empty or not a
+    ''' number, the message box appears instead, including when the user picks a start date before
+    ''' typing days.
     ''' </summary>
     Private Sub DateTimePicker1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker1.ValueChanged
         Dim j As Integer
 
-        If ComboBox3.Text = "" Then
+        If Not IsNumeric(ComboBox3.Text) Then
             MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
             Exit Sub
         End If
@@ -323,7 +324,7 @@ Public Class OrdrCmpltTimLine
     Private Sub DateTimePicker3_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker3.ValueChanged
         Dim j As Integer
 
-        If ComboBox4.Text = "" Then
+        If Not IsNumeric(ComboBox4.Text) Then
             MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
             Exit Sub
         End If
@@ -336,7 +337,7 @@ Public Class OrdrCmpltTimLine
     Private Sub DateTimePicker5_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker5.ValueChanged
         Dim j As Integer
 
-        If ComboBox5.Text = "" Then
+        If Not IsNumeric(ComboBox5.Text) Then
             MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
             Exit Sub
         End If
@@ -349,7 +350,7 @@ Public Class OrdrCmpltTimLine
     Private Sub DateTimePicker7_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker7.ValueChanged
         Dim j As Integer
 
-        If ComboBox6.Text = "" Then
+        If Not IsNumeric(ComboBox6.Text) Then
             MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
             Exit Sub
         End If
@@ -362,7 +363,7 @@ Public Class OrdrCmpltTimLine
     Private Sub DateTimePicker9_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker9.ValueChanged
         Dim j As Integer
 
-        If ComboBox7.Text = "" Then
+        If Not IsNumeric(ComboBox7.Text) Then
             MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
             Exit Sub
         End If
@@ -375,7 +376,7 @@ Public Class OrdrCmpltTimLine
     Private Sub DateTimePicker11_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker11.ValueChanged
         Dim j As Integer
 
-        If ComboBox8.Text = "" Then
+        If Not IsNumeric(ComboBox8.Text) Then
             MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
             Exit Sub
         End If
@@ -388,7 +389,7 @@ Public Class OrdrCmpltTimLine
     Private Sub DateTimePicker13_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker13.ValueChanged
         Dim j As Integer
 
-        If ComboBox9.Text = "" Then
+        If Not IsNumeric(ComboBox9.Text) Then
             MsgBox("Please Enter No. Of Days", MsgBoxStyle.Information, "Days Required")
             Exit Sub
         End If
@@ -436,6 +437,7 @@ Public Class OrdrCmpltTimLine
         Dim xlWorkBook As Excel.Workbook = xlApp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\OrderTimeLimit.xls")
 
         Dim xlWorkSheet1 As Excel.Worksheet = CType(xlWorkBook.Worksheets("sheet1"), Excel.Worksheet)
+        Try
 
         xlWorkSheet1.Cells(1, 1) = TORVAVIK.components.CompanyNam
         xlWorkSheet1.Cells(2, 1) = TORVAVIK.components.CompanyAddress1
@@ -510,6 +512,7 @@ Public Class OrdrCmpltTimLine
             Dim j, k As Integer
             j = 0
             k = 0
+            sno = ""
             sqlstr = "select * from  maporder where osno=@osno and tno=@tno"
             cmd = New MySqlCommand(sqlstr, TORVAVIK.components.con)
             cmd.Parameters.AddWithValue("@osno", ComboBox2.Text)
@@ -562,7 +565,7 @@ Public Class OrdrCmpltTimLine
                     Exit Do
                 Loop
 
-                If flg = True Then
+                If flg = True And sno <> "" Then
                     ' Map lines are judged against column 3, the same map start date printed in
                     ' the heading.
                     ordredat = Format(rdr.GetValue(3), "dd/MM/yyyy")
@@ -1201,7 +1204,17 @@ Public Class OrdrCmpltTimLine
         Next
 
 
-        ' Excel is shown before saving and is never quit here, so the user gets the open workbook.
+        Catch ex As Exception
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlWorkSheet1)
+            releaseObject(xlWorkBook)
+            releaseObject(xlApp)
+            Throw
+        End Try
+
+        ' Once the report is built, Excel is shown before saving and is not quit here, so the user
+        ' gets the open workbook.
         xlApp.Visible = True
 
         Try
@@ -1284,7 +1297,7 @@ Public Class OrdrCmpltTimLine
                 ComboBox9.Text = ""
             End If
         Catch ex As Exception
-
+            If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
         End Try
     End Function
 
