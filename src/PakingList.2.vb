@@ -201,6 +201,7 @@ Partial Public Class PakingList
                 Exit Sub
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Save Error!")
             Exit Sub
         Finally
             readed.Close()
@@ -225,7 +226,7 @@ Partial Public Class PakingList
         txtPreCarriageBy.Text = ""
         txtTermOfPayment.Text = ""
         txtvesselfilghtno.Text = ""
-        txtCountryOfFinal.Text = ""
+        txtfinaldestination.Text = ""
     End Function
 
     Private Sub cmbBuyerCode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbBuyerCode.SelectedIndexChanged
@@ -316,7 +317,11 @@ Partial Public Class PakingList
                 Exit Sub
             End If
             ' The Text is converted to a number for these comparisons, so non-numeric input
-            ' throws.
+            ' is rejected first.
+            If Not IsNumeric(TextBox1.Text) Then
+                MsgBox("Quantity Field (Pieces Per Roll) must be a number.")
+                Exit Sub
+            End If
             If TextBox1.Text > stocks.Items.Count Then
                 MsgBox("Qnty entered is greater than the availablity.")
                 Exit Sub
@@ -337,8 +342,8 @@ Partial Public Class PakingList
         Else
             Panellable.Visible = False
             For i As Integer = 0 To PackingList.Items.Count - 1
-                ' Column 5 of PackingList holds the carpet number. In roll mode only the typed
-                ' carpet is checked, not the later rows taken from stocks.
+                ' Column 5 of PackingList holds the carpet number. In roll mode the later rows
+                ' taken from stocks are checked as well, below.
                 If PackingList.Items(i).SubItems(5).Text = txtcarpetno.Text Then
                     MsgBox("this Carpet Already Added", MsgBoxStyle.Exclamation, "Selection Error!")
                     txtcarpetno.Focus()
@@ -349,11 +354,22 @@ Partial Public Class PakingList
             If RadioButton7.Checked = True Then
                 Dim cnt, carpetno As Integer
                 cnt = 0
+                For j As Integer = 0 To TextBox1.Text - 1
+                    For k As Integer = 0 To PackingList.Items.Count - 1
+                        If PackingList.Items(k).SubItems(5).Text = stocks.Items(j).SubItems(0).Text Then
+                            MsgBox("this Carpet Already Added", MsgBoxStyle.Exclamation, "Selection Error!")
+                            txtcarpetno.Focus()
+                            Exit Sub
+                        End If
+                    Next
+                Next
                 If TextBox2.Text = "" Then
                     ' carpetno is the number of pieces per bale. Cancelling the InputBox returns
-                    ' an empty string, which fails the Integer conversion. With 0, cnt never
-                    ' matches, so the bale number never advances.
-                    carpetno = InputBox("Please Enter Roll No", "Bell No", 1)
+                    ' an empty string, which leaves the handler without adding anything. With 0,
+                    ' cnt never matches, so the bale number never advances.
+                    Dim baleInput As String = InputBox("Please Enter Roll No", "Bell No", 1)
+                    If baleInput = "" Then Exit Sub
+                    carpetno = baleInput
                 Else
                     carpetno = TextBox2.Text
                 End If
