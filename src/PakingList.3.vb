@@ -223,7 +223,7 @@ Partial Public Class PakingList
                 Loop
                 rdr.Close()
             Catch ex As Exception
-                rdr.Close()
+                If rdr IsNot Nothing Then rdr.Close()
 
             End Try
 
@@ -394,7 +394,7 @@ Partial Public Class PakingList
                 Exit Sub
             End If
 
-            If Onlysiz.Checked = True Then
+            If Onlysiz.Checked = True AndAlso stocks.Items.Count > 0 Then
                 Panellable.Visible = True
                 ' i is still 0 here, so the panel shows the first stock row, not the matched
                 ' carpet.
@@ -537,7 +537,7 @@ Partial Public Class PakingList
 
             End If
         Catch ex As Exception
-
+            MsgBox("Error While Loading Stock: " & ex.Message, MsgBoxStyle.Exclamation, "Error!")
         Finally
             rdr.Close()
         End Try
