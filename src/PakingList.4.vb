@@ -49,6 +49,9 @@ Partial Public Class PakingList
                     str = "select baleno,quality,design,color,siz,instock,osno,len,shape,tno from finishedstock where color=@color and instock=1"
                 ElseIf ComboBox4.Text = "" And ComboBox3.Text <> "" And ComboBox2.Text = "" And ComboBox1.Text = "" Then
                     str = "select baleno,quality,design,color,siz,instock,osno,len,shape,tno from finishedstock where design=@design and instock=1"
+                Else
+                    MsgBox("Please Select Quality,Design,Color,Size or Only Quality or Only Design or Only Color or Only Size ")
+                    Exit Function
                 End If
             Catch ex As Exception
                 MsgBox("Please Select Quality,Design,Color,Size or Only Quality or Only Design or Only Color or Only Size ")
@@ -83,7 +86,7 @@ Partial Public Class PakingList
                 Dim i As Integer = 0
                 While reader.Read
                     ' Columns are read as strings. A NULL in any of the ten columns throws, the
-                    ' empty Catch ends filling at that row, and earlier rows stay.
+                    ' Catch reports it and ends filling at that row, and earlier rows stay.
                     txtcarpetno.Items.Add(reader.GetString(0))
                     txtcarpetno.AutoCompleteCustomSource.Add(reader.GetString(0))
                     stocks.Items.Add(reader.GetString(0))
@@ -107,6 +110,7 @@ Partial Public Class PakingList
                 MsgBox("Stock is NOT Available", MsgBoxStyle.Exclamation, "Data Not Found!")
             End If
         Catch er As Exception
+            MsgBox("Error While Loading Stock: " & er.Message, MsgBoxStyle.Exclamation, "Error!")
         Finally
             ' Each reader must be closed before the next command runs on the same connection, so
             ' it is closed here on every path.
@@ -145,6 +149,7 @@ Partial Public Class PakingList
                 Return False
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Return False
         Finally
             reader.Close()
@@ -272,8 +277,9 @@ Partial Public Class PakingList
                 MsgBox("Buyer Detail is NOT Available", MsgBoxStyle.Exclamation, "Data Not Found!")
             End If
         Catch er As Exception
+            MsgBox(er.Message, MsgBoxStyle.Exclamation, "Error")
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -423,16 +429,20 @@ Partial Public Class PakingList
             cmd = New MySqlCommand(str, con)
             cmd.Parameters.AddWithValue("@packinglistno", packingno)
             reader = cmd.ExecuteReader
+            ' The code is set only after the reader is closed: setting it can select the buyer in
+            ' the list, which loads the template on the same connection.
+            Dim bcode As String = ""
             While reader.Read
+                bcode = reader.GetString(0)
             End While
-            cmbBuyerCode.Text = reader.GetString(0)
             reader.Close()
+            cmbBuyerCode.Text = bcode
             ' Buyer details are loaded only when a buyer code was found for this packing list.
             If cmbBuyerCode.Text <> "" Then
                 lod_buyer_data()
             End If
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
         ' New Buyer Code Allocated 
     End Sub
