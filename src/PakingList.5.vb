@@ -8,6 +8,11 @@ Partial Public Class PakingList
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of Object, System.ComponentModel.DoWorkEventArgs)(AddressOf BackgroundWorker1_DoWork), sender, e)
+            Return
+        End If
+
         Dim SelQuery, lengthtype As String
 
 
@@ -31,8 +36,8 @@ Partial Public Class PakingList
                 lengthtype = reader.GetString(3)
                 txtPackingListno.Text = packingno
                 txtInvoiceNo.Text = reader.GetString(4)
-                reader.Close()
             End If
+            reader.Close()
         Catch ex As Exception
             reader.Close()
         End Try
@@ -50,8 +55,8 @@ Partial Public Class PakingList
             If reader1.HasRows Then
                 reader1.Read()
                 txtMarksNo.Text = reader1.GetString(0)
-                reader1.Close()
             End If
+            reader1.Close()
         Catch ex As Exception
             reader1.Close()
         End Try
@@ -101,6 +106,7 @@ Partial Public Class PakingList
                 MsgBox("Packing Detail is NOT Available", MsgBoxStyle.Exclamation, "Data Not Found!")
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
         Finally
             reader2.Close()
         End Try
