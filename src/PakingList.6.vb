@@ -24,6 +24,7 @@ Partial Public Class PakingList
         Dim oXL As New Excel.Application
         Dim oWB As Excel.Workbook = oXL.Workbooks.Open(Application.StartupPath + "\Common Files\ReportToExcel\packinglist2.xls")
         Dim oSheet As Excel.Worksheet = oWB.Worksheets("sheet1")
+        Try
 
         oSheet.Cells(6, 1) = "INVOICE # : " & txtPackingListno.Text
         oSheet.Cells(6, 7) = "MARKS : " & txtMarksNo.Text
@@ -111,6 +112,14 @@ Partial Public Class PakingList
 
             End If
         Next
+        Catch
+            oWB.Close(False)
+            oXL.Quit()
+            releaseObject(oSheet)
+            releaseObject(oWB)
+            releaseObject(oXL)
+            Throw
+        End Try
 
         Try
             ' The file name has only the day in it, so every run on the same day writes to the
@@ -254,7 +263,7 @@ Partial Public Class PakingList
 
 
                     ' Weights are read as text and added as Decimal, so each stored value must
-                    ' parse as a number.
+                    ' parse as a number. One that does not stops the report with a message.
                     tot_gross_wt = tot_gross_wt + r2.GetString(0)
                     tot_net_wt = tot_net_wt + r2.GetString(1)
 
@@ -262,8 +271,16 @@ Partial Public Class PakingList
                 r2.Close()
                 con1.Close()
             Catch ex As Exception
-                r2.Close()
+                If r2 IsNot Nothing Then r2.Close()
                 con1.Close()
+                r1.Close()
+                oWB.Close(False)
+                oXL.Quit()
+                releaseObject(oSheet)
+                releaseObject(oWB)
+                releaseObject(oXL)
+                MsgBox("Error While Reading Weights: " & ex.Message, MsgBoxStyle.Exclamation, "Error!")
+                Exit Function
             End Try
 
 
@@ -342,6 +359,7 @@ Partial Public Class PakingList
         tot = 0
         bno = 26
 
+        Try
         For j = 0 To PackingList.Items.Count - 1
             If (j = 0) Then
                 nocar = nocar + 1
@@ -401,6 +419,14 @@ Partial Public Class PakingList
 
             End If
         Next
+        Catch
+            oWB.Close(False)
+            oXL.Quit()
+            releaseObject(oSheet)
+            releaseObject(oWB)
+            releaseObject(oXL)
+            Throw
+        End Try
 
         Try
             oWB.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "packing_" & Format(DateTime.Now, "d_M_yyyy"))
