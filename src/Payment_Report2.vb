@@ -535,7 +535,8 @@ Public Class Payment_Report2
                         con1.Close()
                     Catch ex As Exception
                         listDue.Items(idx).SubItems.Add("--")
-                        rd11.Close()
+                        chk = True
+                        If rd11 IsNot Nothing Then rd11.Close()
                         con1.Close()
                     End Try
                     If chk = False Then listDue.Items(idx).SubItems.Add("--")
@@ -821,6 +822,7 @@ Public Class Payment_Report2
         Dim gIdIsu As New List(Of Integer)
         Dim gIdd As New List(Of Decimal)
         Dim gIdz2, gIdd5, gIdAm5, gIdLoss, allRate As New List(Of Decimal)
+        Dim allSid As New List(Of String)
         Dim ln As List(Of String)
         Dim fInds, fInds1, fInds2, ids As New List(Of String)
         Dim iz, iz1 As New List(Of String)
@@ -906,6 +908,7 @@ Public Class Payment_Report2
                 rdn = cmd.ExecuteReader
                 While rdn.Read
                     allRate.Add(rdn.GetString(0))
+                    allSid.Add(ids(idyyl))
                     fInds1.Add(iz1(idxl))
                     ln.Add(iz(idxl))
                     fInds2.Add(fInds(idxl))
@@ -919,6 +922,7 @@ Public Class Payment_Report2
         fInds.Clear()
         For idyyl = 0 To ids.Count - 1
             For idxl = 0 To fInds2.Count - 1
+                If allSid(idxl) <> ids(idyyl) Then Continue For
                 ck1 = False
                 Dim ci As Integer = 0
                 Dim rt As Decimal = 0
@@ -1210,7 +1214,7 @@ Public Class Payment_Report2
             End While
             rd.Close()
         Catch ex As Exception
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
     End Function
 
