@@ -3,6 +3,14 @@ Imports TORVAVIK.components
 Partial Public Class Payment_summery0
     Inherits System.Windows.Forms.Form
 
+    ' A NULL or blank quantity, rate or VAT counts as 0.
+    Private Function LineValue(ByVal v As Object) As Decimal
+        If IsDBNull(v) OrElse Trim(CStr(v)) = "" Then
+            Return 0
+        End If
+        Return CDec(v)
+    End Function
+
     Public Sub load_purmat()
 
         ' count1 starts at 0 and must always equal the index of the row just added, since rows are
@@ -53,6 +61,7 @@ Partial Public Class Payment_summery0
             dd2.Close()
         Catch ex As Exception
             dd2.Close()
+            Throw
         End Try
 
         If opbal Then
@@ -239,8 +248,8 @@ Partial Public Class Payment_summery0
                         ' Each line is rounded to whole units by Format "0" before being summed,
                         ' so bill totals are sums of rounded lines. Example: quantity 3 at rate
                         ' 12.5 gives 37.5, added as 38; VAT 5 on it gives 1.875, added as 2.
-                        qtyrate = dd3.GetValue(0) * dd3.GetValue(1)
-                        vat2 = (qtyrate * dd3.GetValue(2)) / 100
+                        qtyrate = LineValue(dd3.GetValue(0)) * LineValue(dd3.GetValue(1))
+                        vat2 = (qtyrate * LineValue(dd3.GetValue(2))) / 100
 
 
                         rate = rate + Format(qtyrate, "0")
