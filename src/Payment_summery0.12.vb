@@ -109,13 +109,14 @@ Partial Public Class Payment_summery0
 
                     tax = 0
                     bal = 0
-                    bm = dr5.GetValue(9)
+                    bm = dr5.GetValue(9).ToString()
+                    If dr5.IsDBNull(0) OrElse dr5.IsDBNull(6) OrElse dr5.IsDBNull(7) Then Continue While
 
                     ' A row counts only when CheckGreaterMonth holds for both (Datfrom, row date)
                     ' and (row date, Datto). Column 0 holds the row date.
                     If CheckGreaterMonth(Datfrom.Text, dr5.GetValue(0)) = True And CheckGreaterMonth(dr5.GetValue(0), Datto.Text) = True Then
                         bal = (dr5.GetValue(6) * dr5.GetValue(7))
-                        tax = bal * dr5.GetValue(11) / 100
+                        tax = bal * LineValue(dr5.GetValue(11)) / 100
                         ' Each row's value and tax are rounded to whole numbers by Format "0"
                         ' before adding, so the totals are sums of rounded rows. For example, 10.4
                         ' x 3 = 31.2 adds 31, and 18% tax on it (5.616) adds 6.
@@ -532,12 +533,18 @@ Partial Public Class Payment_summery0
 
 
             ' Uses the index saved by the last SelectedIndexChanged. With nothing selected yet,
-            ' the out-of-range error is swallowed by the Catch.
-            txtmemono.Text = ListView1.Items(ind).SubItems(1).Text
+            ' the out-of-range error is swallowed by the Catch. The payment list (load_Paymnt)
+            ' holds date, memo no and id; a ledger's green payment row holds date, particulars
+            ' and memo no, and its party is the one already in cmbnam.
+            If ListView1.Items(ind).BackColor = Color.LightGreen Then
+                txtmemono.Text = ListView1.Items(ind).SubItems(2).Text
+            Else
+                txtmemono.Text = ListView1.Items(ind).SubItems(1).Text
+                cmbnam.Text = ListView1.Items(ind).SubItems(2).Text
+            End If
 
 
             txtdat.Text = ListView1.Items(ind).SubItems(0).Text
-            cmbnam.Text = ListView1.Items(ind).SubItems(2).Text
             PanelUpdat.Visible = True
             showpayment()
         Catch ex As Exception
@@ -638,14 +645,17 @@ Partial Public Class Payment_summery0
             Try
                 While dr2.Read
 
-                    ms = dr2.GetValue(0)
+                    Dim v As Integer
+                    If Integer.TryParse(dr2.GetValue(0).ToString(), v) AndAlso v > lastId Then
+                        lastId = v
+                        ms = dr2.GetValue(0).ToString()
+                    End If
                 End While
                 dr2.Close()
                 Try
-                    ' The next memo number is the last ddno read plus 1, so "105" gives 106. A
-                    ' non-numeric value such as "Opn.Balance" fails the conversion, and the value
-                    ' is then used as it stands.
-                    txtDdno.Text = ms + 1
+                    ' The next memo number is the largest numeric ddno plus 1, so "105" gives 106. A
+                    ' non-numeric value such as "Opn.Balance" is skipped.
+                    txtDdno.Text = lastId + 1
                 Catch ex As Exception
 
                     txtDdno.Text = ms
