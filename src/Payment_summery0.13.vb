@@ -16,8 +16,8 @@ Partial Public Class Payment_summery0
 
     ''' <summary>
     ''' i is the index the next list row will take, so it must always equal
-    ''' listPayEntry.Items.Count. showdata increments it and btnremove decrements it. ind holds the
-    ''' row btnremove deletes, and process is the payment type written with each entry.
+    ''' listPayEntry.Items.Count. showdata increments it, btnremove decrements it and savenet
+    ''' resets it. process is the payment type written with each entry.
     ''' </summary>
     Dim i As Integer
     Dim process As String
@@ -43,7 +43,7 @@ Partial Public Class Payment_summery0
         listPayEntry.Items(i).SubItems.Add(txtDdno.Text)
         ' Cr entries are listed negative, e.g. an amount of 250 shows as -250. The column then
         ' holds the same signed value save stores.
-        If cmbdrcr.Text = "Dr" Then
+        If cmbdrcr.Text <> "Cr" Then
             listPayEntry.Items(i).SubItems.Add(txtAmt.Text)
         Else : listPayEntry.Items(i).SubItems.Add(-txtAmt.Text)
         End If
@@ -65,6 +65,8 @@ Partial Public Class Payment_summery0
 
     Private Sub btnremove_Click( _
 ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnremove.Click
+        If listPayEntry.SelectedIndices.Count = 0 Then Exit Sub
+        ind = listPayEntry.SelectedIndices(listPayEntry.SelectedIndices.Count - 1)
         listPayEntry.Items.RemoveAt(ind)
         i = i - 1
     End Sub
@@ -134,11 +136,13 @@ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listPayEntry
             paynt.Parameters.AddWithValue("@process", If(process, ""))
             paynt.Parameters.AddWithValue("@dat2", DateTimePicker2.Text)
             paynt.ExecuteNonQuery()
+            save = True
             MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
-            ' Any exception in this block is swallowed without a message. The success message and
+            ' Any exception in this block is shown in a message. The success message and
             ' MaxChallan run only after the insert.
             MaxChallan()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
     End Function
@@ -149,6 +153,7 @@ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listPayEntry
     ''' </summary>
     Function savenet() As Boolean
         '' saving data
+        Dim tran As MySqlTransaction = Nothing
         Try
             Dim datacoun As Integer = 0
             ' An empty list only shows a message. Nothing is written.
@@ -156,10 +161,12 @@ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listPayEntry
                 MsgBox("No Record For Save", MsgBoxStyle.Information, "Empty Recordlist")
             Else
 
+                tran = con.BeginTransaction()
                 For datacoun = 0 To Me.listPayEntry.Items.Count - 1
 
                     Dim insertcmd As String = "insert into netbal values(@name,@dat,@amount,@ddno,@process)"
                     Dim inscmd As MySqlCommand = New MySqlCommand(insertcmd, con)
+                    inscmd.Transaction = tran
                     inscmd.Parameters.AddWithValue("@name", Me.listPayEntry.Items(datacoun).SubItems(2).Text)
                     inscmd.Parameters.AddWithValue("@dat", Me.listPayEntry.Items(datacoun).Text)
                     inscmd.Parameters.AddWithValue("@amount", Me.listPayEntry.Items(datacoun).SubItems(4).Text)
@@ -167,12 +174,16 @@ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listPayEntry
                     inscmd.Parameters.AddWithValue("@process", Me.listPayEntry.Items(datacoun).SubItems(6).Text)
                     inscmd.ExecuteNonQuery()
                 Next
+                tran.Commit()
                 MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
                 ' The list is cleared only after every insert succeeded. If one insert throws,
-                ' earlier rows stay in netbal and the list is kept.
+                ' all inserts are rolled back and the list is kept.
                 Me.listPayEntry.Items.Clear()
+                i = 0
             End If
         Catch ex As Exception
+            If tran IsNot Nothing Then tran.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
     End Function
@@ -219,10 +230,11 @@ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listPayEntry
                 process = "Cont Carpet"
                 radweavng.Text = "Contrator Payment"
             End If
-            ' save runs before showdata. Because save swallows its own errors, the entry is listed
-            ' whether or not the insert succeeded.
-            save()
-            showdata()
+            ' save runs before showdata, and the entry is listed only when the insert
+            ' succeeded.
+            If save() Then
+                showdata()
+            End If
             cmbnm2.Focus()
 
         Else
@@ -325,7 +337,7 @@ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPayCash.Ch
             load_Paymnt()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
@@ -431,7 +443,7 @@ ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPayCash.Ch
             load_Paymnt()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
 
