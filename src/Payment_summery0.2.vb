@@ -130,12 +130,13 @@ Partial Public Class Payment_summery0
                         cntr = 0
                         flage1 = False
                         flage2 = True
+                        cAREA = 0
 
                         Try
 
                             ' The unit code picks the unit for calculateArea, which reads the size
-                            ' text in column 11. Any other code skips calculateArea, and errors
-                            ' are ignored.
+                            ' text in column 11. Any other code skips calculateArea, and on an
+                            ' error the area stays 0.
                             If dr.GetString(13) = "M" Then
                                 calculateArea(dr.GetString(11), "Meter")
                             ElseIf dr.GetString(13) = "F" Then
@@ -169,15 +170,16 @@ Partial Public Class Payment_summery0
                         Try
                             While dr4.Read()
                                 flage1 = True
+                                ptrn = dr4.GetString(3)
+                                pdesi = dr4.GetString(4)
+                                ppdesi = dr4.GetString(5)
+                                pslipno = dr.GetString(2)
                             End While
-                            ptrn = dr4.GetString(3)
-                            pdesi = dr4.GetString(4)
-                            ppdesi = dr4.GetString(5)
-                            pslipno = dr.GetString(2)
                         Catch ex As Exception
                             dr4.Close()
                         End Try
                         dr4.Close()
+                        ep01 = CDec("0")
                         qry2 = "select * from isumasterrate where osno=@osno and qlty=@qlty and design=@design and  slipno=@slipno"
 
                         cmd = New MySqlCommand(qry2, con1)
@@ -283,7 +285,19 @@ Partial Public Class Payment_summery0
                 dr.Close()
             Catch ex As Exception
                 con1.Close()
+                con3.Close()
                 dr.Close()
+                eep1 = Nothing
+                pep = Nothing
+                pur = Nothing
+                total = Nothing
+                onb = Nothing
+                pdc0 = Nothing
+                total5 = Nothing
+                recoupc = Nothing
+                nptot = Nothing
+                pob = Nothing
+                ep01 = Nothing
             End Try
         Next
         avrate0 = Nothing
@@ -442,6 +456,7 @@ Partial Public Class Payment_summery0
                             cntr = 0
                             flage1 = False
                             flageRecF = True
+                            cAREA = 0
 
                             Try
 
@@ -549,7 +564,19 @@ Partial Public Class Payment_summery0
 
                 dr.Close()
             Catch ex As Exception
+                con3.Close()
                 dr.Close()
+                idayy = Nothing
+                pep = Nothing
+                pur = Nothing
+                total = Nothing
+                onb = Nothing
+                eep = Nothing
+                total5 = Nothing
+                recoupc = Nothing
+                nptot = Nothing
+                pd01 = Nothing
+                ep01 = Nothing
             End Try
         Next
         avrate0 = Nothing
