@@ -82,6 +82,7 @@ Partial Public Class Payment_summery0
 
                 ' When CheckBox1 is ticked, dates are collected from TextBox1 instead of Datfrom.
                 ' Datto is the end in both cases.
+                Try
                 If CheckBox1.Checked = True Then
                     bool = checkGreatermonth(TextBox1.Text, dt.GetValue(0)) And checkGreatermonth(dt.GetValue(0), Datto.Text)
                     If bool = True Then
@@ -95,6 +96,8 @@ Partial Public Class Payment_summery0
                         dtlstdesign.Add(dt.GetString(0))
                     End If
                 End If
+                Catch ex As Exception
+                End Try
 
             Loop
             dt.Close()
@@ -166,6 +169,7 @@ Partial Public Class Payment_summery0
         ' that date found an issue slip.
         For cnt = 0 To dtlstdesign.Count - 1
             rcvagrn = False
+            Dim dayPaid As Boolean = False
             osamt = 0
             Dim mycom1 As New MySqlCommand
             Dim dt1 As MySqlDataReader
@@ -185,10 +189,10 @@ Partial Public Class Payment_summery0
                     ' whatever CheckBox1 says.
                     If checkGreatermonth(Datfrom.Text, dt.GetValue(12)) And checkGreatermonth(dt.GetValue(12), Datto.Text) Then
                         rcvdQty = 0
-                        rcvagrn = False
+                        cAREA = 0
                         Try
                             ' Column 13 is a unit code. For any other code, calculateArea is not
-                            ' called for this row.
+                            ' called for this row and the area stays 0.
                             If dt.GetString(13) = "M" Then
                                 calculateArea(dt.GetString(11), "Meter")
                             ElseIf dt.GetString(13) = "F" Then
@@ -223,10 +227,10 @@ Partial Public Class Payment_summery0
                             ' suppresses this date's separate payment rows.
                             Do While dt1.Read
                                 rcvagrn = True
+                                quty1 = dt1.GetString(3)
+                                desg1 = dt1.GetString(4)
+                                eqty1 = dt1.GetString(5)
                             Loop
-                            quty1 = dt1.GetString(3)
-                            desg1 = dt1.GetString(4)
-                            eqty1 = dt1.GetString(5)
                             slnodes = dt.GetString(2)
                             ListView1.Items.Add(dt.GetString(12))
                             ListView1.Items(z).SubItems.Add(dt.GetString(11) & "/" & desg1 & "/" & quty1 & "/" & rcvdQty & " Pcs")
@@ -283,8 +287,9 @@ Partial Public Class Payment_summery0
                         dt2 = mycom2.ExecuteReader
                         Try
                             Do While dt2.Read
-                                pya = pya + dt2.GetValue(0)
+                                If Not dayPaid Then pya = pya + dt2.GetValue(0)
                             Loop
+                            dayPaid = True
                             ' The paid column shows all weaving payments dated that day plus the
                             ' receipt's column 8 amount.
                             ListView1.Items(z).SubItems.Add(pya + osamt)
@@ -295,8 +300,8 @@ Partial Public Class Payment_summery0
                             con3.Close()
                         End Try
                         ' Example: value 1500, payments 500, column 8 amount 200, extra 100 gives
-                        ' 1500 − 500 − 200 + 100 = 900. Every receipt on the same date subtracts
-                        ' that day's payments again.
+                        ' 1500 − 500 − 200 + 100 = 900. Only the first receipt on a date subtracts
+                        ' that day's payments.
                         osbal = escsno - pya - osamt + newamt
 
                         Bal = Bal + osbal
@@ -316,6 +321,7 @@ Partial Public Class Payment_summery0
             Catch ex As Exception
                 con1.Close()
                 dt.Close()
+                MessageBox.Show(ex.Message)
             End Try
 
             ' When a receipt matched, that day's payments were already netted in the receipt rows
@@ -323,6 +329,7 @@ Partial Public Class Payment_summery0
             If Not rcvagrn Then
                 Dim pay As Decimal
                 con2.Open()
+                Try
                 flag = "select distinct(slipno) from " & "payments" & " where dat=@dat and processof='weaving'and id= @id"
                 mycom = New MySqlCommand(flag, con2)
                 mycom.Parameters.AddWithValue("@dat", dtlstdesign(cnt))
@@ -345,7 +352,7 @@ Partial Public Class Payment_summery0
                         Do While dt1.Read
                             pay = pay + dt1.GetValue(0)
                             dte = dt1.GetValue(1)
-                            Srt = dt1.GetValue(2)
+                            Srt = Convert.ToString(dt1.GetValue(2))
                         Loop
                         dt1.Close()
                     Catch ex As Exception
@@ -372,7 +379,10 @@ Partial Public Class Payment_summery0
                 Loop
 
                 dt.Close()
+                Finally
                 con2.Close()
+                con4.Close()
+                End Try
             End If
 
         Next
