@@ -87,7 +87,7 @@ Partial Public Class Payment_summery0
                         Continue While
                     End If
                 End If
-                bill_array.Add(RDR6.GetString(0))
+                If Not bill_array.Contains(RDR6.GetString(0)) Then bill_array.Add(RDR6.GetString(0))
             End While
             RDR6.Close()
         Catch ex As Exception
@@ -151,12 +151,13 @@ Partial Public Class Payment_summery0
                     End If
                     pcs = 0
                     check = False
+                    cAREA = 0
 
                     Try
 
 
                         ' Column 10 holds the unit code. Any other code, or a read failure, calls
-                        ' nothing, and the row is priced with cAREA as it already stands.
+                        ' nothing, and the row is priced at an area of 0.
                         If RDR.GetString(10) = "M" Then
                             calculateArea(RDR.GetString(7), "Meter")
                         ElseIf RDR.GetString(10) = "F" Then
@@ -259,8 +260,9 @@ Partial Public Class Payment_summery0
                 rate_perc = rate3
                 RDR3.Close()
                 con3.Close()
+                m = ListView1.Items.Count
                 ListView1.Items.Add(RDR.GetString(1))
-                ' Item(m) addresses the row just added; m advances once per bill.
+                ' Item(m) addresses the row just added.
                 ListView1.Items.Item(m).SubItems.Add(cmbnam.Text + "/" & Tot_pcs & " Pcs")
                 ListView1.Items.Item(m).SubItems.Add(RDR.GetString(2))
                 ListView1.Items.Item(m).SubItems.Add(amt2)
@@ -366,7 +368,7 @@ Partial Public Class Payment_summery0
                         Continue While
                     End If
                 End If
-                bill_array.Add(RDR6.GetString(0))
+                If Not bill_array.Contains(RDR6.GetString(0)) Then bill_array.Add(RDR6.GetString(0))
             End While
             RDR6.Close()
         Catch ex As Exception
@@ -503,9 +505,9 @@ Partial Public Class Payment_summery0
                 End If
                 cmd3 = New MySqlCommand(query3, con3)
                 cmd3.Parameters.AddWithValue("@bill", bill_array(i))
-                ' With neither supplier nor bill chosen, payments are matched to the supplier in
+                ' With no supplier chosen, payments are matched to the supplier in
                 ' column 2 of the last row read for this bill.
-                cmd3.Parameters.AddWithValue("@id", If(cmbnam.Text = "" And cmbbilno.Text = "", code2 & "", cmbnam.Text))
+                cmd3.Parameters.AddWithValue("@id", If(cmbnam.Text = "", code2 & "", cmbnam.Text))
                 cmd3.Parameters.AddWithValue("@slipno", cmbbilno.Text)
 
                 RDR3 = cmd3.ExecuteReader
@@ -527,6 +529,7 @@ Partial Public Class Payment_summery0
                 amt_perc = amt_perc + rate3
                 RDR3.Close()
                 con3.Close()
+                m = ListView1.Items.Count
                 ListView1.Items.Add(RDR.GetString(0))
                 ' Without a chosen supplier, the column shows column 2 of the last row read for
                 ' this bill.
