@@ -28,7 +28,7 @@ Partial Public Class Payment_summery0
         Dim id2 As String = "HEAD OFFICE"
 
         ' DISTINCT applies to the challan and date pair, so a challan recorded on more than one
-        ' date is listed, and totalled, once per date.
+        ' date comes back once per date; it is queued only once below.
         cmd = New MySqlCommand("select distinct(challan),dat from purchase  where sid <> @id and sid <> @id2 order by challan", con)
         cmd.Parameters.AddWithValue("@id", id)
         cmd.Parameters.AddWithValue("@id2", id2)
@@ -37,12 +37,12 @@ Partial Public Class Payment_summery0
             While dr2.Read
 
                 Challan = dr2.GetValue(0)
-                ' Only challans numerically below 999 are listed. A challan that cannot convert to
-                ' a number throws here, and the Catch ends the whole scan.
-                If Challan < 999 Then
+                ' Only challans numerically below 999 are listed. A challan that is not a number
+                ' is skipped.
+                If IsNumeric(Challan) AndAlso Challan < 999 Then
                     ' Both checks must pass, so the challan date falls within Datfrom to Datto as
                     ' CheckGreaterMonth judges them.
-                    If CheckGreaterMonth(Datfrom.Text, dr2.GetValue(1)) And CheckGreaterMonth(dr2.GetValue(1), Datto.Text) Then
+                    If CheckGreaterMonth(Datfrom.Text, dr2.GetValue(1)) And CheckGreaterMonth(dr2.GetValue(1), Datto.Text) AndAlso Not slip_array.Contains(dr2.GetString(0)) Then
                         slip_array.Add(dr2.GetString(0))
 
                     End If
@@ -65,6 +65,7 @@ Partial Public Class Payment_summery0
             Dim cgt As Decimal = 0
             Dim pqty As Decimal
             Dim cd As Integer = 0
+            Dim rdat As String = "", rsid As String = "", rch As String = ""
             sql2 = "select * from purchase where challan = @challan"
             cmd = New MySqlCommand(sql2, con)
             cmd.Parameters.AddWithValue("@challan", slip_array.Item(i))
@@ -76,10 +77,14 @@ Partial Public Class Payment_summery0
                     If CheckGreaterMonth(Datfrom.Text, dr3.GetValue(1)) And CheckGreaterMonth(dr3.GetValue(1), Datto.Text) Then
                         cd = 0
                         slipfind = False
+                        rdat = dr3.GetString(1)
+                        rsid = dr3.GetString(4)
+                        rch = dr3.GetString(2)
+                        cAREA = 0
 
                         Try
-                            ' Any other unit code skips calculateArea, so cAREA is not recomputed
-                            ' for that row.
+                            ' Any other unit code skips calculateArea, so cAREA stays 0 for that
+                            ' row.
                             If dr3.GetString(10) = "M" Then
                                 calculateArea(dr3.GetString(7), "Meter")
                             ElseIf dr3.GetString(10) = "F" Then
@@ -123,9 +128,6 @@ Partial Public Class Payment_summery0
 
                         Try
 
-                            ' Column 11 is summed as an amount already settled. It is subtracted
-                            ' from the balance and shown together with payments.
-                            cqty = cqty + dr3.GetString(11)
                             ' Format with "0" rounds to a whole number. For example, cAREA 6 at
                             ' rate 150 adds 900, and 899.6 would add 900.
                             cgt = cgt + Format(cAREA * cs * cd, "0")
@@ -133,6 +135,9 @@ Partial Public Class Payment_summery0
                             Tot_pcs = Tot_pcs + cd
                             cs = "0"
                             crm = "0"
+                            ' Column 11 is summed as an amount already settled. It is subtracted
+                            ' from the balance and shown together with payments.
+                            cqty = cqty + dr3.GetString(11)
                         Catch ex As Exception
                         End Try
 
@@ -147,7 +152,7 @@ Partial Public Class Payment_summery0
 
                 cmd2 = New MySqlCommand("select amount from payments where slipno = @slipno  and processof='Purchase Carpet' and id = @id", con3)
                 cmd2.Parameters.AddWithValue("@slipno", slip_array.Item(i))
-                cmd2.Parameters.AddWithValue("@id", dr3.GetString(4))
+                cmd2.Parameters.AddWithValue("@id", rsid)
                 dr32 = cmd2.ExecuteReader
                 Try
 
@@ -172,9 +177,9 @@ Partial Public Class Payment_summery0
                 dr32.Close()
                 con3.Close()
 
-                ListView1.Items.Add(dr3.GetString(1))
-                ListView1.Items(ro).SubItems.Add(dr3.GetString(4))
-                ListView1.Items(ro).SubItems.Add(dr3.GetString(2))
+                ListView1.Items.Add(rdat)
+                ListView1.Items(ro).SubItems.Add(rsid)
+                ListView1.Items(ro).SubItems.Add(rch)
                 ListView1.Items(ro).SubItems.Add(cgt)
 
                 ' The paid column combines payment rows and column 11, matching what the balance
@@ -186,10 +191,11 @@ Partial Public Class Payment_summery0
                 dr3.Close()
 
             Catch ex As Exception
+                con3.Close()
                 con1.Close()
                 dr3.Close()
             End Try
-            ro = ro + 1
+            ro = ListView1.Items.Count
 
             S = S + 1
             ' Tot_pcs is cleared so that the next challan starts its piece count from zero.
@@ -218,8 +224,8 @@ Partial Public Class Payment_summery0
         id3 = "B.O. DELHI"
         id4 = "B.O.DELHI"
 
-        ' DISTINCT covers the chno and date pair, so a challan with several dates appears once per
-        ' date.
+        ' DISTINCT covers the chno and date pair, so a challan with several dates comes back once
+        ' per date; it is queued only once below.
         cmd = New MySqlCommand("select distinct(chno),dat from purchasematerial  where name <> @id and name <> @id2 and name <> @id3 and name <> @id4 order by chno", con)
         cmd.Parameters.AddWithValue("@id", id)
         cmd.Parameters.AddWithValue("@id2", id2)
@@ -230,7 +236,7 @@ Partial Public Class Payment_summery0
             While dr2.Read
 
                 Challan = dr2.GetValue(0)
-                If CheckGreaterMonth(Datfrom.Text, dr2.GetValue(1)) And CheckGreaterMonth(dr2.GetValue(1), Datto.Text) Then
+                If CheckGreaterMonth(Datfrom.Text, dr2.GetValue(1)) And CheckGreaterMonth(dr2.GetValue(1), Datto.Text) AndAlso Not slip_array.Contains(dr2.GetString(0)) Then
                     slip_array.Add(dr2.GetString(0))
                 End If
             End While
@@ -248,6 +254,7 @@ Partial Public Class Payment_summery0
             Dim Cpa As Decimal = 0
             Dim cr As Decimal = 0
             Dim pqty As Decimal = 0
+            Dim rdat As String = "", rsid As String = "", rch As String = ""
             sql2 = "select * from purchasematerial where chno = @chno"
             cmd = New MySqlCommand(sql2, con)
             cmd.Parameters.AddWithValue("@chno", slip_array.Item(i))
@@ -258,6 +265,9 @@ Partial Public Class Payment_summery0
                     If CheckGreaterMonth(Datfrom.Text, dr3.GetValue(0)) And CheckGreaterMonth(dr3.GetValue(0), Datto.Text) Then
                         pqty = 0
                         slipfind = False
+                        rdat = dr3.GetString(0)
+                        rsid = dr3.GetString(2)
+                        rch = dr3.GetString(9)
                         Dim struc As String = ""
                         Dim cmat As String = ""
                         Dim [ctype] As String = ""
@@ -300,7 +310,7 @@ Partial Public Class Payment_summery0
 
                 cmd2 = New MySqlCommand("select amount from payments where slipno = @slipno  and processof='Purchase Material' and id = @id", con3)
                 cmd2.Parameters.AddWithValue("@slipno", slip_array.Item(i))
-                cmd2.Parameters.AddWithValue("@id", dr3.GetString(2))
+                cmd2.Parameters.AddWithValue("@id", rsid)
                 dr32 = cmd2.ExecuteReader
                 Try
 
@@ -325,9 +335,9 @@ Partial Public Class Payment_summery0
                 dr32.Close()
                 con3.Close()
 
-                ListView1.Items.Add(dr3.GetString(0))
-                ListView1.Items(ro).SubItems.Add(dr3.GetString(2))
-                ListView1.Items(ro).SubItems.Add(dr3.GetString(9))
+                ListView1.Items.Add(rdat)
+                ListView1.Items(ro).SubItems.Add(rsid)
+                ListView1.Items(ro).SubItems.Add(rch)
                 ListView1.Items(ro).SubItems.Add(cr)
 
                 ListView1.Items(ro).SubItems.Add(cp)
@@ -337,10 +347,11 @@ Partial Public Class Payment_summery0
                 dr3.Close()
 
             Catch ex As Exception
+                con3.Close()
                 con1.Close()
                 dr3.Close()
             End Try
-            ro = ro + 1
+            ro = ListView1.Items.Count
 
             S = S + 1
             Tot_pcs = 0
