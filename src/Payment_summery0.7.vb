@@ -62,7 +62,7 @@ Partial Public Class Payment_summery0
             data.Close()
 
         Catch ex As Exception
-            data.Close()
+            If data IsNot Nothing Then data.Close()
             Exit Sub
         End Try
 
@@ -75,8 +75,6 @@ Partial Public Class Payment_summery0
 
         ' TextBox1 carries the start date used to filter purchase dates when a netbal row exists.
         TextBox1.Text = datm
-
-        Datfrom.Text = "04/01/2021"
 
 
         total_amt = total_amt + openbal
@@ -211,6 +209,9 @@ Partial Public Class Payment_summery0
 
                         val = 0
                         flg = False
+                        ' A row whose area cannot be worked out is valued at 0, not at the area
+                        ' left from the row before.
+                        cAREA = 0
 
                         Try
                             If (dr3_.GetString(10) = "M") Then
@@ -255,12 +256,13 @@ Partial Public Class Payment_summery0
                             diff = "0"
                         End Try
                         Try
-                            tempwt = dr3_.GetString(11)
+                            tempwt = 0
 
                             ' Row value is area × rate rounded to two places, e.g. 12.5 × 40 =
                             ' 500.00. Since diff is 0 here, tempadd comes out 0.
                             weight = Format((cAREA * temppur * val), "0.00")
                             tempadd = Format(((cAREA * diff * val)), "0.00")
+                            tempwt = dr3_.GetString(11)
                             temppur = "0"
                             diff = "0"
                         Catch ex As Exception
@@ -287,9 +289,9 @@ Partial Public Class Payment_summery0
                             con3.Close()
                         End Try
 
-                        ' For example, a value of 500 with 200 paid that day and 0 in column 11
-                        ' adds 300 to the balance.
-                        tot_weight = weight - man_weight - tempwt + tempadd
+                        ' For example, a value of 500 with 0 in column 11 adds 500 to the
+                        ' balance; the day's payments are subtracted once, slip by slip, below.
+                        tot_weight = weight - tempwt + tempadd
 
                         total_amt = total_amt + tot_weight
 
