@@ -40,6 +40,7 @@ Partial Public Class Payment_summery0
             reader3.Close()
         Catch ex As Exception
             reader3.Close()
+            Throw
         End Try
 
         ' When no opening row matched, the opening row takes Datfrom as its date and amt1 stays 0.
@@ -180,6 +181,7 @@ Partial Public Class Payment_summery0
             reader3 = command3.ExecuteReader
             Try
                 Do While reader3.Read
+                    Try
                     ponum = (reader3.GetValue(2))
                     If cmbbilno.Text <> "" Then
 
@@ -202,17 +204,17 @@ Partial Public Class Payment_summery0
                     qt = 0
 
                     Try
-                        dat1 = (reader3.GetString(5))
-                        unit = (reader3.GetString(6))
-                        amt = (reader3.GetString(8))
+                        dat1 = Convert.ToString(reader3.GetValue(5))
+                        unit = Convert.ToString(reader3.GetValue(6))
+                        amt = Convert.ToString(reader3.GetValue(8))
 
 
-                        source = (reader3.GetString(1))
+                        source = Convert.ToString(reader3.GetValue(1))
 
 
                         ListView1.Items.Add((reader3.GetString(0)))
                         ListView1.Items(index).SubItems.Add((reader3.GetString(2)) & "/" + (dat1) & "/" + (unit) & "/" & reqamount & " Pcs")
-                        ListView1.Items(index).SubItems.Add((reader3.GetString(1)))
+                        ListView1.Items(index).SubItems.Add(Convert.ToString(reader3.GetValue(1)))
                     Catch ex As Exception
 
                     End Try
@@ -237,6 +239,8 @@ Partial Public Class Payment_summery0
                         amtscr = "0"
                         qt = "0"
                     Catch ex As Exception
+                        amt3 = 0
+                        amtscr1 = 0
                         ListView1.Items(index).SubItems.Add("0")
                     End Try
 
@@ -292,11 +296,16 @@ Partial Public Class Payment_summery0
                     index += 1
 
                     type += 1
+                    Catch ex As Exception
+                        con3.Close()
+                        index = ListView1.Items.Count
+                    End Try
 
                 Loop
                 reader3.Close()
             Catch ex As Exception
                 con1.Close()
+                con3.Close()
                 reader3.Close()
             End Try
 
@@ -304,6 +313,7 @@ Partial Public Class Payment_summery0
                 ' reader3 stays open on con2 while reader4 runs on con4, because each connection
                 ' can hold only one open reader.
                 con2.Open()
+                Try
                 If cmbbilno.Text <> "" Then
                     stg9 = "select distinct(ddno) from payments where dat= @dat and processof='Purchase Carpet'and id= @id and slipno = @bilno"
 
@@ -336,7 +346,7 @@ Partial Public Class Payment_summery0
                         Do While reader4.Read
                             amnt += reader4.GetValue(0)
                             it = reader4.GetValue(1)
-                            re1 = reader4.GetValue(2)
+                            re1 = Convert.ToString(reader4.GetValue(2))
                         Loop
                         reader4.Close()
 
@@ -366,6 +376,10 @@ Partial Public Class Payment_summery0
                 Loop
                 reader3.Close()
                 con2.Close()
+                Finally
+                    con4.Close()
+                    con2.Close()
+                End Try
             End If
 
         Next
