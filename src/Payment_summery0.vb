@@ -204,7 +204,7 @@ Partial Public Class Payment_summery0
             If RadioButton2.Checked = True Then
                 str = "select distinct(chno) from purchasematerial order by chno"
             ElseIf RadioButton1.Checked = True Then
-                str = "select distinct(gpno) from finrec order by gpno"
+                str = "select distinct(slipno) from finrec order by slipno"
             ElseIf RadioButton3.Checked = True Then
                 str = "select distinct(gpno) from finiss order by gpno"
             ElseIf RadioButton4.Checked = True Then
