@@ -13,6 +13,14 @@ Partial Public Class Payment_summery2
 
     'Required by the Windows Form Designer
 
+    ' A NULL or blank quantity, rate or VAT counts as 0, as the purchase edit form takes a blank VAT.
+    Private Function LineValue(ByVal v As Object) As Decimal
+        If IsDBNull(v) OrElse Trim(CStr(v)) = "" Then
+            Return 0
+        End If
+        Return CDec(v)
+    End Function
+
     ''' <summary>
     ''' Fills ListView1 with the supplier statement: an opening-balance row, then for each date in
     ''' order the purchase bills followed by that day's payments, and finally a totals row. Rows are
@@ -66,6 +74,7 @@ Partial Public Class Payment_summery2
             myDr.Close()
         Catch ex As Exception
             myDr.Close()
+            Throw
         End Try
         ' With no opening row in range, the From date labels the row and the opening balance stays
         ' 0.
@@ -267,11 +276,11 @@ Partial Public Class Payment_summery2
 
                         ' Example: quantity 10, rate 12.5, orderno 5 gives 10 * 12.5 * 1 - 5 =
                         ' 120.00. At a VAT of 13 this gives 15.6, which rounds to 16.
-                        material = (((myDr3.GetValue(0) * myDr3.GetValue(1)) * l) - objtype)
+                        material = (((LineValue(myDr3.GetValue(0)) * LineValue(myDr3.GetValue(1))) * l) - objtype)
                         ' The line value is rounded to two decimals before VAT is taken from it.
                         ' VAT is then rounded to a whole number per line and summed.
                         material = Format(material, "0.00")
-                        vat = ((material * myDr3.GetValue(2)) / 100)
+                        vat = ((material * LineValue(myDr3.GetValue(2))) / 100)
                         vat = Format(vat, "0")
                         amt = CDbl(amt) + Format(material, "0.00")
                         vatamt = CDbl(vatamt) + Format(vat, "0")
@@ -281,6 +290,8 @@ Partial Public Class Payment_summery2
                 Catch ex As Exception
                     con2.Close()
                     myDr3.Close()
+                    myDr2.Close()
+                    Throw
                 End Try
 
                 ' tota gathers each bill's amount plus VAT for the purchases total in the last
@@ -395,7 +406,7 @@ Partial Public Class Payment_summery2
                         ' remark shown come from the last row read.
                         grosspayment = grosspayment + myDr3.GetValue(0)
                         dfr = myDr3.GetValue(1)
-                        remk = myDr3.GetValue(2)
+                        remk = Convert.ToString(myDr3.GetValue(2))
 
                     End While
                     myDr3.Close()
