@@ -48,6 +48,7 @@ Partial Public Class Payment_summery2
             ddr.Close()
         Catch ex As Exception
             ddr.Close()
+            Throw
         End Try
         ' With no opening balance in range, the row is dated Datfrom and carries 0.
         If opbl = True Then
@@ -195,6 +196,7 @@ Partial Public Class Payment_summery2
             cmdis.Parameters.AddWithValue("@nam", cmbnam.Text)
             cmdis.Parameters.AddWithValue("@bilno", cmbbilno.Text)
             rdr = cmdis.ExecuteReader()
+            Try
             Do While rdr.Read
                 lotno = ""
 
@@ -271,11 +273,12 @@ Partial Public Class Payment_summery2
                             Try
                                 calculateArea(lotno, unitc)
                                 ' Format rounds the area to four places as text, which is
-                                ' converted back to Decimal. If calculateArea throws, rtbr stays 0
-                                ' and the line amount reduces to minus orno.
+                                ' converted back to Decimal. If calculateArea throws, the error is
+                                ' passed on.
                                 rtbr = Format(cAREA, "0.0000")
 
                             Catch
+                                Throw
                             End Try
                             rtar = rtbr * nof
 
@@ -298,7 +301,7 @@ Partial Public Class Payment_summery2
 
                         ' Line amount is quantity times rate times the area factor, less the
                         ' orderno column. For example, 10 × 25 × 1 − 0 gives 250.00.
-                        abc = (ddr23.GetValue(0) * ddr23.GetValue(1) * rtbr) - orno
+                        abc = (LineValue(ddr23.GetValue(0)) * LineValue(ddr23.GetValue(1)) * rtbr) - orno
 
                         abc = Format(abc, "0.00")
 
@@ -306,7 +309,7 @@ Partial Public Class Payment_summery2
                         ' Tax is worked out and rounded to two places per line before summing, so
                         ' the bill's tax is the sum of rounded line taxes. For example, 5% of
                         ' 250.00 gives 12.50.
-                        vatt = (abc * ddr23.GetValue(2)) / 100
+                        vatt = (abc * LineValue(ddr23.GetValue(2))) / 100
                         vatt = Format(vatt, "0.00")
 
 
@@ -315,8 +318,8 @@ Partial Public Class Payment_summery2
 
 
                     Loop
-                    ' If a line fails, the amount and tax summed from earlier lines of this bill
-                    ' are still shown.
+                    ' If a line fails, the error is passed on and no partial bill amount or tax
+                    ' is shown.
                     con2.Close()
                     ddr23.Close()
 
@@ -324,6 +327,7 @@ Partial Public Class Payment_summery2
                 Catch ex As Exception
                     con2.Close()
                     ddr23.Close()
+                    Throw
                 End Try
                 ' con3 is used for the same reason: con is still busy with rdr while this query
                 ' runs.
@@ -397,7 +401,11 @@ Partial Public Class Payment_summery2
                     con3.Close()
                 End Try
             Loop
-            rdr.Close()
+            Finally
+                rdr.Close()
+                If con2.State <> System.Data.ConnectionState.Closed Then con2.Close()
+                If con3.State <> System.Data.ConnectionState.Closed Then con3.Close()
+            End Try
 
             con2.Open()
 
