@@ -94,16 +94,16 @@ Partial Public Class Payment_summery2
 
                     ofamt = 0
                     taxamt = 0
-                    ' GetValue(9) into a String throws on a NULL column. The Catch then closes the
-                    ' reader and drops the rest of this supplier's rows.
-                    ss = RDR2.GetValue(9)
+                    ' A NULL column 9 reads as an empty string.
+                    ss = Convert.ToString(RDR2.GetValue(9))
+                    If RDR2.IsDBNull(0) OrElse RDR2.IsDBNull(6) OrElse RDR2.IsDBNull(7) Then Continue While
                     ' A row counts only when both CheckGreaterMonth calls pass for its column 0
                     ' date, once against the from date and once against the to date.
                     If CheckGreaterMonth(Datfrom.Text, RDR2.GetValue(0)) And CheckGreaterMonth(RDR2.GetValue(0), Datto.Text) Then
                         RATe = 0
                         amt_pc = 0
-                        Dim tx As String = RDR2.GetString(10)
-                        Dim remark As String = RDR2.GetValue(15)
+                        Dim tx As String = Convert.ToString(RDR2.GetValue(10))
+                        Dim remark As String = Convert.ToString(RDR2.GetValue(15))
                         amt_pc = CInt(RDR2.GetValue(6))
                         cAREA = 0
                         Dim [rem] As String = ""
@@ -126,7 +126,7 @@ Partial Public Class Payment_summery2
 
                         ' Column 11 is a percentage of the rounded amount. Example: 300 * 18 / 100
                         ' = 54.
-                        ofamt = (taxamt * RDR2.GetValue(11)) / 100
+                        ofamt = (taxamt * LineValue(RDR2.GetValue(11))) / 100
                         ofamt = Format(ofamt, "0")
                         TOTAMT = TOTAMT + Format(taxamt, "0")
                         totpay_amt = (totpay_amt + Format(ofamt, "0"))
@@ -581,17 +581,21 @@ Partial Public Class Payment_summery2
             Dim nam As String = "select ddno from payments"
             cmd = New MySql.Data.MySqlClient.MySqlCommand(nam, con)
             Dim rdr As MySql.Data.MySqlClient.MySqlDataReader = cmd.ExecuteReader
+            Dim lastId As Integer = 0
             Try
                 While rdr.Read
-                    ' max ends as the ddno of the last row returned, in whatever order the server
-                    ' sends them.
-                    max = rdr.GetValue(0)
+                    ' max ends as the largest numeric ddno, whatever order the server sends them in.
+                    Dim v As Integer
+                    If Integer.TryParse(rdr.GetValue(0).ToString(), v) AndAlso v > lastId Then
+                        lastId = v
+                        max = rdr.GetValue(0).ToString()
+                    End If
                 End While
                 rdr.Close()
                 Try
-                    ' A numeric value is incremented, e.g. "41" becomes 42. Text such as
-                    ' "Opn.Balance" cannot be added to, so it is shown unchanged.
-                    txtDdno.Text = max + 1
+                    ' The largest numeric ddno is incremented, e.g. "41" becomes 42. Text such as
+                    ' "Opn.Balance" is skipped.
+                    txtDdno.Text = lastId + 1
                 Catch ex As Exception
                     txtDdno.Text = max
                 End Try
