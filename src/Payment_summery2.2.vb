@@ -135,9 +135,10 @@ Partial Public Class Payment_summery2
                         ' Marks that this id has at least one received row in range; only such ids
                         ' get a row in the list.
                         Assign37 = True
+                        cAREA = 0
                         Try
                             ' Column 13 is a unit code. If it matches none of these, calculateArea
-                            ' is not called and cAREA keeps the value left by the previous row.
+                            ' is not called and the area stays 0.
                             If clistasdsd.GetString(13) = "M" Then
                                 calculateArea(clistasdsd.GetString(11), "Meter")
                             ElseIf clistasdsd.GetString(13) = "F" Then
@@ -176,15 +177,16 @@ Partial Public Class Payment_summery2
                         Try
                             While odd.Read
                                 assign = True
+                                od2cslip = odd.GetString(3)
+                                od2qty = odd.GetString(4)
+                                od2des = odd.GetString(5)
+                                idd = clistasdsd.GetString(2)
                             End While
-                            od2cslip = odd.GetString(3)
-                            od2qty = odd.GetString(4)
-                            od2des = odd.GetString(5)
-                            idd = clistasdsd.GetString(2)
                         Catch ex As Exception
                             odd.Close()
                         End Try
                         odd.Close()
+                        cavlue = "0"
                         sqlcmd7 = "select * from isumasterrate where osno=@osno and qlty=@qlty and design=@design and  slipno=@slipno"
                         cmd2 = New MySqlCommand(sqlcmd7, con1)
                         cmd2.Parameters.AddWithValue("@osno", clistasdsd.GetString(1))
@@ -283,7 +285,15 @@ Partial Public Class Payment_summery2
             Catch ex As Exception
 
                 con1.Close()
+                con3.Close()
                 clistasdsd.Close()
+                netticketarea = 0
+                cnetpayment = 0
+                ccavlue = 0
+                ope = 0
+                namt = 0
+                tairtima = 0
+                cotnamt = 0
 
             End Try
         Next
@@ -434,6 +444,7 @@ Partial Public Class Payment_summery2
                             odid = 0
                             assign1 = False
                             assign = True
+                            cAREA = 0
                             Try
                                 If clistasdsd.GetString(10) = "M" Then
                                     calculateArea(clistasdsd.GetString(7), "Meter")
@@ -530,7 +541,15 @@ Partial Public Class Payment_summery2
                 cavlue = 0
                 clistasdsd.Close()
             Catch ex As Exception
+                con3.Close()
                 clistasdsd.Close()
+                netticketarea = 0
+                cnetpayment = 0
+                ccavlue = 0
+                ope = 0
+                namt = 0
+                tairtima = 0
+                cotnamt = 0
 
             End Try
         Next
