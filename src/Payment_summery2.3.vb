@@ -83,6 +83,7 @@ Partial Public Class Payment_summery2
         dr1 = cmd1.ExecuteReader()
         Try
             While dr1.Read
+                Try
                 If CheckBox1.Checked = True Then
                     If (CheckGreaterMonth(TextBox1.Text, CStr(dr1.GetValue(0))) And CheckGreaterMonth(CStr(dr1.GetValue(0)), Datto.Text)) = True Then
                         sno.Add(dr1.GetString(0))
@@ -92,6 +93,8 @@ Partial Public Class Payment_summery2
                         sno.Add(dr1.GetString(0))
                     End If
                 End If
+                Catch ex As Exception
+                End Try
             End While
             dr1.Close()
         Catch ex As Exception
@@ -167,6 +170,7 @@ Partial Public Class Payment_summery2
             tflt = False
 
             Dim pftr As Decimal = 0
+            Dim dayPaid As Boolean = False
             Dim nam1 As String
             Dim mcmd As New MySqlCommand
             Dim tslp As Integer = 0
@@ -190,13 +194,14 @@ Partial Public Class Payment_summery2
             dr1 = cmd1.ExecuteReader()
             Try
                 While dr1.Read
+                    Try
 
                     ' Slip dates are always checked against Datfrom, even when CheckBox1 widened
                     ' the date list.
                     If (CheckGreaterMonth(Datfrom.Text, CStr(dr1.GetValue(12))) And CheckGreaterMonth(CStr(dr1.GetValue(12)), Datto.Text)) = True Then
                         tslp = 0
-                        tflt = False
 
+                        cAREA = 0
                         Try
                             If dr1.GetString(13) = "M" Then
                                 calculateArea(dr1.GetString(11), "Meter")
@@ -229,11 +234,11 @@ Partial Public Class Payment_summery2
                         dr21 = cmd1.ExecuteReader()
                         Try
 
-                            ' tflt becomes True as soon as any issue detail exists for this slip.
-                            ' That stops the standalone payment rows for this date.
-                            While dr21.Read
+                            ' tflt becomes True as soon as any slip of this date has an issue
+                            ' detail. That stops the standalone payment rows for this date.
+                            If dr21.Read Then
                                 tflt = True
-                            End While
+                            End If
                             qly = dr21.GetString(3)
                             dsn = dr21.GetString(4)
                             prb = dr21.GetString(5)
@@ -290,8 +295,8 @@ Partial Public Class Payment_summery2
 
 
                         con3.Open()
-                        ' Every weaving payment on this date is summed against each slip row of
-                        ' the date. pftr (column 8) is added to the paid column.
+                        ' The weaving payments of this date are summed against the first slip
+                        ' row of the date only. pftr (column 8) is added to the paid column.
                         qr1 = "select amount from payments where dat=@dat  and processof='weaving'and id= @id"
                         cmd1 = New MySqlCommand(qr1, con3)
                         cmd1.Parameters.AddWithValue("@dat", sno(mind))
@@ -300,8 +305,9 @@ Partial Public Class Payment_summery2
                         dr311 = cmd1.ExecuteReader()
                         Try
                             While dr311.Read
-                                prun = prun + dr311.GetValue(0)
+                                If Not dayPaid Then prun = prun + dr311.GetValue(0)
                             End While
+                            dayPaid = True
                             ListView1.Items(ind).SubItems.Add(prun + pftr)
                         Catch ex As Exception
                             ListView1.Items(ind).SubItems.Add("0")
@@ -329,6 +335,10 @@ Partial Public Class Payment_summery2
                         ind = ind + 1
                         apnd1 = apnd1 + 1
                     End If
+                    Catch ex As Exception
+                        con1.Close()
+                        ind = ListView1.Items.Count
+                    End Try
                 End While
                 dr1.Close()
             Catch ex As Exception
@@ -341,6 +351,7 @@ Partial Public Class Payment_summery2
             If tflt = False Then
 
                 con2.Open()
+                Try
                 qr1 = "select distinct(slipno) from payments where dat=@dat and processof='weaving'and id= @id"
                 cmd1 = New MySqlCommand(qr1, con2)
                 cmd1.Parameters.AddWithValue("@dat", sno(mind))
@@ -364,7 +375,7 @@ Partial Public Class Payment_summery2
                         While dr3.Read
                             sum16 = sum16 + dr3.GetValue(0)
                             pyd = dr3.GetValue(1)
-                            pjr = dr3.GetValue(2)
+                            pjr = Convert.ToString(dr3.GetValue(2))
                         End While
                         dr3.Close()
                     Catch ex As Exception
@@ -391,7 +402,10 @@ Partial Public Class Payment_summery2
                 End While
 
                 dr2.Close()
-                con2.Close()
+                Finally
+                    con2.Close()
+                    con4.Close()
+                End Try
             End If
 
 
