@@ -215,6 +215,7 @@ Partial Public Class Payment_summery2
                         bool = False
 
 
+                        cAREA = 0
                         Try
 
                             ' Column 10 holds a one-letter unit code for calculateArea; any other
@@ -244,14 +245,14 @@ Partial Public Class Payment_summery2
                         q = ""
                         wget = 0
                         Try
-                            ss = dr.GetString(5)
-                            mer = dr.GetString(6)
-                            dismaker = dr.GetString(8)
+                            ss = dr.GetValue(5).ToString()
+                            mer = dr.GetValue(6).ToString()
+                            dismaker = dr.GetValue(8).ToString()
                             q = dr.GetString(2)
                             ListView1.Items.Add(dr.GetString(1))
 
                             'deliver
-                            ListView1.Items(e).SubItems.Add(dr.GetString(7) & "/" & mer & "/" & ss & "/" & c1 & " Pcs")
+                            ListView1.Items(e).SubItems.Add(dr.GetValue(7).ToString() & "/" & mer & "/" & ss & "/" & c1 & " Pcs")
                             'dimension
                             ListView1.Items(e).SubItems.Add(dr.GetString(2))
                         Catch ex As Exception
@@ -346,12 +347,14 @@ Partial Public Class Payment_summery2
                 dr.Close()
             Catch ex As Exception
                 con1.Close()
+                con3.Close()
                 dr.Close()
             End Try
             'payment
             If Not bool Then
                 ' con2 keeps dr2 open while con4 runs the amount query for each ddno.
                 con2.Open()
+                Try
                 If cmbbilno.Text <> "" Then
                     m = "select distinct(ddno) from payments where dat=@dat and processof='Purchase Carpet'and id= @id and slipno = @slipno"
 
@@ -394,7 +397,7 @@ Partial Public Class Payment_summery2
 
                             w4 = w4 + dr4.GetValue(0)
                             tgl = dr4.GetValue(1)
-                            r1 = dr4.GetValue(2)
+                            r1 = Convert.ToString(dr4.GetValue(2))
 
 
                         End While
@@ -425,7 +428,10 @@ Partial Public Class Payment_summery2
 
                 End While
                 dr2.Close()
+                Finally
                 con2.Close()
+                con4.Close()
+                End Try
             End If
 
         Next
