@@ -50,6 +50,7 @@ Partial Public Class Payment_summery2
             rd.Close()
         Catch ex As Exception
             rd.Close()
+            Throw
         End Try
         ' If no netbal row matched, the opening row is dated Datfrom and prv_bal stays 0.
         If flag = True Then
@@ -176,6 +177,7 @@ Partial Public Class Payment_summery2
             rd = cmd.ExecuteReader
             Try
                 While rd.Read
+                    Try
                     totpur = rd.GetValue(2)
                     If cmbbilno.Text <> "" Then
                     Else
@@ -197,13 +199,13 @@ Partial Public Class Payment_summery2
                     desc12 = ""
                     Dim sspress As Decimal = 0
                     Try
-                        ddate12 = rd.GetString(5)
-                        bquantm = rd.GetString(6)
-                        bqtydd = rd.GetString(8)
-                        desc12 = rd.GetString(1)
+                        ddate12 = Convert.ToString(rd.GetValue(5))
+                        bquantm = Convert.ToString(rd.GetValue(6))
+                        bqtydd = Convert.ToString(rd.GetValue(8))
+                        desc12 = Convert.ToString(rd.GetValue(1))
                         ListView1.Items.Add(rd.GetString(0))
                         ListView1.Items(p).SubItems.Add(ddate12 & "/" & bquantm & "/" & pay)
-                        ListView1.Items(p).SubItems.Add(rd.GetString(1))
+                        ListView1.Items(p).SubItems.Add(desc12)
                     Catch ex As Exception
 
                     End Try
@@ -335,15 +337,20 @@ Partial Public Class Payment_summery2
                     tot_dr = tot_dr + b
                     p = p + 1
                     l = l + 1
+                    Catch ex As Exception
+                        con3.Close()
+                        p = ListView1.Items.Count
+                    End Try
                 End While
                 rd.Close()
             Catch ex As Exception
-                con1.Close()
+                con3.Close()
                 rd.Close()
             End Try
             ' rw is only ever set False, so payment rows are looked up for every date in a.
             If rw = False Then
                 con2.Open()
+                Try
                 If cmbbilno.Text <> "" Then
                     sql = "select distinct(ddno) from payments where dat=@dat and processof='Sale Item'and id= @id and slipno = @billno"
                 Else
@@ -377,7 +384,7 @@ Partial Public Class Payment_summery2
                         While rd3.Read
                             bot = bot + rd3.GetValue(0)
                             namee = rd3.GetValue(1)
-                            billh = rd3.GetValue(2)
+                            billh = Convert.ToString(rd3.GetValue(2))
                         End While
 
                         rd3.Close()
@@ -407,6 +414,10 @@ Partial Public Class Payment_summery2
                 End While
                 rd2.Close()
                 con2.Close()
+                Finally
+                    con4.Close()
+                    con2.Close()
+                End Try
             End If
         Next
         ' Totals row: amounts, charges, debits and payments, then debits minus payments. Because
