@@ -65,7 +65,7 @@ Partial Public Class Payments2
             End Try
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
@@ -84,7 +84,7 @@ Partial Public Class Payments2
             Try
                 While dr.Read
                     cmbSlip.Items.Add(dr.GetValue(0))
-                    cmbId.AutoCompleteCustomSource.Add(dr.GetString(0))
+                    cmbSlip.AutoCompleteCustomSource.Add(dr.GetString(0))
 
                 End While
                 dr.Close()
@@ -94,7 +94,7 @@ Partial Public Class Payments2
             End Try
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
