@@ -27,6 +27,7 @@ Partial Public Class Payments2
 
         ' con is used below without being opened here, so it must already be open; con1 and con3
         ' are opened and closed inside this function.
+        Try
         con1.Open()
         SqlRec = "select distinct(recdate) from recieved where slipno=@slipno and id=@id "
         cmdRec = New MySqlCommand(SqlRec, con1)
@@ -101,8 +102,12 @@ Partial Public Class Payments2
             wgrate = 0
 
         End While
-        rdrRec.Close()
-        con1.Close()
+        Finally
+            If rdrIsu IsNot Nothing Then rdrIsu.Close()
+            If rdrRec IsNot Nothing Then rdrRec.Close()
+            con3.Close()
+            con1.Close()
+        End Try
 
 
     End Function
@@ -156,6 +161,7 @@ Partial Public Class Payments2
 
     End Function
     Function save() As Boolean
+        Dim trans As MySqlTransaction = Nothing
         Try
             Dim c As Integer = 0
             ' An empty entry list only shows a message; nothing is written.
@@ -163,6 +169,7 @@ Partial Public Class Payments2
                 MsgBox("No Record For Save", MsgBoxStyle.Information, "Empty Recordlist")
                 Exit Function
             Else
+                trans = con.BeginTransaction()
                 For c = 0 To listPayEntry.Items.Count - 1
                     ' No column list is given, so the parameters must follow the table's column
                     ' order, not the ListView's column order.
@@ -177,8 +184,11 @@ Partial Public Class Payments2
                     cmdEntry.Parameters.AddWithValue("@v6", listPayEntry.Items(c).SubItems(8).Text)
                     cmdEntry.Parameters.AddWithValue("@v7", listPayEntry.Items(c).SubItems(6).Text)
                     cmdEntry.Parameters.AddWithValue("@v8", listPayEntry.Items(c).SubItems(7).Text)
+                    cmdEntry.Transaction = trans
                     cmdEntry.ExecuteNonQuery()
                 Next
+                trans.Commit()
+                trans = Nothing
                 MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
                 ' The lists are cleared only after every row has been inserted.
                 listDue.Items.Clear()
@@ -190,7 +200,8 @@ Partial Public Class Payments2
 
 
         Catch ex As Exception
-
+            If trans IsNot Nothing Then trans.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Data Not Saved")
         End Try
     End Function
     Function data_prchase_by_id()
@@ -237,8 +248,9 @@ Partial Public Class Payments2
                 If CheckGreaterMonth(Datfrom.Text, rdr.GetValue(0)) And CheckGreaterMonth(rdr.GetValue(0), Datto.Text) Then
 
                 Else
-
+                    Continue While
                 End If
+            End If
 
                 payeedate = ""
 
@@ -270,7 +282,6 @@ Partial Public Class Payments2
 
                 id = id + 1
                 count = count + 1
-            End If
 
 
         End While
