@@ -1,4 +1,5 @@
 Imports MySql.Data.MySqlClient
+Imports System.Data
 
 Partial Public Class Payments2
     Inherits System.Windows.Forms.Form
@@ -28,6 +29,7 @@ Partial Public Class Payments2
                     str = "finishing" & rd.GetString(0)
                 End While
                 rd.Close()
+                If str = "" Then Exit Sub
                 Dim cmd1 As New MySqlCommand
                 Dim cmd2 As New MySqlCommand
                 Dim c As String
@@ -281,6 +283,7 @@ Partial Public Class Payments2
         End If
     End Sub
     Function savenet() As Boolean
+        Dim tr As MySqlTransaction = Nothing
         Try
 
             ' This local i hides the form-level i.
@@ -290,6 +293,7 @@ Partial Public Class Payments2
                 Exit Function
             End If
 
+            tr = con.BeginTransaction()
             For i = 0 To listPayEntry.Items.Count - 1
                 ' The values are positional, so the parameter order must match the netbal column
                 ' order. The order is subitem 2, item text, subitem 4, subitem 3, subitem 6.
@@ -300,10 +304,12 @@ Partial Public Class Payments2
                 cmd.Parameters.AddWithValue("@p3", listPayEntry.Items(i).SubItems(4).Text)
                 cmd.Parameters.AddWithValue("@p4", listPayEntry.Items(i).SubItems(3).Text)
                 cmd.Parameters.AddWithValue("@p5", listPayEntry.Items(i).SubItems(6).Text)
-                ' Each row is inserted by its own command. If one fails, the rows before it stay
-                ' inserted, no message is shown and the lists are not cleared.
+                ' Each row is inserted by its own command inside one transaction. If one fails,
+                ' the transaction is rolled back, a message is shown and the lists are not cleared.
+                cmd.Transaction = tr
                 cmd.ExecuteNonQuery()
             Next
+            tr.Commit()
             MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
             listDue.Items.Clear()
             listDone.Items.Clear()
@@ -312,7 +318,8 @@ Partial Public Class Payments2
 
 
         Catch ex As Exception
-
+            If tr IsNot Nothing Then tr.Rollback()
+            MsgBox("Data Not Saved: " & ex.Message, MsgBoxStyle.Critical, "Save Failed")
         End Try
     End Function
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -350,9 +357,12 @@ Partial Public Class Payments2
 
             Dim amttot As Decimal = 0
 
-            ' listDone must hold at least one row here, because the index is Count - 1 and this
-            ' step has no Try.
-            amttot = CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(1).Text)) - CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(2).Text))
+            ' If listDone is empty, the index is -1 and the catch sets the amount to 0.
+            Try
+                amttot = CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(1).Text)) - CDbl((listDone.Items(listDone.Items.Count - 1).SubItems(2).Text))
+            Catch ex As Exception
+                amttot = 0
+            End Try
 
             bal = CDec(total + due) - CDec(amttot)
             lbdue.Text = Format(total, "0.00")
@@ -372,9 +382,11 @@ Partial Public Class Payments2
         Dim rd As MySqlDataReader
         Dim i As Integer = 0
         Dim cmd1 As MySqlCommand
+        Dim rdr As MySqlDataReader = Nothing
         ' con2 is opened and closed here, and con1 is opened and closed on every pass. con must
         ' already be open.
         con2.Open()
+        Try
         Dim sql As String = "select distinct(slipno),len from recieved where  id=@id "
 
         cmd1 = New MySqlCommand(sql, con2)
@@ -391,7 +403,7 @@ Partial Public Class Payments2
             Dim cmd As New MySqlCommand(sql, con)
             cmd.Parameters.AddWithValue("@slipno", rd.GetValue(0))
             cmd.Parameters.AddWithValue("@id", cmbId.Text)
-            Dim rdr As MySqlDataReader = cmd.ExecuteReader
+            rdr = cmd.ExecuteReader
             While rdr.Read
                 totout = totout + rdr.GetValue(8)
 
@@ -452,6 +464,11 @@ Partial Public Class Payments2
         End While
         rd.Close()
         con2.Close()
+        Finally
+            If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
+            If con1.State <> ConnectionState.Closed Then con1.Close()
+            If con2.State <> ConnectionState.Closed Then con2.Close()
+        End Try
 
     End Function
 
