@@ -7,10 +7,13 @@ Partial Public Class Payments2
 
     Public Function printPayment() As Boolean
         Dim XcelApp = New Excel.Application
+        Dim XcelBook As Excel.Workbook = Nothing
+        Dim XcelSheet As Excel.Worksheet = Nothing
+        Try
         ' The template must exist under the startup folder and must contain a sheet named
         ' "sheet1".
-        Dim XcelBook As Excel.Workbook = XcelApp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel" & "\Print_Payment.xls")
-        Dim XcelSheet As Excel.Worksheet = XcelBook.Worksheets("sheet1")
+        XcelBook = XcelApp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel" & "\Print_Payment.xls")
+        XcelSheet = XcelBook.Worksheets("sheet1")
         XcelSheet.Cells(1, 1) = CompanyNam
         XcelSheet.Cells(3, 1) = "Date: from " + Datfrom.Text + " to " + Datto.Text
         XcelSheet.Cells(4, 1) = "Name: " + cmbId.Text
@@ -62,6 +65,14 @@ Partial Public Class Payments2
         XcelSheet.Cells(y, 4) = "Total Amount: " + lbdue.Text
         XcelSheet.Cells(y + 1, 4) = "Total Pay Amt: " + lbDone.Text
         XcelSheet.Cells(y + 2, 4) = "Balance: " + lbBal.Text
+        Catch exWrite As Exception
+            If XcelBook IsNot Nothing Then XcelBook.Close(False)
+            XcelApp.Quit()
+            releaseObject(XcelSheet)
+            releaseObject(XcelBook)
+            releaseObject(XcelApp)
+            Throw
+        End Try
         ' Excel is made visible before saving, so the workbook stays open for the user after the
         ' COM references are released.
         XcelApp.Application.Visible = True
@@ -69,12 +80,17 @@ Partial Public Class Payments2
             ' The file name carries the current day, as "Payment_dd_MM_yyyy", so a second export
             ' on the same day targets the same file.
             XcelBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Payment_" & Format(Date.Now, "dd_MM_yyyy"))
+            printPayment = True
             releaseObject(XcelApp)
             releaseObject(XcelBook)
             releaseObject(XcelSheet)
         Catch ex As Exception
             ' If the dated save fails, the workbook is saved under a fixed name instead.
-            XcelBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Payment_B")
+            Try
+                XcelBook.SaveAs(Application.StartupPath & "\Common Files\XL_report\" & "Payment_B")
+                printPayment = True
+            Catch exFallback As Exception
+            End Try
             releaseObject(XcelApp)
             releaseObject(XcelBook)
             releaseObject(XcelSheet)
@@ -118,6 +134,7 @@ Partial Public Class Payments2
         Try
             cmbId.Items.Clear()
             While readser.Read()
+                If readser.IsDBNull(0) Then Continue While
                 cmbId.Items.Add(readser.GetValue(0))
                 ' The autocomplete source holds only strings, so the value is converted here.
                 ' Items keeps the raw value.
@@ -125,6 +142,7 @@ Partial Public Class Payments2
             End While
             readser.Close()
         Catch exp As System.Exception
+            MsgBox(exp.Message)
         Finally
             readser.Close()
         End Try
@@ -137,11 +155,13 @@ Partial Public Class Payments2
         Dim readser4 As MySqlDataReader = cmd4.ExecuteReader
         Try
             While readser4.Read
+                If readser4.IsDBNull(0) Then Continue While
                 cmbSlip.Items.Add(readser4.GetValue(0))
                 cmbSlip.AutoCompleteCustomSource.Add(CType(readser4.GetValue(0), String))
             End While
             readser4.Close()
         Catch exp As System.Exception
+            MsgBox(exp.Message)
         Finally
             readser4.Close()
         End Try
