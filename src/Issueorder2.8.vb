@@ -103,6 +103,7 @@ Partial Public Class Issueorder2
         cmd.Parameters.AddWithValue("@id", cmbid.Text)
         cmd.Parameters.AddWithValue("@slipno", cmbchallan.Text)
         dr = cmd.ExecuteReader
+        Try
         While dr.Read
             qty22 = dr.GetString(1)
             oscheck = dr.GetString(0)
@@ -204,7 +205,11 @@ Partial Public Class Issueorder2
                 cmd3 = New MySqlCommand(qry3, con2)
                 cmd3.Parameters.AddWithValue("@quality", dr2.GetString(0))
                 cmd3.Parameters.AddWithValue("@design", dr2.GetString(1))
-                cmd3.Parameters.AddWithValue("@color", dr2.GetString(2))
+                If RadioButton6.Checked = True Then
+                    cmd3.Parameters.AddWithValue("@color", dr2.GetString(3))
+                Else
+                    cmd3.Parameters.AddWithValue("@color", dr2.GetString(2))
+                End If
                 dr3 = cmd3.ExecuteReader
                 ' sum() returns NULL when no material row matches, and GetString then throws. The
                 ' swallowed exception leaves column 8 blank for that item.
@@ -240,6 +245,19 @@ Partial Public Class Issueorder2
             con1.Close()
 
         End While
+        Catch ex As Exception
+            If dr3 IsNot Nothing Then dr3.Close()
+            If dr2 IsNot Nothing Then dr2.Close()
+            dr.Close()
+            con2.Close()
+            con1.Close()
+            book.Close(False)
+            app.Quit()
+            releaseObject(app)
+            releaseObject(book)
+            releaseObject(sheet)
+            Throw
+        End Try
         dr.Close()
 
         sheet.Cells(j1, 4) = "Total"
@@ -444,6 +462,7 @@ Partial Public Class Issueorder2
                 sheet.Cells(j1 + 3, 1) = " " + lervel1.Item(i)
                 sheet.Cells(j1 + 3, 2) = " " + lervel2.Item(i)
                 sheet.Cells(j1 + 3, 3) = Format(atv.Item(i), "0.00")
+                ftot = ftot + Format(atv.Item(i), "0.00")
                 Try
                     strq = "select quantity from issuedmaterial where material=@material and submaterial=@submaterial and slipno=@slipno and id=@id"
                     cmd11 = New MySqlCommand(strq, con)
@@ -555,8 +574,13 @@ Partial Public Class Issueorder2
             Next
         End If
 
-        sheet.Cells(j1 + 3, 3) = "Total"
-        sheet.Cells(j1 + 3, 4) = ftot
+        If CheckBox7.Checked = False Then
+            sheet.Cells(j1 + 3, 2) = "Total"
+            sheet.Cells(j1 + 3, 3) = ftot
+        Else
+            sheet.Cells(j1 + 3, 3) = "Total"
+            sheet.Cells(j1 + 3, 4) = ftot
+        End If
 
         ' The gap leaves one blank row after the material Total before the warnings.
         j1 = j1 + 4
