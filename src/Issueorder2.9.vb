@@ -133,8 +133,10 @@ Partial Public Class Issueorder2
             Dim str As String = no & "_" & c & "_" & d
             Try
                 ' A missing or unreadable image file is ignored, and the previous picture stays in
-                ' place.
+                ' place. A replaced picture is disposed, which frees its file.
+                Dim oldImage As Image = PictureBox2.Image
                 PictureBox2.Image = Image.FromFile(GetImageDir() & str & ".img")
+                If oldImage IsNot Nothing Then oldImage.Dispose()
             Catch ex As Exception
             End Try
 
@@ -412,7 +414,7 @@ Partial Public Class Issueorder2
 
         Catch ex As Exception
             If dr2 IsNot Nothing AndAlso Not dr2.IsClosed Then dr2.Close()
-            dr1.Close()
+            If dr1 IsNot Nothing Then dr1.Close()
             con4.Close()
         End Try
         
