@@ -145,9 +145,12 @@ Partial Public Class Issueorder
 
         Dim str As String = mdno & "_" & design & "_" & color
 
-        ' A missing or unreadable picture is ignored and the previous image stays.
+        ' A missing or unreadable picture is ignored and the previous image stays. A replaced
+        ' picture is disposed, which frees its file.
         Try
+            Dim oldImage As System.Drawing.Image = PictureBox2.Image
             PictureBox2.Image = System.Drawing.Image.FromFile(GetImageDir() + str & ".img")
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -418,7 +421,7 @@ Partial Public Class Issueorder
             con4.Close()
         Catch ex As Exception
             If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
-            dr3.Close()
+            If dr3 IsNot Nothing Then dr3.Close()
             con4.Close()
         End Try
     End Function
@@ -486,6 +489,10 @@ Partial Public Class Issueorder
         Next
         c = 0
         If T = True Then
+            If H = "" Or W = "" Then
+                MsgBox("Please Enter Valid Size!", MsgBoxStyle.Critical, "Size Error")
+                Return False
+            End If
 
 
             For i As Integer = 1 To strSize.Length
@@ -521,12 +528,17 @@ Partial Public Class Issueorder
 
                 End If
             Next
-
+        Else
+            For i As Integer = 1 To strSize.Length
+                If Mid(strSize, i, 1) = "." Then
+                    c = c + 1
+                End If
+            Next
         End If
 
 
-        ' Here c holds W's dot count, or 0 when there is no x, so a size with no x such as "58" is
-        ' accepted.
+        ' Here c holds W's dot count, or the dot count of the whole size when there is no x, so a
+        ' size with no x such as "58" is accepted and "5..8" is not.
         If c > 1 Then
             MsgBox("Please Enter Valid Size!", MsgBoxStyle.Critical, "Size Error")
             Return False

@@ -44,6 +44,8 @@ Partial Public Class Issueorder
                     intEnd = tbl1
                     cnt.Close()
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    Return False
                 Finally
                     cnt.Close()
                 End Try
@@ -74,6 +76,8 @@ Partial Public Class Issueorder
                     Lottobl = Lottobl + tmatorder
                     cnt.Close()
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    Return False
                 Finally
                     cnt.Close()
                 End Try
@@ -255,7 +259,7 @@ Partial Public Class Issueorder
         If Me.cbShowDetails.Checked = True Then
             ' Rows are shown up to the first one with an empty name, and nothing after it is
             ' listed. Item index k matches the row only because the list was cleared above.
-            For k = 0 To matArr1.Length - 1
+            For k = 0 To matArr1.GetUpperBound(0)
                 If matArr1(k, 0) = "" Then
                     Exit For
                 End If

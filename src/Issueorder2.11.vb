@@ -33,10 +33,11 @@ Partial Public Class Issueorder2
         Try
             Dim no As Double = 0
             Do While dr.Read
-                no = dr.GetValue(0)
+                Dim v As Double = dr.GetValue(0)
+                If v > no Then no = v
             Loop
             dr.Close()
-            ' Last slip 41 puts 42 in both slip boxes.
+            ' Highest slip 41 puts 42 in both slip boxes.
             txtSlipNo.Text = no + 1
         Catch ex As Exception
             txtSlipNo.Text = ""
@@ -131,9 +132,10 @@ label:
         Catch ex As Exception
         Finally
             dr.Close()
+            con1.Close()
         End Try
 
-        For i As Integer = 0 To Q0.Count - 1 'jo pending hai wahi khareede
+        For i As Integer = 0 To Mincntv.Count - 1 'jo pending hai wahi khareede
             Dim colc As String
 
             Dim Qcs As String = "select collectionno from collection where quality=@quality and design=@design and color=@color"
@@ -380,7 +382,7 @@ label:
         Catch ex As Exception
             MsgBox("Error in loading contractor's id.", MsgBoxStyle.Critical, "Error")
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -548,6 +550,15 @@ label:
         ' osno is used for the header lookup.
         If CheckBox3.Checked = True Then
             sheetNo = osno
+        ElseIf CheckBox5.Checked = True Then
+            Dim cmdD As New MySqlCommand("select distinct(osno) from sheetdetails where design=@key ", con)
+            cmdD.Parameters.AddWithValue("@key", txtordersheet.Text)
+            Dim drD As MySqlDataReader = cmdD.ExecuteReader
+            sheetNo = ""
+            Do While drD.Read
+                sheetNo = drD.GetString(0)
+            Loop
+            drD.Close()
         Else
 
             sheetNo = txtordersheet.Text
@@ -683,6 +694,7 @@ label:
         Dim dr As MySqlDataReader = cmd.ExecuteReader
         Dim Mcontr As New List(Of String)
         Dim Mincntv As New List(Of String)
+        Try
         Do While dr.Read
             ' Rows where columns 5 and 7 are equal have nothing left and are skipped, unless
             ' CheckBox2 asks for all rows.
@@ -756,7 +768,10 @@ label:
 label:
 
         Loop
-        dr.Close()
+        Finally
+            dr.Close()
+            con1.Close()
+        End Try
         ' This runs after dr is closed so con is free. A missing collection row makes GetValue
         ' throw, and the column is left blank.
         For i As Integer = 0 To Q0.Count - 1 'jo pending hai wahi khareede

@@ -76,6 +76,7 @@ Public Class ShipingDetail
                 Exit Sub
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Save Error!")
         Finally
             dtr.Close()
         End Try

@@ -301,7 +301,7 @@ Partial Public Class ordersheet
         Dim strLength As String = ""
         Dim blnFlag As Boolean = False
         ' The text is split at the first "x" or "X": "5.5 x 8" gives width "5.5" and length "8".
-        ' With no "x", both parts stay empty and the size passes.
+        ' With no "x", the whole text is taken as the width, so it may hold one "." at most.
         For l = 1 To strSize.Length
             If Mid(strSize, l, 1) = "x" Or Mid(strSize, l, 1) = "X" Then
                 strWidth = Trim(Mid(strSize, 1, l - 1))
@@ -310,6 +310,12 @@ Partial Public Class ordersheet
                 Exit For
             End If
         Next
+        If blnFlag = False Then
+            strWidth = strSize
+        ElseIf strWidth = "" Or strLength = "" Then
+            MsgBox("Please Enter Valid Size!", MsgBoxStyle.Critical, "Size Error")
+            Return False
+        End If
         Dim intCharCount As Integer = 0
         For l = 1 To strSize.Length
             If Mid(strSize, l, 1) = "x" Or Mid(strSize, l, 1) = "X" Then

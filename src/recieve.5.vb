@@ -225,6 +225,11 @@ Partial Public Class recieve
         len = 0
         ''''''''check_x_value is correct
         If (modified = True) Then
+            If feet = "" Or inch = "" Then
+                MsgBox("Please Enter Valid Size!", MsgBoxStyle.Critical, "Size Error")
+                Return False
+            End If
+
             For j As Integer = 1 To strSize.Length()
                 If (Mid(strSize, j, 1) = "x" Or Mid(strSize, j, 1) = "X") Then
                     len = len + 1
@@ -255,10 +260,16 @@ Partial Public Class recieve
                     len = len + 1
                 End If
             Next
+        Else
+            For e As Integer = 1 To strSize.Length()
+                If (Mid(strSize, e, 1) = ".") Then
+                    len = len + 1
+                End If
+            Next
         End If
 
         ' This also applies the inch dot count, since the check sits outside the If block. A size
-        ' with no x passes unchecked.
+        ' with no x may hold one dot at most.
         If (len > 1) Then
             MsgBox("Please Enter Valid Size!", MsgBoxStyle.Critical, "Size Error")
             Return False

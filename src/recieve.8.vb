@@ -421,20 +421,19 @@ Partial Public Class recieve
         Dim ec As Integer = 0
         Dim tno As Integer = 0
         Dim cmd As MySqlCommand
-        ' There is no ORDER BY, so "last" is whatever row the server returns last, not necessarily
-        ' the largest.
+        ' ec keeps the highest tno read, whatever order the rows arrive in.
         Dim sql As String = "select distinct(tno) from sheetdetails where osno= @osno"
         cmd = New MySqlCommand(sql, con)
         cmd.Parameters.AddWithValue("@osno", txtOrderSheet.Text)
         Dim reader As MySqlDataReader = cmd.ExecuteReader
         Try
             While reader.Read
-                ec = reader.GetString(0)
+                ec = Math.Max(ec, CInt(reader.GetString(0)))
             End While
             reader.Close()
         Catch ex As Exception
             reader.Close()
-            ' With no rows or a non-numeric tno, the proposal becomes 1. For example, a last tno
+            ' With no rows or a non-numeric tno, the proposal becomes 1. For example, a highest tno
             ' of 4 gives 5.
             ec = 0
         End Try
@@ -447,13 +446,13 @@ Partial Public Class recieve
 
         Dim ec As Integer = 0
         Dim cmd As MySqlCommand
-        ' There is no ORDER BY, so ec holds the endbale of the last row returned.
+        ' ec holds the highest endbale read, whatever order the rows arrive in.
         Dim sql As Object = "select endbale from sheetdetails"
         cmd = New MySqlCommand(sql, con)
         Dim reader As MySqlDataReader = cmd.ExecuteReader
         Try
             While reader.Read
-                ec = reader.GetString(0)
+                ec = Math.Max(ec, CInt(reader.GetString(0)))
 
             End While
             reader.Close()
