@@ -42,7 +42,7 @@ Partial Public Class Payment_summery0
         Catch ex As Exception
             ' On a read failure the method returns before the labels are touched, so they keep
             ' their previous values.
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             Exit Sub
         End Try
         If check_pre_rec = True Then
@@ -50,9 +50,6 @@ Partial Public Class Payment_summery0
             prev_date = Datfrom.Text
         End If
         TextBox1.Text = prev_date
-        ' From here on Datfrom.Text holds this fixed value, so the payment-date and per-row
-        ' filters below compare against it rather than the picker's earlier value.
-        Datfrom.Text = "04/02/2015"
         ' The opening balance seeds the running total; it is 0 when no netbal row was found.
         dr_cr = dr_cr + prev_bal
         SQL = "select distinct(dat) from purchase where sid= @id"
@@ -151,6 +148,7 @@ Partial Public Class Payment_summery0
                     If CheckGreaterMonth(Datfrom.Text, dr.GetValue(1)) = True And CheckGreaterMonth(dr.GetValue(1), Datto.Text) = True Then
                         mntper = 0
                         sttval = False
+                        cAREA = 0
                         Try
                             ' Column 10 holds the unit code. Any other code makes no area call.
                             If dr.GetString(10) = "M" Then
@@ -194,12 +192,13 @@ Partial Public Class Payment_summery0
                             mnt_mount = "0"
                         End Try
                         Try
-                            prntamount = dr.GetString(11)
+                            prntamount = 0
                             ' mntper is 1 here, so sales is area times rate rounded to 2 places,
                             ' e.g. area 12.5 at 40 gives 500.00.
                             sales = Format((cAREA * avgptys) * mntper, "0.00")
                             ' mnt_mount is always 0 at this point, so mntamount is 0.
                             mntamount = Format((cAREA * mnt_mount) * mntper, "0.00")
+                            prntamount = dr.GetString(11)
                             avgptys = "0"
                             mnt_mount = "0"
                         Catch ex As Exception
@@ -225,9 +224,9 @@ Partial Public Class Payment_summery0
                             dr_pmnt.Close()
                             con3.Close()
                         End Try
-                        ' Example: sales 500.00, 200.00 paid that date and 50.00 in column 11 adds
-                        ' 250.00 to the balance.
-                        plusdet = (sales - prev_paid) - prntamount + mntamount
+                        ' Example: sales 500.00 and 50.00 in column 11 adds 450.00 to the balance;
+                        ' the day's payments are subtracted once, slip by slip, below.
+                        plusdet = sales - prntamount + mntamount
                         dr_cr = dr_cr + plusdet
                         avgqty = mntamount
                         dr_pmnt.Close()

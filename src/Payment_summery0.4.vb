@@ -229,10 +229,11 @@ Partial Public Class Payment_summery0
                     End If
                     gtotalmtr = 0
                     fd = False
+                    cAREA = 0
                     Try
 
                         ' The unit letter in column 10 picks the unit passed to calculateArea; any
-                        ' other letter skips the call, and errors from it are ignored.
+                        ' other letter, or an error, leaves the area at 0.
                         If reader.GetString(10) = "M" Then
                             calculateArea(reader.GetString(7), "Meter")
                         ElseIf reader.GetString(10) = "F" Then
@@ -259,14 +260,14 @@ Partial Public Class Payment_summery0
                     Dim PATTERN As String = ""
                     Dim PRICE As Decimal = Nothing
                     Try
-                        WIDTH = reader.GetString(5)
-                        RATEantser = reader.GetString(6)
-                        CARPET_RATE = reader.GetString(8)
+                        WIDTH = reader.GetValue(5).ToString()
+                        RATEantser = reader.GetValue(6).ToString()
+                        CARPET_RATE = reader.GetValue(8).ToString()
                         PATTERN = reader.GetString(2)
                         ListView1.Items.Add(reader.GetString(1))
                         ' Description is column 7, column 6 and column 5 joined by "/", then the
                         ' piece count.
-                        ListView1.Items.Item(serial).SubItems.Add(reader.GetString(7) & "/" & RATEantser & "/" & WIDTH & "/" & gtotalmtr & " Pcs")
+                        ListView1.Items.Item(serial).SubItems.Add(reader.GetValue(7).ToString() & "/" & RATEantser & "/" & WIDTH & "/" & gtotalmtr & " Pcs")
                         ListView1.Items.Item(serial).SubItems.Add(reader.GetString(2))
 
                     Catch ex As Exception
@@ -351,6 +352,7 @@ Partial Public Class Payment_summery0
                 reader.Close()
             Catch ex As Exception
                 con1.Close()
+                con3.Close()
                 reader.Close()
             End Try
 
@@ -361,6 +363,7 @@ Partial Public Class Payment_summery0
                 ' Payments use con2 for the outer reader and con4 for the inner one because a
                 ' MySQL connection allows only one open reader at a time.
                 con2.Open()
+                Try
                 If cmbbilno.Text <> "" Then
                     qry = "select distinct(ddno) from payments where dat=@dat and processof='Purchase Carpet' and id= @id and slipno = @bilno"
                 Else
@@ -399,7 +402,7 @@ Partial Public Class Payment_summery0
                             ' and remarks come from the last row read.
                             destsum = destsum + dr1.GetValue(0)
                             ddn = dr1.GetValue(1)
-                            [rem] = dr1.GetValue(2)
+                            [rem] = Convert.ToString(dr1.GetValue(2))
                         Loop
                         dr1.Close()
                     Catch ex As Exception
@@ -434,7 +437,10 @@ Partial Public Class Payment_summery0
 
                 Loop
                 dr3.Close()
+                Finally
                 con2.Close()
+                con4.Close()
+                End Try
             End If
 
 

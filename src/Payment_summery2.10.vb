@@ -52,7 +52,7 @@ Partial Public Class Payment_summery2
                 ' always run.
                 If CheckGreaterMonth(Datfrom.Text, readerm2.GetValue(1)) = True And _
                     CheckGreaterMonth(readerm2.GetValue(1), Datto.Text) Then
-                    pb.Add(readerm2.GetString(0))
+                    If Not pb.Contains(readerm2.GetString(0)) Then pb.Add(readerm2.GetString(0))
                 End If
             Loop
             readerm2.Close()
@@ -63,7 +63,7 @@ Partial Public Class Payment_summery2
         td = False
         totip = 0
 
-        ' k is the ListView row index and moves in step with i, one row per slip.
+        ' k is the ListView row index of the next slip's row.
         For i = 0 To pb.Count - 1
             td = False
             slp = CDec(0)
@@ -240,11 +240,12 @@ Partial Public Class Payment_summery2
                 read.Close()
 
             Catch ex As Exception
+                Con3.Close()
                 con1.Close()
                 read.Close()
 
             End Try
-            k = k + 1
+            k = ListView1.Items.Count
 
             totip = totip + 1
             Tot_pcs = 0
@@ -299,10 +300,10 @@ Partial Public Class Payment_summery2
                 pbill = readerm2.GetValue(0)
                 ' The challan text is compared with 999 as a number. Challans 999 and above are
                 ' left out.
-                If pbill < 999 Then
+                If IsNumeric(pbill) AndAlso pbill < 999 Then
                     If CheckGreaterMonth(Datfrom.Text, readerm2.GetValue(1)) = True And _
                     CheckGreaterMonth(readerm2.GetValue(1), Datto.Text) Then
-                        pb.Add(readerm2.GetString(0))
+                        If Not pb.Contains(readerm2.GetString(0)) Then pb.Add(readerm2.GetString(0))
                     End If
 
                 End If
@@ -338,6 +339,7 @@ Partial Public Class Payment_summery2
                     CheckGreaterMonth(read.GetValue(1), Datto.Text) Then
                         btl = 0
                         td = False
+                        cAREA = 0
                         Try
                             ' Column 10 holds a one-letter unit code that is passed to
                             ' calculateArea as a unit name.
@@ -383,9 +385,6 @@ Partial Public Class Payment_summery2
                         End Try
 
                         Try
-                            ' The column 11 amounts are added to the payments column and
-                            ' subtracted from the balance.
-                            ps2 = ps2 + read.GetString(11)
                             ' Row value is area × rate × 1, rounded to a whole number. For
                             ' example, 2.4 × 150 = 360.
                             ps3 = ps3 + Format(cAREA * CDec(ps1) * btl, "0")
@@ -393,6 +392,9 @@ Partial Public Class Payment_summery2
                             Tot_pcs = Tot_pcs + btl
                             ps1 = CDec("0")
                             ss = CDec("0")
+                            ' The column 11 amounts are added to the payments column and
+                            ' subtracted from the balance.
+                            ps2 = ps2 + read.GetString(11)
 
                         Catch ex As Exception
 
@@ -443,10 +445,11 @@ Partial Public Class Payment_summery2
                 read.Close()
 
             Catch ex As Exception
+                Con3.Close()
                 con1.Close()
                 read.Close()
             End Try
-            k = k + 1
+            k = ListView1.Items.Count
 
             totip = totip + 1
             Tot_pcs = 0

@@ -49,8 +49,8 @@ Partial Public Class Payment_summery2
                 If CheckGreaterMonth(Datfrom.Text, dr.GetValue(1)) = True And CheckGreaterMonth(dr.GetValue(1), Datto.Text) = True Then
                     ' chno is a string compared with a number, so it is converted numerically.
                     ' Only slips numbered below 999 are listed.
-                    If id5 < 999 Then
-                        lstother.Add(dr.GetString(0))
+                    If IsNumeric(id5) AndAlso id5 < 999 Then
+                        If Not lstother.Contains(dr.GetString(0)) Then lstother.Add(dr.GetString(0))
                     End If
 
                 End If
@@ -177,12 +177,13 @@ Partial Public Class Payment_summery2
                 dr2.Close()
 
             Catch ex As Exception
+                con3.Close()
                 con1.Close()
                 dr2.Close()
 
             End Try
 
-            i += 1
+            i = ListView1.Items.Count
 
             j += 1
             ' Tot_pcs is reset so each slip's piece count starts from zero.
@@ -235,7 +236,7 @@ Partial Public Class Payment_summery2
             End While
             dr.Close()
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             ' If the opening balance cannot be read, the method leaves without touching the result
             ' labels.
             Exit Sub
@@ -249,9 +250,6 @@ Partial Public Class Payment_summery2
         End If
 
         TextBox1.Text = tdate
-        ' Datfrom is overwritten here, so every later range test that reads Datfrom uses this
-        ' fixed start instead of the date the user picked. TextBox1 keeps the real start date.
-        Datfrom.Text = "01/04/2023"
         prev = prev + aa
 
         ' With an opening balance, purchases are counted from its date. Without one, they are
@@ -356,6 +354,7 @@ Partial Public Class Payment_summery2
                     If CheckGreaterMonth(Datfrom.Text, dr2.GetValue(1)) = True And CheckGreaterMonth(dr2.GetValue(1), Datto.Text) = True Then
                         recnt = 0
                         found = False
+                        cAREA = 0
                         Try
 
                             ' The unit code in column 10 picks the area unit. Any other code skips
@@ -405,12 +404,13 @@ Partial Public Class Payment_summery2
                             alteroy = "0"
                         End Try
                         Try
-                            adv = dr2.GetString(11)
+                            adv = 0
                             ' recnt is 1 and alteroy is 0, so roytaxamt is cAREA times the rate,
                             ' rounded to 2 places, and rectotamt is 0. For example, 12.5 × 400
                             ' gives 5000.00.
                             roytaxamt = Format(cAREA * tr * recnt, "0.00")
                             rectotamt = Format(cAREA * alteroy * recnt, "0.00")
+                            adv = dr2.GetString(11)
                             tr = "0"
                             alteroy = "0"
                         Catch ex As Exception
@@ -441,10 +441,10 @@ Partial Public Class Payment_summery2
                         End Try
 
 
-                        ' Net for one purchase row is value minus that date's carpet payments
-                        ' minus the advance. For example, 5000.00 - 1500 - 500 gives 3000, which
-                        ' is added to the running balance.
-                        tamt = roytaxamt - prevrctot - adv + rectotamt
+                        ' Net for one purchase row is value minus the advance. For example,
+                        ' 5000.00 - 500 gives 4500, which is added to the running balance; the
+                        ' day's payments are subtracted once, slip by slip, below.
+                        tamt = roytaxamt - adv + rectotamt
                         prev = prev + tamt
                         r = rectotamt
 

@@ -51,14 +51,16 @@ Partial Public Class Payment_summery2
         i = i + 1
     End Function
     Private Sub btnremove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnremove.Click
+        If listPayEntry.SelectedIndices.Count = 0 Then Exit Sub
+        ind = listPayEntry.SelectedIndices(listPayEntry.SelectedIndices.Count - 1)
         listPayEntry.Items.RemoveAt(ind)
         i = i - 1
     End Sub
 
     Private Sub listPayEntry_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listPayEntry.SelectedIndexChanged
         index = listPayEntry.SelectedIndices
-        ' The loop only leaves ind at the last selected index, which btnremove then removes. With
-        ' nothing selected, ind keeps its previous value.
+        ' The loop only leaves ind at the last selected index. With nothing selected, ind keeps
+        ' its previous value.
         For Each ind In index
         Next
     End Sub
@@ -81,8 +83,8 @@ Partial Public Class Payment_summery2
     Function save() As Boolean
         Try
 
-            ' Non-numeric text fails this conversion. The empty Catch then skips the insert and
-            ' the success message.
+            ' Non-numeric text fails this conversion. The Catch then shows the error and nothing
+            ' is saved or listed.
             Dim amt As Decimal = txtAmt.Text
             If cmbdrcr.Text = "Cr" Then
                 ' Cr amounts are stored negative by prefixing "-" and converting back. For
@@ -107,10 +109,11 @@ Partial Public Class Payment_summery2
             ' instead.
             stm1.Parameters.AddWithValue("@process", If(process, ""))
             stm1.ExecuteNonQuery()
+            save = True
             MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
             MaxChallan()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
     Function savenet() As Boolean
@@ -167,12 +170,12 @@ Partial Public Class Payment_summery2
                 process = "Weaving Carpet"
                 Me.radweavng.Text = "Weaving Payment"
             End If
-            save()
-
-            ' save() must run before showdata(). showdata() overwrites process with its own
-            ' labels, so the payments row gets the label set above and the list row gets the other
-            ' one.
-            showdata()
+            ' save() must run before showdata(), which lists the entry only when it was saved.
+            ' showdata() overwrites process with its own labels, so the payments row gets the
+            ' label set above and the list row gets the other one.
+            If save() Then
+                showdata()
+            End If
 
             Me.cmbnm2.Focus()
         End If
@@ -232,8 +235,8 @@ Partial Public Class Payment_summery2
         Dim stm2 As MySqlCommand
         Dim sql2 As String
         If cmbbilno.Text <> "" And cmbnam.Text <> "" Then
-            ' DISTINCT applies to the (chno, dat) pair. A bill with rows on several dates is
-            ' listed once per date.
+            ' DISTINCT applies to the (chno, dat) pair. A bill with rows on several dates comes
+            ' back once per date; it is listed once below.
             sql2 = "select distinct(chno),dat from purchasematerial where name= @name and chno = @chno"
         ElseIf cmbnam.Text <> "" And cmbbilno.Text = "" Then
             sql2 = "select distinct(chno),dat from purchasematerial where name= @name"
@@ -261,7 +264,7 @@ Partial Public Class Payment_summery2
                     End If
                 End If
 a:
-                slny.Add(dr2.GetString(0))
+                If Not slny.Contains(dr2.GetString(0)) Then slny.Add(dr2.GetString(0))
 b:
             End While
             ' This reader must be closed before the loop below opens new readers on con.

@@ -224,7 +224,7 @@ Partial Public Class Payment_summery2
         cmddelt.Parameters.AddWithValue("@ddno", txtmemono.Text)
         cmddelt.Parameters.AddWithValue("@id", cmbnam.Text)
 
-        ' On success the panel closes and the list reloads. On failure no message appears and the
+        ' On success the panel closes and the list reloads. On failure the error is shown and the
         ' panel stays open.
         Try
             cmddelt.ExecuteNonQuery()
@@ -232,6 +232,7 @@ Partial Public Class Payment_summery2
             MsgBox(" Successfully Updated", MsgBoxStyle.Information, "Success !")
             load_Paymnt()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
     End Function
@@ -315,6 +316,7 @@ Partial Public Class Payment_summery2
             MsgBox(" Successfully Deleted", MsgBoxStyle.Information, "Success !")
             load_Paymnt()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
     End Sub

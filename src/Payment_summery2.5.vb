@@ -32,7 +32,7 @@ Partial Public Class Payment_summery2
         ''''''''''''''''''taking challan no.202107''''''''''''''''
         If cmbbilno.Text <> "" Then
             ' DISTINCT applies to the challan and date pair, so a bill with rows on more than one
-            ' date is listed once per date.
+            ' date comes back once per date; it is queued only once below.
             msum = "select distinct(challan),dat from purchase where sid= @sid and challan = @challan"
         Else
             msum = "select distinct(challan),dat from purchase where sid= @sid"
@@ -52,7 +52,7 @@ Partial Public Class Payment_summery2
                 Else
                     Continue Do
                 End If
-                vendor_list.Add(dr.GetString(0))
+                If Not vendor_list.Contains(dr.GetString(0)) Then vendor_list.Add(dr.GetString(0))
 
             Loop
             dr.Close()
@@ -101,6 +101,7 @@ Partial Public Class Payment_summery2
                     totno = 0
                     msg = False
 
+                    cAREA = 0
                     Try
                         If dr.GetString(10) = "M" Then
 
@@ -225,9 +226,8 @@ Partial Public Class Payment_summery2
                 con1.Close()
                 dr.Close()
             End Try
-            ' NO is raised once per bill, so each Items(NO) call relies on exactly one item having
-            ' been added for every earlier bill.
-            NO = NO + 1
+            ' NO is the index the next bill's row will take.
+            NO = ListView1.Items.Count
             smm = smm + 1
             ' This reset makes the piece count shown cover one bill only.
             Tot_pcs = 0
@@ -311,7 +311,7 @@ Partial Public Class Payment_summery2
                 Else
                     Continue Do
                 End If
-                vendor_list.Add(dr.GetString(0))
+                If Not vendor_list.Contains(dr.GetString(0)) Then vendor_list.Add(dr.GetString(0))
 
             Loop
             dr.Close()
@@ -463,13 +463,13 @@ Partial Public Class Payment_summery2
                 ElseIf cmbnam.Text = "" And cmbbilno.Text <> "" Then
                     mvh = "select amount from payments where slipno = @vchno and processof='Purchase Item' and id= @name"
                 Else
-                    ' With neither a name nor a bill chosen, payments are matched on tfamno, which
+                    ' With no name chosen, payments are matched on tfamno, which
                     ' holds column 2 of the last row read for this bill.
                     mvh = "select amount from payments where slipno = @vchno and processof='Purchase Item' and id= @famno"
                 End If
                 cmd = New MySqlCommand(mvh, con3)
                 cmd.Parameters.AddWithValue("@vchno", vendor_list(l))
-                cmd.Parameters.AddWithValue("@name", cmbnam.Text)
+                cmd.Parameters.AddWithValue("@name", If(cmbnam.Text = "", tfamno, cmbnam.Text))
                 cmd.Parameters.AddWithValue("@chno", cmbbilno.Text)
                 cmd.Parameters.AddWithValue("@famno", tfamno)
                 dr1 = cmd.ExecuteReader 'taking pay
@@ -517,7 +517,7 @@ Partial Public Class Payment_summery2
                 con1.Close()
                 dr.Close()
             End Try
-            NO = NO + 1
+            NO = ListView1.Items.Count
             smm = smm + 1
             Tot_pcs = 0
         Next l

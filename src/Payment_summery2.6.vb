@@ -53,13 +53,12 @@ Partial Public Class Payment_summery2
         Try
             Do While junk.Read
                 prchd = junk.GetValue(0)
-                ' Only challans whose value is numerically below 999 are kept. A non-numeric
-                ' challan throws here, and the catch ends the scan with only the challans
-                ' collected so far.
-                If prchd < 999 Then
+                ' Only challans whose value is numerically below 999 are kept. A challan that
+                ' is not a number is skipped.
+                If IsNumeric(prchd) AndAlso prchd < 999 Then
 
                     If CheckGreaterMonth(Datfrom.Text, junk.GetValue(1)) And CheckGreaterMonth(junk.GetValue(1), Datto.Text) = True Then
-                        fin.Add(junk.GetString(0))
+                        If Not fin.Contains(junk.GetString(0)) Then fin.Add(junk.GetString(0))
                     End If
 
                 End If
@@ -118,10 +117,11 @@ Partial Public Class Payment_summery2
                     If CheckGreaterMonth(Datfrom.Text, da.GetValue(1)) And CheckGreaterMonth(da.GetValue(1), Datto.Text) = True Then
                         cgr = 0
                         cgty = False
+                        cAREA = 0
                         Try
 
                             ' The unit code in column 10 picks the unit used by calculateArea. Any
-                            ' other code makes no call, so cAREA keeps its earlier value.
+                            ' other code makes no call, so cAREA stays 0.
                             If da.GetString(10) = "M" Then
                                 calculateArea(da.GetString(7), "Meter")
                             ElseIf da.GetString(10) = "F" Then
@@ -169,15 +169,14 @@ Partial Public Class Payment_summery2
                         Try
 
 
-                            ' Column 11 is summed per row and shown with the payments, so it is
-                            ' subtracted from the balance.
-                            m += da.GetString(11)
-
                             bal = bal + Format(((cAREA * pc) * cgr), "0")
                             pd += Format(((cAREA * pp) * cgr), "0")
                             Tot_pcs = Tot_pcs + cgr
                             pc = CDec("0")
                             pp = CDec("0")
+                            ' Column 11 is summed per row and shown with the payments, so it is
+                            ' subtracted from the balance.
+                            m += da.GetString(11)
 
 
                         Catch ex As Exception
@@ -227,11 +226,12 @@ Partial Public Class Payment_summery2
 
                 da.Close()
             Catch ex As Exception
+                con3.Close()
                 con1.Close()
                 da.Close()
             End Try
 
-            y += 1
+            y = ListView1.Items.Count
             cnt += 1
             ' Tot_pcs counts pieces for one challan only.
             Tot_pcs = 0
@@ -281,7 +281,7 @@ Partial Public Class Payment_summery2
             Do While junk.Read
                 prchd = junk.GetValue(0)
                 If CheckGreaterMonth(Datfrom.Text, junk.GetValue(1)) And CheckGreaterMonth(junk.GetValue(1), Datto.Text) = True Then
-                    fin.Add(junk.GetString(0))
+                    If Not fin.Contains(junk.GetString(0)) Then fin.Add(junk.GetString(0))
 
                 End If
             Loop
@@ -445,11 +445,12 @@ Partial Public Class Payment_summery2
 
                 da.Close()
             Catch ex As Exception
+                con3.Close()
                 con1.Close()
                 da.Close()
             End Try
 
-            y += 1
+            y = ListView1.Items.Count
             cnt += 1
             Tot_pcs = 0
         Next

@@ -38,7 +38,7 @@ Partial Public Class Payment_summery2
             End While
             ms.Close()
         Catch ex As Exception
-            ms.Close()
+            If ms IsNot Nothing Then ms.Close()
             Exit Sub
         End Try
         ' With a netbal row, the start of the range is that row's column 1 text. Without one, it
@@ -49,10 +49,6 @@ Partial Public Class Payment_summery2
             dat_from = Datfrom.Text
         End If
         TextBox1.Text = dat_from
-        ' TextBox1 captures the start value before this overwrite. Only the purchase-date scan
-        ' below reads TextBox1. The payment-date scan and the per-row purchase check compare
-        ' against this fixed Datfrom.
-        Datfrom.Text = "04/01/2021"
         amt += bal
 
         nwqry = "select distinct(dat) from purchase where sid= @id"
@@ -158,6 +154,7 @@ Partial Public Class Payment_summery2
                     If CheckGreaterMonth(Datfrom.Text, ms.GetValue(1)) = True And CheckGreaterMonth(ms.GetValue(1), Datto.Text) = True Then
                         counter = 0
                         chk = False
+                        cAREA = 0
                         Try
                             ' Column 10 holds a one-letter unit code that picks the unit name
                             ' passed to calculateArea. Any other code skips the call.
@@ -197,12 +194,13 @@ Partial Public Class Payment_summery2
                             tb = "0"
                         End Try
                         Try
-                            rate1 = ms.GetString(11)
+                            rate1 = 0
                             ' The value is area times quantity, rounded to two places. For
                             ' example, cAREA 12.5 and qty 4 give 50.00.
                             total = Format((cAREA * qty * (counter)), "0.00")
                             ' tb is set to zero just above, so qty2 is zero here.
                             qty2 = Format((cAREA * tb * (counter)), "0.00")
+                            rate1 = ms.GetString(11)
                             qty = "0"
                             tb = "0"
                         Catch ex As Exception
@@ -232,9 +230,10 @@ Partial Public Class Payment_summery2
                             ms1.Close()
                             con3.Close()
                         End Try
-                        ' Each row adds its value, minus the date's summed payments and minus
-                        ' column 11. For example, total 50, payments 20 and rate1 5 add 25.
-                        tamt = total - amt1 - rate1 + qty2
+                        ' Each row adds its value minus column 11. For example, total 50 and
+                        ' rate1 5 add 45; the day's payments are subtracted once, slip by slip,
+                        ' below.
+                        tamt = total - rate1 + qty2
                         amt += tamt
                         rate = qty2
                         ms1.Close()

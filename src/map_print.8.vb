@@ -165,19 +165,22 @@ Partial Public Class map_print
             Dim sql As String = "select ddno from payments"
             Dim cmd As New MySqlCommand(sql, con)
             Dim dr As MySqlDataReader = cmd.ExecuteReader
+            Dim lastId As Integer = 0
             Try
-                ' Keeps the ddno of the last row the reader returns. The query has no ORDER BY, so
-                ' the server decides which row that is.
+                ' Keeps the largest numeric ddno; text such as "Opn.Balance" is skipped.
                 While dr.Read = True
-                    max = dr.GetValue(0)
+                    Dim v As Integer
+                    If Integer.TryParse(dr.GetValue(0).ToString(), v) AndAlso v > lastId Then
+                        lastId = v
+                        max = dr.GetValue(0).ToString()
+                    End If
                 End While
                 ' con is shared, and Connector/NET allows only one open reader per connection. The
                 ' reader must be closed before any other command runs.
                 dr.Close()
                 Try
-                    ' VB converts the string to a number, so "105" becomes 106. A non-numeric memo
-                    ' such as "Opn.Balance" throws, and the last value is shown unchanged.
-                    txtDdno.Text = max + 1
+                    ' The largest numeric ddno is incremented, so "105" becomes 106.
+                    txtDdno.Text = lastId + 1
                 Catch ex As Exception
                     txtDdno.Text = max
                 End Try
