@@ -87,6 +87,85 @@ Namespace Materials
             f.Close()
         End Sub
 
+        ''' <summary>Adds a row of WOOL+k with the sub material and saves it, answering Yes.</summary>
+        Private Shared Sub AddAndSave(f As MaterialSetting, k As String, submaterial As String)
+            f.cmbcolor.Text = "WOOL" & k
+            f.cmbsubmat.Text = submaterial
+            f.txtwoolqnty.Text = "0.5"
+            f.btnadd.PerformClick()
+            Dialogs.Answer("Yes")
+            f.btnsave.PerformClick()
+            Assert.Equal("Data saved sucessfuly", Dialogs.Last())
+        End Sub
+
+        Private Shared Function StoredSubmaterials(k As String, size As String) As String
+            Return String.Join(" ", Db.Rows("select submaterial from materialsetting where quality=@p0 and design='D1' and color=@p1 order by submaterial", "Q" & k, size).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        End Function
+
+        <Fact>
+        Public Sub SavingAfterTheStoredRowsAreListedStoresEachRowOnce()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'W1','0','Kg.'),(@p0,'W2','0','Kg.'),(@p0,'W3','0','Kg.'),(@p0,'W4','0','Kg.')", "WOOL" & k)
+            Db.Exec("insert into materialsetting values(@p0,'D1',@p1,'W1','0.25','Sq.Ft.','6.0X9.0','0','0'),(@p0,'D1',@p1,'W1','0.25','Sq.Ft.','5.0X8.0','0','0')", "Q" & k, "WOOL" & k)
+            Dim f = Open(Of MaterialSetting)()
+            f.RadioButton1.Checked = True
+            f.txtqlty.Text = "Q" & k
+            f.txtdsgn.Text = "D1"
+            f.cmblen.Text = "Sq.Ft."
+            ' Enter on the design lists its stored rows of every size; the size is then typed.
+            Handler(f, "txtdsgn_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(2, f.listcollist.Items.Count)
+            f.txtcolor.Text = "6.0X9.0"
+            AddAndSave(f, k, "W2")
+            Assert.Equal("W1 W2", StoredSubmaterials(k, "6.0X9.0"))
+            f.Close()
+
+            ' Enter on the size lists its stored row; a row added after a save is saved too.
+            f = Open(Of MaterialSetting)()
+            f.RadioButton1.Checked = True
+            f.txtqlty.Text = "Q" & k
+            f.txtdsgn.Text = "D1"
+            f.cmblen.Text = "Sq.Ft."
+            f.txtcolor.Text = "5.0X8.0"
+            Handler(f, "txtcolor_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(1, f.listcollist.Items.Count)
+            AddAndSave(f, k, "W3")
+            AddAndSave(f, k, "W4")
+            Assert.Equal("W1 W3 W4", StoredSubmaterials(k, "5.0X8.0"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PrintsTheSettingsOfASizeWithQualityOrDesignLeftOut()
+            Dim k = Key()
+            Db.Exec("insert into materialsetting values(@p0,@p1,@p2,'W1','0.25','Sq.Ft.','5.0X8.0','0','0')", "Q" & k, "D" & k, "WOOL" & k)
+            Dim f = Open(Of MaterialSetting)()
+            f.RadioButton1.Checked = True
+            f.txtqlty.Text = "Q" & k
+            f.txtcolor.Text = "5.0X8.0"
+            f.Button2.PerformClick()
+            Assert.Contains("Design :D" & k, Report("Invoice_mat_Seting_"))
+            f.txtqlty.Text = ""
+            f.txtdsgn.Text = "D" & k
+            f.Button2.PerformClick()
+            Assert.Contains("Quality :Q" & k & vbTab & vbTab & "Design :D" & k, Report("Invoice_mat_Seting_"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AMistypedPercentIsAskedForAgain()
+            Dim f = Open(Of MaterialSetting)()
+            f.TextBox1.Text = "10"
+            f.TextBox2.Text = "4.5.6"
+            Handler(f, "TextBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("Please enter percent Quantity.", Dialogs.Last())
+            Assert.Equal("", f.txtwoolqnty.Text)
+            f.TextBox2.Text = "4.56789"
+            Handler(f, "TextBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("0.457", f.txtwoolqnty.Text)
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub ChoosingAnotherSizeDropsTheRowPickedBefore()
             Dim k = Key()

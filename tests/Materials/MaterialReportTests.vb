@@ -27,6 +27,23 @@ Namespace Materials
         End Sub
 
         <Fact>
+        Public Sub TheSummaryForAWeaverShowsOnlyItsOwnCredit()
+            Dim k = Key()
+            Db.Exec("insert into issuedmaterial values(@p1,'OS1','SL1','7','10/04/2026',@p0,'S1','12','','10',0)", "L" & k, "A" & k)
+            ' Two weavers return yarn on the same credit challan and date.
+            Db.Exec("insert into creditmaterial values(@p1,'SL1','12/04/2026',@p0,'S1','5','','OS1','8','0','10'),(@p2,'SL2','12/04/2026',@p0,'S1','3','','OS1','8','0','10')", "L" & k, "A" & k, "B" & k)
+            Dim f = Open(Of Material_report)()
+            f.cmbodrno.Text = "L" & k
+            f.ComboBox5.Text = "A" & k
+            f.Datfrom.Value = New Date(2026, 4, 1)
+            f.Datto.Value = New Date(2026, 4, 30)
+            f.Button30.PerformClick()
+            Dim rows = f.ListView3.Items.Cast(Of ListViewItem).Select(Function(x) String.Join(" ", x.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToList()
+            Assert.Equal({"7 10/04/2026 L" & k & " N/A 12.000 0.000 OS1 A" & k & " SL1", "8 12/04/2026 L" & k & " S1 0.000 5.000 - A" & k & " SL1", "Total. 2  Items   12.000 5.000   "}, rows)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub AnEmptyLedgerIsNotPrinted()
             Dim f = Open(Of Material_Purchase_and_Issue_Report)()
             f.Button1.PerformClick()

@@ -31,6 +31,72 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub EditingOneLineOfAnOrderKeepsTheOrderTotalOfAllItsLines()
+            Dim k = Key()
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
+            ' Order O<k> has line 1 (4 issued on slip S<k>) and line 2 (2 issued on slip T<k>).
+            Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B1','10','6','F','P1','1','10','01/02/2026','','',0)", "O" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',4,1,'1','5','3','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D2','Rect.','Blue','5','',2,2,'6','10','7','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'2',@p2,'F','6','7','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "T" & k)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10.00','0.00','0.00',@p3,'D1','5.0X8.0')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Dim f = Open(Of Issueorder2)()
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.list.Items(0).Selected = True
+            f.txtrate.Text = "12.50"
+            f.list.Items(0).Checked = True
+            Dialogs.Answer("Yes", "OK")
+            f.btnupdate.PerformClick()
+            Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+            Assert.Equal("6", Db.Scalar("select issueqnty from ordersheet where osno=@p0", "O" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ASlipOfTwoLinesShowsTheAreaOfEachLine()
+            Dim k = Key()
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
+            ' The slip's issue rows keep each line's size in paymode, as saving a slip writes them.
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','2','',2,1,'1','2','1','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'4.0X6.0','D2','Rect.','Blue','2','',2,2,'3','4','3','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'2',@p2,'F','3','4','01/04/2026','4.0X6.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D2','Blue','2','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Dim f = Open(Of Issueorder2)()
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            Dim rows = f.list.Items.Cast(Of ListViewItem)().OrderBy(Function(r) r.SubItems(12).Text).ToList()
+            Assert.Equal({"1", "2"}, rows.Select(Function(r) r.SubItems(12).Text).ToArray())
+            Assert.Equal({"40.00", "24.00"}, rows.Select(Function(r) r.SubItems(8).Text).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheIssueOrderPrintTotalsTheYarnOfEveryShade()
+            Dim k = Key()
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
+            ' 2 carpets of 5.0X8.0 feet (80 sq. ft.) need 1.5 of WOOL 2PLY per sq. ft.
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Db.Exec("insert into materialsetting2 values(@p0,'D1','WOOL','WOOL 2PLY',1.5,'Sq.Ft.','Red','Red','0')", "Q" & k)
+            Dim f = Open(Of Issueorder2)()
+            f.btnPrint.PerformClick()
+            f.CheckBox7.Checked = False
+            f.cmbid.Text = "W" & k
+            f.cmbchallan.Text = "S" & k
+            f.Button12.PerformClick()
+            Dim text = Report(" Issuorder_report")
+            Assert.Contains(vbLf & " WOOL" & vbTab & " WOOL 2PLY" & vbTab & "120.00" & vbTab, text)
+            ' The Total sits under Req.Qty and adds up the shades' requirements.
+            Assert.Contains(vbLf & vbTab & "Total" & vbTab & "120" & vbLf, text)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub OpeningProposesTheLargestCarpetNo()
             ' Digits past an Integer's range are dropped, so no other row's number beats this one.
             Db.Exec("insert into carpetno values(@p0)", "CN1999999999 " & Key())

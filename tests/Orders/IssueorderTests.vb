@@ -95,6 +95,19 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub ChoosingADesignShowsTheHeaderOfItsOrder()
+            Dim k = OrderSheet()
+            Db.Exec("update sheetdetails set design=@p1 where osno=@p0", "O" & k, "D" & k)
+            Dim f = Open(Of Issueorder)()
+            f.CheckBox9.Checked = False
+            f.CheckBox5.Checked = True
+            f.txtordersheet.SelectedItem = "D" & k
+            Assert.Equal("5", f.list.Items(0).Text)
+            Assert.Equal({"P.O. No. : P1", "Buyer Code : B1"}, {f.lblPoNo.Text, f.lblBuyerCode.Text})
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub IssuesYarnToAWeaver()
             Dim k = OrderSheet()
             Dim f = YarnLine(k)
@@ -121,6 +134,18 @@ Namespace Orders
             f.Button20.PerformClick()
             Return f
         End Function
+
+        <Fact>
+        Public Sub ChoosingAnotherMaterialSuggestsOnlyItsSubMaterials()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,@p1,'10','Kg.')", "M" & k, "SM" & k)
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,@p1,'10','Kg.')", "N" & k, "SN" & k)
+            Dim f = Open(Of Issueorder)()
+            f.cmbmaterial.SelectedItem = "M" & k
+            f.cmbmaterial.SelectedItem = "N" & k
+            Assert.Equal({"SN" & k}, f.cmbsubmaterial.AutoCompleteCustomSource.Cast(Of String)().ToArray())
+            f.Close()
+        End Sub
 
         <Fact>
         Public Sub AYarnSaveThatFailsOnALaterLineSavesNothing()
@@ -177,6 +202,38 @@ Namespace Orders
             Assert.Equal(0L, CLng(Db.Scalar("select count(*) from issueorder where slipno=@p0", "S" & k)))
             Assert.Equal(0, CInt(Db.Scalar("select isueqnty from sheetdetails where osno=@p0", "O" & k)))
             Assert.Equal("0", Db.Scalar("select issueqnty from ordersheet where osno=@p0", "O" & k))
+            f.Close()
+        End Sub
+
+        ' Order O<k> gets a second line (tno 2, bales 6-10); slip S<k> holds 2 of tno 1, issued at
+        ' size 4.0X6.0, and 3 of tno 2. Both lines are edited, then updated together.
+        <Fact>
+        Public Sub UpdatingTwoLinesOfASlipKeepsEachLineAndTheSheetTotal()
+            Dim k = OrderSheet()
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',3,2,'6','10','0','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("update sheetdetails set isueqnty=2 where osno=@p0 and tno=1", "O" & k)
+            Db.Exec("update ordersheet set totqnty='10',issueqnty='5' where osno=@p0", "O" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','4.0X6.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',3,'2',@p2,'F','6','8','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Dim f = Open(Of Issueorder)()
+            f.CheckBox9.Checked = False
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            For Each edit In {({"1", "1"}), ({"2", "4"})}
+                For Each row As ListViewItem In f.list.Items
+                    row.Selected = row.SubItems(12).Text = edit(0)
+                Next
+                Handler(f, "list_DoubleClick", EventArgs.Empty)
+                f.txtPqnty.Text = edit(1)
+                f.btnPupdate.PerformClick()
+            Next
+            Dialogs.Answer("Yes", "OK")
+            f.btnupdate.PerformClick()
+            Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+            Assert.Equal(1, CInt(Db.Scalar("select isueqnty from sheetdetails where osno=@p0 and tno=1", "O" & k)))
+            Assert.Equal(4, CInt(Db.Scalar("select isueqnty from sheetdetails where osno=@p0 and tno=2", "O" & k)))
+            Assert.Equal("5", Db.Scalar("select issueqnty from ordersheet where osno=@p0", "O" & k))
+            Assert.Equal("4.0X6.0", Db.Scalar("select paymode from issueorder where slipno=@p0 and tno='1'", "S" & k))
             f.Close()
         End Sub
 

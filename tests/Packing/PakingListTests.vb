@@ -18,6 +18,19 @@ Namespace Packing
         End Sub
 
 
+        ' Opens the list of saved packing lists and double-clicks packing list pl, as a user reopens it.
+        Private Shared Function OpenSaved(pl As String) As PakingList
+            Dim f = Open(Of PakingList)()
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.Button11.PerformClick()
+            f.LoadPacking.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = pl).Selected = True
+            Call GetType(PakingList).GetMethod("LoadPacking_MouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.LoadPacking, Nothing})
+            While f.BackgroundWorker1.IsBusy
+                Application.DoEvents()
+            End While
+            Return f
+        End Function
+
         ' Picks order osno's stock on the details tab and adds carpet baleno to the list.
         Private Shared Sub AddCarpet(f As PakingList, osno As String, baleno As String)
             f.TabControl1.SelectedTab = f.TabPage3
@@ -121,15 +134,7 @@ Namespace Packing
             Dim k = Key()
             Saved("PL" & k, "B" & k, "A" & k)
             Stock("OS" & k, "C" & k)
-            Dim f = Open(Of PakingList)()
-            f.TabControl1.SelectedTab = f.TabPage3
-            f.Button11.PerformClick()
-            Dim row = f.LoadPacking.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = "PL" & k)
-            row.Selected = True
-            Call GetType(PakingList).GetMethod("LoadPacking_MouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.LoadPacking, Nothing})
-            While f.BackgroundWorker1.IsBusy
-                Application.DoEvents()
-            End While
+            Dim f = OpenSaved("PL" & k)
             Assert.Equal("IN" & "PL" & k, f.txtInvoiceNo.Text)
             Assert.Equal(1, f.PackingList.Items.Count)
             AddCarpet(f, "OS" & k, "C" & k)
@@ -150,14 +155,7 @@ Namespace Packing
         Public Sub PrintsTheListToExcelInEachLayout(layout As String, file As String, expected As String)
             Dim k = Key()
             Saved("PL" & k, "B" & k, "C" & k)
-            Dim f = Open(Of PakingList)()
-            f.TabControl1.SelectedTab = f.TabPage3
-            f.Button11.PerformClick()
-            f.LoadPacking.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = "PL" & k).Selected = True
-            Call GetType(PakingList).GetMethod("LoadPacking_MouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.LoadPacking, Nothing})
-            While f.BackgroundWorker1.IsBusy
-                Application.DoEvents()
-            End While
+            Dim f = OpenSaved("PL" & k)
             f.Button5.PerformClick()
             Assert.True(f.Panel14.Visible)
             CType(f.Panel14.Controls.Find(layout, True)(0), RadioButton).Checked = True
@@ -257,6 +255,90 @@ Namespace Packing
             f.btnupdate.PerformClick()
             Assert.Equal("Record updated successfully", Dialogs.Last())
             Assert.Equal("CIF", Db.Scalar("select fob from packinggeneral where packinglistno=@p0", "PL" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub RefusesARollThatTakesACarpetAlreadyInTheList()
+            Dim k = Key()
+            For i = 1 To 3
+                Stock("OS" & k, "C" & i & k, "Q" & k)
+            Next
+            Dim f = Open(Of PakingList)()
+            ' C3 is added singly and stays in stock until the list is saved; a roll of 3 takes it again.
+            AddCarpet(f, "OS" & k, "C3" & k)
+            f.RadioButton7.Checked = True
+            f.ComboBox4.Text = "Q" & k
+            Call GetType(PakingList).GetMethod("ComboBox4_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.ComboBox1, New KeyEventArgs(Keys.Enter)})
+            Assert.Equal(3, f.stocks.Items.Count)
+            f.txtcarpetno.Text = f.stocks.Items(0).Text
+            f.txtBaleNo.Text = "5"
+            f.TextBox1.Text = "3"
+            f.TextBox2.Text = "3"
+            Dialogs.Answer("OK")
+            f.Button8.PerformClick()
+            Assert.Equal("this Carpet Already Added", Dialogs.Last())
+            Assert.Equal(1, f.PackingList.Items.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AsksForAChoiceWhenNoStockFilterIsGiven()
+            Dim f = Open(Of PakingList)()
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.RadioButton7.Checked = True
+            Dialogs.Answer("OK")
+            Call GetType(PakingList).GetMethod("ComboBox4_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.ComboBox1, New KeyEventArgs(Keys.Enter)})
+            Assert.StartsWith("Please Select Quality", Dialogs.Last())
+            Assert.Equal(0, f.stocks.Items.Count)
+            ' Without stock and with only-size on, Enter in the carpet number finds no stock row to show.
+            f.rbnWithoutStock.Checked = True
+            f.Onlysiz.Checked = True
+            f.txtcarpetno.Text = "W1"
+            Call GetType(PakingList).GetMethod("txtCarpetNo_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.txtcarpetno, New KeyEventArgs(Keys.Enter)})
+            Assert.False(f.Panellable.Visible)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PickingASavedListRecallsItsBuyerAndTemplate()
+            Dim k = Key()
+            Saved("PL" & k, "B" & k, "C" & k)
+            Db.Exec("insert into buyer values (@p0,'Buyer','St','City','State','Country','1','2','3','')", "B" & k)
+            Db.Exec("insert into buyertemplates values (@p0,@p1,'-','Cons','-','-','-','-','-','-','-','-','-','-','CAD')", "B" & k, "Exporter " & k)
+            Dim f = Open(Of PakingList)()
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.Button11.PerformClick()
+            f.LoadPacking.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = "PL" & k).Selected = True
+            Assert.Equal("B" & k, f.cmbBuyerCode.Text)
+            Assert.Equal("Exporter " & k, f.txtExporter.Text)
+            Assert.Equal("CAD", f.txtTermOfPayment.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ReopensAListThatHasNoPackingInfo()
+            Dim k = Key()
+            Saved("PL" & k, "B" & k, "C" & k)
+            Db.Exec("delete from packinginfo where packinglistno=@p0", "PL" & k)
+            Dim f = OpenSaved("PL" & k)
+            Assert.Equal(1, f.PackingList.Items.Count)
+            Assert.Equal("C" & k, f.PackingList.Items(0).SubItems(5).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub StopsTheWeightListOnABlankWeight()
+            Dim k = Key()
+            Saved("PL" & k, "B" & k, "C" & k)
+            Db.Exec("insert into packingdetail values ('1','Q1','D1','Red','5.0X8.0',@p1,'F','1','Rect',@p2,'','18','10',@p2,@p0,'T1')", "PL" & k, "D" & k, "OS" & k)
+            Dim f = OpenSaved("PL" & k)
+            f.Button5.PerformClick()
+            f.RadioButton6.Checked = True
+            Dialogs.Answer("OK")
+            f.Button14.PerformClick()
+            Assert.StartsWith("Error While Reading Weights", Dialogs.Last())
+            Assert.Equal("", Report("packing_wt_"))
             f.Close()
         End Sub
     End Class

@@ -93,6 +93,25 @@ Namespace Payments
         End Sub
 
         <Fact>
+        Public Sub Payments2ListsPurchasesByInvoiceAndByNameWithinThePeriod()
+            Dim k = Key()
+            ' Supplier M<k> bought on invoice V<k> on the test day and on invoice W<k> a month later.
+            Db.Exec("insert into purchasematerial values (@p0,'CH1',@p1,'Addr','Wool','W1','10','5','50','T','L1','0','O1','0',@p2,'-','1','0','0')", DayText, "M" & k, "V" & k)
+            Db.Exec("insert into purchasematerial values (@p0,'CH1',@p1,'Addr','Wool','W1','10','5','50','T','L1','0','O1','0',@p2,'-','1','0','0')", Day.AddMonths(1).ToString("dd/MM/yyyy"), "M" & k, "W" & k)
+            Dim f = Payments2("")
+            f.RadioButton3.Checked = True
+            f.cmbSlip.Text = "V" & k
+            f.Button3.PerformClick()
+            ' One purchase row, then the totals row.
+            Assert.Equal({DayText, "Tot.Pcs"}, f.listDue.Items.Cast(Of ListViewItem).Select(Function(i) If(i.Text = "", i.SubItems(1).Text, i.Text)).ToArray())
+            f.cmbSlip.Text = ""
+            f.cmbId.Text = "M" & k
+            f.Button3.PerformClick()
+            Assert.Equal({DayText, "Tot.Pcs"}, f.listDue.Items.Cast(Of ListViewItem).Select(Function(i) If(i.Text = "", i.SubItems(1).Text, i.Text)).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub PaymentReport2ListsThePurchasesOfAPeriodAndPrintsIt()
             Dim k = Key()
             Db.Exec("insert into purchase values ('OS1',@p0,@p1,'B1',@p2,'Q1','D1','5x8','Red','10','F','0','10','T1','1','1')", DayText, "CH" & k, "P" & k)
@@ -106,6 +125,30 @@ Namespace Payments
             Assert.Contains(f.listDue.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = "P" & k)
             f.Button2.PerformClick()
             Assert.Contains("P" & k, Report("Payment_report_"))
+            f.Close()
+            p.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentReport2ListsEachSuppliersPurchaseOnce()
+            Dim k = Key()
+            ' Suppliers A<k> and B<k> each bought a 5x8 ft carpet at rate 10 on challan CH<k>.
+            For Each s In {"A" & k, "B" & k}
+                Db.Exec("insert into purchase values ('OS1',@p0,@p1,'B1',@p2,'Q1','D1','5x8','Red','10','F','0','10','T1','1','1')", DayText, "CH" & k, s)
+            Next
+            Dim p = Payments2("")
+            p.Button29.PerformClick()
+            Dim f = Application.OpenForms.OfType(Of TORVAVIK.Payment_Report2)().Last()
+            f.Datfrom.Value = Day.AddDays(-1)
+            f.Datto.Value = Day.AddDays(1)
+            f.RadioButton3.Checked = True
+            f.Button3.PerformClick()
+            ' Each supplier has one purchase row and, in the summary, a total of one item.
+            Dim rows = f.listDue.Items.Cast(Of ListViewItem)()
+            For Each s In {"A" & k, "B" & k}
+                Assert.Equal(1, rows.Count(Function(i) i.Text = DayText AndAlso i.SubItems(1).Text = s))
+                Assert.Equal("1  Items", rows.Single(Function(i) i.Text = "Total." AndAlso i.SubItems(1).Text = s).SubItems(2).Text)
+            Next
             f.Close()
             p.Close()
         End Sub
@@ -156,6 +199,144 @@ Namespace Payments
             f.txtAmt.Text = "700"
             f.btnSave.PerformClick()
             Assert.Equal("Please Select Weaver Name", Dialogs.Last())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentSummery2CountsEveryLineOfABillWithABlankVat()
+            Dim k = Key()
+            ' Bill C<k> of supplier M<k>: 10 at 5 with the VAT left blank, then 2 at 5 with 10% VAT.
+            Db.Exec("insert into purchasematerial values (@p0,@p1,@p2,'Addr','Wool','W1','10','5','50','T','L1','','O1','0','I1','-','1','0','0')", DayText, "C" & k, "M" & k)
+            Db.Exec("insert into purchasematerial values (@p0,@p1,@p2,'Addr','Wool','W1','2','5','10','T','L1','10','O1','0','I1','-','2','0','0')", DayText, "C" & k, "M" & k)
+            TORVAVIK.components.sale_item = 22
+            Dim f = Open(Of TORVAVIK.Payment_summery2)()
+            f.Datfrom.Value = Day.AddDays(-1)
+            f.Datto.Value = Day.AddDays(1)
+            ' The supplier's ledger: the bill's amount and VAT.
+            f.cmbnam.Text = "M" & k
+            f.Button2.PerformClick()
+            Dim bill = f.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(2).Text = "C" & k)
+            Assert.Equal({"60", "1"}, {bill.SubItems(3).Text, bill.SubItems(4).Text})
+            ' All suppliers: the supplier's purchases and VAT.
+            f.cmbnam.Text = ""
+            f.Button2.PerformClick()
+            Dim party = f.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "M" & k)
+            Assert.Equal({"60", "1"}, {party.SubItems(3).Text, party.SubItems(4).Text})
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentSummery2SummarisesAMaterialBillOnTwoDaysOnceWithItsPayment()
+            Dim k = Key()
+            ' Bill C<k> of supplier M<k>: 10 at 5 on one day and 10 at 5 on the next, and a payment of 30.
+            For Each d In {Day, Day.AddDays(1)}
+                Db.Exec("insert into purchasematerial values (@p0,@p1,@p2,'Addr','Wool','W1','10','5','50','T','L1','0','O1','0','I1','-','1','0','0')", d.ToString("dd/MM/yyyy"), "C" & k, "M" & k)
+            Next
+            Db.Exec("insert into payments values (@p0,@p1,'By Cash','30',@p2,@p3,'','Purchase Item',@p0)", DayText, "V" & k, "M" & k, "C" & k)
+            TORVAVIK.components.sale_item = 22
+            Dim f = Open(Of TORVAVIK.Payment_summery2)()
+            ' The bill alone, summary wise: one row with both lines and the supplier's payment.
+            f.CheckBox4.Checked = True
+            f.cmbbilno.Text = "C" & k
+            f.Button2.PerformClick()
+            Dim bill = f.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "M" & k)
+            Assert.Equal({100D, 30D}, {CDec(bill.SubItems(3).Text), CDec(bill.SubItems(6).Text)})
+            f.Close()
+        End Sub
+
+        ' The old party ledger as the data-entry hub opens it for carpet sales and purchases, on the days around from and to.
+        Private Shared Function Summery0(from As Date, [to] As Date) As TORVAVIK.Payment_summery0
+            TORVAVIK.components.sale_item = 20
+            Dim f = Open(Of TORVAVIK.Payment_summery0)()
+            f.Datfrom.Value = from.AddDays(-1)
+            f.Datto.Value = [to].AddDays(1)
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub PaymentSummery0ProposesTheMemoNumberAfterTheLargest()
+            Dim k = Key()
+            ' A memo number above every one stored, then a smaller one and an opening balance stored after it.
+            Dim top = CLng(If(Db.Scalar("select max(cast(ddno as unsigned)) from payments where ddno regexp '^[0-9]{1,9}$'"), 0UL)) + 10
+            For Each d In {top.ToString(), "5", "Opn.Balance"}
+                Db.Exec("insert into payments values (@p0,@p1,'By Cash','100',@p2,'B1','','Purchase Carpet',@p0)", DayText, d, "P" & k)
+            Next
+            Dim f = Summery0(Day, Day)
+            Assert.Equal((top + 1).ToString(), f.txtDdno.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentSummery0ListsAPurchaseChallanOnceWithItsPayments()
+            Dim k = Key()
+            ' Challan numbers are below 999, so the challan's two days lie in a year of their own.
+            Dim rnd As New Random()
+            Dim d1 As New Date(1901 + rnd.Next(98), 3, 10)
+            Dim ch = rnd.Next(1, 999).ToString()
+            For Each d In {d1, d1.AddDays(1)}
+                Db.Exec("insert into purchase values ('OS1',@p0,@p1,'B1',@p2,'Q1','D1','5x8','Red','10','F','0','10','T1','1','1')", d.ToString("dd/MM/yyyy"), ch, "P" & k)
+            Next
+            Db.Exec("insert into payments values (@p0,@p1,'By Cash','300',@p2,@p3,'','Purchase Carpet',@p0)", d1.ToString("dd/MM/yyyy"), "V" & k, "P" & k, ch)
+            Dim f = Summery0(d1, d1.AddDays(1))
+            f.CheckBox5.Checked = True
+            f.Button2.PerformClick()
+            ' Two 5x8 ft carpets at 10 a sq ft: 800, paid 300, balance 500.
+            Dim row = f.ListView1.Items.Cast(Of ListViewItem).Where(Function(i) i.SubItems(1).Text = "P" & k).Single()
+            Assert.Equal({ch, "800", "300", "0", "500"}, {2, 3, 4, 5, 6}.Select(Function(c) row.SubItems(c).Text).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentSummery0OpensThePaymentOfTheLedgerAndOfThePaymentListOnDoubleClick()
+            Dim k = Key()
+            ' A gate pass issued to party S<k> and a payment of 300 against it.
+            Db.Exec("insert into finiss values (@p0,@p1,@p2,'OS1','Addr','Q1','D1','Red','5x8','1','10','0','T1','1000','ok','','')", DayText, "G" & k, "S" & k)
+            Db.Exec("insert into payments values (@p0,@p1,'By Cash','300',@p2,@p3,'adv','Purchase Carpet',@p0)", DayText, "V" & k, "S" & k, "G" & k)
+            Dim f = Summery0(Day, Day)
+            f.cmbnam.Text = "S" & k
+            ' The green payment row of the ledger, then the row of the plain payment list, open the voucher.
+            For Each ledger In {True, False}
+                f.CheckBox5.Checked = ledger
+                f.Button2.PerformClick()
+                f.ListView1.Items(f.ListView1.Items.Count - 1).Selected = True
+                Handler(f, "ListView1_MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+                Assert.Equal({"V" & k, "S" & k, "300"}, {f.txtmemono.Text, f.cmbnam.Text, f.txtamount.Text})
+                f.ListView1.SelectedItems.Clear()
+            Next
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentSummery0ListsOnlySavedPaymentsAndKeepsTheOpeningBalanceListInStep()
+            Dim k = Key()
+            Dim f = Summery0(Day, Day)
+            f.Button6.PerformClick()
+            f.cmbnam.Text = "P" & k
+            f.cmbnm2.Text = "P" & k
+            f.cmbbil2.Text = "B" & k
+            f.txtDdno.Text = "M" & k
+            ' An amount that cannot be read is refused with a message and not listed.
+            f.txtAmt.Text = "1.2.3"
+            Dialogs.Answer("OK")
+            f.btnSave.PerformClick()
+            Assert.NotEqual("", Dialogs.Last())
+            Assert.Equal(0, f.listPayEntry.Items.Count)
+            Assert.Equal(0L, Db.Scalar("select count(*) from payments where id=@p0", "P" & k))
+            ' Two opening balances listed, the last removed (a second click removes nothing), the other saved, then a new one listed.
+            f.RadioButton6.Checked = True
+            For Each a In {"1200", "800"}
+                f.txtAmt.Text = a
+                f.Button7.PerformClick()
+            Next
+            f.listPayEntry.Items(1).Selected = True
+            f.btnremove.PerformClick()
+            f.btnremove.PerformClick()
+            Assert.Equal({"1200"}, f.listPayEntry.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(4).Text).ToArray())
+            f.btnSave.PerformClick()
+            Assert.Equal("1200", Db.Scalar("select amount from netbal where id=@p0 and ddno='Opn.Balance'", "P" & k))
+            f.txtAmt.Text = "500"
+            f.Button7.PerformClick()
+            Assert.Equal({"500"}, f.listPayEntry.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(4).Text).ToArray())
             f.Close()
         End Sub
 

@@ -53,6 +53,52 @@ Namespace Receiving
             f.Close()
         End Sub
 
+        ''' <summary>Shows the listing of ComboBox5 (weaver), cmbodrno (order) and ComboBox1 (slip), as Show picks it.</summary>
+        Private Shared Sub ShowListing(f As OrderIssRecReport, id As String, osno As String, slip As String)
+            f.ComboBox5.Text = id
+            f.cmbodrno.Text = osno
+            f.ComboBox1.Text = slip
+            f.Button30.PerformClick()
+        End Sub
+
+        <Fact>
+        Public Sub IssueReceiveListingsOfALineDeletedFromItsSheetKeepTheirColumns()
+            Dim d As New ReceivingData
+            d.Received()
+            ' The order sheet line is deleted after its carpets were issued and received.
+            Db.Exec("delete from sheetdetails where osno=@p0", d.Osno)
+            Dim f = Open(Of OrderIssRecReport)()
+            f.Datfrom.Value = New Date(2025, 12, 1)
+            f.Datto.Value = New Date(2026, 12, 31)
+            For Each listing In {New String() {d.Id, "", ""}, New String() {d.Id, d.Osno, ""}, New String() {"", d.Osno, ""}, New String() {"", "", d.Slip}}
+                ShowListing(f, listing(0), listing(1), listing(2))
+                ' The issued line keeps its Slip No. under the header, ...
+                Assert.Equal(1, Rows(f.ListView3, 10, d.Slip))
+                ' ... and the received line its Ch.No, Carpet.No and Slip No.
+                Dim r = f.ListView3.Items.Cast(Of ListViewItem)().Single(Function(x) x.SubItems.Count > 13 AndAlso x.SubItems(13).Text = d.Slip)
+                Assert.Equal(d.Challan, r.SubItems(11).Text)
+                Assert.Equal(d.Code & " 1-" & d.Code & " 2", r.SubItems(12).Text)
+            Next
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub BalanceListingsOfALineDeletedFromItsSheetKeepTheirColumns()
+            Dim d As New ReceivingData
+            d.Received()
+            Db.Exec("delete from sheetdetails where osno=@p0", d.Osno)
+            Dim f = Open(Of OrderIssRecReport)()
+            f.Datfrom.Value = New Date(2025, 12, 1)
+            f.Datto.Value = New Date(2026, 12, 31)
+            f.CheckBox2.Checked = True
+            For Each listing In {New String() {d.Id, "", ""}, New String() {d.Id, d.Osno, ""}, New String() {"", d.Osno, ""}, New String() {"", "", d.Slip}}
+                ShowListing(f, listing(0), listing(1), listing(2))
+                ' 3 of the 5 carpets are pending; the line's Slip No. stays under its header.
+                Assert.Equal(1, Rows(f.ListView3, 10, d.Slip))
+            Next
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub AllOrdersOfABuyerAndTheDetailOfOne()
             Dim d As New ReceivingData
@@ -189,6 +235,105 @@ Namespace Receiving
             Assert.Equal("Make Sure that all the fields are not left Blank", Dialogs.Last())
             f.Close()
             t.Close()
+        End Sub
+
+        <Fact>
+        Public Sub LinesNotReceivedOfAnIdOnTwoSheetsShowWhatIsPending()
+            Dim d As New ReceivingData
+            d.Received()
+            ' A second order sheet of 4 carpets, issued to the same weaver on a slip of its own.
+            Dim os2 As String = "OT" & d.K, slip2 As String = "T" & d.K
+            Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B" & d.K & "','4','4','F','P1','1','4','01/03/2026','','',0)", os2)
+            Db.Exec("insert into sheetdetails values(@p0,'5x8','D" & d.K & "','Rect','Red','4','','4',1,'1','4','4','2',0,'Q" & d.K & "','10')", os2)
+            Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',4,'1',@p2,'F','1','4','01/03/2026','5x8','','','','')", d.Id, os2, slip2)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,'Q" & d.K & "','D" & d.K & "','Red','1','','')", d.Id, os2, slip2)
+            Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10','0','1','Q" & d.K & "','D" & d.K & "','5x8')", d.Id, os2, slip2)
+            Dim f = Open(Of OrderNotRecoeved)()
+            f.RadioButton1.Checked = True
+            f.ComboBox1.Text = d.Id
+            f.btnall.PerformClick()
+            Dim line = Function(s As String) f.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(2).Text = s)
+            ' Quantity is what is still pending: 5 issued less 2 received, and 4 issued on the other sheet.
+            Assert.Equal("3", line(d.Slip).SubItems(10).Text)
+            Assert.Equal(os2, line(slip2).SubItems(1).Text)
+            Assert.Equal("4", line(slip2).SubItems(10).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub LinesNotReceivedOfAnIdWithALineDeletedFromItsSheetSayItAndTheNextListingWorks()
+            Dim gone As New ReceivingData
+            Db.Exec("delete from sheetdetails where osno=@p0", gone.Osno)
+            Dim d As New ReceivingData
+            Dim f = Open(Of OrderNotRecoeved)()
+            f.RadioButton1.Checked = True
+            f.ComboBox1.Text = gone.Id
+            Dialogs.Answer()
+            f.btnall.PerformClick()
+            Assert.Equal("Error while reading data", Dialogs.Last())
+            f.ComboBox1.Text = d.Id
+            Dialogs.Answer()
+            f.btnall.PerformClick()
+            Assert.Equal(1, Rows(f.ListView1, 2, d.Slip))
+            Assert.Empty(Dialogs.Seen)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub OrderTallyOfAReceiptWithoutPenalty()
+            Dim d As New ReceivingData
+            d.Received()
+            Db.Exec("update recieved set penalty='' where slipno=@p0", d.Slip)
+            Dim f = Open(Of Order_Tally)()
+            f.lv.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = d.Slip).Selected = True
+            f.Button2.PerformClick()
+            Assert.Contains("No materials issued.", Report(" ordertally-" & d.Slip))
+            ' The weaver's tally over the month of the receipt, then its summary.
+            f.ComboBox1.Text = d.Id
+            f.Datfrom.Value = New Date(2026, 2, 1)
+            f.Datto.Value = New Date(2026, 2, 28)
+            f.Button2.PerformClick()
+            Assert.Contains("Payment Details", Report(" ordertally-" & d.Slip))
+            f.CheckBox2.Checked = True
+            f.Button2.PerformClick()
+            Assert.Contains("ID :" & d.Id, Report(" ordertally-" & d.Slip))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub OrderTallyOfAWeaverListsItsPaymentsWhenNothingWasIssuedInTheRange()
+            Dim d As New ReceivingData
+            Db.Exec("insert into payments values ('15/06/2026',@p1,'By Cash','300',@p0,@p2,'','Weaving ','15/06/2026')", d.Id, "CHQ" & d.K, d.Slip)
+            Dim f = Open(Of Order_Tally)()
+            f.ComboBox1.Text = d.Id
+            f.Datfrom.Value = New Date(2026, 6, 1)
+            f.Datto.Value = New Date(2026, 6, 30)
+            f.Button2.PerformClick()
+            Assert.Contains("CHQ" & d.K & "-By Cash", Report(" ordertally-"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TimelineAsksForDaysThatAreNoNumber()
+            Dim f = Open(Of OrdrCmpltTimLine)()
+            f.ComboBox3.Text = "five"
+            Dialogs.Answer()
+            ReceivingData.Enter(f, "ComboBox3_KeyDown", f.ComboBox3)
+            Assert.Equal("Please Enter No. Of Days", Dialogs.Last())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TimelineReportSaysNotReceivedForAMapOrderedButNotReceived()
+            Dim d As New ReceivingData
+            Db.Exec("insert into maporder values(@p0,'1',@p1,'x','x','x','01/01/2026','x','x','2')", d.Osno, "M" & d.K)
+            Db.Exec("insert into ordertimeline values('B" & d.K & "',@p0,'5','2026-03-02','2026-03-07','5','2026-03-02','2026-03-07','5','2026-03-02','2026-03-07','5','2026-03-02','2026-03-07','5','2026-03-02','2026-03-07','5','2026-03-02','2026-03-07','5','2026-03-02','2026-03-07')", d.Osno)
+            Dim f = Open(Of OrdrCmpltTimLine)()
+            f.ComboBox2.Text = d.Osno
+            f.Button4.PerformClick()
+            Dim map = Report("Ordbal_reportII").Split(vbLf(0)).Single(Function(l) l.StartsWith(d.Osno & vbTab & "M" & d.K))
+            Assert.Equal("Not Rec.", map.Split(vbTab(0))(8))
+            f.Close()
         End Sub
     End Class
 End Namespace
