@@ -212,11 +212,7 @@ Partial Public Class Form7
         Loop
 
         Catch
-            owb.Close(False)
-            oxl.Quit()
-            releaseObject(osheet)
-            releaseObject(owb)
-            releaseObject(oxl)
+            quitExcel(oxl, owb, osheet)
             Throw
         Finally
             reader5.Close()
@@ -454,11 +450,7 @@ Partial Public Class Form7
                 Next
             End While
             Catch
-                owb.Close(False)
-                oxl.Quit()
-                releaseObject(osheet)
-                releaseObject(owb)
-                releaseObject(oxl)
+                quitExcel(oxl, owb, osheet)
                 Throw
             Finally
             ' Closed before the next order's query on con, which carries one open reader at a

@@ -517,11 +517,7 @@ Partial Public Class Form7
 
         Next
         Catch
-            xlWorkb.Close(False)
-            xlApp.Quit()
-            releaseObject(xlWorks)
-            releaseObject(xlWorkb)
-            releaseObject(xlApp)
+            quitExcel(xlApp, xlWorkb, xlWorks)
             Throw
         End Try
 

@@ -532,11 +532,7 @@ Partial Public Class Form7
 
         Catch
             If rea1 IsNot Nothing Then rea1.Close()
-            oBook.Close(False)
-            oExcel.Quit()
-            releaseObject(oExcel)
-            releaseObject(oBook)
-            releaseObject(oSheet)
+            quitExcel(oExcel, oBook, oSheet)
             Throw
         End Try
 

@@ -97,11 +97,7 @@ Partial Public Class Form7
             con1.Close()
             con2.Close()
             RD10.Close()
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlWorkSheet)
-            releaseObject(xlWorkBook)
-            releaseObject(xlApp)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         End Try
         RD10.Close()

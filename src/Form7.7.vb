@@ -103,11 +103,7 @@ Partial Public Class Form7
             Next
         End While
         Catch
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlWorkSheet)
-            releaseObject(xlWorkBook)
-            releaseObject(xlApp)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         Finally
             reader.Close()

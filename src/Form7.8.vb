@@ -315,11 +315,7 @@ Partial Public Class Form7
             reader.Close()
             con1.Close()
             con2.Close()
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlWorkSheet)
-            releaseObject(xlWorkBook)
-            releaseObject(xlApp)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         End Try
         reader.Close()

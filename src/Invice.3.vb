@@ -131,11 +131,7 @@ Partial Public Class Invice
         Catch ex As Exception
             If Not dr7.IsClosed Then dr7.Close()
             If dr6 IsNot Nothing AndAlso Not dr6.IsClosed Then dr6.Close()
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlApp)
-            releaseObject(xlWorkBook)
-            releaseObject(xlWorkSheet)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         End Try
 

@@ -163,11 +163,7 @@ Partial Public Class Invice
             R.Close()
             If R1 IsNot Nothing Then R1.Close()
             Me.Cursor = Cursors.Default
-            oBook.Close(False)
-            oExcel.Quit()
-            releaseObject(oSheet)
-            releaseObject(oBook)
-            releaseObject(oExcel)
+            quitExcel(oExcel, oBook, oSheet)
             Throw
         End Try
         'for product detail loading

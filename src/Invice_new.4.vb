@@ -108,11 +108,7 @@ Partial Public Class Invice_new
             Exit While
         End While
         Catch ex As Exception
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlApp)
-            releaseObject(xlWorkBook)
-            releaseObject(xlWorkSheet)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         Finally
             pdr.Close()
@@ -233,11 +229,7 @@ Partial Public Class Invice_new
             Exit While
         End While
         Catch ex As Exception
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlApp)
-            releaseObject(xlWorkBook)
-            releaseObject(xlWorkSheet)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         Finally
             pdr.Close()
@@ -346,11 +338,7 @@ Partial Public Class Invice_new
             Next
         End While
         Catch ex As Exception
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlApp)
-            releaseObject(xlWorkBook)
-            releaseObject(xlWorkSheet)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         Finally
             pdr.Close()

@@ -784,11 +784,7 @@ Partial Public Class Issueorder
             TORVAVIK.components.con2.Close()
             TORVAVIK.components.con3.Close()
             TORVAVIK.components.con4.Close()
-            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlWorkSheet)
-            releaseObject(xlWorkBook)
-            releaseObject(xlApp)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet)
             Throw
         End Try
 

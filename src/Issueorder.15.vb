@@ -531,11 +531,7 @@ Partial Public Class Issueorder
             co = count
         End If
         Catch
-            excelworkbook.Close(False)
-            excelapp.Quit()
-            releaseObject(excelworksheet)
-            releaseObject(excelworkbook)
-            releaseObject(excelapp)
+            quitExcel(excelapp, excelworkbook, excelworksheet)
             con1.Close()
             con2.Close()
             con3.Close()

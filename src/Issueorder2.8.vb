@@ -251,11 +251,7 @@ Partial Public Class Issueorder2
             dr.Close()
             con2.Close()
             con1.Close()
-            book.Close(False)
-            app.Quit()
-            releaseObject(app)
-            releaseObject(book)
-            releaseObject(sheet)
+            quitExcel(app, book, sheet)
             Throw
         End Try
         dr.Close()

@@ -299,11 +299,7 @@ Public Class Order_and_Material_Report
             End If
         End While
         Catch ex As Exception
-            oBook.Close(False)
-            oExcel.Quit()
-            releaseObject(oSheet)
-            releaseObject(oBook)
-            releaseObject(oExcel)
+            quitExcel(oExcel, oBook, oSheet)
             Throw
         Finally
             datareader.Close()

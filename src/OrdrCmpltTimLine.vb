@@ -1205,11 +1205,7 @@ Public Class OrdrCmpltTimLine
 
 
         Catch ex As Exception
-            xlWorkBook.Close(False)
-            xlApp.Quit()
-            releaseObject(xlWorkSheet1)
-            releaseObject(xlWorkBook)
-            releaseObject(xlApp)
+            quitExcel(xlApp, xlWorkBook, xlWorkSheet1)
             Throw
         End Try
 

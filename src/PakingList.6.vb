@@ -113,11 +113,7 @@ Partial Public Class PakingList
             End If
         Next
         Catch
-            oWB.Close(False)
-            oXL.Quit()
-            releaseObject(oSheet)
-            releaseObject(oWB)
-            releaseObject(oXL)
+            quitExcel(oXL, oWB, oSheet)
             Throw
         End Try
 
@@ -274,11 +270,7 @@ Partial Public Class PakingList
                 If r2 IsNot Nothing Then r2.Close()
                 con1.Close()
                 r1.Close()
-                oWB.Close(False)
-                oXL.Quit()
-                releaseObject(oSheet)
-                releaseObject(oWB)
-                releaseObject(oXL)
+                quitExcel(oXL, oWB, oSheet)
                 MsgBox("Error While Reading Weights: " & ex.Message, MsgBoxStyle.Exclamation, "Error!")
                 Exit Function
             End Try
@@ -420,11 +412,7 @@ Partial Public Class PakingList
             End If
         Next
         Catch
-            oWB.Close(False)
-            oXL.Quit()
-            releaseObject(oSheet)
-            releaseObject(oWB)
-            releaseObject(oXL)
+            quitExcel(oXL, oWB, oSheet)
             Throw
         End Try
 

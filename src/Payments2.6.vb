@@ -66,11 +66,7 @@ Partial Public Class Payments2
         XcelSheet.Cells(y + 1, 4) = "Total Pay Amt: " + lbDone.Text
         XcelSheet.Cells(y + 2, 4) = "Balance: " + lbBal.Text
         Catch exWrite As Exception
-            If XcelBook IsNot Nothing Then XcelBook.Close(False)
-            XcelApp.Quit()
-            releaseObject(XcelSheet)
-            releaseObject(XcelBook)
-            releaseObject(XcelApp)
+            quitExcel(XcelApp, XcelBook, XcelSheet)
             Throw
         End Try
         ' Excel is made visible before saving, so the workbook stays open for the user after the

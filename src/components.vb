@@ -1551,4 +1551,20 @@ L0:
     Public AttachImage As Boolean
     Public config1 As String
 
+    ''' <summary>
+    ''' Error path of an Excel export: closes the workbook unsaved, quits Excel and releases the
+    ''' application, the workbook and the sheets given, so no Excel is left running.
+    ''' </summary>
+    Public Sub quitExcel(ByVal app As Object, ByVal book As Object, ByVal ParamArray sheets() As Object)
+        book.Close(False)
+        app.Quit()
+        For Each obj As Object In sheets.Concat({book, app})
+            Try
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+            Catch ex As Exception
+            End Try
+        Next
+        GC.Collect()
+    End Sub
+
 End Module

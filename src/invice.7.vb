@@ -110,11 +110,7 @@ Partial Public Class Invice
             Next i
         End While
         Catch ex As Exception
-            wbEXCL_Shpins.Close(False)
-            appEXl_Shpins.Quit()
-            releaseObject(appEXl_Shpins)
-            releaseObject(wbEXCL_Shpins)
-            releaseObject(wsSHEETS_Shpinst)
+            quitExcel(appEXl_Shpins, wbEXCL_Shpins, wsSHEETS_Shpinst)
             Throw
         Finally
             addICD.Close()
@@ -255,11 +251,7 @@ Partial Public Class Invice
 
         End While
         Catch ex As Exception
-            wbEXCL_Shpins.Close(False)
-            appEXl_Shpins.Quit()
-            releaseObject(appEXl_Shpins)
-            releaseObject(wbEXCL_Shpins)
-            releaseObject(wsSHEETS_Shpinst)
+            quitExcel(appEXl_Shpins, wbEXCL_Shpins, wsSHEETS_Shpinst)
             Throw
         Finally
             ' addICD must be closed before the city and invoice queries run on the same con.
@@ -384,11 +376,7 @@ Partial Public Class Invice
             Next i
         End While
         Catch ex As Exception
-            wbEXCL_Shpins.Close(False)
-            appEXl_Shpins.Quit()
-            releaseObject(appEXl_Shpins)
-            releaseObject(wbEXCL_Shpins)
-            releaseObject(wsSHEETS_Shpinst)
+            quitExcel(appEXl_Shpins, wbEXCL_Shpins, wsSHEETS_Shpinst)
             Throw
         Finally
             addICD.Close()
