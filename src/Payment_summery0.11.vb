@@ -3,14 +3,6 @@ Imports TORVAVIK.components
 Partial Public Class Payment_summery0
     Inherits System.Windows.Forms.Form
 
-    ' A NULL or blank quantity, rate or VAT counts as 0.
-    Private Function LineValue(ByVal v As Object) As Decimal
-        If IsDBNull(v) OrElse Trim(CStr(v)) = "" Then
-            Return 0
-        End If
-        Return CDec(v)
-    End Function
-
     Public Sub load_purmat()
 
         ' count1 starts at 0 and must always equal the index of the row just added, since rows are

@@ -13,14 +13,6 @@ Partial Public Class Payment_summery2
 
     'Required by the Windows Form Designer
 
-    ' A NULL or blank quantity, rate or VAT counts as 0, as the purchase edit form takes a blank VAT.
-    Private Function LineValue(ByVal v As Object) As Decimal
-        If IsDBNull(v) OrElse Trim(CStr(v)) = "" Then
-            Return 0
-        End If
-        Return CDec(v)
-    End Function
-
     ''' <summary>
     ''' Fills ListView1 with the supplier statement: an opening-balance row, then for each date in
     ''' order the purchase bills followed by that day's payments, and finally a totals row. Rows are

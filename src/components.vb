@@ -1567,4 +1567,12 @@ L0:
         GC.Collect()
     End Sub
 
+    ' A NULL or blank quantity, rate or VAT counts as 0, as the purchase edit form takes a blank VAT.
+    Public Function LineValue(ByVal v As Object) As Decimal
+        If IsDBNull(v) OrElse Trim(CStr(v)) = "" Then
+            Return 0
+        End If
+        Return CDec(v)
+    End Function
+
 End Module
