@@ -267,38 +267,26 @@ Partial Public Class Payment_summery0
 
                 End If
 
-                ' Assigning Nothing to a Decimal sets it to 0, so this clears the per-id work,
-                ' penalty, payment and incentive sums before the next id. tnsp, recvbal0, tqtyt,
-                ' total1, total2, total3 and ee1 are not cleared; they carry the grand totals.
-                eep1 = Nothing
-                pep = Nothing
-                pur = Nothing
-                total = Nothing
-                onb = Nothing
-                pdc0 = Nothing
-                total5 = Nothing
-                recoupc = Nothing
-                nptot = Nothing
-                pob = Nothing
-                ep01 = Nothing
-
                 dr.Close()
             Catch ex As Exception
                 con1.Close()
                 con3.Close()
                 dr.Close()
-                eep1 = Nothing
-                pep = Nothing
-                pur = Nothing
-                total = Nothing
-                onb = Nothing
-                pdc0 = Nothing
-                total5 = Nothing
-                recoupc = Nothing
-                nptot = Nothing
-                pob = Nothing
-                ep01 = Nothing
             End Try
+            ' Assigning Nothing to a Decimal sets it to 0, so this clears the per-id work,
+            ' penalty, payment and incentive sums before the next id. tnsp, recvbal0, tqtyt,
+            ' total1, total2, total3 and ee1 are not cleared; they carry the grand totals.
+            eep1 = Nothing
+            pep = Nothing
+            pur = Nothing
+            total = Nothing
+            onb = Nothing
+            pdc0 = Nothing
+            total5 = Nothing
+            recoupc = Nothing
+            nptot = Nothing
+            pob = Nothing
+            ep01 = Nothing
         Next
         avrate0 = Nothing
         Try
@@ -550,34 +538,22 @@ Partial Public Class Payment_summery0
 
                 End If
 
-                idayy = Nothing
-                pep = Nothing
-                pur = Nothing
-                total = Nothing
-                onb = Nothing
-                eep = Nothing
-                total5 = Nothing
-                recoupc = Nothing
-                nptot = Nothing
-                pd01 = Nothing
-                ep01 = Nothing
-
                 dr.Close()
             Catch ex As Exception
                 con3.Close()
                 dr.Close()
-                idayy = Nothing
-                pep = Nothing
-                pur = Nothing
-                total = Nothing
-                onb = Nothing
-                eep = Nothing
-                total5 = Nothing
-                recoupc = Nothing
-                nptot = Nothing
-                pd01 = Nothing
-                ep01 = Nothing
             End Try
+            idayy = Nothing
+            pep = Nothing
+            pur = Nothing
+            total = Nothing
+            onb = Nothing
+            eep = Nothing
+            total5 = Nothing
+            recoupc = Nothing
+            nptot = Nothing
+            pd01 = Nothing
+            ep01 = Nothing
         Next
         avrate0 = Nothing
         Try
