@@ -84,6 +84,7 @@ Partial Public Class OrderIssRecReport
                 End If
                 supprize = ""
                 Dim totReAmount As Integer = 0
+                Dim totIssueAmount As Integer
                 ' A separate connection is needed because RDR is still open on con, and a MySQL
                 ' connection allows only one open reader at a time.
                 Try
@@ -105,15 +106,6 @@ Partial Public Class OrderIssRecReport
                     RDR4.Close()
                     con2.Close()
 
-                Catch ex As Exception
-                    ' con2 and the outer reader are closed and the error is passed on, so a
-                    ' failed lookup stops the report instead of leaving a partial received sum.
-                    con2.Close()
-                    RDR.Close()
-                    Throw
-                End Try
-                Dim totIssueAmount As Integer
-                Try
                     con2.Open()
                     totIssueAmount = 0
                     str = "select quantity from issueorder where id=@id and slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
@@ -131,6 +123,8 @@ Partial Public Class OrderIssRecReport
                     RDR8.Close()
                     con2.Close()
                 Catch ex As Exception
+                    ' con2 and the outer reader are closed and the error is passed on, so a
+                    ' failed lookup stops the report instead of leaving a partial sum.
                     con2.Close()
                     RDR.Close()
                     Throw

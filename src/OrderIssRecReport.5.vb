@@ -106,12 +106,6 @@ Partial Public Class OrderIssRecReport
                     End While
                     drd2.Close()
                     con2.Close()
-                Catch ex As Exception
-                    con2.Close()
-                    drdr.Close()
-                    Throw
-                End Try
-                Try
                     con2.Open()
                     oq = 0
                     Dim cmd4 As MySqlCommand

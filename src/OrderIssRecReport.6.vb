@@ -106,13 +106,6 @@ Partial Public Class OrderIssRecReport
                     dr1.Close()
                     con2.Close()
 
-                Catch ex As Exception
-                    con2.Close()
-                    dr.Close()
-                    Throw
-                End Try
-
-                Try
                     con2.Open()
 
                     ttq = 0

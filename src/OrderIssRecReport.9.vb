@@ -99,13 +99,6 @@ Partial Public Class OrderIssRecReport
                     End While
                     dr1.Close()
                     con2.Close()
-                Catch ex As Exception
-                    con2.Close()
-                    dr.Close()
-                    Throw
-                End Try
-
-                Try
                     con2.Open()
                     bqty = 0
                     ssql = "select quantity from issueorder where Slipno=@slipno and  osno=@osno and tno=@tno and dat=@dat"
