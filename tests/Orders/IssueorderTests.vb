@@ -338,22 +338,6 @@ Namespace Orders
         <Fact>
         Public Sub PrintsTheWeaverAccountOfASlip()
             Dim k = OrderSheet()
-            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
-            Dim f = Open(Of Issueorder)()
-            f.btnPrint.PerformClick()
-            f.RadioButton8.Checked = True
-            f.cmbchallan.Text = "S" & k
-            f.Button12.PerformClick()
-            Dim text = Report(" Issuorder_report")
-            Assert.StartsWith("[CARD]", text)
-            Assert.Contains(" S" & k, text)
-            Assert.Contains("Q" & k, text)
-            f.Close()
-        End Sub
-
-        <Fact>
-        Public Sub TheWeaverAccountShowsTheDeliveryDateAndTheWoolTotal()
-            Dim k = OrderSheet()
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','21/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
             For Each q In {"2", "3"}
                 Db.Exec("insert into issuedmaterial values(@p0,@p1,@p2,'1','01/03/2026','Wool',@p3,@p4,'','10',0)", "W" & k, "O" & k, "S" & k, "Y" & k, q)
@@ -364,6 +348,10 @@ Namespace Orders
             f.cmbchallan.Text = "S" & k
             f.Button12.PerformClick()
             Dim text = Report(" Issuorder_report")
+            Assert.StartsWith("[CARD]", text)
+            Assert.Contains(" S" & k, text)
+            Assert.Contains("Q" & k, text)
+            ' The delivery date and the wool issued, 2 + 3.
             Assert.Contains(" 21/04/2026", text)
             Assert.Contains(vbTab & "5.000 Kg.", text)
             f.Close()
