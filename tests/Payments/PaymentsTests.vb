@@ -114,26 +114,8 @@ Namespace Payments
         <Fact>
         Public Sub PaymentReport2ListsThePurchasesOfAPeriodAndPrintsIt()
             Dim k = Key()
-            Db.Exec("insert into purchase values ('OS1',@p0,@p1,'B1',@p2,'Q1','D1','5x8','Red','10','F','0','10','T1','1','1')", DayText, "CH" & k, "P" & k)
-            Dim p = Payments2("")
-            p.Button29.PerformClick()
-            Dim f = Application.OpenForms.OfType(Of TORVAVIK.Payment_Report2)().Last()
-            f.Datfrom.Value = Day.AddDays(-1)
-            f.Datto.Value = Day.AddDays(1)
-            f.RadioButton3.Checked = True
-            f.Button3.PerformClick()
-            Assert.Contains(f.listDue.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = "P" & k)
-            f.Button2.PerformClick()
-            Assert.Contains("P" & k, Report("Payment_report_"))
-            f.Close()
-            p.Close()
-        End Sub
-
-        <Fact>
-        Public Sub PaymentReport2ListsEachSuppliersPurchaseOnce()
-            Dim k = Key()
-            ' Suppliers A<k> and B<k> each bought a 5x8 ft carpet at rate 10 on challan CH<k>.
-            For Each s In {"A" & k, "B" & k}
+            ' Suppliers P<k> and B<k> each bought a 5x8 ft carpet at rate 10 on challan CH<k>.
+            For Each s In {"P" & k, "B" & k}
                 Db.Exec("insert into purchase values ('OS1',@p0,@p1,'B1',@p2,'Q1','D1','5x8','Red','10','F','0','10','T1','1','1')", DayText, "CH" & k, s)
             Next
             Dim p = Payments2("")
@@ -143,12 +125,15 @@ Namespace Payments
             f.Datto.Value = Day.AddDays(1)
             f.RadioButton3.Checked = True
             f.Button3.PerformClick()
+            Assert.Contains(f.listDue.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = "P" & k)
             ' Each supplier has one purchase row and, in the summary, a total of one item.
             Dim rows = f.listDue.Items.Cast(Of ListViewItem)()
-            For Each s In {"A" & k, "B" & k}
+            For Each s In {"P" & k, "B" & k}
                 Assert.Equal(1, rows.Count(Function(i) i.Text = DayText AndAlso i.SubItems(1).Text = s))
                 Assert.Equal("1  Items", rows.Single(Function(i) i.Text = "Total." AndAlso i.SubItems(1).Text = s).SubItems(2).Text)
             Next
+            f.Button2.PerformClick()
+            Assert.Contains("P" & k, Report("Payment_report_"))
             f.Close()
             p.Close()
         End Sub
