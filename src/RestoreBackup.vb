@@ -30,7 +30,8 @@ Public Class RestoreBackup
 
         Dim projreplace As String
         Dim filepath As String
-        Dim reader As MySqlDataReader
+        Dim reader As MySqlDataReader = Nothing
+        Dim folder As String = ""
         Dim I As Integer
 
         ' Closing file 22 first keeps FileOpen from failing when an earlier run left that file
@@ -54,55 +55,59 @@ Public Class RestoreBackup
             dr.Close()
             ' The bar's range is the table count. Each loop sets Value to the table index, so it
             ' peaks at count - 1.
-            prg.Maximum = fnumb
+            RunOnUi(Sub() prg.Maximum = fnumb)
             Print(22, fnumb & " Structure Created." & Chr(13))
 
             I = 0
             Print(22, "Writing Structure....." & Chr(13))
             ' The backup gets its own folder named after the backup. Structure.dtp and Data.dtp
             ' are written inside it.
-            MkDir(txtBackUpLoc.Text & txtBackupAs.Text)
+            RunOnUi(Sub() folder = txtBackUpLoc.Text & txtBackupAs.Text)
+            MkDir(folder)
             FileClose(1)
-            filepath = txtBackUpLoc.Text & txtBackupAs.Text & "\Structure.dtp"
+            filepath = folder & "\Structure.dtp"
 
             FileOpen(1, filepath, OpenMode.Output)
-            prg.Value = 0
+            RunOnUi(Sub() prg.Value = 0)
 
             For I = 0 To li.Count - 1
-                lblaction.Text = "Generating Structure For " & li(I).ToString
+                RunOnUi(Sub() lblaction.Text = "Generating Structure For " & li(I).ToString)
                 ' Backticks in the table name are doubled so the name stays a single quoted
                 ' identifier.
                 sql = "describe `" & li(I).ToString.Replace("`", "``") & "`"
                 cmd = New MySqlCommand(sql, con)
                 reader = cmd.ExecuteReader
-                projreplace = "create table " & li(I).ToString & "("
+                projreplace = "create table `" & li(I).ToString.Replace("`", "``") & "`("
+                Dim keys As New List(Of String)
                 Do While reader.Read
                     If reader.GetString(3) = "PRI" Then
-                        projreplace += reader.GetValue(0) & " " & reader.GetValue(1) & " PRIMARY KEY,"
+                        keys.Add("`" & reader.GetValue(0).ToString.Replace("`", "``") & "`")
+                        projreplace += "`" & reader.GetValue(0).ToString.Replace("`", "``") & "` " & reader.GetValue(1) & ","
                     Else
-                        projreplace += reader.GetValue(0) & " " & reader.GetValue(1) & ","
+                        projreplace += "`" & reader.GetValue(0).ToString.Replace("`", "``") & "` " & reader.GetValue(1) & ","
                     End If
 
                 Loop
+                If keys.Count > 0 Then projreplace += "PRIMARY KEY (" & String.Join(",", keys.ToArray()) & "),"
 
-                ' Removes the comma after the last column before the closing parenthesis is added.
+                ' Removes the trailing comma before the closing parenthesis is added.
                 projreplace = Mid(projreplace, 1, projreplace.Length - 1)
                 projreplace += ")"
                 WriteLine(1, projreplace)
                 reader.Close()
-                prg.Value = I
+                RunOnUi(Sub() prg.Value = I)
 
             Next
             FileClose(1)
 
             Print(22, "Generating Data Structure....." & Chr(13))
-            filepath = txtBackUpLoc.Text & txtBackupAs.Text & "\Data.dtp"
+            filepath = folder & "\Data.dtp"
 
             FileClose(1)
             FileOpen(1, filepath, OpenMode.Output)
-            prg.Value = 0
+            RunOnUi(Sub() prg.Value = 0)
             For I = 0 To li.Count - 1
-                lblaction.Text = "Generating Structure For " & li(I).ToString
+                RunOnUi(Sub() lblaction.Text = "Generating Structure For " & li(I).ToString)
                 fnumb = 0
 
                 sql = "select * from `" & li(I).ToString.Replace("`", "``") & "`"
@@ -112,19 +117,25 @@ Public Class RestoreBackup
                 ' replaces the table's rows rather than adding to them.
                 WriteLine(1, "delete from `" & li(I).ToString.Replace("`", "``") & "`")
                 Do While reader.Read
-                    projreplace = "insert into `" & li(I).ToString.Replace("`", "``") & "` values('"
+                    projreplace = "insert into `" & li(I).ToString.Replace("`", "``") & "` values("
                     For fnumb = 0 To reader.FieldCount - 1
-                        projreplace = projreplace & MySqlHelper.EscapeString(reader.GetValue(fnumb).ToString) & "','"
+                        If reader.IsDBNull(fnumb) Then
+                            projreplace = projreplace & "NULL,"
+                        ElseIf TypeOf reader.GetValue(fnumb) Is Date Then
+                            projreplace = projreplace & "'" & CDate(reader.GetValue(fnumb)).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',"
+                        Else
+                            projreplace = projreplace & "'" & MySqlHelper.EscapeString(reader.GetValue(fnumb).ToString) & "',"
+                        End If
                     Next
-                    ' The row text ends in "','". Cutting two characters leaves the closing quote,
-                    ' so two values give "values('a','b')". Every value is written as a quoted
-                    ' string, and a NULL is written as '' because DBNull.ToString is empty.
-                    projreplace = Mid(projreplace, 1, projreplace.Length - 2)
+                    ' The row text ends in a comma, which is cut before the closing parenthesis,
+                    ' so two values give "values('a','b')". A NULL is written as NULL and a date
+                    ' in year-month-day form.
+                    projreplace = Mid(projreplace, 1, projreplace.Length - 1)
                     projreplace += ")"
                     WriteLine(1, projreplace)
                 Loop
                 reader.Close()
-                prg.Value = I
+                RunOnUi(Sub() prg.Value = I)
 
 
             Next
@@ -132,6 +143,10 @@ Public Class RestoreBackup
             FileClose(1)
         Catch ex As Exception
             WriteLine(22, ex.ToString)
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+            FileClose(1)
+            FileClose(22)
+            Throw
         End Try
 
 
@@ -209,11 +224,13 @@ Public Class RestoreBackup
         Dim path As String = Application.StartupPath & "\data\Log.trace"
 
         Try
-            Button1.Enabled = False
-            Button2.Enabled = False
-            Button3.Enabled = False
-            Button4.Enabled = False
-            Button5.Enabled = False
+            RunOnUi(Sub()
+                        Button1.Enabled = False
+                        Button2.Enabled = False
+                        Button3.Enabled = False
+                        Button4.Enabled = False
+                        Button5.Enabled = False
+                    End Sub)
             CreateBackupStructure()
             MsgBox("Backup Created!", vbInformation + vbOKOnly, "Backup Done")
         Catch ex As Exception
@@ -227,11 +244,13 @@ Public Class RestoreBackup
             MsgBox("Backup Name Already Exists. Please Enter New Backup Name!", vbInformation + vbOKOnly, "Backup Error")
         End Try
         Try
-            Button1.Enabled = False
-            Button2.Enabled = False
-            Button3.Enabled = False
-            Button4.Enabled = False
-            Button5.Enabled = False
+            RunOnUi(Sub()
+                        Button1.Enabled = False
+                        Button2.Enabled = False
+                        Button3.Enabled = False
+                        Button4.Enabled = False
+                        Button5.Enabled = False
+                    End Sub)
             TORVAVIK.components.CreateBackup()
             MsgBox("Backup Created!", vbInformation + vbOKOnly, "Backup Done")
         Catch ex As Exception
@@ -257,9 +276,17 @@ Public Class RestoreBackup
         Button5.Enabled = True
     End Sub
 
+    Private Sub RunOnUi(ByVal action As Action)
+        If Me.InvokeRequired Then
+            Me.Invoke(action)
+        Else
+            action()
+        End If
+    End Sub
+
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         If FolderBrowserDialog1.ShowDialog = DialogResult.OK Then
-            txtBackUpLoc.Text = FolderBrowserDialog1.SelectedPath
+            txtBackUpLoc.Text = FolderBrowserDialog1.SelectedPath.TrimEnd("\"c) & "\"
         End If
 
     End Sub
