@@ -90,14 +90,15 @@ Public Class Sizesetting
                             txtms.AutoCompleteCustomSource.Add(st)
                             txtms.Text = st
                         End If
-                    Else
-                        ' This branch runs for every text other than "Meter", Feet included, so in
-                        ' Feet mode a length of 28 or less is added to both txtms and Stdfeet.
-                        ' Each add here sets txtms.Text, leaving the last unconfigured size
-                        ' selected.
                         If lenInt <= 28 Then
                             Stdfeet.Items.Add(st)
                             Stdfeet.AutoCompleteCustomSource.Add(st)
+                        End If
+                    Else
+                        ' This branch runs for every text other than "Meter", Feet included.
+                        ' Each small size here sets txtms.Text, leaving the last unconfigured size
+                        ' selected.
+                        If lenInt <= 28 Then
                             txtms.Text = st
                         End If
                     End If
@@ -107,8 +108,10 @@ Public Class Sizesetting
             End While
             adp1.Close()
         Catch ex As Exception
-            ' Any failure ends the scan with no message, keeping whatever items were added so far.
+            ' Any failure ends the scan with a message, keeping whatever items were added so far.
+            If adp1 IsNot Nothing Then adp1.Close()
             con1.Close()
+            MsgBox("Error in loading Sizes")
         End Try
     End Function
     ''' <summary>
@@ -267,10 +270,11 @@ Public Class Sizesetting
                     cmd.Parameters.AddWithValue("@len", lenth)
                     cmd.ExecuteNonQuery()
                     ' With "Meter And Feet" checked, a second row is written from the lower
-                    ' fields, always with len 'Feet'. The two inserts run without a transaction,
+                    ' fields, with the other len. The two inserts run without a transaction,
                     ' so if this one fails the first row stays and the error message is shown.
-                    Dim sql1 As String = "insert into sizesetting values(@ms,@khap,@finishing,@finsiz,'Feet')"
+                    Dim sql1 As String = "insert into sizesetting values(@ms,@khap,@finishing,@finsiz,@len)"
                     Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand(sql1, con)
+                    cmd1.Parameters.AddWithValue("@len", IIf(lenth = "Meter", "Feet", "Meter"))
                     cmd1.Parameters.AddWithValue("@ms", Stdfeet.Text)
                     cmd1.Parameters.AddWithValue("@khap", Khapsz.Text)
                     cmd1.Parameters.AddWithValue("@finishing", Mtrsz.Text)
@@ -323,6 +327,7 @@ Public Class Sizesetting
 
     Dim index As Integer
     Dim indexes As ListView.SelectedIndexCollection
+    Dim orgMs, orgLen As String
 
     Private Sub list_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles list.DoubleClick
         btnadd.Visible = False
@@ -330,6 +335,8 @@ Public Class Sizesetting
         ' With several rows selected, the last one fills the fields. Setting txtlength can raise
         ' its SelectedIndexChanged, which reloads the size lists and the list.
         For Each selIndex As Integer In list.SelectedIndices
+            orgMs = list.Items(selIndex).Text
+            orgLen = list.Items(selIndex).SubItems(4).Text
             txtms.Text = list.Items(selIndex).Text
             txtkhap.Text = list.Items(selIndex).SubItems(1).Text
             txtfinishing.Text = list.Items(selIndex).SubItems(2).Text
@@ -487,21 +494,24 @@ Else e.Handled = True
     ''' <summary>
     ''' Fills the weaving and finishing fields from txtms and the two allowance boxes, and puts the
     ''' same size in the other unit into txtfinishing. Units follow txtlength: anything other than
-    ''' "Meter" is handled as feet. CInt on TextBox1 or TextBox2 throws on empty or non-numeric
-    ''' text, and nothing here catches it.
+    ''' "Meter" is handled as feet. A size or allowance the conversions reject, such as a blank
+    ''' size or one with no x, leaves the fields as they were.
     ''' </summary>
     Public Sub SetKhapSizes()
-        If txtlength.Text = "Meter" Then
-            Dim StrKhap As String = SetCmKhap(txtms.Text, CInt(TextBox1.Text), CInt(TextBox2.Text))
-            txtkhap.Text = StrKhap
-            txtfinsize.Text = StrKhap
-            txtfinishing.Text = ConvertCmSizeToFeetSize(txtms.Text)
-        Else
-            Dim StrKhap As String = SetFeetKhap(txtms.Text, CInt(TextBox1.Text), CInt(TextBox2.Text))
-            txtkhap.Text = StrKhap
-            txtfinsize.Text = StrKhap
-            txtfinishing.Text = ConvertFeetSizeToCmSize(txtms.Text)
-        End If
+        Try
+            If txtlength.Text = "Meter" Then
+                Dim StrKhap As String = SetCmKhap(txtms.Text, CInt(TextBox1.Text), CInt(TextBox2.Text))
+                txtkhap.Text = StrKhap
+                txtfinsize.Text = StrKhap
+                txtfinishing.Text = ConvertCmSizeToFeetSize(txtms.Text)
+            Else
+                Dim StrKhap As String = SetFeetKhap(txtms.Text, CInt(TextBox1.Text), CInt(TextBox2.Text))
+                txtkhap.Text = StrKhap
+                txtfinsize.Text = StrKhap
+                txtfinishing.Text = ConvertFeetSizeToCmSize(txtms.Text)
+            End If
+        Catch ex As Exception
+        End Try
     End Sub
     ''' <summary>
     ''' Feet.inches to centimetres, with each side rounded to a whole centimetre. "5.4X8.0" is 64 by
@@ -553,8 +563,8 @@ Else e.Handled = True
     ''' <summary>
     ''' Reads "feet.inches" text back to whole inches, the inverse of ConvertInchToFeet. "5.4" is
     ''' 5*12+4 = 64 and "5.10" is 70, so "5.1" means 61, not five and a tenth feet. Text with no dot
-    ''' is taken as whole feet. On text the conversions reject, the empty Catch lets the function
-    ''' return 0.
+    ''' is taken as whole feet. On text the conversions reject, the Catch passes the error on to
+    ''' the caller.
     ''' </summary>
     Public Function ConvertFeetToInch(ByVal strFeet As String) As Integer
         Try
@@ -573,6 +583,7 @@ Else e.Handled = True
             breFeet = breFeet + (lenFeet * 12)
             Return breFeet
         Catch ex As Exception
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -591,8 +602,7 @@ Else e.Handled = True
     ''' <summary>
     ''' Splits "length x breadth" at the first x, in either case. For "170x240" pos is 3, so
     ''' Mid(s,1,3) gives "170" and Mid(s,5) gives "240". With no x, pos is -1 and Mid raises on the
-    ''' negative length. The Catch swallows that, and Len and Bre keep whatever the caller passed
-    ''' in.
+    ''' negative length. The Catch passes that on to the caller.
     ''' </summary>
     Public Sub FindLenBre(ByVal strSize As String, ByRef Len As String, ByRef Bre As String)
         strSize = strSize.ToLower
@@ -601,6 +611,7 @@ Else e.Handled = True
             Len = Trim(Mid(strSize, 1, pos))
             Bre = Trim(Mid(strSize, pos + 2))
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -934,10 +945,12 @@ Else e.Handled = True
             Exit Sub
         Else
             Try
-                ' Rows are matched on ms alone, taken from txtms as it is now, so every row with
-                ' that ms is rewritten whatever its len.
-                Dim sql As String = "update sizesetting set ms=@ms, khap=@khap,finishing=@finishing,finsiz=@finsiz,len=@len where ms=@ms"
+                ' Rows are matched on the ms and len of the row that was loaded, so an edited ms
+                ' still finds it and the other length is left alone.
+                Dim sql As String = "update sizesetting set ms=@ms, khap=@khap,finishing=@finishing,finsiz=@finsiz,len=@len where ms=@orgms and len=@orglen"
                 Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(sql, con)
+                cmd.Parameters.AddWithValue("@orgms", orgMs)
+                cmd.Parameters.AddWithValue("@orglen", orgLen)
                 cmd.Parameters.AddWithValue("@ms", txtms.Text)
                 cmd.Parameters.AddWithValue("@khap", txtkhap.Text)
                 cmd.Parameters.AddWithValue("@finishing", txtfinishing.Text)
@@ -996,10 +1009,10 @@ Else e.Handled = True
             Try
                 Deleteall()
                 LoadData()
+                MsgBox("All Data Deleted Successfully", MsgBoxStyle.Critical, "Message")
             Catch ex As Exception
                 MsgBox("Error While Trying To Delete Data", MsgBoxStyle.Critical, "Error")
             End Try
-            MsgBox("All Data Deleted Successfully", MsgBoxStyle.Critical, "Message")
         End If
     End Sub
 End Class
