@@ -63,7 +63,7 @@ Partial Public Class StockDetail
                 dlt_tmp.Parameters.AddWithValue("@v5", lst.Items(i).SubItems(6).Text)
                 dlt_tmp.Parameters.AddWithValue("@v6", lst.Items(i).SubItems(8).Text)
                 dlt_tmp.Parameters.AddWithValue("@v7", lst.Items(i).SubItems(7).Text)
-                dlt_tmp.Parameters.AddWithValue("@v8", lst.Items(i).SubItems(9).Text)
+                dlt_tmp.Parameters.AddWithValue("@v8", If(lst.Items(i).SubItems.Count > 9, lst.Items(i).SubItems(9).Text, ""))
                 dlt_tmp.ExecuteNonQuery()
             Next
         Catch ex As Exception
@@ -126,6 +126,7 @@ Partial Public Class StockDetail
         Dim spiecedcmqry As MySqlDataReader
         spiecedcm = New MySqlCommand("select distinct(design) from sortcarpetstring", con)
         spiecedcmqry = spiecedcm.ExecuteReader
+        Try
         While spiecedcmqry.Read
             ' A MySqlDataReader keeps its connection busy, so each nested query level uses its own
             ' connection, opened and closed on every pass.
@@ -191,7 +192,12 @@ Partial Public Class StockDetail
             spieceQualcmqry.Close()
             con1.Close()
         End While
+        Finally
         spiecedcmqry.Close()
+        con3.Close()
+        con2.Close()
+        con1.Close()
+        End Try
         tqty = 0
         objSheetExcl.Cells(colmnSer, 3) = "Pcs."
         objSheetExcl.Cells(colmnSer + 1, 3) = "Area"
