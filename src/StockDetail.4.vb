@@ -49,7 +49,7 @@ Partial Public Class StockDetail
                 cmd.Parameters.AddWithValue("@a5", lst.Items(i).SubItems(6).Text)
                 cmd.Parameters.AddWithValue("@a6", lst.Items(i).SubItems(8).Text)
                 cmd.Parameters.AddWithValue("@a7", lst.Items(i).SubItems(7).Text)
-                cmd.Parameters.AddWithValue("@a8", lst.Items(i).SubItems(9).Text)
+                cmd.Parameters.AddWithValue("@a8", If(lst.Items(i).SubItems.Count > 9, lst.Items(i).SubItems(9).Text, ""))
                 cmd.ExecuteNonQuery()
             Next
 
@@ -110,6 +110,7 @@ Partial Public Class StockDetail
             Dim west As Integer = 0 'sizes found check
             Dim rds As MySqlDataReader
             Dim cmdas As New MySqlCommand("select distinct(design) from sortcarpetstring", con)
+            Try
             rds = cmdas.ExecuteReader
             While rds.Read
                 ' MySQL Connector/NET allows one open reader per connection. The nested readers
@@ -181,6 +182,12 @@ Partial Public Class StockDetail
                 con1.Close()
             End While
             rds.Close()
+            Finally
+                If rds IsNot Nothing AndAlso Not rds.IsClosed Then rds.Close()
+                If con3.State <> ConnectionState.Closed Then con3.Close()
+                If con2.State <> ConnectionState.Closed Then con2.Close()
+                If con1.State <> ConnectionState.Closed Then con1.Close()
+            End Try
 
             Dim Tot_area As Decimal = 0
             ' The Pcs and Area rows go directly below the last data row.
