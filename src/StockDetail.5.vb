@@ -51,6 +51,7 @@ Partial Public Class StockDetail
         exlS1.Cells(8, 10) = "Date/Name"
         Dim rowvar As Integer
         rowvar = 9
+        Try
         For X = 0 To lst.Items.Count - 1  'MUST KEEP BECAUSE GRID STARTS AT 0
             exlS1.Cells(rowvar, 2) = lst.Items(X).Text
             ' The leading apostrophe makes Excel store the code as text, so it is not turned into
@@ -61,7 +62,7 @@ Partial Public Class StockDetail
             exlS1.Cells(rowvar, 4) = lst.Items(X).SubItems(2).Text
             exlS1.Cells(rowvar, 5) = lst.Items(X).SubItems(3).Text
             exlS1.Cells(rowvar, 6) = lst.Items(X).SubItems(4).Text
-            exlS1.Cells(rowvar, 7) = lst.Items(X).SubItems(9).Text
+            exlS1.Cells(rowvar, 7) = If(lst.Items(X).SubItems.Count > 9, lst.Items(X).SubItems(9).Text, "")
 
             exlS1.Cells(rowvar, 8) = lst.Items(X).SubItems(5).Text
             ' The text is converted to Decimal implicitly, so every row's subitem 5 must be
@@ -83,6 +84,14 @@ Partial Public Class StockDetail
             Me.lblLoad.Text = "Data Transfer... " & Format(((X / lst.Items.Count) * 100), "0") & "%"
 
         Next
+        Catch
+            exlw.Close(False)
+            ExcelObj.Quit()
+            releaseObject(exlS1)
+            releaseObject(exlw)
+            releaseObject(ExcelObj)
+            Throw
+        End Try
 
         Tpcs = lst.Items.Count
         ' Totals go one row below the next free row. For example, 3 items fill rows 9 to 11, so
@@ -129,11 +138,12 @@ Partial Public Class StockDetail
         End Try
         exlS1.Cells(6, 1) = "Print Date : " & Format(Date.Today, "dd/M/yyyy")
 
-        exlS1.Cells(8, 9) = "Remarks"
+        exlS1.Cells(8, 8) = "Remarks"
 
-        exlS1.Cells(8, 10) = "Date/Name"
+        exlS1.Cells(8, 9) = "Date/Name"
         Dim rowvar As Integer
         rowvar = 9
+        Try
         For X = 0 To lst.Items.Count - 1  'MUST KEEP BECAUSE GRID STARTS AT 0
             exlS1.Cells(rowvar, 2) = lst.Items(X).Text
             exlS1.Cells(rowvar, 3) = "'" & lst.Items(X).SubItems(1).Text
@@ -156,6 +166,14 @@ Partial Public Class StockDetail
             Me.lblLoad.Text = "Data Transfer... " & Format(((X / lst.Items.Count) * 100), "0") & "%"
 
         Next
+        Catch
+            exlw.Close(False)
+            ExcelObj.Quit()
+            releaseObject(exlS1)
+            releaseObject(exlw)
+            releaseObject(ExcelObj)
+            Throw
+        End Try
 
         Tpcs = lst.Items.Count
         exlS1.Cells(rowvar + 1, 1) = "TOTAL"
@@ -175,12 +193,13 @@ Partial Public Class StockDetail
         Panel8.Visible = True
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        If transferTotemp.IsBusy Then Exit Sub
         ' Clearing first keeps rows from the previous filter out of the new report.
         lst.Items.Clear()
         If rball.Checked = True Then
             Label9.Text = "Stock Report All (In Standerd Size)"
             ' RunWorkerAsync throws if the worker is still busy, so a second click during a load
-            ' fails.
+            ' is ignored above.
             transferTotemp.RunWorkerAsync()
             Panel8.Visible = False
             Panel8.Visible = False
