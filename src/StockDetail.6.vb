@@ -58,6 +58,7 @@ Partial Public Class StockDetail
             cmd = New MySqlCommand(str, con)
             cmd.Parameters.AddWithValue("@osno", al_oscode(p))
             dr = cmd.ExecuteReader
+            Try
             While (dr.Read)
 
                 If sbd.Checked = True Then
@@ -89,7 +90,7 @@ Partial Public Class StockDetail
                         dr1.Close()
                         con1.Close()
                     Catch ex As Exception
-                        dr1.Close()
+                        If dr1 IsNot Nothing Then dr1.Close()
                         con1.Close()
                         sizespec = dr.GetString(4)
                     End Try
@@ -182,7 +183,7 @@ Partial Public Class StockDetail
                     End If
                 Catch ex As Exception
                     con1.Close()
-                    sizespec = dr.GetString(4)
+                    mainmaterial = dr.GetString(4)
                 End Try
                 con1.Open()
 
@@ -265,12 +266,14 @@ Partial Public Class StockDetail
                 totarea = totarea + cAREA
                 cAREA = 0
 
-                Label15.Text = "Transfering Data... " & lst.Items.Count - dr.FieldCount
+                Label15.Text = "Transfering Data... " & lst.Items.Count
                 Label4.Text = "Total Pcs. : " & lst.Items.Count & ",     Actual Area : " & Format(totarea, "0.00") & "&(), " & "    Standerd Area : " & Format(totalstd, "0.00") & " ()"
 
             End While
-
+            Finally
             dr.Close()
+            con1.Close()
+            End Try
             Dim strfin As String
 
             ' Finishing stock rows come after the finished stock rows of the same order sheet.
@@ -327,7 +330,7 @@ Partial Public Class StockDetail
                         str2 = "insert into sortcarpetstring values(@v0,@v1,@v2,@v3,@v4,@v5,@v6,@v7,@v8)"
                         Dim cmd3 As New MySqlCommand(str2, con2)
                         If CheckBox1.Checked = True Then
-                            AddValueParams(cmd3, dr.GetValue(1), sizespec, dr.GetValue(2), dr.GetValue(3), dr.GetValue(5), dr.GetValue(0), "-", dr.GetValue(11), dr.GetValue(4))
+                            AddValueParams(cmd3, dr.GetValue(1), dr.GetValue(4), dr.GetValue(2), dr.GetValue(3), dr.GetValue(5), dr.GetValue(0), "-", dr.GetValue(11), dr.GetValue(4))
                         Else
                             AddValueParams(cmd3, dr.GetValue(1), dr.GetValue(4), dr.GetValue(2), dr.GetValue(3), dr.GetValue(5), dr.GetValue(0), "-", dr.GetValue(11), dr.GetValue(4))
                         End If
