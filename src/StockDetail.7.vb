@@ -45,6 +45,7 @@ Partial Public Class StockDetail
 
     Public Function LoadNames() As Boolean
         cmbosno.Items.Clear()
+        cmbosno.AutoCompleteCustomSource.Clear()
         Dim cmd As MySqlCommand
         ' With RadioButton1 checked, only orders that still have rows with instock=1 are listed;
         ' otherwise every order in finishedstock is listed.
@@ -70,6 +71,7 @@ Partial Public Class StockDetail
     ''' </summary>
     Public Function Loadbyrord() As Boolean
         cmbosno.Items.Clear()
+        cmbosno.AutoCompleteCustomSource.Clear()
         Dim sql As String = "select distinct(osno) from ordersheet where buyercode= @buyercode order by osno "
         Dim cmd As MySqlCommand
         cmd = New MySqlCommand(sql, con)
