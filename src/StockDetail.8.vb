@@ -58,7 +58,7 @@ Partial Public Class StockDetail
             Dim s As String
             ' Checked turns a measurement into its finishing, matching only 'Meter' rows;
             ' unchecked maps a finishing back to its measurement.
-            If CheckBox2.Checked = True Then
+            If CheckBox1.Checked = True Then
                 s = "select distinct(finishing) from sizesetting where ms=@val and len='Meter'"
             Else
                 s = "select distinct(ms) from sizesetting where finishing=@val"
