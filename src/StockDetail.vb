@@ -104,11 +104,13 @@ Partial Public Class StockDetail
         cmd.Parameters.AddWithValue("@collectionno", h1.Text)
         Dim dtr As MySqlDataReader = cmd.ExecuteReader
         Dim tAarea As Decimal = 0.00
+        Try
         While dtr.Read = True
             ' The outer reader keeps con busy, and a MySQL connection allows only one open reader
             ' at a time. So the nested query runs on con1, which is opened for each collection row
             ' and closed again at the end of that row.
             TORVAVIK.components.con1.Open()
+            Try
             quality = dtr.GetString(1)
             dsigns = dtr.GetString(2)
             colorr = dtr.GetString(4)
@@ -160,9 +162,13 @@ Partial Public Class StockDetail
                 Label4.Text = "Total Pcs. : " & lst.Items.Count & ",    Actual Area : " & Format(tAarea, "0.00") & "&()"
             End While
             dtd.Close()
+            Finally
             TORVAVIK.components.con1.Close()
+            End Try
         End While
+        Finally
         dtr.Close()
+        End Try
         lblLoad.Text = "Done"
     End Function
     ''' <summary>
@@ -366,6 +372,7 @@ Partial Public Class StockDetail
         scmd.Parameters.AddWithValue("@c3", c3)
         scmd.Parameters.AddWithValue("@c4", c4)
         Dim sdtr As MySqlDataReader = scmd.ExecuteReader
+        Try
         ss = 0
         i = 0
         size = ""
@@ -408,10 +415,12 @@ Partial Public Class StockDetail
             i = i + 1
 
         End While
+        Finally
         sdtr.Close()
         Timer1.Enabled = False
         lblLoad.Visible = False
         Me.UseWaitCursor = False
+        End Try
     End Function
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
