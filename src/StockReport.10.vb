@@ -21,6 +21,8 @@ Partial Public Class StockReport
         ' The first two cells of the template are blanked before filling.
         xlsheet.Cells(1, 1) = ""
         xlsheet.Cells(2, 1) = ""
+        Dim rsread As MySql.Data.MySqlClient.MySqlDataReader = Nothing
+        Try
         If RadioButton14.Checked = True Then
             Dim requiredsizes As String
             If Chkqlity.Checked = True And CheckBox28.Checked = True Then
@@ -37,7 +39,7 @@ Partial Public Class StockReport
             ' whichever checkboxes are ticked.
             rscmd.Parameters.AddWithValue("@osno", ComboBox3.Text)
             rscmd.Parameters.AddWithValue("@quality", cmbqlty.Text)
-            Dim rsread As MySql.Data.MySqlClient.MySqlDataReader = rscmd.ExecuteReader
+            rsread = rscmd.ExecuteReader
             While (rsread.Read = True)
                 Dim chk As String
                 ' Per-size rows are read on con1 because rsread still holds an open reader on con.
@@ -62,13 +64,16 @@ Partial Public Class StockReport
                     Dim mesur = ""
                     mesur = chread.GetValue(8)
                     ' The unit code is trimmed so that a padded value still matches. A code other
-                    ' than M, F, P or Y skips calculateArea, but cAREA is still added.
+                    ' than M, F, I, P or Y skips calculateArea and adds no area.
                     mesur = Trim(mesur)
                     cntr = cntr + 1
+                    cAREA = 0
                     If mesur = "M" Then
                         calculateArea(chread.GetValue(4), "Meter")
                     ElseIf mesur = "F" Then
                         calculateArea(chread.GetValue(4), "Feet")
+                    ElseIf mesur = "I" Then
+                        calculateArea(chread.GetValue(4), "Inch")
                     ElseIf mesur = "P" Then
                         calculateArea(chread.GetValue(4), "Piece")
                     ElseIf mesur = "Y" Then
@@ -110,7 +115,7 @@ Partial Public Class StockReport
                 rscmd.Parameters.AddWithValue("@item", ListBox7.Items(count))
                 rscmd.Parameters.AddWithValue("@osno", ComboBox3.Text)
                 rscmd.Parameters.AddWithValue("@quality", cmbqlty.Text)
-                Dim rsread As MySql.Data.MySqlClient.MySqlDataReader = rscmd.ExecuteReader
+                rsread = rscmd.ExecuteReader
                 While (rsread.Read = True)
                     Dim chk As String
                     con1.Open()
@@ -128,15 +133,20 @@ Partial Public Class StockReport
                     chcmd.Parameters.AddWithValue("@quality", cmbqlty.Text)
                     chcmd.Parameters.AddWithValue("@osno", ComboBox3.Text)
                     Dim chread As MySql.Data.MySqlClient.MySqlDataReader = chcmd.ExecuteReader
+                    Dim ordno As Object = Nothing
                     While (chread.Read = True)
                         cntr = cntr + 1
+                        ordno = chread.GetValue(0)
                         Dim mesur = ""
                         mesur = chread.GetValue(8)
                         mesur = Trim(mesur)
+                        cAREA = 0
                         If mesur = "M" Then
                             calculateArea(chread.GetValue(4), "Meter")
                         ElseIf mesur = "F" Then
                             calculateArea(chread.GetValue(4), "Feet")
+                        ElseIf mesur = "I" Then
+                            calculateArea(chread.GetValue(4), "Inch")
                         ElseIf mesur = "P" Then
                             calculateArea(chread.GetValue(4), "Piece")
                         ElseIf mesur = "Y" Then
@@ -151,7 +161,7 @@ Partial Public Class StockReport
                         xlsheet.Cells(i, 5) = rsread.GetValue(0)
                         xlsheet.Cells(i, 6) = cntr
                         xlsheet.Cells(i, 7) = area
-                        xlsheet.Cells(i, 8) = chread.GetValue(0)
+                        xlsheet.Cells(i, 8) = ordno
                     Else
                         xlsheet.Cells(i, 5) = rsread.GetValue(0)
                         xlsheet.Cells(i, 6) = cntr
@@ -169,16 +179,23 @@ Partial Public Class StockReport
                 rsread.Close()
             Next
         End If
+        Finally
+            If rsread IsNot Nothing AndAlso Not rsread.IsClosed Then rsread.Close()
+            If con1.State <> System.Data.ConnectionState.Closed Then con1.Close()
+        End Try
         xlsheet.Cells(i + 2, 5) = "Grand Total:"
         xlsheet.Cells(i + 2, 6) = k
         ' Excel is shown before saving so the user sees the report. Quit is never called here, so
         ' Excel stays open after the references are released.
         xlAPP.Application.Visible = True
         ''save file
+        Try
         xlwrkbk.SaveAs(Application.StartupPath & "\" & "Common Files\" & "XL_Report\" & Label24.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
+        Finally
         releaseObject(xlAPP)
         releaseObject(xlwrkbk)
         releaseObject(xlsheet)
+        End Try
 
     End Function
 
