@@ -45,9 +45,9 @@ Partial Public Class StockReport
         ' in-stock size is charted.
         If RadioButton12.Checked = True Then
             For prnt = 0 To ListBox7.Items.Count - 1 Step 1
-                If RadioButton13.Checked = True And RadioButton12.Checked = True And RadioButton16.Checked Then
+                If RadioButton13.Checked = True And RadioButton12.Checked = True Then
                     strckcrpdesign = "select distinct(siz) from finishedstock where instock=1 and siz= @siz and osno=@osno "
-                ElseIf RadioButton12.Checked = True And RadioButton16.Checked Then
+                Else
                     strckcrpdesign = "select distinct(siz) from finishedstock where instock=1 and siz= @siz "
                 End If
 
@@ -109,6 +109,7 @@ Partial Public Class StockReport
         sqldesol = "select distinct(design) from finishedstock where instock=1"
         cmdgetdesol = New MySqlCommand(sqldesol, con)
         drgetdesol = cmdgetdesol.ExecuteReader
+        Try
         While drgetdesol.Read()
             ' Each nesting level reads through its own connection: con for designs, con1 for
             ' qualities, con2 for colours, con3 for counts. A MySQL connection can serve only one
@@ -183,7 +184,12 @@ Partial Public Class StockReport
             drgetqualagnstdesol.Close()
             con1.Close()
         End While
-        drgetdesol.Close()
+        Finally
+            drgetdesol.Close()
+            con3.Close()
+            con2.Close()
+            con1.Close()
+        End Try
         ' One blank row is left between the last colour row and the totals.
         cellstart = cellstart + 1
         xlWorksheet.Cells(cellstart, 3) = "Pcs."
@@ -320,9 +326,11 @@ Partial Public Class StockReport
             cmdgetdetailsthrusize = New MySqlCommand(sqlgetdetailsthrusize, con)
             cmdgetdetailsthrusize.Parameters.AddWithValue("@siz", arr(cntr))
             drgetdetailsthrusize = cmdgetdetailsthrusize.ExecuteReader
+            Try
             While drgetdetailsthrusize.Read()
                 uint = ""
-                ' Column 8 holds the unit code: M, F and Y choose meter, feet and yard area.
+                ' Column 8 holds the unit code: M, F, Y, I and P choose meter, feet, yard, inch
+                ' and piece area; any other code gives 0.
                 uint = drgetdetailsthrusize.GetString(8)
                 uint = Trim(uint)
                 If uint = "M" Then
@@ -331,6 +339,12 @@ Partial Public Class StockReport
                     calculateArea(drgetdetailsthrusize.GetString(4), "Feet")
                 ElseIf uint = "Y" Then
                     calculateArea(drgetdetailsthrusize.GetString(4), "Yard")
+                ElseIf uint = "I" Then
+                    calculateArea(drgetdetailsthrusize.GetString(4), "Inch")
+                ElseIf uint = "P" Then
+                    calculateArea(drgetdetailsthrusize.GetString(4), "Piece")
+                Else
+                    cAREA = 0
                 End If
                 ' These ordinals depend on the column order of finishedstock through select *.
                 ' Adding or reordering table columns shifts every field written here.
@@ -347,7 +361,9 @@ Partial Public Class StockReport
                 totarea = totarea + cAREA
                 cellcnt = cellcnt + 1
             End While
+            Finally
             drgetdetailsthrusize.Close()
+            End Try
         Next
         ' One blank row separates the pieces from the Tot.Pcs. and Tot.Area lines.
         cellcnt = cellcnt + 1
