@@ -115,6 +115,7 @@ Partial Public Class StockReport
 
             rd2 = cmd1.ExecuteReader
 
+            Try
             While rd2.Read
 
                 measure = ""
@@ -124,14 +125,20 @@ Partial Public Class StockReport
 
                 measure = Trim(measure)
 
-                ' cAREA is written to the sheet as this row's area. For a unit code other than M,
-                ' F or Y, calculateArea is not called here.
+                ' cAREA is written to the sheet as this row's area. A unit code other than M, F,
+                ' Y, I or P gives an area of 0.
                 If measure = "M" Then
                     calculateArea(rd2.GetString(4), "Meter")
                 ElseIf measure = "F" Then
                     calculateArea(rd2.GetString(4), "Feet")
                 ElseIf measure = "Y" Then
                     calculateArea(rd2.GetString(4), "Yard")
+                ElseIf measure = "I" Then
+                    calculateArea(rd2.GetString(4), "Inch")
+                ElseIf measure = "P" Then
+                    calculateArea(rd2.GetString(4), "Piece")
+                Else
+                    cAREA = 0
                 End If
 
                 excelWorksheet.Cells(row2, 1) = rd2.GetString(1)
@@ -149,7 +156,9 @@ Partial Public Class StockReport
 
             End While
 
+            Finally
             rd2.Close()
+            End Try
 
         Next
 
@@ -252,6 +261,7 @@ Partial Public Class StockReport
         rd1 = cmd.ExecuteReader
         ' One reader covers the whole report, so no other command can run on this connection until
         ' it is closed.
+        Try
         While rd1.Read
 
             measure = ""
@@ -266,6 +276,12 @@ Partial Public Class StockReport
                 calculateArea(rd1.GetString(4), "Feet")
             ElseIf measure = "Y" Then
                 calculateArea(rd1.GetString(4), "Yard")
+            ElseIf measure = "I" Then
+                calculateArea(rd1.GetString(4), "Inch")
+            ElseIf measure = "P" Then
+                calculateArea(rd1.GetString(4), "Piece")
+            Else
+                cAREA = 0
             End If
 
             excelWorksheet.Cells(row2, 1) = rd1.GetString(1)
@@ -282,7 +298,9 @@ Partial Public Class StockReport
 
         End While
 
+        Finally
         rd1.Close()
+        End Try
 
         row2 = row2 + 1
         excelWorksheet.Cells(row2, 3) = "Tot.Pcs."
@@ -392,7 +410,7 @@ Partial Public Class StockReport
 
             Catch ex As Exception
             Finally
-                rd.Close()
+                If rd IsNot Nothing Then rd.Close()
             End Try
 
 
