@@ -85,11 +85,12 @@ Partial Public Class StockReport
             ' con2, con3). An open MySqlDataReader occupies its connection until it is closed.
             cmd11 = New MySql.Data.MySqlClient.MySqlCommand(SQD, TORVAVIK.components.con)
             cmd11_read = cmd11.ExecuteReader
+            Try
             While cmd11_read.Read
 
                 Dim cmd111 As MySql.Data.MySqlClient.MySqlCommand
-                ' This is opened once per design and closed after its qualities are read. If an
-                ' exception escapes before the close, the next Open on this connection throws.
+                ' This is opened once per design and closed after its qualities are read, or in the
+                ' Finally below if an exception escapes before the close.
                 TORVAVIK.components.con1.Open()
                 Dim design As String = cmd11_read.GetString(0)
 
@@ -160,7 +161,12 @@ Partial Public Class StockReport
                 cmd111_read.Close()
                 TORVAVIK.components.con1.Close()
             End While
-            cmd11_read.Close()
+            Finally
+                cmd11_read.Close()
+                TORVAVIK.components.con3.Close()
+                TORVAVIK.components.con2.Close()
+                TORVAVIK.components.con1.Close()
+            End Try
             ro = ro + 1
             ' The totals block starts one row below the last data row, with piece counts on this
             ' row and areas on the next.
@@ -276,6 +282,7 @@ Partial Public Class StockReport
 
             cmd11 = New MySql.Data.MySqlClient.MySqlCommand(SQD, TORVAVIK.components.con)
             cmd11_read = cmd11.ExecuteReader
+            Try
             While cmd11_read.Read
                 Dim cmd111 As MySql.Data.MySqlClient.MySqlCommand
                 TORVAVIK.components.con1.Open()
@@ -346,7 +353,12 @@ Partial Public Class StockReport
                 cmd111_read.Close()
                 TORVAVIK.components.con1.Close()
             End While
-            cmd11_read.Close()
+            Finally
+                cmd11_read.Close()
+                TORVAVIK.components.con3.Close()
+                TORVAVIK.components.con2.Close()
+                TORVAVIK.components.con1.Close()
+            End Try
 
             ro = ro + 1
             sheet1.Cells(ro, 3) = "Pcs."
@@ -371,8 +383,8 @@ Partial Public Class StockReport
                 Else
                     calculateArea(SizeString, "Meter")
                 End If
-                sheet1.Cells(ro + 1, sizecount + 4) = TORVAVIK.components.cAREA
-                totalarea = totalarea + TORVAVIK.components.cAREA
+                sheet1.Cells(ro + 1, sizecount + 4) = TORVAVIK.components.cAREA * qntylist(sizecount)
+                totalarea = totalarea + TORVAVIK.components.cAREA * qntylist(sizecount)
                 tqty = tqty + qntylist(sizecount)
             Next
             ro = ro + 3
