@@ -34,8 +34,9 @@ Partial Public Class StockReport
 
         Dim j2 As Integer = 0
         Dim str1 As String = ""
+        Dim app As Excel.Application = Nothing
         Try
-            Dim app As New Excel.Application 'creating Excel Application
+            app = New Excel.Application 'creating Excel Application
             Dim wb As Excel.Workbook = app.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\" & "stockreport.xls")
             Dim sht As Excel.Worksheet
             sht = wb.Worksheets("sheet1")
@@ -53,8 +54,8 @@ Partial Public Class StockReport
                         str1 = ""
                         sht.Cells(1, 1) = ""
                         sht.Cells(2, 1) = ""
-                        ' Temp and finishing headings also fall back to this cell when neither
-                        ' finished nor raw is checked.
+                        ' Raw, temp and finishing headings also fall back to this cell when no
+                        ' earlier section is checked.
                         sht.Cells(4, 2) = "Report For Finished  Stock"
                         sht.Cells(i, 3) = rs.GetValue(1)
                         ' The leading apostrophe makes Excel store the value as text, so
@@ -68,8 +69,8 @@ Partial Public Class StockReport
                         str1 = rs.GetValue(8)
                         str1 = Trim(str1)
                         ' cAREA is not reset in this method, so a code matching no branch writes
-                        ' whatever the previous row left in cAREA. The raw, temp and finishing
-                        ' sections handle only M, F and Y.
+                        ' whatever the previous row left in cAREA. Every section handles M, F, Y,
+                        ' I and P.
                         If str1 = "M" Then
                             calculateArea(rs.GetValue(4), "Meter")
                         ElseIf str1 = "F" Then
@@ -101,15 +102,16 @@ Partial Public Class StockReport
                     i = i + 5
                 Catch ex As Exception
                 Finally
-                    rs.Close()
+                    If rs IsNot Nothing Then rs.Close()
                 End Try
             End If
             If Me.CheckBox10.Checked = True Then
 
                 If Me.CheckBox9.Checked = True Then
-                    ' With finished unchecked, no heading is written for raw stock.
+                    ' With finished unchecked, the raw heading goes to row 4.
                     sht.Cells(i - 2, 2) = "Report For Raw Stock"
-
+                Else
+                    sht.Cells(4, 2) = "Report For Raw Stock"
                 End If
                 SQRY = "select * from rawstock where instock=1 order by " & str & ""
                 cmd = New MySqlCommand(SQRY, con)
@@ -130,6 +132,10 @@ Partial Public Class StockReport
                             calculateArea(rs1.GetValue(4), "Feet")
                         ElseIf str1 = "Y" Then
                             calculateArea(rs1.GetValue(4), "Yard")
+                        ElseIf str1 = "I" Then
+                            calculateArea(rs1.GetValue(4), "Inch")
+                        ElseIf str1 = "P" Then
+                            calculateArea(rs1.GetValue(4), "Piece")
                         End If
                         sht.Cells(i, 8) = cAREA
                         cost3 = cost3 + Convert.ToDouble(cAREA)
@@ -148,7 +154,7 @@ Partial Public Class StockReport
                     i = i + 5
                 Catch ex As Exception
                 Finally
-                    rs1.Close()
+                    If rs1 IsNot Nothing Then rs1.Close()
                 End Try
             End If
             If Me.CheckBox12.Checked = True Then
@@ -181,6 +187,10 @@ Partial Public Class StockReport
                         calculateArea(rs.GetValue(4), "Feet")
                     ElseIf str1 = "Y" Then
                         calculateArea(rs.GetValue(4), "Yard")
+                    ElseIf str1 = "I" Then
+                        calculateArea(rs.GetValue(4), "Inch")
+                    ElseIf str1 = "P" Then
+                        calculateArea(rs.GetValue(4), "Piece")
                     End If
                     sht.Cells(i, 8) = cAREA
                     COst2 = COst2 + Convert.ToDouble(cAREA)
@@ -208,11 +218,13 @@ Partial Public Class StockReport
                 Dim a As Integer = 0
                 Dim z As System.Windows.Forms.ListBox.SelectedIndexCollection = Me.CheckedListBox1.SelectedIndices
                 For x As Integer = 0 To CheckedListBox1.CheckedItems.Count - 1
-                    If Me.CheckBox9.Checked = True Or Me.CheckBox10.Checked = True Then
+                    If Me.CheckBox9.Checked = True Or Me.CheckBox10.Checked = True Or Me.CheckBox12.Checked = True Or x > 0 Then
                         sht.Cells(i - 2, 2) = "Report For Finishing Process By    " & CheckedListBox1.CheckedItems(x)
                     Else
                         sht.Cells(4, 2) = "Report For Finishing Process By    " & CheckedListBox1.CheckedItems(x)
                     End If
+                    Dim no1Start As Integer = no1
+                    Dim costStart As Double = cost
                     ' con2 is opened per finishing type and closed after that type's Total row.
                     con2.Open()
                     Dim v, r As String
@@ -252,6 +264,10 @@ Partial Public Class StockReport
                                 calculateArea(rs2.GetValue(4), "Feet")
                             ElseIf str1 = "Y" Then
                                 calculateArea(rs2.GetValue(4), "Yard")
+                            ElseIf str1 = "I" Then
+                                calculateArea(rs2.GetValue(4), "Inch")
+                            ElseIf str1 = "P" Then
+                                calculateArea(rs2.GetValue(4), "Piece")
                             End If
                             sht.Cells(i, 8) = cAREA
                             cost = cost + Convert.ToDouble(cAREA)
@@ -264,14 +280,14 @@ Partial Public Class StockReport
                         con1.Close()
                     End While
 
-                    ' no1 and cost are not reset between finishing types, so each type's Total
-                    ' shows the running sum of all types listed so far.
+                    ' no1 and cost run across all finishing types for the grand total, so each
+                    ' type's Total subtracts the values that type started from.
                     sht.Cells(i + 1, 3) = "Total"
 
                     sht.Cells(i + 1, 5) = "Pieces:"
-                    sht.Cells(i + 1, 6) = no1
+                    sht.Cells(i + 1, 6) = no1 - no1Start
                     sht.Cells(i + 1, 7) = "Area:"
-                    sht.Cells(i + 1, 8) = cost
+                    sht.Cells(i + 1, 8) = cost - costStart
                     i = i + 5
                     rs.Close()
                     con2.Close()
@@ -291,19 +307,28 @@ Partial Public Class StockReport
             sht.Cells(i - 2, 8) = grandCost
 
 
-            ' Excel is shown before saving. The releases run only if SaveAs succeeds.
+            ' Excel is shown before saving.
             app.Application.Visible = True
             Try
                 ' Saving into XL_Report leaves the template in ReportToExcel unchanged.
                 ' Underscores in the time format keep '/' and ':' out of the file name.
                 wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
-
+            Catch ex As Exception
+            Finally
                 releaseObject(app) 'releasing the excel object
                 releaseObject(wb) 'releasing the workbook object
                 releaseObject(sht) 'releasing the sheeet object
-            Catch ex As Exception
             End Try
         Catch ex As Exception
+            If rs IsNot Nothing Then rs.Close()
+            If rs2 IsNot Nothing Then rs2.Close()
+            con1.Close()
+            con2.Close()
+            If app IsNot Nothing Then
+                app.DisplayAlerts = False
+                app.Quit()
+                releaseObject(app)
+            End If
             MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
         End Try
     End Function
