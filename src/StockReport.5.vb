@@ -183,6 +183,10 @@ Partial Public Class StockReport
                         lenUnit = "Feet"
                     ElseIf lenUnit = "Y" Then
                         lenUnit = "Yard"
+                    ElseIf lenUnit = "I" Then
+                        lenUnit = "Inch"
+                    ElseIf lenUnit = "P" Then
+                        lenUnit = "Piece"
                     End If
                     'calculate meter value******
                     Try
@@ -307,9 +311,10 @@ Partial Public Class StockReport
                     rawQnty = 0
 
                     reader = cmd.ExecuteReader
+                    Dim rawUnit As String = Len
                     While reader.Read
                         rawQnty = rawQnty + 1  'total qnty in db
-
+                        rawUnit = Trim(reader.GetString(1))
                     End While
                     reader.Close()
 
@@ -319,19 +324,22 @@ Partial Public Class StockReport
                     xlworksheet.Cells(cnt + i, 5) = "'" & h(i)
                     xlworksheet.Cells(cnt + i, 6) = si(i)
                     xlworksheet.Cells(cnt + i, 7) = rawQnty
-                    ' This uses the class field Len, not a unit read from rawstock. The mapping
-                    ' overwrites the field, so once it reads "Meter" the later comparisons no
-                    ' longer match and the word form is kept for the remaining rows.
-                    If Len = "M" Then
-                        Len = "Meter"
-                    ElseIf Len = "F" Then
-                        Len = "Feet"
-                    ElseIf Len = "Y" Then
-                        Len = "Yard"
+                    ' This uses the unit read from rawstock for this group, falling back to the
+                    ' class field Len when no row was read.
+                    If rawUnit = "M" Then
+                        rawUnit = "Meter"
+                    ElseIf rawUnit = "F" Then
+                        rawUnit = "Feet"
+                    ElseIf rawUnit = "Y" Then
+                        rawUnit = "Yard"
+                    ElseIf rawUnit = "I" Then
+                        rawUnit = "Inch"
+                    ElseIf rawUnit = "P" Then
+                        rawUnit = "Piece"
                     End If
                     'calculate meter value******
                     Try
-                        calculateArea(si(i), Len)
+                        calculateArea(si(i), rawUnit)
                         xlworksheet.Cells(cnt + i, 8) = rawQnty * cAREA
 
                         '*******************
@@ -466,8 +474,8 @@ Partial Public Class StockReport
                     xlworksheet.Cells(cnt + i, 5) = "'" & bh(i)
                     xlworksheet.Cells(cnt + i, 6) = bi(i)
                     xlworksheet.Cells(cnt + i, 7) = tempQnty
-                    ' Same in-place rewrite of the shared Len field as in the raw stock section,
-                    ' so a value already mapped there arrives here in word form.
+                    ' The shared Len field is rewritten in place, so a value mapped once stays in
+                    ' word form.
                     If Len = "M" Then
                         Len = "Meter"
                     ElseIf Len = "F" Then
@@ -510,19 +518,24 @@ Partial Public Class StockReport
                 ' Underscores take the place of the usual date and time separators, which cannot
                 ' appear in a file name. The name is Label29's text plus the current time.
                 xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(DateTime.Now, "d_M_yyyy H_m_s"))
-                ' Release only runs after a successful SaveAs. A failed save is swallowed with no
-                ' message, and the COM references stay held.
+                ' A failed save is swallowed with no message.
+            Catch ex As Exception
+
+            Finally
                 releaseObject(xlapp)
                 releaseObject(xlworkbook)
                 releaseObject(xlworksheet)
-            Catch ex As Exception
-
             End Try
 
         Catch ex As Exception
             ' Any failure in the report, from opening Excel to a query error, ends up here with
-            ' the same message. Cells already written stay in the open workbook.
+            ' the same message. The workbook is closed without saving and Excel is quit.
             MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
+            If xlworkbook IsNot Nothing Then xlworkbook.Close(False)
+            If xlapp IsNot Nothing Then xlapp.Quit()
+            releaseObject(xlworksheet)
+            releaseObject(xlworkbook)
+            releaseObject(xlapp)
         End Try
 
     End Function
