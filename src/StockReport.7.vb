@@ -70,6 +70,7 @@ Partial Public Class StockReport
                 Dim sql1 = "select distinct(design) from finishedstock where instock=1"
                 Dim cmd1 = New MySqlCommand(sql1, con)
                 Dim dr1 = cmd1.ExecuteReader
+                Try
                 Do While dr1.Read
                     ' Each nesting level reads from its own connection (con, con1, con2, con3)
                     ' because Connector/NET allows only one open reader per connection. con must
@@ -145,7 +146,12 @@ Partial Public Class StockReport
                     dr11.Close()
                     con1.Close()
                 Loop
-                dr1.Close()
+                Finally
+                    dr1.Close()
+                    con1.Close()
+                    con2.Close()
+                    con3.Close()
+                End Try
                 ik = ik + 1
                 xlWs.Cells(ik, 3) = "Pcs."
                 xlWs.Cells(ik + 1, 3) = "Area"
@@ -248,6 +254,7 @@ Partial Public Class StockReport
                 Dim sql1 = "select distinct(design) from rawstock  where instock=1"
                 Dim cmd1 = New MySqlCommand(sql1, con)
                 Dim dr1 = cmd1.ExecuteReader
+                Try
                 Do While dr1.Read
                     con1.Open()
                     str_B = dr1.GetString(0)
@@ -310,7 +317,12 @@ Partial Public Class StockReport
                     dr11.Close()
                     con1.Close()
                 Loop
-                dr1.Close()
+                Finally
+                    dr1.Close()
+                    con1.Close()
+                    con2.Close()
+                    con3.Close()
+                End Try
                 ik = ik + 1
                 xlWs.Cells(ik, 3) = "Pcs."
                 xlWs.Cells(ik + 1, 3) = "Area"
@@ -335,15 +347,15 @@ Partial Public Class StockReport
                     Else
                         calculateArea(S, "Meter")
                     End If
-                    xlWs.Cells(ik + 1, jk + 4) = cAREA
-                    Ntotal = Ntotal + cAREA
+                    xlWs.Cells(ik + 1, jk + 4) = cAREA * qty(jk)
+                    Ntotal = Ntotal + cAREA * qty(jk)
                     ny = ny + qty(jk)
                 Next
 
                 ik = ik + 3
                 xlWs.Cells(ik, 1) = "Total Pcs."
                 ' Here ny and Ntotal are written as values. Ntotal adds the per-piece area of each
-                ' size once and is not weighted by the piece count.
+                ' size times its piece count.
                 xlWs.Cells(ik, 2) = ny
                 ik = ik + 1
                 xlWs.Cells(ik, 1) = "Total Area"
@@ -389,6 +401,7 @@ Partial Public Class StockReport
                 Dim sql1 = "select distinct(design) from tempstock  where instock=1"
                 Dim cmd1 = New MySqlCommand(sql1, con)
                 Dim dr1 = cmd1.ExecuteReader
+                Try
                 Do While dr1.Read
                     con1.Open()
                     str_B = dr1.GetString(0)
@@ -451,7 +464,12 @@ Partial Public Class StockReport
                     dr11.Close()
                     con1.Close()
                 Loop
-                dr1.Close()
+                Finally
+                    dr1.Close()
+                    con1.Close()
+                    con2.Close()
+                    con3.Close()
+                End Try
                 ik = ik + 1
                 xlWs.Cells(ik, 3) = "Pcs."
                 xlWs.Cells(ik + 1, 3) = "Area"
@@ -473,8 +491,8 @@ Partial Public Class StockReport
                     Else
                         calculateArea(S, "Meter")
                     End If
-                    xlWs.Cells(ik + 1, jk + 4) = cAREA
-                    Ntotal = Ntotal + cAREA
+                    xlWs.Cells(ik + 1, jk + 4) = cAREA * qty(jk)
+                    Ntotal = Ntotal + cAREA * qty(jk)
                     ny = ny + qty(jk)
                 Next
 
