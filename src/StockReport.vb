@@ -177,7 +177,7 @@ Partial Public Class StockReport
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If RadioButton2.Checked = True Then
             Label3.Text = "From"
             Label4.Visible = True
@@ -218,6 +218,7 @@ Partial Public Class StockReport
             Loop
             dr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             If dr IsNot Nothing Then dr.Close()
         End Try
