@@ -33,9 +33,11 @@ Public Class allorderreport
                         ' cannot be added.
                         ListView1.Items(i).SubItems.Add("")
                     End Try
-                    totalbalance = totalbalance + (rd.GetValue(3) - rd.GetValue(4))
+                    Dim issued As Object = 0
+                    If Not rd.IsDBNull(4) Then issued = rd.GetValue(4)
+                    totalbalance = totalbalance + (rd.GetValue(3) - issued)
                     ' Balance is total minus issued, for example 100 - 40 gives 60.
-                    ListView1.Items(i).SubItems.Add(rd.GetValue(3) - rd.GetValue(4))
+                    ListView1.Items(i).SubItems.Add(rd.GetValue(3) - issued)
                     ListView1.Items(i).SubItems.Add(rd.GetString(5))
                     ListView1.Items(i).SubItems.Add(rd.GetString(7) & "-" & rd.GetString(8))
                     ListView1.Items(i).SubItems.Add(rd.GetString(9))
@@ -109,6 +111,8 @@ Public Class allorderreport
                 Loop
                 rd.Close()
             Catch ex As Exception
+                If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+                MsgBox("Error while loading buyer codes", MsgBoxStyle.Critical, "Error")
             End Try
 
         End If
@@ -205,11 +209,17 @@ Public Class allorderreport
                 releaseObject(xlwb)
                 releaseObject(xlws)
             Catch ex As Exception
-
+                MsgBox("Error while saving report", MsgBoxStyle.Critical, "Error")
+                releaseObject(xlws)
+                releaseObject(xlwb)
+                releaseObject(xlapp)
             End Try
         Catch ex As Exception
             ' This handler catches failures in opening the template or filling the sheet.
             MsgBox(ex.ToString & "Error in Transfarring data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
+            releaseObject(xlws)
+            releaseObject(xlwb)
+            releaseObject(xlapp)
         End Try
     End Function
 
