@@ -83,6 +83,7 @@ Module components
         Try
             FileOpen(1, (Application.StartupPath & "\data\dataconfig.ini"), OpenMode.Input)
             Input(1, config)
+            FileClose(1)
         Catch ex As Exception
             MsgBox("Data Configuration File Error! Program Terminated " & Err.Description)
             End
@@ -95,6 +96,7 @@ Module components
             ' This Open only checks that the file can be reached. con11 then becomes a new,
             ' unopened connection with the same string.
             con11.Open()
+            con11.Close()
             con11 = New System.Data.OleDb.OleDbConnection()
             con11.ConnectionString = connectStr
         Catch ex As Exception
@@ -182,6 +184,7 @@ Module components
             db = "Carpet_" & CompanyID
         End If
 
+        If con IsNot Nothing Then con.Close()
         con = New MySqlConnection
         con.ConnectionString = "database=" & db & "; data source=" & ServerAddress & ";user id=root ;password=YOUR_DB_PASSWORD;"
 
@@ -239,7 +242,7 @@ Module components
         If bIsExists Then
             Return strLength & "X" & strBreath
         Else
-            Return strLength
+            Return strSize
         End If
     End Function
     ''' <summary>
@@ -528,6 +531,7 @@ Module components
                     cLENGTH = strB
                     cBREADTH = strC
                     cAREA = Format((cLENGTH * cBREADTH) / 1296, "0.00")
+                    rAREA = cAREA
                     calculateArea = True
                 ElseIf calculatein = "Yard2" Then
                     strB = Int(strIMPR)
@@ -568,9 +572,9 @@ Module components
                     NBX = FinalNumberInteger \ 10
 
                     If NBX = 8 Then
-                        strALmd = 0.08
+                        strALmd = "08"
                     ElseIf NBX = 9 Then
-                        strALmd = 0.09
+                        strALmd = "09"
                     Else
                         NBX = Format(NBX, "00")
                     End If
@@ -601,6 +605,7 @@ Module components
                     cLENGTH = strB
                     cBREADTH = strC
                     cAREA = Format(((cLENGTH * cBREADTH) / 1296), "0.00")
+                    rAREA = cAREA
                     calculateArea = True
                 ElseIf calculatein = "Yardnm" Then
                     strB = Int(strIMPR)
@@ -636,7 +641,7 @@ Module components
                     Next
                     If strW = "" Then strW = "00"
                     If strWSYG = "" Then strWSYG = "0"
-                    intLn = CInt(strW)
+                    intLn = CInt(strW) * 100
 
                     intD = intLn \ 625
                     intD = Format(intD, "0")
@@ -1289,7 +1294,7 @@ L0:
             Return CISUsers.Section.ContractorsList
         ElseIf str = "BuyerList".ToLower Then
             Return CISUsers.Section.BuyersList
-        ElseIf str = " FinisherList".ToLower Then
+        ElseIf str = "FinisherList".ToLower Then
             Return CISUsers.Section.FinisherList
         ElseIf str = "ReceiveCarpet".ToLower Then
             Return CISUsers.Section.ReceiveCarpet
@@ -1422,6 +1427,7 @@ L0:
             db = "Carpet_" & compID
         End If
 
+        If con IsNot Nothing Then con.Close()
         con = New MySqlConnection
         con.ConnectionString = "database=" & db & "; data source=" & ServerAddress & ";user id=root ;password=YOUR_DB_PASSWORD;"
 
