@@ -65,9 +65,10 @@ Public Class createCollection
             cmd3.ExecuteNonQuery()
             MsgBox("Collection Successfully Created", MsgBoxStyle.Information, "Success")
         Catch ex As Exception
+            MsgBox("Collection could not be saved: " & ex.Message, MsgBoxStyle.Critical, "Error!")
         End Try
-        ' The list reloads whether or not the insert succeeded, so a failed save looks like a
-        ' silent no-op.
+        ' The list reloads whether or not the insert succeeded; a failed insert shows its error
+        ' first.
         loadCollectionInList()
 end1:
     End Function
@@ -322,6 +323,7 @@ kkk:
                 End If
             Next
         Catch ex As Exception
+            MsgBox("Collection could not be deleted: " & ex.Message, MsgBoxStyle.Critical, "Error!")
         End Try
         loadCollectionInList()
 finalize:
@@ -356,6 +358,7 @@ finalize:
             MsgBox("Collection Successfully Updated", MsgBoxStyle.Information, "Success !")
 
         Catch ex As Exception
+            MsgBox("Collection could not be updated: " & ex.Message, MsgBoxStyle.Critical, "Error!")
         End Try
         ' The panel closes and the list reloads even if the update threw, so the user sees the
         ' current stored values.
