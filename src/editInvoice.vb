@@ -15,21 +15,22 @@ Public Class editInvoice
 
     ''' <summary>
     ''' Fills the packing list combo and its autocomplete list with each distinct invoiceno. Any
-    ''' error is swallowed, leaving whatever was read so far.
+    ''' error is reported, leaving whatever was read so far.
     ''' </summary>
     Public Function loadInvoiceNo() As Boolean
         Try
             cmbInvoiceNo.Items.Clear()
             Dim query As String = "select distinct(invoiceno) from invoice"
             Dim cmd As MySqlCommand = New MySqlCommand(query, con)
-            Dim reader As MySqlDataReader = cmd.ExecuteReader
+            Using reader As MySqlDataReader = cmd.ExecuteReader
             Do While (reader.Read)
                 cmbInvoiceNo.Items.Add(reader.GetString(0))
                 cmbInvoiceNo.AutoCompleteCustomSource.Add(reader.GetString(0))
             Loop
             ' The reader must be closed before the shared connection can run another command.
-            reader.Close()
+            End Using
         Catch ex As Exception
+            MsgBox("Error while load data: " & ex.Message, vbExclamation, "Error")
         End Try
     End Function
 
@@ -46,9 +47,9 @@ Public Class editInvoice
                 Dim query As String = "select * from invoice where invoiceno=@invoiceno"
                 Dim cmd As MySqlCommand = New MySqlCommand(query, con)
                 cmd.Parameters.AddWithValue("@invoiceno", cmbInvoiceNo.Text)
-                ' GetString raises on a NULL column. The empty Catch then ends the load at that
-                ' row, so the grid shows only the rows before it.
-                Dim reader As MySqlDataReader = cmd.ExecuteReader
+                ' GetString raises on a NULL column. The Catch then reports it and ends the load
+                ' at that row, so the grid shows only the rows before it.
+                Using reader As MySqlDataReader = cmd.ExecuteReader
                 Do While (reader.Read)
                     ' Column 0 is not shown. Columns 1 to 13 fill the item text and subitems 1 to
                     ' 12, matching the thirteen grid headers in order.
@@ -67,8 +68,9 @@ Public Class editInvoice
                     listviewInvoice.Items(i).SubItems.Add(reader.GetString(13))
                     i += 1
                 Loop
-                reader.Close()
+                End Using
             Catch ex As Exception
+                MsgBox("Error while load data: " & ex.Message, vbExclamation, "Error")
             End Try
         End If
 
@@ -111,6 +113,8 @@ Public Class editInvoice
             MsgBox("There are no any record to update!", MsgBoxStyle.Exclamation, "Blank fileds")
         ElseIf (cmbInvoiceNo.Text = Nothing) Then
             MsgBox("There are some blank fields!", MsgBoxStyle.Exclamation, "Blank fileds")
+        ElseIf (listviewInvoice.SelectedIndices.Count = 0) Then
+            MsgBox("Please select a record to update!", MsgBoxStyle.Exclamation, "No selection")
         ElseIf (MsgBox("Are you sure to update record", vbYesNo) = vbNo) Then
             Exit Function
         Else
@@ -166,7 +170,7 @@ Public Class editInvoice
             Dim query As String = "select * from invoice where invoiceno=@invoiceno"
             Dim cmd As MySqlCommand = New MySqlCommand(query, con)
             cmd.Parameters.AddWithValue("@invoiceno", cmbInvoiceNo.Text)
-            Dim reader As MySqlDataReader = cmd.ExecuteReader
+            Using reader As MySqlDataReader = cmd.ExecuteReader
             Do While (reader.Read)
                 listviewInvoice.Items.Add(reader.GetString(1))
                 listviewInvoice.Items(i).SubItems.Add(reader.GetString(2))
@@ -183,9 +187,9 @@ Public Class editInvoice
                 listviewInvoice.Items(i).SubItems.Add(reader.GetString(13))
                 i += 1
             Loop
-            reader.Close()
+            End Using
         Catch ex As Exception
-
+            MsgBox("Error while load data: " & ex.Message, vbExclamation, "Error")
         End Try
 
     End Function
@@ -218,20 +222,25 @@ Public Class editInvoice
             MsgBox("There are no any record to delete!", MsgBoxStyle.Exclamation, "Blank fileds")
         ElseIf (cmbInvoiceNo.Text = Nothing) Then
             MsgBox("There are some blank fields!", MsgBoxStyle.Exclamation, "Blank fileds")
+        ElseIf (listviewInvoice.SelectedIndices.Count = 0) Then
+            MsgBox("Please select a record to delete!", MsgBoxStyle.Exclamation, "No selection")
         ElseIf (MsgBox("Are you sure to delete record", vbYesNo) = vbNo) Then
             Exit Function
         Else
             Try
-                ' Matches on invoiceno plus five grid values. Area and the weights are not
-                ' compared, so every row in the list that shares these five values is deleted.
-                Dim query As String = "delete from invoice where invoiceno=@invoiceno and NoOfPcs=@NoOfPcs and NoOfBale=@NoOfBale and Amount=@Amount and ByrCode=@ByrCode and OrderNo=@OrderNo "
+                ' Matches on invoiceno plus the same eight grid values the update compares, so
+                ' every row in the list that shares these eight values is deleted.
+                Dim query As String = "delete from invoice where invoiceno=@invoiceno and NoOfPcs=@NoOfPcs and NoOfBale=@NoOfBale and Area=@Area and Amount=@Amount and ByrCode=@ByrCode and OrderNo=@OrderNo and Gwgt=@Gwgt and Nwgt=@Nwgt "
                 Dim cmd As MySqlCommand = New MySqlCommand(query, con)
                 cmd.Parameters.AddWithValue("@invoiceno", cmbInvoiceNo.Text)
                 cmd.Parameters.AddWithValue("@NoOfPcs", listviewInvoice.Items(i).Text)
                 cmd.Parameters.AddWithValue("@NoOfBale", listviewInvoice.Items(i).SubItems(1).Text)
+                cmd.Parameters.AddWithValue("@Area", listviewInvoice.Items(i).SubItems(2).Text)
                 cmd.Parameters.AddWithValue("@Amount", listviewInvoice.Items(i).SubItems(3).Text)
                 cmd.Parameters.AddWithValue("@ByrCode", listviewInvoice.Items(i).SubItems(4).Text)
                 cmd.Parameters.AddWithValue("@OrderNo", listviewInvoice.Items(i).SubItems(5).Text)
+                cmd.Parameters.AddWithValue("@Gwgt", listviewInvoice.Items(i).SubItems(6).Text)
+                cmd.Parameters.AddWithValue("@Nwgt", listviewInvoice.Items(i).SubItems(7).Text)
                 cmd.ExecuteNonQuery()
                 loaddata_list()
                 MsgBox("Record Deleted successfully", vbInformation, "Deleted")
