@@ -2,8 +2,8 @@ Imports MySql.Data.MySqlClient
 Public Class editPackingGeneral
     ''' <summary>
     ''' Set by the For Each in listviewGeneral_SelectedIndexChanged, so it holds the last selected
-    ''' row position; update and delete use it to find the row. It starts at 0, so with no selection
-    ''' yet the first row is used.
+    ''' row position; update and delete use it to find the row. It starts at 0, but update and
+    ''' delete require a current selection before using it.
     ''' </summary>
     Dim index As ListView.SelectedIndexCollection
     Dim i As Integer
@@ -35,9 +35,12 @@ Public Class editPackingGeneral
                 listviewGeneral.Items(count).SubItems.Add(readerq.GetString(6))
                 listviewGeneral.Items(count).SubItems.Add(readerq.GetString(7))
                 listviewGeneral.Items(count).SubItems.Add(readerq.GetString(8))
-                ' Unlike loaddata_list, a failure reading column 9 ends the loop here, leaving
-                ' only the rows read so far.
-                listviewGeneral.Items(count).SubItems.Add(readerq.GetString(9))
+                ' As in loaddata_list, column 9 is read separately so a failure there still keeps
+                ' the row, with eight subitems.
+                Try
+                    listviewGeneral.Items(count).SubItems.Add(readerq.GetString(9))
+                Catch ex As Exception
+                End Try
                 count += 1
             End While
             readerq.Close()
@@ -52,12 +55,13 @@ Public Class editPackingGeneral
         loadPackingListNo()
     End Sub
     Function loadPackingListNo() As Boolean
-        ' Any error leaves the combo partly or wholly empty with no message.
+        ' Any error leaves the combo partly or wholly empty and shows a message.
+        Dim readerq As MySqlDataReader = Nothing
         Try
             cmbPackingListNo.Items.Clear()
             Dim selectQry As String = "select distinct(PackingListNo) from packinggeneral"
             Dim seleccmd As New MySqlCommand(selectQry, con)
-            Dim readerq As MySqlDataReader = seleccmd.ExecuteReader
+            readerq = seleccmd.ExecuteReader
             While readerq.Read
                 cmbPackingListNo.Items.Add(readerq.GetString(0))
                 ' AutoCompleteCustomSource is never cleared, so calling this again would add
@@ -66,7 +70,8 @@ Public Class editPackingGeneral
             End While
             readerq.Close()
         Catch ex As Exception
-
+            If readerq IsNot Nothing Then readerq.Close()
+            MsgBox("Error while loading Packing List no", MsgBoxStyle.Exclamation, "Error")
         End Try
     End Function
 
@@ -109,6 +114,9 @@ Public Class editPackingGeneral
             Exit Function
         ElseIf (cmbPackingListNo.Text = Nothing) Then
             MsgBox("There are some blank fields!", MsgBoxStyle.Exclamation, "Blank fileds")
+            Exit Function
+        ElseIf listviewGeneral.SelectedIndices.Count = 0 Then
+            MsgBox("Please select a record to update!", MsgBoxStyle.Exclamation, "No selection")
             Exit Function
         Else
             Dim chk As Integer = MsgBox("Are you sure to update record", MsgBoxStyle.YesNo)
@@ -209,6 +217,9 @@ Public Class editPackingGeneral
             Exit Function
         ElseIf (cmbPackingListNo.Text = Nothing) Then
             MsgBox("There are some blank fields!", MsgBoxStyle.Exclamation, "Blank fileds")
+            Exit Function
+        ElseIf listviewGeneral.SelectedIndices.Count = 0 Then
+            MsgBox("Please select a record to delete!", MsgBoxStyle.Exclamation, "No selection")
             Exit Function
         Else
             Dim chk1 As Integer = MsgBox("Are you sure to delete record", MsgBoxStyle.YesNo)
