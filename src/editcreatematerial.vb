@@ -27,8 +27,7 @@ Public Class Editcreatematerial
             Dim query As String
             query = "select * from materials"
             Dim cmd As MySqlCommand = New MySqlCommand(query, con)
-            Dim read As MySqlDataReader
-            read = cmd.ExecuteReader
+            Using read As MySqlDataReader = cmd.ExecuteReader
             Dim i As Integer
             i = 0
             While read.Read
@@ -51,8 +50,9 @@ Public Class Editcreatematerial
                 ListView1.Items(i).SubItems.Add(read.GetValue(8))
                 i += 1
             End While
-            read.Close()
+            End Using
         Catch ex As Exception
+            MsgBox("Error while loading data", MsgBoxStyle.Critical, "Error")
         End Try
     End Function
 
@@ -60,7 +60,7 @@ Public Class Editcreatematerial
         FadeClose(Me)
     End Sub
     Public Function update_Data() As Boolean
-        If (ListView1.Items.Count = 0) Then
+        If (ListView1.SelectedIndices.Count = 0) Then
 
             MsgBox(" There are No data selected for update!", MsgBoxStyle.Exclamation, "Blank Fields")
         Else
@@ -112,11 +112,13 @@ Public Class Editcreatematerial
                     AddUpdateParameters(Updatecmd, mat)
                     Updatecmd.ExecuteNonQuery()
                 End If
+                SetCompanyDbData()
                 load_Data()
                 clear()
                 MsgBox("Data updated", MsgBoxStyle.Information, "Updated")
             Catch ex As Exception
                 MsgBox("Error while update data", MsgBoxStyle.Critical, "Error")
+                SetCompanyDbData()
             End Try
         End If
     End Function
@@ -158,8 +160,8 @@ Public Class Editcreatematerial
         If (ListView1.Items.Count = 0) Then
             MsgBox(" There are No data selected for Delete!", MsgBoxStyle.Exclamation, "Blank Fields")
         Else
-            ' This check needs a quantity whatever RadioButton1 shows.
-            If (txtmat.Text = Nothing Or txtqnty.Text = Nothing) Then
+            ' This check needs a quantity only when RadioButton1 shows it.
+            If (txtmat.Text = Nothing Or (RadioButton1.Checked = True And txtqnty.Text = Nothing)) Then
 
                 MsgBox("No data selected for delete or some data are blank!", MsgBoxStyle.Exclamation, "Blank Fields")
                 Exit Function
