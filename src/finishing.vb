@@ -61,7 +61,7 @@ Public Class finishing
         Catch ex As Exception
             MsgBox("Error in Loading Work.", MsgBoxStyle.Critical, "Error")
         Finally
-            re.Close()
+            If re IsNot Nothing Then re.Close()
         End Try
     End Function
     ''' <summary>
@@ -102,7 +102,7 @@ Public Class finishing
         Catch ex As Exception
 
         Finally
-            re.Close()
+            If re IsNot Nothing Then re.Close()
         End Try
 
     End Function
@@ -115,17 +115,19 @@ Public Class finishing
         Dim cmd As New MySqlCommand, re As MySqlDataReader
         ' These controls stay disabled until bgFinishing_RunWorkerCompleted turns them back on. A
         ' new control that must wait for the analysis belongs in both lists.
-        btnIssue.Enabled = False
-        btnPrintChallan.Enabled = False
-        btnSendToStock.Enabled = False
-        btnShowData.Enabled = False
-        btnClose.Enabled = False
-        btnPrint.Enabled = False
-        btnMoveTo.Enabled = False
-        btnFinisherList.Enabled = False
-        btnCreateNew.Enabled = False
-        btnFinishingDetails.Enabled = False
-        cmbFinishingType.Enabled = False
+        Me.Invoke(New MethodInvoker(Sub()
+                                        btnIssue.Enabled = False
+                                        btnPrintChallan.Enabled = False
+                                        btnSendToStock.Enabled = False
+                                        btnShowData.Enabled = False
+                                        btnClose.Enabled = False
+                                        btnPrint.Enabled = False
+                                        btnMoveTo.Enabled = False
+                                        btnFinisherList.Enabled = False
+                                        btnCreateNew.Enabled = False
+                                        btnFinishingDetails.Enabled = False
+                                        cmbFinishingType.Enabled = False
+                                    End Sub))
         Try
             Dim str As String = "select tablename from finishingtype"
             Dim cmd1 As MySqlCommand = New MySqlCommand(str, con)
@@ -273,7 +275,7 @@ Public Class finishing
             MsgBox("Error in Loading Data.", MsgBoxStyle.Critical, "Error")
         Finally
             dr.Close()
-            dr1.Close()
+            If dr1 IsNot Nothing Then dr1.Close()
         End Try
     End Function
     ''' <summary>
@@ -342,7 +344,7 @@ Public Class finishing
     ''' it.
     ''' </summary>
     Private Sub btnShowData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowData.Click
-        bgLoadData.RunWorkerAsync()
+        If Not bgLoadData.IsBusy Then bgLoadData.RunWorkerAsync()
         btnShowData.Enabled = False
         btnShowData.Text = "Wait..."
         cbRemarks.Checked = False
@@ -419,8 +421,11 @@ Public Class finishing
             lblContact.Text = "Contact : " & re.GetString(9)
             re.Close()
         Catch ex As Exception
+            lblName.Text = "Name : "
+            lblBranch.Text = "Branch : "
+            lblContact.Text = "Contact : "
         Finally
-            re.Close()
+            If re IsNot Nothing Then re.Close()
         End Try
     End Sub
     Dim tablNamFinishing As String
@@ -488,7 +493,7 @@ Public Class finishing
             issueCarpetFinishing()
         End If
         ' Reloads the list so that issued carpets (now instock='0') drop out of the view.
-        bgLoadData.RunWorkerAsync()
+        If Not bgLoadData.IsBusy Then bgLoadData.RunWorkerAsync()
         cmbFinisherId.Text = ""
         txtChallanNo.Text = ""
         rates.Text = ""
@@ -538,6 +543,7 @@ Public Class finishing
         ' tableName must name the source stock table before the loop, because the update below
         ' uses it.
         tablNam()
+        trans = Nothing
         Try
             For i = 0 To ListView2.Items.Count - 1
                 If ListView2.Items(i).Checked = True Then
@@ -549,7 +555,7 @@ Public Class finishing
                     Dim updCmd As MySqlCommand = New MySqlCommand(str, con, trans)
                     updCmd.Parameters.AddWithValue("@baleno", ListView2.Items(i).SubItems(1).Text)
                     updCmd.ExecuteNonQuery()
-                    Dim fstr As String = "insert into " & tableNam & " values(@osno, @fid, @baleno, @len, @remarks, @dat, @rate,@challan)"
+                    Dim fstr As String = "insert into " & tableNam & "(osno,id,baleno,instock,len,remarks,issuedat,rate1,challan) values(@osno, @fid, @baleno, '1', @len, @remarks, @dat, @rate,@challan)"
                     Dim cmd As MySqlCommand = New MySqlCommand(fstr, con, trans)
                     cmd.Parameters.AddWithValue("@osno", ListView2.Items(i).Text)
                     cmd.Parameters.AddWithValue("@fid", cmbFinisherId.Text)
@@ -562,10 +568,15 @@ Public Class finishing
                     cmd.Parameters.AddWithValue("@challan", txtChallanNo.Text)
                     cmd.ExecuteNonQuery()
                     trans.Commit()
+                    trans = Nothing
                 End If
             Next
             MsgBox("Stock(s) issued to " + wrk + " Successfully.", MsgBoxStyle.Information, "Stock(s) Issued")
         Catch ex As Exception
+            If trans IsNot Nothing Then
+                trans.Rollback()
+                trans = Nothing
+            End If
             MsgBox("Error in Issue Carpet.", MsgBoxStyle.Critical, "Error")
         End Try
     End Function
@@ -608,6 +619,7 @@ Public Class finishing
             Exit Function
         End If
         tablNam()
+        trans = Nothing
         Try
             For i = 0 To ListView2.Items.Count - 1
                 If ListView2.Items(i).Checked = True Then
@@ -630,10 +642,15 @@ Public Class finishing
                     cmd.Parameters.AddWithValue("@rate", rates.Text)
                     cmd.ExecuteNonQuery()
                     trans.Commit()
+                    trans = Nothing
                 End If
             Next
             MsgBox("Stock(s) issued to " + wrk + " Successfully.", MsgBoxStyle.Information, "Stock(s) Issued")
         Catch ex As Exception
+            If trans IsNot Nothing Then
+                trans.Rollback()
+                trans = Nothing
+            End If
             MsgBox("Error in Issue Carpet.", MsgBoxStyle.Critical, "Error")
         End Try
     End Function
@@ -650,7 +667,7 @@ Public Class finishing
         If boolRmrks = True Then
             txtRemarks.Text = ""
             Dim selected As ListView.SelectedIndexCollection = ListView2.SelectedIndices
-            If (cmbFinishingType.Text = "Raw Stock") And (cmbFinishingType.Text = "Temp Stock") And (cmbFinishingType.Text = "Finished Stock") Then
+            If (cmbFinishingType.Text = "Raw Stock") Or (cmbFinishingType.Text = "Temp Stock") Or (cmbFinishingType.Text = "Finished Stock") Then
                 For Each index In selected
                     txtRemarks.Text = ListView2.Items(index).SubItems(9).Text
                 Next
@@ -663,7 +680,7 @@ Public Class finishing
     End Sub
     Private Sub txtRemarks_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            If (cmbFinishingType.Text = "Raw Stock") And (cmbFinishingType.Text = "Temp Stock") And (cmbFinishingType.Text = "Finished Stock") Then
+            If (cmbFinishingType.Text = "Raw Stock") Or (cmbFinishingType.Text = "Temp Stock") Or (cmbFinishingType.Text = "Finished Stock") Then
                 ListView2.Items(index).SubItems(9).Text = txtRemarks.Text
             Else
                 ListView2.Items(index).SubItems(5).Text = txtRemarks.Text
@@ -700,10 +717,13 @@ Public Class finishing
         ' table it is already in.
         If cmbFinishingType.Text = "Raw Stock" Then
             rbRawStock.Enabled = False
+            rbRawStock.Checked = False
         ElseIf cmbFinishingType.Text = "Finished Stock" Then
             rbFinishedStock.Enabled = False
+            rbFinishedStock.Checked = False
         ElseIf cmbFinishingType.Text = "Temp Stock" Then
             rbTempStock.Enabled = False
+            rbTempStock.Checked = False
         End If
         PanelSendTo.Visible = True
     End Sub
@@ -712,7 +732,7 @@ Public Class finishing
     End Sub
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
         sendToStock()
-        bgLoadData.RunWorkerAsync()
+        If Not bgLoadData.IsBusy Then bgLoadData.RunWorkerAsync()
     End Sub
     ''' <summary>
     ''' Sends checked carpets to the stock table chosen by the radio buttons. From a stock view it
@@ -1055,7 +1075,7 @@ Public Class finishing
             Next
             ' Reload and the success message run only when every checked carpet was handled
             ' without an error.
-            bgLoadData.RunWorkerAsync()
+            If Not bgLoadData.IsBusy Then bgLoadData.RunWorkerAsync()
             MsgBox("Select Carpet(s) Have Been Transferred Successfully.", MsgBoxStyle.Information, "Carpet(s) Transferred")
         Catch ex As Exception
             MsgBox("Error in Transfarring Stock", MsgBoxStyle.Critical, "Error")
@@ -1065,8 +1085,10 @@ Public Class finishing
     ''' Hides the list while showDataBy rebuilds it. bgLoadData_RunWorkerCompleted shows it again.
     ''' </summary>
     Private Sub bgLoadData_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgLoadData.DoWork
-        ListView2.Visible = False
-        showDataBy()
+        Me.Invoke(New MethodInvoker(Sub()
+                                        ListView2.Visible = False
+                                        showDataBy()
+                                    End Sub))
     End Sub
     ''' <summary>
     ''' Restores the Show Data button that btnShowData_Click disabled and relabelled.
