@@ -60,6 +60,7 @@ Partial Public Class finishingProcess
                 sqls = "select * from finishingrate "
                 Dim cmdo As New MySqlCommand(sqls, con)
                 Dim rdo As MySqlDataReader = cmdo.ExecuteReader
+                Try
                 While rdo.Read
                     qulty = rdo.GetString(1)
                     fil_rate = rdo.GetString(2)
@@ -71,11 +72,14 @@ Partial Public Class finishingProcess
                         Exit While
                     End If
                 End While
+                Finally
                 rdo.Close()
+                End Try
             Else
                 sqls = "select * from finisherrate "
                 Dim cmdo As New MySqlCommand(sqls, con)
                 Dim rdo As MySqlDataReader = cmdo.ExecuteReader
+                Try
                 While rdo.Read
                     qulty = rdo.GetString(1)
                     fil_rate = rdo.GetString(2)
@@ -88,7 +92,9 @@ Partial Public Class finishingProcess
                         Exit While
                     End If
                 End While
+                Finally
                 rdo.Close()
+                End Try
             End If
 
             If Fofrcompt = 0 And Me.FinsgRat.Checked Then
@@ -151,7 +157,7 @@ Partial Public Class finishingProcess
 
             ' TextBox7 must hold a whole number. It must be above zero and no more than the rows
             ' in lishMain.
-            qcount = TextBox7.Text
+            Integer.TryParse(TextBox7.Text, qcount)
 
             If qcount <= 0 Then
                 MsgBox("Check qnty", MsgBoxStyle.OkOnly, Nothing)
@@ -189,6 +195,8 @@ Partial Public Class finishingProcess
         Catch ex As Exception
 
         End Try
+
+        If ls_count < 0 Then Exit Sub
 
         ' BINDING and KHATTI keep the chosen length type in column 12. Other types that fall
         ' through store "-".
@@ -259,6 +267,7 @@ Partial Public Class finishingProcess
         End Try
         If Me.cmblenopt.Visible = True Then
             sprat_len_bre()
+            sumColumn7()
         End If
         Me.ComboBox1.Focus()
     End Sub
@@ -290,7 +299,9 @@ Partial Public Class finishingProcess
         picname = quality & "_" & color & "_" & design
         ' A missing or unreadable image leaves the current picture in place.
         Try
+            Dim oldImg As Image = PictureBox2.Image
             PictureBox2.Image = Image.FromFile(GetImageDir() & picname & ".img")
+            If oldImg IsNot Nothing Then oldImg.Dispose()
         Catch ex As Exception
 
         End Try
@@ -306,7 +317,10 @@ Partial Public Class finishingProcess
     ''' </summary>
     Public Function remove_list() As Boolean
         indexlistview1 = ListView1.SelectedIndices
-        For Each indexoflist In indexlistview1
+        Dim selidx(indexlistview1.Count - 1) As Integer
+        indexlistview1.CopyTo(selidx, 0)
+        Array.Reverse(selidx)
+        For Each indexoflist In selidx
             If ListView1.Items.Item(indexoflist).Selected = True Then
                 ' Rows with no area are removed without touching the total.
                 If ListView1.Items(indexoflist).SubItems(7).Text = Nothing Or ListView1.Items(indexoflist).SubItems(7).Text = "" Then
@@ -457,7 +471,10 @@ Partial Public Class finishingProcess
     ''' </summary>
     Public Function remove_rec_list() As Boolean
         indexlistview2 = ListView2.SelectedIndices
-        For Each indexofreclist In indexlistview2
+        Dim selrec(indexlistview2.Count - 1) As Integer
+        indexlistview2.CopyTo(selrec, 0)
+        Array.Reverse(selrec)
+        For Each indexofreclist In selrec
             If ListView2.Items.Item(indexofreclist).Selected = True Then
                 ListView2.Items.RemoveAt(indexofreclist)
                 Label32.Text = Label32.Text - 1
