@@ -14,9 +14,8 @@ Partial Public Class finishingProcess
 
         ComboBox2.Text = ""
         ' This must run first because it adds the row and sets TextBox3 from the stock size, which
-        ' the parsing below reads. Column 7 is then rewritten after Label36 has already been
-        ' totalled.
-        show_to_issue_carpet_dclick()
+        ' the parsing below reads. Column 7 is then rewritten and Label36 is totalled again.
+        If Not show_to_issue_carpet_dclick() Then Exit Sub
         If fi_type = "BINDING" Then
             l = TextBox3.Text
             ' The size is split at the 'x', and if more than one 'x' appears the last one wins.
@@ -27,6 +26,7 @@ Partial Public Class finishingProcess
                     hs = Mid(l, i + 1, l.Length)
                 End If
             Next
+            If b Is Nothing Then Exit Sub
             x = 0
             For c = 1 To b.Length
                 If Mid(b, c, 1) = "." Then
@@ -45,11 +45,11 @@ Partial Public Class finishingProcess
                 End If
             Next
 
-            ' h has not been set yet, so this runs only while w is still zero, such as when the
-            ' width had no '.'. Both sides are then taken as whole numbers, and the loop below can
-            ' still replace h.
-            If h = 0 And w = 0 Then
-                h = hs
+            ' h starts from the length text as a whole number, and the loop below can still
+            ' replace it. w is taken from the width text only while it is still zero, such as
+            ' when the width had no '.'.
+            h = hs
+            If w = 0 Then
                 w = b
             End If
             For c = 1 To hs.Length
@@ -98,6 +98,7 @@ Partial Public Class finishingProcess
 
                     ListView1.Items(selindx1 - 1).SubItems(7).Text = ans1
                 End If
+                sumColumn7()
 
             End If
 
@@ -115,6 +116,7 @@ Partial Public Class finishingProcess
                     hs1 = Mid(l1, i1 + 1, l1.Length)
                 End If
             Next
+            If b1 Is Nothing Then Exit Sub
             x1 = 0
             For c1 = 1 To b1.Length
                 If Mid(b1, c1, 1) = "." Then
@@ -130,8 +132,8 @@ Partial Public Class finishingProcess
                 End If
             Next
 
-            If h1 = 0 And w1 = 0 Then
-                h1 = hs1
+            h1 = hs1
+            If w1 = 0 Then
                 w1 = b1
             End If
             For c1 = 1 To hs1.Length
@@ -176,6 +178,7 @@ Partial Public Class finishingProcess
 
                     ListView1.Items(selindx1 - 1).SubItems(7).Text = ans1
                 End If
+                sumColumn7()
 
             End If
 
@@ -197,7 +200,8 @@ Partial Public Class finishingProcess
             End If
         End If
 
-        ' Any exception inside ends the method silently and skips the remaining steps.
+        show_to_issue_carpet_dclick = True
+        ' Any exception inside is shown to the user and skips the remaining steps.
         Try
             Dim selewt1, aa1 As Integer
             ' After each For Each, idclick holds the last selected index, so only that carpet is
@@ -303,6 +307,7 @@ Partial Public Class finishingProcess
                 ' Only one reader can be open per connection, so it is closed before the next
                 ' command. If several rate rows match, the last one read is kept.
                 dr = scmd.ExecuteReader
+                Try
                 Do While dr.Read
 
                     If CheckBox2.Checked = False Then
@@ -314,7 +319,9 @@ Partial Public Class finishingProcess
                     End If
 
                 Loop
-                dr.Close()
+                Finally
+                    dr.Close()
+                End Try
             Next
 
 
@@ -347,7 +354,24 @@ Partial Public Class finishingProcess
             Label36.Text = Format(sum, "0.00")
 
         Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation)
         End Try
     End Function
+
+    ''' <summary>
+    ''' Totals column 7 into Label36 after an edge length replaced it. Text that will not convert
+    ''' leaves Label36 as it was.
+    ''' </summary>
+    Private Sub sumColumn7()
+        Dim sum As Double
+        sum = 0
+        Try
+            For aa1 As Integer = 0 To ListView1.Items.Count - 1
+                sum += ListView1.Items(aa1).SubItems(7).Text
+            Next
+            Label36.Text = Format(sum, "0.00")
+        Catch ex As Exception
+        End Try
+    End Sub
 
 End Class
