@@ -157,7 +157,7 @@ Partial Public Class finishingProcess
 
                 ' Column 7 must be numeric on every row. Otherwise the conversion throws, the
                 ' Catch swallows it and Label36 keeps its old value. For BINDING and KHATTI this
-                ' total is taken before column 7 is replaced by the edge length below.
+                ' total is taken again after column 7 is replaced by the edge length below.
                 Dim d As Double = 0
                 For s = 0 To ListView1.Items.Count - 1
                     d = d + ListView1.Items(s).SubItems(7).Text
@@ -168,10 +168,9 @@ Partial Public Class finishingProcess
 
             End Try
 
-            ' TextBox3 must contain an x separating width and length. Without one, can stays
-            ' Nothing and can.Length throws outside the Try. The split is made at the last x in
-            ' the text.
-            If fi_type = "BINDING" Then
+            ' TextBox3 must contain an x separating width and length, or no edge length is worked
+            ' out. The split is made at the last x in the text.
+            If fi_type = "BINDING" And InStr(TextBox3.Text, "x", CompareMethod.Text) > 0 Then
                 Dim txt As String = TextBox3.Text
                 Dim f As Decimal
                 Dim can As String
@@ -203,10 +202,10 @@ Partial Public Class finishingProcess
                     End If
                 Next
 
-                ' f is still 0 at this point, so this only depends on the width. When the width
-                ' has no dot, both parts are converted as plain numbers.
-                If f = 0 And clf = 0 Then
-                    f = CDec(ri)
+                ' The length is first converted as a plain number, and a dotted length is redone
+                ' below. When the width has no dot, it is converted as a plain number too.
+                f = CDec(ri)
+                If clf = 0 Then
                     clf = CDec(can)
                 End If
                 For l2 As Integer = 1 To ri.Length
@@ -246,9 +245,10 @@ Partial Public Class finishingProcess
                         nl = 2 * clf + 2 * f
                         ListView1.Items(se - 1).SubItems(7).Text = nl
                     End If
+                    sumColumn7()
                 End If
 
-            ElseIf fi_type = "KHATTI" Then
+            ElseIf fi_type = "KHATTI" And InStr(TextBox3.Text, "x", CompareMethod.Text) > 0 Then
                 Dim txt As String = TextBox3.Text
                 Dim f As Decimal
                 Dim can As String
@@ -277,8 +277,8 @@ Partial Public Class finishingProcess
                     End If
                 Next
 
-                If f = 0 And clf = 0 Then
-                    f = CDec(ri)
+                f = CDec(ri)
+                If clf = 0 Then
                     clf = CDec(can)
                 End If
                 For i As Integer = 1 To ri.Length
@@ -315,12 +315,13 @@ Partial Public Class finishingProcess
                         nl = 2 * clf + 2 * f
                         ListView1.Items(se - 1).SubItems(7).Text = nl
                     End If
+                    sumColumn7()
                 End If
             End If
             ' Removing the top row moves the next carpet to index 0 for the next pass. This is
             ' outside the Try, so it runs even when the pass above failed. A duplicate exits
             ' before reaching it, so that carpet stays on top.
-            lishMain.Items.RemoveAt(0)
+            If lishMain.Items.Count > 0 Then lishMain.Items.RemoveAt(0)
         Next
 
     End Function
