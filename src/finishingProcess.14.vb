@@ -84,6 +84,7 @@ Partial Public Class finishingProcess
             cmd1 = New MySqlCommand(str, con)
             cmd1.Parameters.AddWithValue("@issuedat", lstFrnostk(cnt1))
             rs4 = cmd1.ExecuteReader
+            Try
             While rs4.Read
                 baleNo = ""
                 ListView3.Items.Add(rs4.GetString(6))
@@ -106,9 +107,9 @@ Partial Public Class finishingProcess
                 rs5 = cmd4.ExecuteReader
                 ' A reader is still open on con for the outer rows, and a connection carries only
                 ' one open reader at a time, so the stock lookups run on con1.
-                While rs5.Read
+                If rs5.Read Then
                     pchk = True
-                End While
+                End If
                 ' If rawstock has no row for this bale, finishedstock is read instead.
                 If pchk = False Then
                     rs5.Close()
@@ -116,9 +117,9 @@ Partial Public Class finishingProcess
                     cmd1 = New MySqlCommand(tmp, con1)
                     cmd1.Parameters.AddWithValue("@baleno", baleNo)
                     rs5 = cmd1.ExecuteReader
-                    While rs5.Read
+                    If rs5.Read Then
 
-                    End While
+                    End If
                     pchk = False
                 End If
                 pchk = False
@@ -135,7 +136,7 @@ Partial Public Class finishingProcess
                     rs5.Close()
                     con1.Close()
                 End Try
-
+                cAREA = 0
                 Try
 
                     ' These four types show columns 10 and 11 as stored. Every other type shows
@@ -201,7 +202,9 @@ Partial Public Class finishingProcess
                 tot = tot + 1
 
             End While
+            Finally
             rs4.Close()
+            End Try
         Next
         ' The total row is appended after the data rows at index cnt. tot counts only the data
         ' rows, so it equals cnt at this point.
@@ -289,6 +292,7 @@ Partial Public Class finishingProcess
             cmd1.Parameters.AddWithValue("@id", ComboBox5.Text)
             cmd1.Parameters.AddWithValue("@issuedat", lstFrnostk(cnt1))
             rs4 = cmd1.ExecuteReader
+            Try
             While rs4.Read
                 baleNo = ""
                 ListView3.Items.Add(rs4.GetString(6))
@@ -301,18 +305,18 @@ Partial Public Class finishingProcess
                 cmd4 = New MySqlCommand(tmp, con1)
                 cmd4.Parameters.AddWithValue("@baleno", baleNo)
                 rs5 = cmd4.ExecuteReader
-                While rs5.Read
+                If rs5.Read Then
                     pchk = True
-                End While
+                End If
                 If pchk = False Then
                     rs5.Close()
                     tmp = "select * from finishedstock where baleno=@baleno"
                     cmd1 = New MySqlCommand(tmp, con1)
                     cmd1.Parameters.AddWithValue("@baleno", baleNo)
                     rs5 = cmd1.ExecuteReader
-                    While rs5.Read
+                    If rs5.Read Then
 
-                    End While
+                    End If
                     pchk = False
                 End If
                 pchk = False
@@ -327,7 +331,7 @@ Partial Public Class finishingProcess
                     rs5.Close()
                     con1.Close()
                 End Try
-
+                cAREA = 0
                 Try
 
                     If (ComboBox4.Text = "BINDING") Then
@@ -380,7 +384,9 @@ Partial Public Class finishingProcess
                 cnt = cnt + 1
                 tot = tot + 1
             End While
+            Finally
             rs4.Close()
+            End Try
         Next
         ListView3.Items.Add("")
         ListView3.Items(cnt).BackColor = Color.LightSkyBlue
