@@ -71,6 +71,7 @@ Partial Public Class finishingProcess
             cmd2.Parameters.AddWithValue("@osno", cmbodrno.Text)
             cmd2.Parameters.AddWithValue("@issuedat", allow_date.Item(j))
             reader = cmd2.ExecuteReader
+            Try
             While reader.Read()
                 issueid = ""
                 ' Every column here is read by position from select *. Adding or reordering
@@ -90,9 +91,9 @@ Partial Public Class finishingProcess
                 cmd1 = New MySqlCommand(query1, con1)
                 cmd1.Parameters.AddWithValue("@baleno", issueid)
                 reader1 = cmd1.ExecuteReader
-                While reader1.Read()
+                If reader1.Read() Then
                     alreadyChecked = True
-                End While
+                End If
 
 
                 If alreadyChecked = False Then
@@ -100,9 +101,9 @@ Partial Public Class finishingProcess
                     query1 = "select * from finishedstock where baleno=@baleno"
                     cmd2 = New MySqlCommand(query1, con1)
                     cmd2.Parameters.AddWithValue("@baleno", issueid)
-                    reader1 = cmd1.ExecuteReader
-                    While reader1.Read()
-                    End While
+                    reader1 = cmd2.ExecuteReader
+                    If reader1.Read() Then
+                    End If
                     alreadyChecked = False
                 End If
 
@@ -120,6 +121,7 @@ Partial Public Class finishingProcess
                     reader1.Close()
                     con1.Close()
                 End Try
+                cAREA = 0
                 Try
                     ' Binding, khatti, thokai and repair show columns 10 and 11 as stored. Any
                     ' other process is treated as grey: column 11 is shown, then an area is
@@ -186,7 +188,9 @@ Partial Public Class finishingProcess
                 i = i + 1
                 temp = temp + 1
             End While
+            Finally
             reader.Close()
+            End Try
         Next
         ' Totals row. i now equals the number of data rows, so it indexes the row just added. The
         ' 12 cells match a data row, with the piece count under the bale column.
@@ -267,6 +271,7 @@ Partial Public Class finishingProcess
             cmd2.Parameters.AddWithValue("@id", ComboBox5.Text)
             cmd2.Parameters.AddWithValue("@osno", cmbodrno.Text)
             reader = cmd2.ExecuteReader()
+            Try
             While reader.Read()
                 issueid = ""
                 ListView3.Items.Add(reader.GetString(6)) ' item cd
@@ -279,9 +284,9 @@ Partial Public Class finishingProcess
                 cmd1 = New MySqlCommand(query1, con1)
                 cmd1.Parameters.AddWithValue("@baleno", issueid)
                 reader1 = cmd1.ExecuteReader
-                While reader1.Read()
+                If reader1.Read() Then
                     alreadyChecked = True
-                End While
+                End If
 
 
                 If alreadyChecked = False Then
@@ -289,9 +294,9 @@ Partial Public Class finishingProcess
                     query1 = "select * from finishedstock where baleno=@baleno"
                     cmd2 = New MySqlCommand(query1, con1)
                     cmd2.Parameters.AddWithValue("@baleno", issueid)
-                    reader1 = cmd1.ExecuteReader
-                    While reader1.Read()
-                    End While
+                    reader1 = cmd2.ExecuteReader
+                    If reader1.Read() Then
+                    End If
                     alreadyChecked = False
                 End If
 
@@ -307,6 +312,7 @@ Partial Public Class finishingProcess
                     reader1.Close()
                     con1.Close()
                 End Try
+                cAREA = 0
                 Try
                     If ComboBox4.Text = "BINDING" Then
                         ListView3.Items(i).SubItems.Add(reader.GetString(10))
@@ -363,7 +369,9 @@ Partial Public Class finishingProcess
                 i = i + 1
                 temp = temp + 1
             End While
+            Finally
             reader.Close()
+            End Try
         Next
 
         ListView3.Items.Add("")
@@ -404,7 +412,8 @@ Partial Public Class finishingProcess
     End Sub
     ''' <summary>
     ''' Reads row 0 before the loop, so ListView3 must hold at least one row. Column 2 is lot, 3 is
-    ''' item type and 7 is the value read from column 12.
+    ''' item type and 7 is the value read from column 12. The last row is the totals row and is
+    ''' left out.
     ''' </summary>
     Public Function prnt_sumry()
         Dim sno, i, j As Integer
@@ -413,7 +422,7 @@ Partial Public Class finishingProcess
         Dim x As New List(Of String)
         Dim y As New List(Of String)
         Dim qty As String
-        Dim z As New List(Of Integer)
+        Dim z As New List(Of String)
 
         sno = 0
         Dim tottal As Object = 0
@@ -430,7 +439,7 @@ Partial Public Class finishingProcess
 
         j = 0
         i = 0
-        For sno = 0 To ListView3.Items.Count - 1
+        For sno = 0 To ListView3.Items.Count - 2
             item_code = ListView3.Items(sno).SubItems(2).Text
             colr = ListView3.Items(sno).SubItems(3).Text
             qty = ListView3.Items(sno).SubItems(7).Text
@@ -449,7 +458,7 @@ Partial Public Class finishingProcess
 
         ' item_code, colr and qty still hold the last row's values here, so only rows equal to the
         ' last row on those three cells are counted.
-        For sno = 0 To ListView3.Items.Count - 1
+        For sno = 0 To ListView3.Items.Count - 2
             If item_code = ListView3.Items(sno).SubItems(2).Text And _
              colr = ListView3.Items(sno).SubItems(3).Text And qty = ListView3.Items(sno).SubItems(7).Text Then
 
