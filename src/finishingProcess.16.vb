@@ -222,7 +222,7 @@ Partial Public Class finishingProcess
             End While
             sdr.Close()
         Catch ex As Exception
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
         End Try
         Dim qr As String
         xlWorkSheet1.Cells(5, 1) = "Challan No.: " & cbChallanNo.Text
@@ -285,10 +285,11 @@ Partial Public Class finishingProcess
 
                         i = i + 1
                     End While
+                Catch ex As Exception
+                    MsgBox("Error in Retriving data", MsgBoxStyle.Information, "Error")
+                Finally
                     sdr2.Close()
                     con1.Close()
-                Catch ex As Exception
-
                 End Try
 
 
@@ -361,7 +362,7 @@ Partial Public Class finishingProcess
 
         Catch ex As Exception
         Finally
-            sdr1.Close()
+            If sdr1 IsNot Nothing Then sdr1.Close()
         End Try
 
     End Function
@@ -403,7 +404,7 @@ Partial Public Class finishingProcess
         Catch ex As Exception
 
         Finally
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
         End Try
     End Function
 
@@ -435,7 +436,7 @@ Partial Public Class finishingProcess
         Catch ex As Exception
 
         Finally
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
         End Try
 
     End Function
@@ -541,7 +542,10 @@ Partial Public Class finishingProcess
             Dim tag_finish_qnty As Integer = 0
             ' The text is converted to Integer. KeyPress blocks letters only, so digits, signs and
             ' punctuation still reach this line.
-            tag_finish_qnty = TextBox7.Text
+            If Not Integer.TryParse(TextBox7.Text, tag_finish_qnty) Then
+                MsgBox("Check qnty")
+                Exit Sub
+            End If
             ' The quantity must be from 1 to the number of rows in lishMain before fill_list runs.
             ' For example, a list of 5 rows accepts 1 to 5.
             If tag_finish_qnty <= 0 Then
