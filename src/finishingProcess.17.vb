@@ -5,7 +5,7 @@ Partial Public Class finishingProcess
         If e.KeyCode = Keys.Enter Then
             clear_row = True
             ' CDbl throws on empty or non-numeric text, and KeyPress blocks only letters.
-            If CDbl(TextBox8.Text) <= 0 Then
+            If Not IsNumeric(TextBox8.Text) OrElse CDbl(TextBox8.Text) <= 0 Then
                 MsgBox("Check the Quantity field")
                 Exit Sub
             End If
@@ -13,8 +13,8 @@ Partial Public Class finishingProcess
                 MsgBox("Qnty is greater than the list qnty")
                 Exit Sub
             End If
-            ' CInt rounds halves to even, so "2.5" gives CInt(1.5) = 2, which means three passes.
-            Dim loopTo As Integer = CInt(CDbl(TextBox8.Text) - 1)
+            ' Int drops the fraction, so "2.5" gives two passes.
+            Dim loopTo As Integer = CInt(Int(CDbl(TextBox8.Text))) - 1
             ComboBox1.Text = ""
             ' Each pass reads the head row, Items(0). That row is removed only when clear_row is
             ' True again after load_data; otherwise the next pass reads the same row. With 3 rows
@@ -104,7 +104,7 @@ Partial Public Class finishingProcess
             Dim qty, j As Integer
             qty = 0
             ' CInt throws on non-numeric text and rounds fractions to even.
-            qty = CInt(TextBox7.Text)
+            If IsNumeric(TextBox7.Text) Then qty = CInt(TextBox7.Text)
 
 
             If qty <= 0 Then
@@ -123,7 +123,7 @@ Partial Public Class finishingProcess
 
     Private Sub Button43_Click(sender As System.Object, e As System.EventArgs) Handles Button43.Click
         clear_row = True
-        If CDbl(TextBox8.Text) <= 0 Then
+        If Not IsNumeric(TextBox8.Text) OrElse CDbl(TextBox8.Text) <= 0 Then
             MsgBox("Check the Quantity field")
             Exit Sub
         End If
@@ -131,7 +131,7 @@ Partial Public Class finishingProcess
             MsgBox("Qnty is greater than the list qnty")
             Exit Sub
         End If
-        Dim loopTo As Integer = CInt(CDbl(TextBox8.Text) - 1)
+        Dim loopTo As Integer = CInt(Int(CDbl(TextBox8.Text))) - 1
         ComboBox1.Text = ""
         ' Same steps as the Enter handler of TextBox8; keep the two in step.
         For i_rec_dclick = 0 To loopTo
