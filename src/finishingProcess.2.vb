@@ -63,10 +63,11 @@ Partial Public Class finishingProcess
             If Mid(st, tp1, 1) = "x" Or Mid(st, tp1, 1) = "X" Then
                 dec_itm_len = Mid(st, 1, tp1 - 1)
                 ' If the text holds several x characters, the last one decides the split. An x is
-                ' required: without one, dec_itm_len stays Nothing and reading its Length throws.
+                ' required: without one, no length is worked out.
                 dec_temp2 = Mid(st, tp1 + 1, st.Length)
             End If
         Next
+        If dec_itm_len Is Nothing Then Exit Function
 
         tp3 = 0
         For tp1 = 1 To dec_itm_len.Length Step 1
@@ -94,6 +95,8 @@ Partial Public Class finishingProcess
         If len = 0 And breath = 0 Then
             len = dec_temp2
             breath = dec_itm_len
+        ElseIf InStr(dec_temp2, ".") = 0 Then
+            len = dec_temp2
         End If
 
         For tp1 = 1 To dec_temp2.Length Step 1
@@ -155,14 +158,16 @@ Partial Public Class finishingProcess
             dtrp = cmd.ExecuteReader
             ' Columns are read by position from select *, so the labels depend on the finisher
             ' table's column order: 1 is the name, 2 the branch and 9 the contact. If no row
-            ' matches, GetString throws, the error is swallowed and the labels keep their previous
-            ' text.
+            ' matches, GetString throws and the labels are cleared.
             dtrp.Read()
             lbName.Text = "Name : " & dtrp.GetString(1)
             lbBranch.Text = "Branch : " & dtrp.GetString(2)
             lbContact.Text = "Contact : " & dtrp.GetString(9)
             dtrp.Close()
         Catch e1
+            lbName.Text = "Name : "
+            lbBranch.Text = "Branch : "
+            lbContact.Text = "Contact : "
         Finally
             ' The inner Try absorbs the error when dtrp was never created. The shared connection
             ' con allows only one open reader at a time, so the reader must be closed before the
@@ -195,7 +200,7 @@ Partial Public Class finishingProcess
             dtrp.Close()
         Catch e
         Finally
-            dtrp.Close()
+            If dtrp IsNot Nothing Then dtrp.Close()
         End Try
     End Function
 
@@ -221,7 +226,7 @@ Partial Public Class finishingProcess
             dtrp.Close()
         Catch e
         Finally
-            dtrp.Close()
+            If dtrp IsNot Nothing Then dtrp.Close()
         End Try
     End Function
 
@@ -277,7 +282,7 @@ Partial Public Class finishingProcess
         Catch e
             MsgBox("Error in Loading Work.", vbCritical, "Error")
         Finally
-            dtrp.Close()
+            If dtrp IsNot Nothing Then dtrp.Close()
         End Try
     End Function
 
