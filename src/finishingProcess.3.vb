@@ -58,6 +58,10 @@ Partial Public Class finishingProcess
 
 
                     qr = "select * from " & tablName & " where quality=@quality and design=@design  and instock=1"
+                ElseIf ComboBox9.Text <> "" And ComboBox12.Text <> "" And ComboBox11.Text = "" And ComboBox10.Text <> "" Then
+
+
+                    qr = "select * from " & tablName & " where quality=@quality and design=@design and siz=@siz and instock=1"
                 ElseIf ComboBox9.Text <> "" And ComboBox12.Text = "" And ComboBox11.Text <> "" And ComboBox10.Text = "" Then
 
 
@@ -223,6 +227,8 @@ Partial Public Class finishingProcess
                     barea = "Piece"
                     calculateArea(dr1_1.GetValue(4), "Piece")
 
+                Else
+                    cAREA = Nothing
                 End If
 
                 lishMain.Items(i).SubItems.Add(cAREA)
@@ -235,6 +241,7 @@ Partial Public Class finishingProcess
             dr1_1.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             dr1_1.Close()
         End Try
