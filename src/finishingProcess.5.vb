@@ -4,8 +4,8 @@ Partial Public Class finishingProcess
     ''' <summary>
     ''' Looks up the bale in ComboBox2 and appends one ListView2 row per in-stock record. It
     ''' searches finishing1 to finishing10 in that order and stops at the first table that yields
-    ''' any row. It returns False for a bale already in the list and True only on the closing path
-    ''' at the end.
+    ''' any row. It returns False for a bale already in the list or found in no table, and True
+    ''' only on the closing path at the end when finishing10 gave rows.
     ''' </summary>
     Public Function load_data()
         Dim baleFound As Boolean = False
@@ -36,14 +36,15 @@ Partial Public Class finishingProcess
 
         i = 0
         ' Nothing in this function sets clear_row back to False. So the listMainRec removal at the
-        ' end depends only on reaching that point.
+        ' end depends on reaching that point with rows from finishing10.
         clear_row = True
 
         ' Each stage follows the same steps. Read baletype for table N from finishingtype. Read
         ' the in-stock rows for the bale from finishingN. For each row, fetch stock details from
-        ' rawstock or, failing that, finishedstock. The Catch is empty, so any database or
-        ' conversion error ends the stage with no message. If the error comes before the first row
-        ' is counted, i is still 0 and the next table is searched.
+        ' rawstock or, failing that, finishedstock. On any database or conversion error the Catch
+        ' resets con and con1 and ends the stage; an error that left a half-built row drops it and
+        ' is shown. A finishingN table that does not exist yet ends its stage silently. If the
+        ' error comes before the first row is counted, i is still 0 and the next table is searched.
         Try
             i = 0
             baletype = ""
@@ -79,6 +80,7 @@ Partial Public Class finishingProcess
                 ' when this ExecuteReader runs.
                 con1.Close()
                 con1.Open()
+                baleFound = False
                 Dim str2 As String
                 str2 = "select * from rawstock where baleno=@baleno"
                 Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -94,8 +96,7 @@ Partial Public Class finishingProcess
                     Exit While
                 End While
                 ' finishedstock is queried only when rawstock has no row for the bale. baleFound
-                ' is reset once per stage, not once per row. From the second row of a stage on, it
-                ' is already True, so this fallback is not taken for those rows.
+                ' is reset for each row, so this fallback is checked for every row.
                 If baleFound = False Then
                     rdr2.Close()
                     ' cmd1 is reassigned for the finishedstock query on con1. rdr1 keeps reading
@@ -223,10 +224,17 @@ Partial Public Class finishingProcess
             End If
 
         Catch ex As Exception
-
+            con.Close()
+            con.Open()
+            con1.Close()
+            con1.Open()
+            If ListView2.Items.Count > irec Then
+                ListView2.Items.RemoveAt(irec)
+                MsgBox(ex.Message, vbExclamation, "Load Error")
+            End If
         End Try
 
-        ' Stage 2 runs even after stage 1 threw, because stage 1's Catch is empty. Unlike stage 1
+        ' Stage 2 runs even after stage 1 threw, because stage 1's Catch does not rethrow. Unlike stage 1
         ' it has no Exit Function. The If after its End Try nests all later stages in its Else, so
         ' a match here still ends the search.
         Try
@@ -254,6 +262,7 @@ Partial Public Class finishingProcess
                 ' rows also run on con1.
                 con1.Close()
                 con1.Open()
+                baleFound = False
                 Dim str2 As String
                 str2 = "select * from rawstock where baleno=@baleno"
                 Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -283,14 +292,13 @@ Partial Public Class finishingProcess
                 Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                 Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
 
-                ' In finishing2 only BINDING and KHATTI take the two-column path. A THOKAI or
-                ' REPAIR baletype here falls to the Else and gets a computed area in subitem 7.
-                ' Tables 1 and 3 to 10 send those two values down the two-column path instead.
+                ' As in tables 1 and 3 to 10, BINDING, KHATTI, THOKAI and REPAIR take the
+                ' two-column path here.
                 If baletype = "BINDING" Then
                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
                     TextBox6.Text = rdr1.GetString(11)
-                ElseIf baletype = "KHATTI" Then
+                ElseIf baletype = "KHATTI" Or baletype = "THOKAI" Or baletype = "REPAIR" Then
                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
                     TextBox6.Text = rdr1.GetString(11)
@@ -346,6 +354,14 @@ Partial Public Class finishingProcess
             End While
             rdr1.Close()
         Catch ex As Exception
+            con.Close()
+            con.Open()
+            con1.Close()
+            con1.Open()
+            If ListView2.Items.Count > irec Then
+                ListView2.Items.RemoveAt(irec)
+                MsgBox(ex.Message, vbExclamation, "Load Error")
+            End If
         End Try
         ' The Then part is empty. When stage 2 counted any row, every later stage and the closing
         ' listMainRec step are skipped. Stages 3 to 10 below are nested the same way, each inside
@@ -376,6 +392,7 @@ Partial Public Class finishingProcess
                 While rdr1.Read
                     con1.Close()
                     con1.Open()
+                    baleFound = False
                     Dim str2 As String
                     str2 = "select * from rawstock where baleno=@baleno"
                     Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -467,6 +484,14 @@ Partial Public Class finishingProcess
                 End While
                 rdr1.Close()
             Catch ex As Exception
+                con.Close()
+                con.Open()
+                con1.Close()
+                con1.Open()
+                If ListView2.Items.Count > irec Then
+                    ListView2.Items.RemoveAt(irec)
+                    MsgBox(ex.Message, vbExclamation, "Load Error")
+                End If
             End Try
             If i <> 0 Then
             Else
@@ -495,6 +520,7 @@ Partial Public Class finishingProcess
                     While rdr1.Read
                         con1.Close()
                         con1.Open()
+                        baleFound = False
                         Dim str2 As String
                         str2 = "select * from rawstock where baleno=@baleno"
                         Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -586,6 +612,14 @@ Partial Public Class finishingProcess
                     End While
                     rdr1.Close()
                 Catch ex As Exception
+                    con.Close()
+                    con.Open()
+                    con1.Close()
+                    con1.Open()
+                    If ListView2.Items.Count > irec Then
+                        ListView2.Items.RemoveAt(irec)
+                        MsgBox(ex.Message, vbExclamation, "Load Error")
+                    End If
                 End Try
                 If i <> 0 Then
                 Else
@@ -614,6 +648,7 @@ Partial Public Class finishingProcess
                         While rdr1.Read
                             con1.Close()
                             con1.Open()
+                            baleFound = False
                             Dim str2 As String
                             str2 = "select * from rawstock where baleno=@baleno"
                             Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -702,6 +737,14 @@ Partial Public Class finishingProcess
                         End While
                         rdr1.Close()
                     Catch ex As Exception
+                        con.Close()
+                        con.Open()
+                        con1.Close()
+                        con1.Open()
+                        If ListView2.Items.Count > irec Then
+                            ListView2.Items.RemoveAt(irec)
+                            MsgBox(ex.Message, vbExclamation, "Load Error")
+                        End If
                     End Try
                     If i <> 0 Then
                     Else
@@ -730,6 +773,7 @@ Partial Public Class finishingProcess
                             While rdr1.Read
                                 con1.Close()
                                 con1.Open()
+                                baleFound = False
                                 Dim str2 As String
                                 str2 = "select * from rawstock where baleno=@baleno"
                                 Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -816,6 +860,14 @@ Partial Public Class finishingProcess
                             End While
                             rdr1.Close()
                         Catch ex As Exception
+                            con.Close()
+                            con.Open()
+                            con1.Close()
+                            con1.Open()
+                            If ListView2.Items.Count > irec Then
+                                ListView2.Items.RemoveAt(irec)
+                                MsgBox(ex.Message, vbExclamation, "Load Error")
+                            End If
                         End Try
                         If i <> 0 Then
                         Else
@@ -843,6 +895,7 @@ Partial Public Class finishingProcess
                                 While rdr1.Read
                                     con1.Close()
                                     con1.Open()
+                                    baleFound = False
                                     Dim str2 As String
                                     str2 = "select * from rawstock where baleno=@baleno"
                                     Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -927,6 +980,14 @@ Partial Public Class finishingProcess
                                 End While
                                 rdr1.Close()
                             Catch ex As Exception
+                                con.Close()
+                                con.Open()
+                                con1.Close()
+                                con1.Open()
+                                If ListView2.Items.Count > irec Then
+                                    ListView2.Items.RemoveAt(irec)
+                                    MsgBox(ex.Message, vbExclamation, "Load Error")
+                                End If
                             End Try
                             If i <> 0 Then
                             Else
@@ -955,6 +1016,7 @@ Partial Public Class finishingProcess
                                     While rdr1.Read
                                         con1.Close()
                                         con1.Open()
+                                        baleFound = False
                                         Dim str2 As String
                                         str2 = "select * from rawstock where baleno=@baleno"
                                         Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -1042,6 +1104,14 @@ Partial Public Class finishingProcess
                                     End While
                                     rdr1.Close()
                                 Catch ex As Exception
+                                    con.Close()
+                                    con.Open()
+                                    con1.Close()
+                                    con1.Open()
+                                    If ListView2.Items.Count > irec Then
+                                        ListView2.Items.RemoveAt(irec)
+                                        MsgBox(ex.Message, vbExclamation, "Load Error")
+                                    End If
                                 End Try
                                 If i <> 0 Then
                                 Else
@@ -1070,6 +1140,7 @@ Partial Public Class finishingProcess
                                         While rdr1.Read
                                             con1.Close()
                                             con1.Open()
+                                            baleFound = False
                                             Dim str2 As String
                                             str2 = "select * from rawstock where baleno=@baleno"
                                             Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -1156,6 +1227,14 @@ Partial Public Class finishingProcess
                                         End While
                                         rdr1.Close()
                                     Catch ex As Exception
+                                        con.Close()
+                                        con.Open()
+                                        con1.Close()
+                                        con1.Open()
+                                        If ListView2.Items.Count > irec Then
+                                            ListView2.Items.RemoveAt(irec)
+                                            MsgBox(ex.Message, vbExclamation, "Load Error")
+                                        End If
                                     End Try
                                     If i <> 0 Then
                                     Else
@@ -1183,6 +1262,7 @@ Partial Public Class finishingProcess
                                             While rdr1.Read
                                                 con1.Close()
                                                 con1.Open()
+                                                baleFound = False
                                                 Dim str2 As String
                                                 str2 = "select * from rawstock where baleno=@baleno"
                                                 Dim cmd2 As New MySql.Data.MySqlClient.MySqlCommand(str2, con1)
@@ -1269,23 +1349,31 @@ Partial Public Class finishingProcess
                                             End While
                                             rdr1.Close()
                                         Catch ex As Exception
+                                            con.Close()
+                                            con.Open()
+                                            con1.Close()
+                                            con1.Open()
+                                            If ListView2.Items.Count > irec Then
+                                                ListView2.Items.RemoveAt(irec)
+                                                MsgBox(ex.Message, vbExclamation, "Load Error")
+                                            End If
                                         End Try
                                         ' This point is reached only when stages 1 to 9 all added
                                         ' no row. Stage 1 exits early on a match, and stages 2 to
-                                        ' 9 skip this nested Else on a match. What stage 10 found
-                                        ' does not matter here: the first listMainRec entry is
-                                        ' removed and True is returned even when finishing10 also
-                                        ' gave nothing. RemoveAt(0) on an empty listMainRec throws
+                                        ' 9 skip this nested Else on a match. The first listMainRec
+                                        ' entry is removed and True is returned only when
+                                        ' finishing10 gave rows; otherwise nothing is removed and
+                                        ' False is returned. RemoveAt(0) on an empty listMainRec throws
                                         ' ArgumentOutOfRangeException. This line sits outside
                                         ' every Try, so that exception reaches the caller.
-                                        If clear_row = True Then
+                                        If clear_row = True And i <> 0 Then
                                             ' This always removes index 0, whatever bale was just
                                             ' looked up.
                                             listMainRec.Items.RemoveAt(0)
                                         End If
-                                        ' True is assigned only here. The only False comes from
-                                        ' the repeat check at the top.
-                                        load_data = True
+                                        ' The result here says whether finishing10 gave rows. The
+                                        ' repeat check at the top also returns False.
+                                        load_data = (i <> 0)
                                     End If
                                 End If
                             End If
