@@ -32,13 +32,13 @@ Partial Public Class finishingProcess
     End Sub
 
     ''' <summary>
-    ''' Any failure, including no finisher matching the text, is caught, so the labels keep their
-    ''' previous text. The rate group is still shown afterwards.
+    ''' Any failure, including no finisher matching the text, is caught and clears the labels. The
+    ''' rate group is still shown afterwards.
     ''' </summary>
     Private Sub cmbFinRec_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cmbFinRec.SelectedIndexChanged
         Dim query As String
         query = "select * from finisher where fid=@fid"
-        Dim drs As MySqlDataReader
+        Dim drs As MySqlDataReader = Nothing
         Try
             Dim cmd0 As MySqlCommand = New MySqlCommand(query, con)
             cmd0.Parameters.AddWithValue("@fid", Me.cmbFinRec.Text)
@@ -51,8 +51,11 @@ Partial Public Class finishingProcess
             Me.lbBranchRec.Text = "Contact : " & drs.GetString(9)
             drs.Close()
         Catch ex As Exception
+            Me.lbNameRec.Text = "Name : "
+            Me.lbAddRec.Text = "Branch : "
+            Me.lbBranchRec.Text = "Contact : "
         Finally
-            drs.Close()
+            If drs IsNot Nothing Then drs.Close()
         End Try
         grbLengthRec.Visible = True
     End Sub
@@ -74,6 +77,7 @@ Partial Public Class finishingProcess
         command = New MySqlCommand(query, con)
         command.Parameters.AddWithValue("@id", Me.cmbFinRec.Text)
         reader = command.ExecuteReader
+        Try
         While reader.Read
             Dim dr As MySqlDataReader
             Dim command1 As MySqlCommand
@@ -124,7 +128,9 @@ Partial Public Class finishingProcess
 
         End While
 
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
         Call show_rec_carpetno()
 
     End Function
