@@ -48,19 +48,20 @@ Partial Public Class finishingProcess
             ' because identifiers cannot be parameters.
             tableRec = "finishing" & readi.GetString(0)
             readi.Close()
-            Dim challan1 As String = "Select rate2 from  " & tableRec & " "
+            Dim challan1 As String = "Select max(rate2) from  " & tableRec & " where rdat<>'---'"
             Dim comm As New MySqlCommand(challan1, con)
             reader = comm.ExecuteReader
-            ' Only the last row returned survives, with VB converting the text to a number: "7" +
-            ' 1 gives 8. With no rows, txtchal keeps its old value.
+            ' A receive stores its challan in rate2 (Button17), and rdat stays '---' until then.
+            ' The highest one is read as text and VB converts it to a number: "7" + 1 gives 8.
+            ' With no received rows the maximum is null and the Catch below handles it.
             While reader.Read
                 txtchal.Text = reader.GetString(0) + 1
             End While
             reader.Close()
         Catch ex As Exception
-            ' Any failure, such as a non-numeric rate2, resets the counter to 1.
+            ' Any failure, such as a null maximum, resets the counter to 1.
             txtchal.Text = 1
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
             readi.Close()
         End Try
@@ -78,8 +79,9 @@ Partial Public Class finishingProcess
             End While
             read.Close()
         Catch exp As Exception
+            MsgBox("Error While Read Data", MsgBoxStyle.Exclamation, "Error")
         Finally
-            read.Close()
+            If read IsNot Nothing Then read.Close()
         End Try
     End Function
 #End Region
@@ -196,8 +198,8 @@ Partial Public Class finishingProcess
         Dim getreader As MySqlDataReader
         Dim Select1 As String
         Dim CMDI As MySqlCommand
-        ' Rows of listUpdate are read by ListView2's index i. This relies on showupdate having
-        ' produced exactly one row per bale, in the same order.
+        ' Each bale's table is looked up by ListView2's index i, then every listUpdate row
+        ' that showupdate produced for that bale is written back.
         For i = 0 To ListView2.Items.Count - 1
             txt = ""
             Select1 = "select * from finishingtype where finishingname= @name"
@@ -209,14 +211,18 @@ Partial Public Class finishingProcess
             End While
             getreader.Close()
             Dim updateval As String = "update " & txt & " set rdat=@rdat,penalty=@penalty where baleno=@baleno and osno =@osno and id=@id "
-            Dim cmd3 As New MySqlCommand(updateval, con)
-            ' listUpdate columns are 0 baleno, 1 receive date, 2 penalty, 3 osno, 4 id.
-            cmd3.Parameters.AddWithValue("@rdat", listUpdate.Items(i).SubItems(1).Text)
-            cmd3.Parameters.AddWithValue("@penalty", listUpdate.Items(i).SubItems(2).Text)
-            cmd3.Parameters.AddWithValue("@baleno", listUpdate.Items(i).Text)
-            cmd3.Parameters.AddWithValue("@osno", listUpdate.Items(i).SubItems(3).Text)
-            cmd3.Parameters.AddWithValue("@id", listUpdate.Items(i).SubItems(4).Text)
-            cmd3.ExecuteNonQuery()
+            For j As Integer = 0 To listUpdate.Items.Count - 1
+                If listUpdate.Items(j).Text = ListView2.Items(i).Text And listUpdate.Items(j).SubItems(3).Text = ListView2.Items(i).SubItems(1).Text And listUpdate.Items(j).SubItems(4).Text = ListView2.Items(i).SubItems(2).Text Then
+                    Dim cmd3 As New MySqlCommand(updateval, con)
+                    ' listUpdate columns are 0 baleno, 1 receive date, 2 penalty, 3 osno, 4 id.
+                    cmd3.Parameters.AddWithValue("@rdat", listUpdate.Items(j).SubItems(1).Text)
+                    cmd3.Parameters.AddWithValue("@penalty", listUpdate.Items(j).SubItems(2).Text)
+                    cmd3.Parameters.AddWithValue("@baleno", listUpdate.Items(j).Text)
+                    cmd3.Parameters.AddWithValue("@osno", listUpdate.Items(j).SubItems(3).Text)
+                    cmd3.Parameters.AddWithValue("@id", listUpdate.Items(j).SubItems(4).Text)
+                    cmd3.ExecuteNonQuery()
+                End If
+            Next
         Next
     End Function
     Private Sub btnRecIssue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRecIssue.Click
@@ -243,8 +249,12 @@ Partial Public Class finishingProcess
         Panel12.Visible = False
     End Sub
     Private Sub datUpdate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles datUpdate.ValueChanged
-        ' indupdate is the last index stored by listUpdate_SelectedIndexChanged.
-        listUpdate.Items(indupdate).SubItems(1).Text = datUpdate.Text
+        ' indupdate is the last index stored by listUpdate_SelectedIndexChanged. Errors are
+        ' ignored when it does not point to a listUpdate row.
+        Try
+            listUpdate.Items(indupdate).SubItems(1).Text = datUpdate.Text
+        Catch exp As Exception
+        End Try
     End Sub
 
     Private Sub txtUpdate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUpdate.TextChanged
@@ -272,7 +282,9 @@ Partial Public Class finishingProcess
         For Each indissurec In indexissurec
         Next
         tableNameFinishingissuRec()
-        show_max_rec_chno()
+        If Not tableRecIsu = Nothing Then
+            show_max_rec_chno()
+        End If
     End Sub
     Function show_max_rec_chno() As Boolean
         Dim challan As String = "select max(challan) from " + tableRecIsu + ""
@@ -281,12 +293,17 @@ Partial Public Class finishingProcess
         read_cha = cmd_cha.ExecuteReader()
         Try
             While read_cha.Read()
-                ' Multiplying by 1 forces a numeric value, so a max of 41 gives challan 42.
-                txtChallanRec.Text = (read_cha.GetValue(0) * 1) + 1
+                If IsDBNull(read_cha.GetValue(0)) Then
+                    txtChallanRec.Text = 1
+                Else
+                    ' Multiplying by 1 forces a numeric value, so a max of 41 gives challan 42.
+                    txtChallanRec.Text = (read_cha.GetValue(0) * 1) + 1
+                End If
             End While
             read_cha.Close()
         Catch ex As Exception
             read_cha.Close()
+            MsgBox("Error While Read Data", MsgBoxStyle.Exclamation, "Error")
         End Try
     End Function
     Function tableNameFinishingissuRec() As Boolean
@@ -301,21 +318,25 @@ Partial Public Class finishingProcess
             tableRecIsu = "finishing" & readi.GetString(0)
             readi.Close()
         Catch exp As Exception
+            tableRecIsu = Nothing
         Finally
-            readi.Close()
+            If readi IsNot Nothing Then readi.Close()
         End Try
 
     End Function
     Function issuetorec() As Boolean
+        Dim trans As MySqlTransaction = Nothing
         Try
-            ' tableRecIsu stays Nothing until a type is picked in listIssuRec.
+            ' tableRecIsu is Nothing until a type is picked in listIssuRec, or when its lookup fails.
             If tableRecIsu = Nothing Then
                 MsgBox("Please Select Type From List To Issue  ", MsgBoxStyle.Information, "Selection Error")
             Else
-                ' check assigns only the fields for the chosen rate option. The other raterec,
-                ' lenrec and option fields keep whatever they held from earlier issues and go into
-                ' the insert as they are.
+                ' check assigns only the fields for the chosen rate option, and Whole Area resets
+                ' the others to their starting values. With the other options, the remaining
+                ' raterec, lenrec and option fields keep whatever they held from earlier issues and
+                ' go into the insert as they are.
                 check()
+                trans = con.BeginTransaction()
                 Dim sstock1 As String = ""
                 Dim updatestock As String
                 ' type is declared outside the loop. A unit other than Meter, Feet or Yard keeps
@@ -328,7 +349,7 @@ Partial Public Class finishingProcess
                 For i As Integer = 0 To ListView2.Items.Count - 1
                     sstock1 = ""
                     Select1 = "select * from finishingtype where finishingname= @name"
-                    Cmd2 = New MySqlCommand(Select1, con)
+                    Cmd2 = New MySqlCommand(Select1, con, trans)
                     Cmd2.Parameters.AddWithValue("@name", ListView2.Items(i).SubItems(11).Text & " ")
                     reader2 = Cmd2.ExecuteReader
                     While reader2.Read()
@@ -338,7 +359,7 @@ Partial Public Class finishingProcess
                     ' Takes the bale out of stock in its current finishing table before adding it
                     ' to the new one.
                     updatestock = "update " & sstock1 & " set instock=0 where baleno=@baleno"
-                    Dim cmd_instock As New MySqlCommand(updatestock, con)
+                    Dim cmd_instock As New MySqlCommand(updatestock, con, trans)
                     cmd_instock.Parameters.AddWithValue("@baleno", ListView2.Items(i).Text)
                     cmd_instock.ExecuteNonQuery()
 
@@ -356,7 +377,7 @@ Partial Public Class finishingProcess
                     ' len2, rate1, rate2. Receive date '---' and penalty 0.0 mark the bale as not
                     ' yet received.
                     Dim selectappend As String = "insert into " & tableRecIsu & " values(@osno, @id, @baleno, 1, @type, @size, @issuedate, @challan,@lenoption,@suboption,@len1, @len2,@rate1, @rate2,'---', 0.0,@duedate )"
-                    Dim cmdtoproc As New MySqlCommand(selectappend, con)
+                    Dim cmdtoproc As New MySqlCommand(selectappend, con, trans)
                     cmdtoproc.Parameters.AddWithValue("@osno", ListView2.Items(i).SubItems(1).Text)
                     cmdtoproc.Parameters.AddWithValue("@id", cmbFinRec.Text)
                     cmdtoproc.Parameters.AddWithValue("@baleno", ListView2.Items(i).Text)
@@ -373,11 +394,18 @@ Partial Public Class finishingProcess
                     cmdtoproc.Parameters.AddWithValue("@duedate", datRecDue.Text)
                     cmdtoproc.ExecuteNonQuery()
                 Next
+                trans.Commit()
                 MsgBox("Data Save SuccessFully", MsgBoxStyle.Information, "Data Saved")
                 Panel12.Visible = False
             End If
 
         Catch ex As Exception
+            If trans IsNot Nothing Then
+                Try
+                    trans.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox("Error While Read Data", MsgBoxStyle.Exclamation, "Error")
         End Try
 
@@ -387,6 +415,10 @@ Partial Public Class finishingProcess
         If rbrecWhole.Checked = True Then
             raterec1 = txtRate1Rec.Text
             lenoptionRec = "Whole Area"
+            raterec2 = 0
+            lenrec1 = "---"
+            lenrec2 = "---"
+            suboptionrec = "---"
 
         ElseIf chkLengthRec.Checked = True And chkHeightRec.Checked = True Then
             raterec2 = txtRate2Rec.Text
@@ -493,8 +525,7 @@ Partial Public Class finishingProcess
                 Dim read_sstock3 As MySqlDataReader
                 read_sstock3 = cmd_sstock3.ExecuteReader
 
-                While read_sstock3.Read
-                End While
+                read_sstock3.Read()
                 Try
                     If count = 0 Then
                         ' Copies rawstock columns 0 to 12 by position. Column 7 becomes the
@@ -524,6 +555,7 @@ Partial Public Class finishingProcess
 
                     End If
                 Catch exp As Exception
+                    Throw
                 Finally
                     read_sstock3.Close()
                 End Try
