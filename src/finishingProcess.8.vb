@@ -128,7 +128,7 @@ Partial Public Class finishingProcess
         moveto()
     End Sub
     Function checkmove() As Boolean
-        Dim r1 As MySqlDataReader
+        Dim r1 As MySqlDataReader = Nothing
         Dim tempqry As Object = "select tablename from finishingtype where finishingname=@finname"
         Try
 
@@ -139,9 +139,9 @@ Partial Public Class finishingProcess
             tablemove = "finishing" & r1.GetString(0)
             r1.Close()
         Catch ex As Exception
-
+            tablemove = Nothing
         Finally
-            r1.Close()
+            If r1 IsNot Nothing Then r1.Close()
         End Try
 
     End Function
@@ -149,7 +149,7 @@ Partial Public Class finishingProcess
         Dim i As Integer = 0
         Dim tempqry As String
         Dim zx As MySqlCommand
-        Dim r1 As MySqlDataReader
+        Dim r1 As MySqlDataReader = Nothing
         Try
             Dim sub3 As Integer = 0
             For i = sub3 To listMainRec.Items.Count - 1
@@ -163,8 +163,7 @@ Partial Public Class finishingProcess
                     zx.Parameters.AddWithValue("@osno", listMainRec.Items(i).SubItems(1).Text)
                     zx.Parameters.AddWithValue("@id", listMainRec.Items(i).SubItems(2).Text)
                     r1 = zx.ExecuteReader
-                    Do While r1.Read
-                    Loop
+                    r1.Read()
                     ' con1 is reopened so the insert and delete do not share con with the reader
                     ' r1.
                     con1.Close()
@@ -195,6 +194,7 @@ Partial Public Class finishingProcess
             PanelMoveTo.Visible = False
             showrec()
         Catch ex As Exception
+            If r1 IsNot Nothing AndAlso Not r1.IsClosed Then r1.Close()
             MsgBox("Error While Read Data", MsgBoxStyle.Exclamation, "Error")
 
         End Try
@@ -222,7 +222,7 @@ Partial Public Class finishingProcess
     End Sub
 
     Private Sub cmbFinEdit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFinEdit.SelectedIndexChanged
-        Dim r1 As MySqlDataReader
+        Dim r1 As MySqlDataReader = Nothing
         Dim tempqry As Object = "select * from finisher where fid=@fid"
         Try
 
@@ -235,9 +235,11 @@ Partial Public Class finishingProcess
             lbName2Edit.Text = "Contact : " & r1.GetString(9)
             r1.Close()
         Catch ex As Exception
-
+            lbNameEdit.Text = "Name : "
+            lbName1Edit.Text = "Branch : "
+            lbName2Edit.Text = "Contact : "
         Finally
-            r1.Close()
+            If r1 IsNot Nothing Then r1.Close()
         End Try
         grbLengthRec.Visible = True
     End Sub
@@ -275,18 +277,18 @@ Partial Public Class finishingProcess
     End Sub
 
     ''' <summary>
-    ''' Squire shows only the second length box and the second rate box.
+    ''' Squire shows only the first length box and the first rate box, which checkedit saves.
     ''' </summary>
     Private Sub rbSquireEdit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbSquireEdit.CheckedChanged
         If rbSquireEdit.Checked = True Then
             lbrateEdit.Visible = True
-            txtRate1Edit.Visible = False
+            txtRate1Edit.Visible = True
             lblenEdit.Visible = True
             chkHeightEdit.Visible = False
             chklenEdit.Visible = False
-            txtlen2Edit.Visible = True
-            txtlen1Edit.Visible = False
-            txtRate2Edit.Visible = True
+            txtlen2Edit.Visible = False
+            txtlen1Edit.Visible = True
+            txtRate2Edit.Visible = False
         End If
     End Sub
 
