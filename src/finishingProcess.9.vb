@@ -87,6 +87,7 @@ Partial Public Class finishingProcess
         qu = "select * from " & tableRec & " where instock=1" & " order by " & sortrec & ""
         cmd = New MySqlCommand(qu, con)
         reader = cmd.ExecuteReader
+        Try
 
         ' Connector/NET allows one open reader per connection, so each rawstock lookup runs on
         ' con1 while reader still holds con.
@@ -146,20 +147,25 @@ Partial Public Class finishingProcess
                 reader2.Close()
                 con1.Close()
             Catch ex As Exception
-
+                If listMainRec.Items.Count > cnt Then listMainRec.Items.RemoveAt(cnt)
                 reader2.Close()
                 con1.Close()
             End Try
 
 
         End While
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
     End Function
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' The list is re-queried and re-sorted only when it already holds rows.
         If listMainRec.Items.Count = 0 Then
             MsgBox("No Record To Sort", MsgBoxStyle.Exclamation, "Selection Error")
+            Exit Sub
+        ElseIf sortrec = "" Then
+            MsgBox("Please Select Sort Option", MsgBoxStyle.Exclamation, "Selection Error")
             Exit Sub
         Else
             sortshowrec()
@@ -222,13 +228,14 @@ Partial Public Class finishingProcess
                 L = TextBox3.Text
                 Dim z, ar As Integer
                 ' The last x or X splits the size into width (b1) and length (ci). The text must
-                ' contain one, or b1 stays Nothing and b1.Length throws.
+                ' contain one, or no length is worked out.
                 For z = 1 To L.Length
                     If Mid(L, z, 1) = "x" Or Mid(L, z, 1) = "X" Then
                         b1 = Mid(L, 1, z - 1)
                         ci = Mid(L, z + 1, L.Length)
                     End If
                 Next z
+                If b1 Is Nothing Then Exit Sub
                 sno = 0
                 For ar = 1 To b1.Length
                     If Mid(b1, ar, 1) = "." Then
@@ -247,10 +254,13 @@ Partial Public Class finishingProcess
                     End If
                 Next ar
                 ' c2 is still 0 here only when the width has no dot, and c1 is always still 0, so
-                ' both sides are read whole. The loop below replaces c1 when the length has a dot.
+                ' the length is read whole, and the width too when it has no dot. The loop below
+                ' replaces c1 when the length has a dot.
                 ' For example, "5x8" gives c1 = 8 and c2 = 5.
-                If c1 = 0 And c2 = 0 Then
+                If c1 = 0 Then
                     c1 = CDec(ci)
+                End If
+                If c2 = 0 Then
                     c2 = CDec(b1)
                 End If
 
@@ -293,13 +303,14 @@ Partial Public Class finishingProcess
                         r1 = (2 * c2) + (2 * c1)
                         ListView1.Items(a - 1).SubItems(7).Text = r1
                     End If
+                    sumColumn7()
                 End If
             End If
             TextBox3.Focus()
         End If
 
         '.....................................For Carpet.................................
-        If fi_type = "KHATTI" Then
+        If e.KeyCode = Keys.Enter And fi_type = "KHATTI" Then
             Dim L As String
             Dim b1, ci As String
             Dim c1, c2 As Decimal
@@ -312,6 +323,7 @@ Partial Public Class finishingProcess
                     ci = Mid(L, z + 1, L.Length)
                 End If
             Next z
+            If b1 Is Nothing Then Exit Sub
 
 
             sno = 0
@@ -328,8 +340,10 @@ Partial Public Class finishingProcess
                     End If
                 End If
             Next ar
-            If c1 = 0 And c2 = 0 Then
+            If c1 = 0 Then
                 c1 = CDec(ci)
+            End If
+            If c2 = 0 Then
                 c2 = CDec(b1)
             End If
 
@@ -367,6 +381,7 @@ Partial Public Class finishingProcess
                     r1 = (2 * c2) + (2 * c1)
                     ListView1.Items(a - 1).SubItems(7).Text = r1
                 End If
+                sumColumn7()
             End If
             TextBox3.Focus()
         End If
