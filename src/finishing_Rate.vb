@@ -2,9 +2,10 @@ Imports MySql.Data.MySqlClient
 Public Class Finishing_Rate
     Dim indexes As ListView.SelectedIndexCollection
     ''' <summary>
-    ''' This is shared between Listrat_DoubleClick, which sets it, and updaterate, which reads it.
+    ''' This is set by Listrat_DoubleClick; oldValues keeps that row's values for updaterate.
     ''' </summary>
     Dim index As Integer
+    Dim oldValues(4) As String
     Function checkNull() As Boolean
         ' In VB an empty string compares equal to Nothing, so a blank box also makes this True.
         If cmbFinType.Text = Nothing Or cmbqlty.Text = Nothing Or cmbDesgn.Text = Nothing Or _
@@ -15,6 +16,10 @@ Public Class Finishing_Rate
         End If
     End Function
     Function saverate() As Boolean
+        If checkNull() Then
+            MsgBox("Please Fill All The Fields", MsgBoxStyle.Information, "Finishing Rate!")
+            Return False
+        End If
         Dim query As String = "select fintype,qulty,design,ratein,rate from finishingrate"
         Dim cmd As New MySqlCommand(query, con)
         Dim reader As MySqlDataReader = cmd.ExecuteReader
@@ -156,13 +161,14 @@ AA:
         PanelUpdat.Enabled = True
         indexes = Listrat.SelectedIndices
         ' The loop writes each selected row into the class field index, so after it index holds
-        ' the last selected row, and updaterate uses that row as the one to change.
+        ' the last selected row, whose values are kept in oldValues for updaterate to change.
         For Each index In indexes
             txtcol.Text = Listrat.Items(index).SubItems(0).Text
             txtQuality.Text = Listrat.Items(index).SubItems(1).Text
             txtDesign.Text = Listrat.Items(index).SubItems(2).Text
             txtColor.Text = Listrat.Items(index).SubItems(3).Text
             txtSize.Text = Listrat.Items(index).SubItems(4).Text
+            oldValues = New String() {txtcol.Text, txtQuality.Text, txtDesign.Text, txtColor.Text, txtSize.Text}
         Next
     End Sub
 
@@ -206,7 +212,7 @@ AA:
                     End If
                 Next
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Delete Failed")
             End Try
             ' The list is reloaded even when the delete was declined or failed, so it always shows
             ' the table as stored.
@@ -219,8 +225,8 @@ AA:
     Function updaterate() As Boolean
         Dim query As String = "select fintype,qulty,design,ratein,rate from finishingrate"
         Dim cmd As New MySqlCommand(query, con)
-        ' The old row is matched on all five columns as they appear in the list. The list must not
-        ' be reloaded between the double-click and Update, or index may point at a different row.
+        ' The old row is matched on all five columns as they were in the list at the double-click,
+        ' so a reload of the list before Update does not change which row is matched.
         query = "update finishingrate set fintype=@fintype, qulty=@qulty, design=@design,ratein=@ratein,rate=@rate where fintype=@oldfintype and qulty=@oldqulty and design=@olddesign and ratein=@oldratein and rate=@oldrate"
         Try
             Dim cmd2 As New MySqlCommand(query, con)
@@ -229,16 +235,18 @@ AA:
             cmd2.Parameters.AddWithValue("@design", txtDesign.Text)
             cmd2.Parameters.AddWithValue("@ratein", txtColor.Text)
             cmd2.Parameters.AddWithValue("@rate", txtSize.Text)
-            ' The old values come from the list item, not from the edit boxes, so the WHERE clause
-            ' still finds the row after the user has changed the text.
-            cmd2.Parameters.AddWithValue("@oldfintype", Listrat.Items(index).Text)
-            cmd2.Parameters.AddWithValue("@oldqulty", Listrat.Items(index).SubItems(1).Text)
-            cmd2.Parameters.AddWithValue("@olddesign", Listrat.Items(index).SubItems(2).Text)
-            cmd2.Parameters.AddWithValue("@oldratein", Listrat.Items(index).SubItems(3).Text)
-            cmd2.Parameters.AddWithValue("@oldrate", Listrat.Items(index).SubItems(4).Text)
+            ' The old values are kept from the list item at the double-click, not from the edit
+            ' boxes, so the WHERE clause still finds the row after the user has changed the text.
+            cmd2.Parameters.AddWithValue("@oldfintype", oldValues(0))
+            cmd2.Parameters.AddWithValue("@oldqulty", oldValues(1))
+            cmd2.Parameters.AddWithValue("@olddesign", oldValues(2))
+            cmd2.Parameters.AddWithValue("@oldratein", oldValues(3))
+            cmd2.Parameters.AddWithValue("@oldrate", oldValues(4))
             cmd2.ExecuteNonQuery()
             MsgBox(" Successfully Updated", MsgBoxStyle.Information, "Success !")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Update Failed")
+            Return False
         End Try
         PanelUpdat.Visible = False
         PanelUpdat.Enabled = False
