@@ -20,7 +20,7 @@ Public Class finishing_print
             readNo.Close()
         Catch ex As Exception
         Finally
-            readNo.Close()
+            If readNo IsNot Nothing Then readNo.Close()
         End Try
     End Function
     Public Function loadfinisherID() As Boolean
@@ -36,7 +36,7 @@ Public Class finishing_print
             ReadFinID.Close()
         Catch ex As Exception
         Finally
-            ReadFinID.Close()
+            If ReadFinID IsNot Nothing Then ReadFinID.Close()
         End Try
     End Function
     Public Function loadChalan() As Boolean
@@ -44,6 +44,7 @@ Public Class finishing_print
         ' The list is emptied first so that changing the finisher does not keep the previous
         ' finisher's challans.
         cbChallanNo.Items.Clear()
+        cbChallanNo.AutoCompleteCustomSource.Clear()
         Dim ReadFinID As MySqlDataReader
         Try
             Dim str As Object = "select tablename from finishingtype where finishingname=@finishingname"
@@ -71,7 +72,7 @@ Public Class finishing_print
             ReadFinID.Close()
         Catch ex As Exception
         Finally
-            ReadFinID.Close()
+            If ReadFinID IsNot Nothing Then ReadFinID.Close()
         End Try
     End Function
     Public Function fin_print()
@@ -93,7 +94,7 @@ Public Class finishing_print
                 End While
                 reader1.Close()
             Catch ex As Exception
-                reader1.Close()
+                If reader1 IsNot Nothing Then reader1.Close()
             End Try
             ' Four query forms, chosen by which of finisher ID and challan are filled in. With
             ' neither, every row of the table is read.
@@ -105,6 +106,10 @@ Public Class finishing_print
                 strr = "select baleno,issuedat,challan,id from " & tbl & " where challan=@challan"
             Else
                 strr = "select baleno,issuedat,challan,id from " & tbl & " "
+            End If
+            If tbl = "" Then
+                MsgBox("Please Select Finishing type")
+                Exit Function
             End If
             Dim cmdcheck As New MySqlCommand(strr, TORVAVIK.components.con)
             ' Both parameters are added whatever branch built strr, so each query form finds the
@@ -169,6 +174,8 @@ Public Class finishing_print
                     reader2.Close()
                     TORVAVIK.components.con1.Close()
                 Catch ex As Exception
+                    reader2.Close()
+                    TORVAVIK.components.con1.Close()
 
                 End Try
             End While
@@ -183,6 +190,7 @@ Public Class finishing_print
     Public Function load_fin_id() As Boolean
         Dim tableName As String
         cbFinisherId.Items.Clear()
+        cbFinisherId.AutoCompleteCustomSource.Clear()
         Dim ReadFinID As MySqlDataReader
         Try
             Dim str As Object = "select tablename from finishingtype where finishingname=@finishingname"
@@ -206,7 +214,7 @@ Public Class finishing_print
             ReadFinID.Close()
         Catch ex As Exception
         Finally
-            ReadFinID.Close()
+            If ReadFinID IsNot Nothing Then ReadFinID.Close()
         End Try
     End Function
 
