@@ -33,7 +33,6 @@ Partial Public Class issueorderReport
         Dim rdr As MySqlDataReader
         rdr = cmd.ExecuteReader
         Try
-            cmbSlip.Items.Clear()
             ' When several rows match, the order and date boxes end with the last row read.
             Do While rdr.Read
                 txtOrder.Text = rdr.GetValue(0).ToString
@@ -138,7 +137,7 @@ Partial Public Class issueorderReport
                 rdr2.Close()
                 con3.Close()
                 ' There is one pass per distinct tno, and i moves to the next list row once per
-                ' pass.
+                ' sheet row.
                 For k As Integer = 0 To list1.Count - 1
                     oquantity = 0
                     quantity1 = 0
@@ -220,6 +219,7 @@ Partial Public Class issueorderReport
                             curbalesum = curbalesum + curbale
                             list.Items(i).SubItems.Add(curbale)
                         Catch ex As Exception
+                            If rdr4 IsNot Nothing Then rdr4.Close()
                             ' quantity is always 0 at this point, so on a failed received query
                             ' the balance shows the full issued quantity.
                             list.Items(i).SubItems.Add(quantity)
@@ -247,25 +247,27 @@ Partial Public Class issueorderReport
                             ratio = 0
                         End Try
                         list.Items(i).SubItems.Add(ratio)
+                        i += 1
                     Loop
                     rdr1.Close()
-                    i += 1
                 Next
                 ' Each extra Read consumes one more outer row without listing it. j counts every
                 ' quantity row read for this order, once per sheet line, so it can be larger than
                 ' the number of rows left.
-                For x As Integer = 0 To j - 1
+                For x As Integer = 0 To j - 2
                     rdr.Read()
                 Next
             Loop
             rdr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             If rdr1 IsNot Nothing Then rdr1.Close()
             If rdr4 IsNot Nothing Then rdr4.Close()
             If rdr IsNot Nothing Then rdr.Close()
             con1.Close()
             con2.Close()
+            If con3.State = ConnectionState.Open Then con3.Close()
         End Try
         ' The spacer and totals rows are added after the Try, so they appear even when a query
         ' failed partway through.
