@@ -264,6 +264,7 @@ Public Class loom_visit_report
             cmd = New MySqlCommand(str1, con)
             cmd.Parameters.AddWithValue("@cno", cmbcno.Text)
             dr = cmd.ExecuteReader
+            Try
             ' The three lists are filled row by row side by side, so item 0 of each comes from the
             ' same issueorder row.
             While (dr.Read())
@@ -272,6 +273,9 @@ Public Class loom_visit_report
                 Me.cmbslipno.Items.Add(dr.GetString(5))
                 Me.cmbosno.Items.Add(dr.GetString(1))
             End While
+            Finally
+                dr.Close()
+            End Try
             If find = True Then
                 ' cmbosno is set last, after its list was cleared, so the id and slip handlers
                 ' fired here find no order number and skip their reloads.
@@ -322,7 +326,7 @@ Public Class loom_visit_report
 
 
                 Catch ex As Exception
-
+                    dr.Close()
                 End Try
 
             End If
