@@ -46,6 +46,7 @@ Partial Public Class map_print
         ElseIf cmbosno.Text <> "" And cmbnam.Text <> "" And cmbcno.Text = "" And cmbdgn.Text = "" Then
             sql = "select * from wasrec where osno=@osno and id=@id order by gpno,cno"
         End If
+        If sql Is Nothing Then Exit Function
 
         ' All five parameters are added whatever branch was taken, so each query finds the names
         ' it uses.
@@ -56,6 +57,7 @@ Partial Public Class map_print
         selcom4.Parameters.AddWithValue("@cno", cmbcno.Text)
         selcom4.Parameters.AddWithValue("@design", cmbdgn.Text)
         rdr4 = selcom4.ExecuteReader
+        Try
         Do While rdr4.Read
             ' A chosen bill or carpet number selects its rows regardless of date; only otherwise
             ' must the row date in column 0 fall within Datfrom to Datto, as judged by
@@ -132,7 +134,7 @@ Partial Public Class map_print
                     Try
                         Dim g As Integer
                         d1 = rdr4.GetString(8)
-                        d6 = 0 : d5 = 0
+                        d6 = 0 : d5 = 0 : d2 = "" : d3 = ""
                         For g = 1 To d1.Length
                             If (Mid(d1, g, 1) = "x" Or Mid(d1, g, 1) = "X") Then
                                 d2 = Mid(d1, 1, g - 1)
@@ -219,7 +221,10 @@ Partial Public Class map_print
             End If
             clsmap1.Add(mapnew50)
         Loop
+        Finally
         rdr4.Close()
+        con1.Close()
+        End Try
 
         ' Same branching for loop pieces. This set has no osno-with-design branch, so that
         ' combination can match a different query here than it did for cut pieces.
@@ -250,6 +255,7 @@ Partial Public Class map_print
         selcom4.Parameters.AddWithValue("@cno", cmbcno.Text)
         selcom4.Parameters.AddWithValue("@design", cmbdgn.Text)
         rdr4 = selcom4.ExecuteReader
+        Try
         Do While rdr4.Read
             If cmbbilno.Text = "" And cmbcno.Text = "" Then
                 If CheckGreaterMonth(Datfrom.Text, rdr4.GetValue(0)) = True And CheckGreaterMonth(rdr4.GetValue(0), Datto.Text) = True Then
@@ -298,7 +304,7 @@ Partial Public Class map_print
                     Try
                         Dim g As Integer
                         d1 = rdr4.GetString(8)
-                        d6 = 0 : d5 = 0
+                        d6 = 0 : d5 = 0 : d2 = "" : d3 = ""
                         For g = 1 To d1.Length
                             If (Mid(d1, g, 1) = "x" Or Mid(d1, g, 1) = "X") Then
                                 d2 = Mid(d1, 1, g - 1)
@@ -376,7 +382,10 @@ Partial Public Class map_print
             End If
             clsmap1.Add(mapnew51)
         Loop
+        Finally
         rdr4.Close()
+        con1.Close()
+        End Try
 
 
         Dim mapnew1t, mapnew1tot As New map_class
@@ -415,6 +424,7 @@ Partial Public Class map_print
             rdr7.Close()
             con3.Close()
         Catch ex As Exception
+            Throw
         Finally
             rdr7.Close()
             con3.Close()
