@@ -75,15 +75,18 @@ Partial Public Class map_print
             dataread2 = cmdd2.ExecuteReader
             ' A NULL value makes GetString throw, and the Catch then ends this list with only the
             ' rows read so far.
-            While dataread2.Read
-                ' Items and AutoCompleteCustomSource get the same values, so typed text completes
-                ' against exactly the listed entries.
-                cmbbilno.Items.Add(dataread2.GetString(0))
-                cmbbilno.AutoCompleteCustomSource.Add(dataread2.GetString(0))
-            End While
-            ' Close the reader before the next command on con runs, because a MySQL connection
-            ' allows only one open reader at a time.
-            dataread2.Close()
+            Try
+                While dataread2.Read
+                    ' Items and AutoCompleteCustomSource get the same values, so typed text completes
+                    ' against exactly the listed entries.
+                    cmbbilno.Items.Add(dataread2.GetString(0))
+                    cmbbilno.AutoCompleteCustomSource.Add(dataread2.GetString(0))
+                End While
+            Finally
+                ' Close the reader before the next command on con runs, because a MySQL connection
+                ' allows only one open reader at a time.
+                dataread2.Close()
+            End Try
 
         Catch ex As Exception
         End Try
@@ -100,11 +103,14 @@ Partial Public Class map_print
             cmdd4 = New MySql.Data.MySqlClient.MySqlCommand(str4, con)
             Dim dataread4 As MySql.Data.MySqlClient.MySqlDataReader
             dataread4 = cmdd4.ExecuteReader
-            While dataread4.Read
-                cmbnam.Items.Add(dataread4.GetString(0))
-                cmbnam.AutoCompleteCustomSource.Add(dataread4.GetString(0))
-            End While
-            dataread4.Close()
+            Try
+                While dataread4.Read
+                    cmbnam.Items.Add(dataread4.GetString(0))
+                    cmbnam.AutoCompleteCustomSource.Add(dataread4.GetString(0))
+                End While
+            Finally
+                dataread4.Close()
+            End Try
         Catch ex As Exception
         End Try
 
@@ -121,11 +127,14 @@ Partial Public Class map_print
             cmdd4 = New MySql.Data.MySqlClient.MySqlCommand(str4, con)
             Dim dataread4 As MySql.Data.MySqlClient.MySqlDataReader
             dataread4 = cmdd4.ExecuteReader
-            While dataread4.Read
-                cmbosno.Items.Add(dataread4.GetString(0))
-                cmbosno.AutoCompleteCustomSource.Add(dataread4.GetString(0))
-            End While
-            dataread4.Close()
+            Try
+                While dataread4.Read
+                    cmbosno.Items.Add(dataread4.GetString(0))
+                    cmbosno.AutoCompleteCustomSource.Add(dataread4.GetString(0))
+                End While
+            Finally
+                dataread4.Close()
+            End Try
         Catch ex As Exception
         End Try
     End Function
@@ -141,11 +150,14 @@ Partial Public Class map_print
             cmdd4 = New MySql.Data.MySqlClient.MySqlCommand(str4, con)
             Dim dataread4 As MySql.Data.MySqlClient.MySqlDataReader
             dataread4 = cmdd4.ExecuteReader
-            While dataread4.Read
-                cmbdgn.Items.Add(dataread4.GetString(0))
-                cmbdgn.AutoCompleteCustomSource.Add(dataread4.GetString(0))
-            End While
-            dataread4.Close()
+            Try
+                While dataread4.Read
+                    cmbdgn.Items.Add(dataread4.GetString(0))
+                    cmbdgn.AutoCompleteCustomSource.Add(dataread4.GetString(0))
+                End While
+            Finally
+                dataread4.Close()
+            End Try
         Catch ex As Exception
         End Try
     End Function
@@ -165,11 +177,14 @@ Partial Public Class map_print
             cmdd2 = New MySql.Data.MySqlClient.MySqlCommand(str2, con)
             Dim dataread2 As MySql.Data.MySqlClient.MySqlDataReader
             dataread2 = cmdd2.ExecuteReader
-            While dataread2.Read
-                cmbbilno.Items.Add(dataread2.GetString(0))
-                cmbbilno.AutoCompleteCustomSource.Add(dataread2.GetString(0))
-            End While
-            dataread2.Close()
+            Try
+                While dataread2.Read
+                    cmbbilno.Items.Add(dataread2.GetString(0))
+                    cmbbilno.AutoCompleteCustomSource.Add(dataread2.GetString(0))
+                End While
+            Finally
+                dataread2.Close()
+            End Try
         Catch ex As Exception
         End Try
         Try
@@ -182,11 +197,14 @@ Partial Public Class map_print
             cmdd4 = New MySql.Data.MySqlClient.MySqlCommand(str4, con)
             Dim dataread4 As MySql.Data.MySqlClient.MySqlDataReader
             dataread4 = cmdd4.ExecuteReader
-            While dataread4.Read
-                cmbnam.Items.Add(dataread4.GetString(0))
-                cmbnam.AutoCompleteCustomSource.Add(dataread4.GetString(0))
-            End While
-            dataread4.Close()
+            Try
+                While dataread4.Read
+                    cmbnam.Items.Add(dataread4.GetString(0))
+                    cmbnam.AutoCompleteCustomSource.Add(dataread4.GetString(0))
+                End While
+            Finally
+                dataread4.Close()
+            End Try
         Catch ex As Exception
         End Try
 
@@ -200,11 +218,14 @@ Partial Public Class map_print
             cmdd4 = New MySql.Data.MySqlClient.MySqlCommand(str4, con)
 
             dataread4 = cmdd4.ExecuteReader
-            While dataread4.Read
-                cmbosno.Items.Add(dataread4.GetString(0))
-                cmbosno.AutoCompleteCustomSource.Add(dataread4.GetString(0))
-            End While
-            dataread4.Close()
+            Try
+                While dataread4.Read
+                    cmbosno.Items.Add(dataread4.GetString(0))
+                    cmbosno.AutoCompleteCustomSource.Add(dataread4.GetString(0))
+                End While
+            Finally
+                dataread4.Close()
+            End Try
         Catch ex As Exception
         End Try
         '=============================from fin rec ===================================
@@ -216,11 +237,14 @@ Partial Public Class map_print
             cmdd2 = New MySql.Data.MySqlClient.MySqlCommand(str2, con)
             Dim dataread2 As MySql.Data.MySqlClient.MySqlDataReader
             dataread2 = cmdd2.ExecuteReader
-            While dataread2.Read
-                cmbbilno.Items.Add(dataread2.GetString(0))
-                cmbbilno.AutoCompleteCustomSource.Add(dataread2.GetString(0))
-            End While
-            dataread2.Close()
+            Try
+                While dataread2.Read
+                    cmbbilno.Items.Add(dataread2.GetString(0))
+                    cmbbilno.AutoCompleteCustomSource.Add(dataread2.GetString(0))
+                End While
+            Finally
+                dataread2.Close()
+            End Try
         Catch ex As Exception
         End Try
         Try
@@ -231,11 +255,14 @@ Partial Public Class map_print
             cmdd4 = New MySql.Data.MySqlClient.MySqlCommand(str4, con)
             Dim dataread4 As MySql.Data.MySqlClient.MySqlDataReader
             dataread4 = cmdd4.ExecuteReader
-            While dataread4.Read
-                cmbnam.Items.Add(dataread4.GetString(0))
-                cmbnam.AutoCompleteCustomSource.Add(dataread4.GetString(0))
-            End While
-            dataread4.Close()
+            Try
+                While dataread4.Read
+                    cmbnam.Items.Add(dataread4.GetString(0))
+                    cmbnam.AutoCompleteCustomSource.Add(dataread4.GetString(0))
+                End While
+            Finally
+                dataread4.Close()
+            End Try
         Catch ex As Exception
         End Try
         Dim strr4 As String
@@ -245,11 +272,14 @@ Partial Public Class map_print
             cmdd4 = New MySql.Data.MySqlClient.MySqlCommand(strr4, con)
             Dim dataread4 As MySql.Data.MySqlClient.MySqlDataReader
             dataread4 = cmdd4.ExecuteReader
-            While dataread4.Read
-                cmbosno.Items.Add(dataread4.GetString(0))
-                cmbosno.AutoCompleteCustomSource.Add(dataread4.GetString(0))
-            End While
-            dataread4.Close()
+            Try
+                While dataread4.Read
+                    cmbosno.Items.Add(dataread4.GetString(0))
+                    cmbosno.AutoCompleteCustomSource.Add(dataread4.GetString(0))
+                End While
+            Finally
+                dataread4.Close()
+            End Try
         Catch ex As Exception
         End Try
 
