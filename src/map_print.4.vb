@@ -45,6 +45,7 @@ Partial Public Class map_print
         Gtqty = 0
         cellStart = "A5"
         Dim oexcel As New Excel.Application
+        Try
         Dim obook As Excel.Workbook
         Dim osheet As Excel.Worksheet
         obook = oexcel.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\Fin_bill.xls")
@@ -105,7 +106,9 @@ Partial Public Class map_print
                             Continue While
                         End If
                     End If
-                    GbillList.Add(grdr.GetValue(0))
+                    If Not GbillList.Contains(CStr(grdr.GetValue(0))) Then
+                        GbillList.Add(grdr.GetValue(0))
+                    End If
                 End While
                 gch = grdr.GetString(0)
                 grdr.Close()
@@ -318,6 +321,7 @@ Partial Public Class map_print
                 pr1rdr.Close()
                 con3.Close()
             Catch ex As Exception
+                Throw
             Finally
                 pr1rdr.Close()
                 con3.Close()
@@ -381,7 +385,9 @@ Partial Public Class map_print
                                 Continue While
                             End If
                         End If
-                        GbillList.Add(grdr.GetValue(0))
+                        If Not GbillList.Contains(CStr(grdr.GetValue(0))) Then
+                            GbillList.Add(grdr.GetValue(0))
+                        End If
                     End While
                     gch = grdr.GetString(0)
                     grdr.Close()
@@ -595,6 +601,7 @@ Partial Public Class map_print
                     pr1rdr.Close()
                     con3.Close()
                 Catch ex As Exception
+                    Throw
                 Finally
                     pr1rdr.Close()
                     con3.Close()
@@ -641,7 +648,9 @@ Partial Public Class map_print
                                 Continue While
                             End If
                         End If
-                        GbillList.Add(grdr.GetValue(0))
+                        If Not GbillList.Contains(CStr(grdr.GetValue(0))) Then
+                            GbillList.Add(grdr.GetValue(0))
+                        End If
                     End While
                     gch = grdr.GetString(0)
                     grdr.Close()
@@ -861,7 +870,9 @@ Partial Public Class map_print
                                 Continue While
                             End If
                         End If
-                        GbillList.Add(grdr.GetValue(0))
+                        If Not GbillList.Contains(CStr(grdr.GetValue(0))) Then
+                            GbillList.Add(grdr.GetValue(0))
+                        End If
                     End While
                     gch = grdr.GetString(0)
                     grdr.Close()
@@ -1063,5 +1074,11 @@ Partial Public Class map_print
         releaseObject(oexcel)
         releaseObject(obook)
         releaseObject(osheet)
+        Catch ex As Exception
+            oexcel.DisplayAlerts = False
+            oexcel.Quit()
+            releaseObject(oexcel)
+            Throw
+        End Try
     End Function
 End Class
