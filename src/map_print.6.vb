@@ -24,6 +24,7 @@ Partial Class map_print
         Dim print As Boolean : lrate = 0 : gtotamt = 0 : gtotrate = 0
         trate = 0 : dd = "A5"
         Dim xlapp As New Microsoft.Office.Interop.Excel.Application
+        Try
         Dim xlbooks As Microsoft.Office.Interop.Excel.Workbook = xlapp.Workbooks.Open(Application.StartupPath & "\Common Files\ReportToExcel\Fin_bill.xls")
         Dim xlsheet As Microsoft.Office.Interop.Excel.Worksheet = xlbooks.Worksheets("sheet1")
         Dim ct_no As String = "Weaving CUT + LOOP Bill"
@@ -74,7 +75,7 @@ Partial Class map_print
                         GoTo plc
                     End If
                 End If
-                rate_list.Add(dr1.GetValue(0))
+                If Not rate_list.Contains(dr1.GetValue(0)) Then rate_list.Add(dr1.GetValue(0))
 plc:
             End While
 
@@ -316,7 +317,7 @@ loc:
                         End If
                     End If
 
-                    rate_list.Add(dr1.GetValue(0))
+                    If Not rate_list.Contains(dr1.GetValue(0)) Then rate_list.Add(dr1.GetValue(0))
 ploc:
                 End While
 
@@ -518,7 +519,7 @@ loc_1:
         irate_list1 = New List(Of String)
         Rate_list1 = New List(Of String)
         qlty_list1 = New List(Of String)
-        pamount = 0 : ys = 0 : gtotqty = 0 : tstk = 0
+        pamount = 0 : ys = 0 : tstk = 0
 
         'DAILY_PAYMENT
         con3.Open()
@@ -545,7 +546,7 @@ loc_1:
             dr.Close()
             con3.Close()
         Catch ex As Exception
-
+            Throw
         Finally
             dr.Close()
             con3.Close()
@@ -590,6 +591,12 @@ loc_1:
         releaseObject(xlapp)
         releaseObject(xlbooks)
         releaseObject(xlsheet)
+        Catch ex As Exception
+            xlapp.DisplayAlerts = False
+            xlapp.Quit()
+            releaseObject(xlapp)
+            Throw
+        End Try
     End Function
 
 End Class
