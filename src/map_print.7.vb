@@ -41,6 +41,7 @@ Partial Public Class map_print
         Dim fgcmd As New MySqlCommand
 
         Dim exlapp As New Excel.Application()
+        Try
         ' Opening the template fails if the file is missing, before any cell is written.
         Dim exlwkbk As Excel.Workbook = exlapp.Workbooks.Open(Application.StartupPath + "\Common Files\ReportToExcel\Fin_bill.xls")
         Dim exlwksht As Excel.Worksheet = exlwkbk.Worksheets("sheet1")
@@ -107,7 +108,7 @@ Partial Public Class map_print
                     Else : Continue While
                     End If
                 End If
-                gno.Add(dresulte.GetValue(0))
+                If Not gno.Contains(CStr(dresulte.GetValue(0))) Then gno.Add(dresulte.GetValue(0))
             End While
             gno1 = dresulte.GetString(0)
             dresulte.Close()
@@ -331,7 +332,7 @@ Partial Public Class map_print
                         Else : Continue While
                         End If
                     End If
-                    gno.Add(dresulte.GetValue(0))
+                    If Not gno.Contains(CStr(dresulte.GetValue(0))) Then gno.Add(dresulte.GetValue(0))
                 End While
                 gno1 = dresulte.GetString(0)
                 dresulte.Close()
@@ -540,7 +541,7 @@ Partial Public Class map_print
                         Else : Continue While
                         End If
                     End If
-                    gno.Add(dresulte.GetValue(0))
+                    If Not gno.Contains(CStr(dresulte.GetValue(0))) Then gno.Add(dresulte.GetValue(0))
                 End While
                 gno1 = dresulte.GetString(0)
                 dresulte.Close()
@@ -730,7 +731,7 @@ Partial Public Class map_print
             exlwksht.Cells(rowno, 6) = totdaam
             exlwksht.Cells(rowno, 7) = totoar
             tottoar = tottoar + totdaam
-            tottot = knotareaqty
+            tottot = tottot + knotareaqty
         End If
 
         '=============================================== BINDING =================================
@@ -768,7 +769,7 @@ Partial Public Class map_print
                         Else : Continue While
                         End If
                     End If
-                    gno.Add(dresulte.GetValue(0))
+                    If Not gno.Contains(CStr(dresulte.GetValue(0))) Then gno.Add(dresulte.GetValue(0))
                 End While
                 gno1 = dresulte.GetString(0)
                 dresulte.Close()
@@ -951,7 +952,7 @@ Partial Public Class map_print
             exlwksht.Cells(rowno, 6) = totdaam
             exlwksht.Cells(rowno, 7) = totoar
             tottoar = tottoar + totdaam
-            tottot = knotareaqty
+            tottot = tottot + knotareaqty
         End If
 
 
@@ -964,7 +965,6 @@ Partial Public Class map_print
         Dim pag_qty As Decimal = 0
         Dim ss As String
         Dim Totamount As Decimal = 0
-        tottoar = 0
         totbitcon = 0
         con3.Open()
         ' Payments are matched by worker only, never by bill number, and the date range is always
@@ -990,6 +990,7 @@ Partial Public Class map_print
             rete.Close()
             con3.Close()
         Catch ex As Exception
+            Throw
         Finally
             rete.Close()
             con3.Close()
@@ -1027,9 +1028,10 @@ Partial Public Class map_print
         totdaam = 0
         totoar = 0
         RowNunb = 1
+        tottoar = 0
 
-        ' Excel is shown before saving; it is never quit here, so the workbook stays open for the
-        ' user.
+        ' Excel is shown before saving; after a successful run it is not quit, so the workbook stays
+        ' open for the user.
         exlapp.Visible = True
         ' Time parts have no leading zeros and use a 24-hour clock, so 2:05:07 in
         ' the afternoon becomes 14_5_7.
@@ -1038,6 +1040,12 @@ Partial Public Class map_print
         releaseObject(exlapp)
         releaseObject(exlwkbk)
         releaseObject(exlwksht)
+        Catch ex As Exception
+            exlapp.DisplayAlerts = False
+            exlapp.Quit()
+            releaseObject(exlapp)
+            Throw
+        End Try
 
     End Function
 
