@@ -161,6 +161,7 @@ Partial Public Class map_print
                 str2 = "select * from finrec where osno=@osno and id=@nam order by gpno,cno"
             End If
         End If
+        If str2 Is Nothing Then Exit Function
         cmd = New MySqlCommand(str2, con)
         ' All five parameters are bound every time, whichever query was chosen; a query simply
         ' ignores the ones it does not name.
@@ -179,6 +180,7 @@ Partial Public Class map_print
         Dim map, weavedmap As map_class
         Dim amount1 As String
 
+        Try
         While reader.Read
 
             ' The date range is applied here, row by row, and only when neither a bill number nor
@@ -341,7 +343,7 @@ Partial Public Class map_print
                     map.Type = reader.GetString(3)
                     map.Address = ""
 
-                    If map.len = "Pcs" Then
+                    If map.len = "Pcs" Or map.len = "Piece" Then
                         map.Remark = map.Rate
                     Else
                         ' The amount for area-priced rows is area times rate. For example, area
@@ -377,7 +379,9 @@ Partial Public Class map_print
             End If
 a1:
         End While
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
 
         ' Payments are listed only on receipt slips, never on the balance report.
         If chkbal.Checked <> True Then
@@ -421,8 +425,8 @@ a1:
             nolist.Clear()
             datlist.Clear()
             ddnolist.Clear()
-            ' An exception while reading ends the loop; payments collected before it are still
-            ' listed, and Finally closes con3 on both paths.
+            ' An exception while reading is passed on, so no report shows a partial payment
+            ' total; Finally closes con3 on both paths.
             Try
                 While PayReader.Read
                     If CheckGreaterMonth(Datfrom.Text, PayReader.GetValue(1)) = True And CheckGreaterMonth(PayReader.GetValue(1), Datto.Text) = True Then
@@ -443,7 +447,7 @@ a1:
 
 
             Catch ex As Exception
-
+                Throw
             Finally
                 PayReader.Close()
                 con3.Close()
