@@ -8,13 +8,13 @@ Public Class ShipingDetail
 
 
     Function loadBuyerCode() As Boolean
-        Dim dtr As MySqlDataReader
+        Dim dtr As MySqlDataReader = Nothing
         ' Codes come from the buyer table, so a code may be listed before any template is saved
         ' for it.
         Dim query As String = "select distinct(bcode) from buyer"
         Dim cmd As New MySqlCommand(query, con)
-        dtr = cmd.ExecuteReader
         Try
+            dtr = cmd.ExecuteReader
             Do While dtr.Read
                 ' Items are appended, not replaced, so calling this again would list every code
                 ' twice.
@@ -23,8 +23,9 @@ Public Class ShipingDetail
             Loop
             dtr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Error")
         Finally
-            dtr.Close()
+            If dtr IsNot Nothing Then dtr.Close()
         End Try
     End Function
 
@@ -33,14 +34,14 @@ Public Class ShipingDetail
     End Sub
 
     Private Sub btnSaveBuyerInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveBuyerInfo.Click
-        Dim dtr As MySqlDataReader
+        Dim dtr As MySqlDataReader = Nothing
         ' Any matching row means this code already has a template. Saving only inserts and never
         ' overwrites an existing one.
         Dim query As String = "select BuyerCode from BuyerTemplates where Buyercode=@code"
         Dim cmd As New MySqlCommand(query, con)
         cmd.Parameters.AddWithValue("@code", cmbBuyerCode.Text)
-        dtr = cmd.ExecuteReader
         Try
+            dtr = cmd.ExecuteReader
             Dim flag As Boolean = True
             While dtr.Read
                 flag = False
@@ -78,7 +79,7 @@ Public Class ShipingDetail
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation + vbOKOnly, "Save Error!")
         Finally
-            dtr.Close()
+            If dtr IsNot Nothing Then dtr.Close()
         End Try
     End Sub
 
@@ -109,12 +110,12 @@ Public Class ShipingDetail
     End Function
 
     Function lod_buyer_data()
-        Dim dtr As MySqlDataReader
+        Dim dtr As MySqlDataReader = Nothing
         Dim query As String = "select * from BuyerTemplates where Buyercode=@code"
         Dim cmd As New MySqlCommand(query, con)
         cmd.Parameters.AddWithValue("@code", cmbBuyerCode.Text)
-        dtr = cmd.ExecuteReader
         Try
+            dtr = cmd.ExecuteReader
             If dtr.HasRows = True Then
                 While dtr.Read
                     ' Ordinals 1 to 14 follow the same column order the save uses, and column 0
@@ -137,11 +138,27 @@ Public Class ShipingDetail
                 End While
                 dtr.Close()
             Else
+                ' Nothing is saved for this code, so the previous buyer's fields are emptied.
+                txtExporter.Text = ""
+                txtBuyerIfOther.Text = ""
+                txtConsignee.Text = ""
+                txtExporterRef.Text = ""
+                txtNotifyAddress.Text = ""
+                txtPreCarriageBy.Text = ""
+                txtPlaceOfReceipt.Text = ""
+                txtCountryOfOrgin.Text = ""
+                txtCountryOfFinal.Text = ""
+                txtvesselfilghtno.Text = ""
+                txtportofloading.Text = ""
+                txtportofdischarge.Text = ""
+                txtfinaldestination.Text = ""
+                txtTermOfPayment.Text = ""
                 MsgBox("Buyer Detail is NOT Available", vbExclamation + vbOKOnly, "Data Not Found!")
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Error")
         Finally
-            dtr.Close()
+            If dtr IsNot Nothing Then dtr.Close()
         End Try
     End Function
 
