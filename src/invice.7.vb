@@ -272,7 +272,7 @@ Partial Public Class Invice
 
 
         Catch ex As Exception
-            DATE_PK.Close()
+            If DATE_PK IsNot Nothing Then DATE_PK.Close()
 
         End Try
         ' This reset means 0 is written to (26,3) when no invoice row is found.
@@ -303,7 +303,7 @@ Partial Public Class Invice
             wsSHEETS_Shpinst.Cells(26, 3) = upval
 
         Catch ex As Exception
-            DATE_PK.Close()
+            If DATE_PK IsNot Nothing Then DATE_PK.Close()
             MessageBox.Show(ex.Message)
 
         End Try
