@@ -53,6 +53,7 @@ Partial Public Class StockReport
 
             Dim dr1_ As MySql.Data.MySqlClient.MySqlDataReader
             dr1_ = cmd1_.ExecuteReader
+            Try
             While dr1_.Read()
 
                 xxx = ""
@@ -96,7 +97,9 @@ Partial Public Class StockReport
 
             End While
 
-            dr1_.Close()
+            Finally
+                dr1_.Close()
+            End Try
 
             i = NumRows + 2
 
@@ -114,7 +117,6 @@ Partial Public Class StockReport
                 xlworksheet.Cells(NumRows, 5) = "'" & dr1.GetValue(3)
                 xlworksheet.Cells(NumRows, 6) = dr1.GetValue(5)
                 xlworksheet.Cells(NumRows, 7) = dr1.GetValue(4)
-                ' Raw stock recognises only the M, F and Y codes.
                 xxx = dr1.GetValue(8)
                 xxx = Trim(xxx)
                 If xxx = "M" Then
@@ -123,6 +125,10 @@ Partial Public Class StockReport
                     calculateArea(dr1.GetValue(4), "Feet")
                 ElseIf xxx = "Y" Then
                     calculateArea(dr1.GetValue(4), "Yard")
+                ElseIf xxx = "I" Then
+                    calculateArea(dr1.GetValue(4), "Inch")
+                ElseIf xxx = "P" Then
+                    calculateArea(dr1.GetValue(4), "Piece")
                 End If
 
                 xlworksheet.Cells(NumRows, 8) = cAREA
@@ -147,6 +153,8 @@ Partial Public Class StockReport
             ' total on row 23.
             NumRows = NumRows + 5
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Return False
         Finally
             If dr1 IsNot Nothing Then dr1.Close()
         End Try
@@ -165,12 +173,17 @@ Partial Public Class StockReport
             ' Underscores stand in for the usual date and time separators, which cannot appear in
             ' a file name.
             xlworkbook.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label29.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
+            success = True
             ' The COM objects are released so the Excel process is not held open by this code.
             releaseObject(xlapp)
             releaseObject(xlworkbook)
             releaseObject(xlworksheet)
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+            releaseObject(xlapp)
+            releaseObject(xlworkbook)
+            releaseObject(xlworksheet)
         End Try
 
         Return success
