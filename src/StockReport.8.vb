@@ -45,7 +45,7 @@ Partial Public Class StockReport
         Catch ex As Exception
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
     Public Function loadDesign() As Boolean
@@ -65,7 +65,7 @@ Partial Public Class StockReport
         Catch ex As Exception
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
     Public Function loadSize() As Boolean
@@ -73,7 +73,7 @@ Partial Public Class StockReport
         ListBox7.Items.Clear()
         Dim dr As MySqlDataReader
         Try
-            Dim sm As String = "select distinct(siz) from finishedstock where instock=1 order by design"
+            Dim sm As String = "select distinct(siz) from finishedstock where instock=1 order by siz"
             Dim cmd1 As MySqlCommand
 
             cmd1 = New MySqlCommand(sm, con)
@@ -85,7 +85,7 @@ Partial Public Class StockReport
         Catch ex As Exception
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
     Public Function loadColor() As Boolean
@@ -93,7 +93,7 @@ Partial Public Class StockReport
         ListBox5.Items.Clear()
         Dim dr As MySqlDataReader
         Try
-            Dim sm As String = "select distinct(color) from finishedstock where instock=1 order by design"
+            Dim sm As String = "select distinct(color) from finishedstock where instock=1 order by color"
             Dim cmd1 As MySqlCommand
 
             cmd1 = New MySqlCommand(sm, con)
@@ -105,7 +105,7 @@ Partial Public Class StockReport
         Catch ex As Exception
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -152,9 +152,12 @@ Partial Public Class StockReport
         Dim ws As Excel.Worksheet = wb.Worksheets("sheet1")
         ws.Cells(1, 1) = ""
         ws.Cells(2, 1) = ""
+        Try
         ' RadioButton4 reports every in-stock quality. RadioButton5 reports only the qualities
         ' moved into ListBox2.
         If RadioButton4.Checked = True Then
+            Dim dr As MySqlDataReader = Nothing
+            Dim dr1 As MySqlDataReader = Nothing
             Try
                 Dim sm As String
                 If CheckBox20.Checked = True Then
@@ -168,7 +171,6 @@ Partial Public Class StockReport
                 ' @osno is always added, but only the SQL built when CheckBox20 is checked refers
                 ' to it.
                 cmd1.Parameters.AddWithValue("@osno", ComboBox6.Text)
-                Dim dr As MySqlDataReader
                 dr = cmd1.ExecuteReader
                 ' The outer reader keeps con busy, and a Connector/NET connection can have only
                 ' one open reader. So the per-quality query runs on con1, which is opened and
@@ -184,7 +186,6 @@ Partial Public Class StockReport
                     cmd2 = New MySqlCommand(sm, con1)
                     cmd2.Parameters.AddWithValue("@quality", dr.GetValue(0).ToString())
                     cmd2.Parameters.AddWithValue("@osno", ComboBox6.Text)
-                    Dim dr1 As MySqlDataReader
                     dr1 = cmd2.ExecuteReader
                     Do While dr1.Read()
                         d = d + 1
@@ -197,6 +198,12 @@ Partial Public Class StockReport
                             Call calculateArea(dr1.GetValue(4), "Yard")
                         ElseIf Trim(dr1.GetValue(8)) = "Y" Then
                             Call calculateArea(dr1.GetValue(4), "Yard")
+                        ElseIf Trim(dr1.GetValue(8)) = "I" Then
+                            Call calculateArea(dr1.GetValue(4), "Inch")
+                        ElseIf Trim(dr1.GetValue(8)) = "P" Then
+                            Call calculateArea(dr1.GetValue(4), "Piece")
+                        Else
+                            cAREA = 0
                         End If
                         ' cAREA is read as the area of the piece just passed to calculateArea, and
                         ' it is added to this quality's running total.
@@ -230,7 +237,10 @@ Partial Public Class StockReport
                 dr.Close()
 
             Catch ex As Exception
-
+                If dr1 IsNot Nothing Then dr1.Close()
+                If dr IsNot Nothing Then dr.Close()
+                con1.Close()
+                Throw
             End Try
         ElseIf RadioButton5.Checked = True Then
 
@@ -271,6 +281,12 @@ Partial Public Class StockReport
                             Call calculateArea(dr1.GetValue(4), "Yard")
                         ElseIf Trim(dr1.GetValue(8)) = "Y" Then
                             Call calculateArea(dr1.GetValue(4), "Yard")
+                        ElseIf Trim(dr1.GetValue(8)) = "I" Then
+                            Call calculateArea(dr1.GetValue(4), "Inch")
+                        ElseIf Trim(dr1.GetValue(8)) = "P" Then
+                            Call calculateArea(dr1.GetValue(4), "Piece")
+                        Else
+                            cAREA = 0
                         End If
                         mtr = mtr + cAREA
                     Loop
@@ -310,11 +326,18 @@ Partial Public Class StockReport
             ' Underscores replace the usual date and time separators because slashes and colons
             ' cannot appear in a file name. The fields have no leading zeros.
             wb.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Label7.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
+        Catch ex As Exception
+
+        End Try
+        Catch ex As Exception
+            wb.Close(False)
+            app.Quit()
+            MsgBox(ex.Message, vbCritical, "Report Error")
+            Return False
+        Finally
             releaseObject(app)
             releaseObject(wb)
             releaseObject(ws)
-        Catch ex As Exception
-
         End Try
     End Function
 
