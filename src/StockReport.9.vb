@@ -26,6 +26,7 @@ Partial Public Class StockReport
         If Me.RadioButton8.Checked = True Then
             ' Any failure here ends the listing, but the rows already written and the totals so
             ' far still go to the sheet and are saved.
+            Dim drd As MySqlDataReader = Nothing
             Try
                 If Me.CheckBox19.Checked = True Then
                     rr = "select distinct(design) from finishedstock where instock=1 and osno=@osno"
@@ -39,7 +40,7 @@ Partial Public Class StockReport
                 ' The outer reader stays open on con while each design's rows are read, so the
                 ' inner query runs on a second connection; con1 must be closed on entry, since it
                 ' is opened once per design and closed after its rows.
-                Dim drd As MySqlDataReader = cmmd.ExecuteReader
+                drd = cmmd.ExecuteReader
 
                 While drd.Read
                     con1.Open()
@@ -65,6 +66,12 @@ Partial Public Class StockReport
                             calculateArea(drd1.GetValue(4), "Yard")
                         ElseIf Trim(drd1.GetValue(8)) = "Y" Then
                             calculateArea(drd1.GetValue(4), "Yard")
+                        ElseIf Trim(drd1.GetValue(8)) = "I" Then
+                            calculateArea(drd1.GetValue(4), "Inch")
+                        ElseIf Trim(drd1.GetValue(8)) = "P" Then
+                            calculateArea(drd1.GetValue(4), "Piece")
+                        Else
+                            cAREA = 0
                         End If
 
                         ' The area for this piece is read from cAREA after the call above.
@@ -103,7 +110,8 @@ Partial Public Class StockReport
                 End While
                 drd.Close()
             Catch ex As Exception
-
+                If drd IsNot Nothing Then drd.Close()
+                con1.Close()
             End Try
 
         ElseIf RadioButton6.Checked = True Then
@@ -142,6 +150,12 @@ Partial Public Class StockReport
                             calculateArea(drd1.GetValue(4), "Yard")
                         ElseIf Trim(drd1.GetValue(8)) = "Y" Then
                             calculateArea(drd1.GetValue(4), "Yard")
+                        ElseIf Trim(drd1.GetValue(8)) = "I" Then
+                            calculateArea(drd1.GetValue(4), "Inch")
+                        ElseIf Trim(drd1.GetValue(8)) = "P" Then
+                            calculateArea(drd1.GetValue(4), "Piece")
+                        Else
+                            cAREA = 0
                         End If
 
                         st_area += CDbl(cAREA)
@@ -193,11 +207,12 @@ Partial Public Class StockReport
         Try
             ' The date parts are not zero-padded, so the file names do not sort in time order.
             xlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Me.Label14.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
+        Catch ex As Exception
+            MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
+        Finally
             releaseObject(xlt)
             releaseObject(xlw)
             releaseObject(xls)
-        Catch ex As Exception
-            MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
         End Try
 
     End Function
@@ -283,6 +298,12 @@ Partial Public Class StockReport
                     calculateArea(drd1.GetValue(4), "Meter")
                 ElseIf Trim(drd1.GetValue(8)) = "F" Or Trim(drd1.GetValue(8)) = "Y" Then
                     calculateArea(drd1.GetValue(4), "Yard")
+                ElseIf Trim(drd1.GetValue(8)) = "I" Then
+                    calculateArea(drd1.GetValue(4), "Inch")
+                ElseIf Trim(drd1.GetValue(8)) = "P" Then
+                    calculateArea(drd1.GetValue(4), "Piece")
+                Else
+                    cAREA = 0
                 End If
                 st_area += CDbl(cAREA)
             End While
@@ -303,11 +324,12 @@ Partial Public Class StockReport
         xlt.Application.Visible = True
         Try
             xlw.SaveAs(Application.StartupPath & "\Common Files\XL_Report\" & Me.Label19.Text & "_" & Format(Date.Now, "d_M_yyyy H_m_s"))
+        Catch ex As Exception
+            MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
+        Finally
             releaseObject(xlt)
             releaseObject(xlw)
             releaseObject(xls)
-        Catch ex As Exception
-            MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
         End Try
     End Function
 End Class
