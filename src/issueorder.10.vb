@@ -155,8 +155,9 @@ Partial Public Class Issueorder
             End Try
             Try
                 con2.Open()
-                ' amount is reset only before the loop, so the payment total for this card is
-                ' added once for every received row. NetWeight shows the running sum.
+                ' amount is reset for every received row, so NetWeight shows the payment
+                ' total for this card.
+                amount = 0
                 Dim aa As String = "select amount from payments where id=@id and slipno=@slipno"
                 Dim tcmd As New MySqlCommand(aa, con2)
                 tcmd.Parameters.AddWithValue("@id", cmbid.Text)
@@ -284,9 +285,8 @@ Partial Public Class Issueorder
                     qs1.IssueQuantity = ALEXT.GetString(2)
                     qs1.Comission = (rat) * (ALEXT.GetString(2) * cAREA)
 
-                    ' area is a running total over all rows, so each row's GrossWeight is its
-                    ' penalty multiplied by the area accumulated so far, not by its own area.
-                    area = area + (cAREA * ALEXT.GetDouble(2))
+                    ' Each row's GrossWeight is its penalty multiplied by its own area.
+                    area = cAREA * ALEXT.GetDouble(2)
 
                     qs1.GrossWeight = (Format(ALEXT.GetValue(7), "0.00")) * area
 
@@ -518,11 +518,10 @@ Partial Public Class Issueorder
                 engsta.Material = materiallist0.Item(idx)
                 engsta.SubMaterial = submateriallist0.Item(idx)
                 Dim xy As Decimal = 0
-                Dim exp As Integer
+                Dim exp As Decimal
                 exp = 0
-                ' txtexp must hold a whole number. Any other text throws here, outside every
-                ' Try, and stops the report before it is shown.
-                exp = txtexp.Text
+                ' Text in txtexp that is not a number counts as 0.
+                Decimal.TryParse(txtexp.Text, exp)
                 Try
                     con2.Open()
                     xy = 0
@@ -574,7 +573,7 @@ Partial Public Class Issueorder
                         While REPDETr.Read
                             qtyy = qtyy + REPDETr.GetString(0)
                             If materiallist0.Item(idx) = SoftType Then
-                                yarnQuantity = yarnQuantity + qtyy
+                                yarnQuantity = qtyy
                             End If
                         End While
                         REPDETr.Close()
@@ -600,7 +599,7 @@ Partial Public Class Issueorder
 
                             wast = wast + REPDETr.GetString(0)
                             If materiallist0.Item(idx) = SoftType Then
-                                yarnQuantity = yarnQuantity - wast
+                                yarnQuantity = qtyy - wast
 
                             End If
                         End While
@@ -648,12 +647,12 @@ Partial Public Class Issueorder
         End If
 
 
-        ' Both binding sources are set before Refresh so the viewer renders the new lists. An
+        ' Both binding sources are set before RefreshReport so the viewer renders the new lists. An
         ' already visible window is only focused.
         frmVendorOrdersheetIssueOrder.repVendorOrderSheetBindingSource.DataSource = repList
         frmVendorOrdersheetIssueOrder.repMaterialRequirementBindingSource.DataSource = repMaterialList
 
-        frmVendorOrdersheetIssueOrder.ReportViewer1.Refresh()
+        frmVendorOrdersheetIssueOrder.ReportViewer1.RefreshReport()
 
         If frmVendorOrdersheetIssueOrder.Visible Then
             frmVendorOrdersheetIssueOrder.Focus()
