@@ -113,7 +113,7 @@ Public Class material_ag_req_print
                     ' Multiplying the string by 1 forces a numeric conversion so Format can pad to
                     ' three decimals, e.g. "12.5" becomes "12.500". The leading apostrophe keeps
                     ' Excel from turning it back into a number and dropping the zeros. A
-                    ' non-numeric quantity throws here and ends the row loop.
+                    ' non-numeric quantity throws here and stops the report before it is saved.
                     XLSht.Cells(count, 4) = "'" & Format(dr.GetString(3) * 1, "0.000")
                     XLSht.Cells(count, 5) = dr.GetString(4)
                     XLSht.Cells(count, 6) = dr.GetString(5)
@@ -121,13 +121,12 @@ Public Class material_ag_req_print
 
                     count = count + 1
                 End While
+            Finally
                 dr.Close()
-            Catch ex As Exception
             End Try
             Try
-                ' The name is stamped only to the minute, so two prints in the same minute use the
-                ' same file name.
-                xlWb.SaveAs(Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\material_order_" & Format(Now, "d_M_yyyy H_m"))
+                ' The name is stamped to the second, so each print gets its own file name.
+                xlWb.SaveAs(Windows.Forms.Application.StartupPath & "\Common Files\XL_Report\material_order_" & Format(Now, "d_M_yyyy H_m_s"))
                 ' Excel is never quit, so the saved workbook stays open for the user.
                 releaseObject(xlApp)
                 releaseObject(xlWb)
@@ -135,6 +134,7 @@ Public Class material_ag_req_print
 
 
             Catch ex As Exception
+                MsgBox("Report could not be saved: " & ex.Message, MsgBoxStyle.Information, "Error")
             End Try
 
         Catch ex As Exception
