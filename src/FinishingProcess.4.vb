@@ -527,6 +527,8 @@ Partial Public Class finishingProcess
                 ElseIf tmp1 = "Y" Then
                     siztyp = "Yard"
                     calculateArea(sdat.GetValue(4), "Yard")
+                Else
+                    cAREA = Nothing
                 End If
                 ' Here the area is added without the 0.00 format used in the issue list.
                 lishMain.Items(ij).SubItems.Add(cAREA)

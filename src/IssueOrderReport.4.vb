@@ -169,6 +169,7 @@ Partial Public Class issueorderReport
                             Me.list.Items(i).SubItems.Add(difftot)
 
                         Catch ex As Exception
+                            If total2 IsNot Nothing Then total2.Close()
 
                             ' If the received query fails, the row shows brec, which is reset to 0
                             ' for each outer row, so the shortfall equals the full issued count.
@@ -409,6 +410,7 @@ Partial Public Class issueorderReport
                             Me.list.Items(i).SubItems.Add(difftot)
 
                         Catch ex As Exception
+                            If total2 IsNot Nothing Then total2.Close()
 
                             Me.list.Items(i).SubItems.Add(brec)
                             difftot = actualCsheet - brec

@@ -520,7 +520,7 @@ Partial Public Class Issueorder
         ' refreshing rebinds it on every print.
         My.Forms.frmVendorOrdersheetIssueOrder.repVendorOrderSheetBindingSource.DataSource = orderRows
         My.Forms.frmVendorOrdersheetIssueOrder.repMaterialRequirementBindingSource.DataSource = materialRows
-        My.Forms.frmVendorOrdersheetIssueOrder.ReportViewer1.Refresh()
+        My.Forms.frmVendorOrdersheetIssueOrder.ReportViewer1.RefreshReport()
         If My.Forms.frmVendorOrdersheetIssueOrder.Visible Then
             My.Forms.frmVendorOrdersheetIssueOrder.Focus()
         Else

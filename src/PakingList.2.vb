@@ -114,10 +114,10 @@ Partial Public Class PakingList
         Dim cmd As MySqlCommand
         cmd = New MySqlCommand(str, con)
 
-        Dim read As MySqlDataReader
-        read = cmd.ExecuteReader()
+        Dim read As MySqlDataReader = Nothing
 
         Try
+            read = cmd.ExecuteReader()
             While (read.Read)
                 ' Each buyer code fills both cmbBuyerCode and byrcod.
                 cmbBuyerCode.Items.Add(read.GetString(0))
@@ -128,9 +128,10 @@ Partial Public Class PakingList
             End While
             read.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Exit Function
         Finally
-            read.Close()
+            If read IsNot Nothing Then read.Close()
         End Try
     End Function
     Function loadOrderSheetNo() As Boolean
@@ -262,6 +263,21 @@ Partial Public Class PakingList
                 End While
                 readed.Close()
             Else
+                ' Nothing is saved for this code, so the previous buyer's fields are emptied.
+                txtExporter.Text = ""
+                txtBuyerIfOther.Text = ""
+                txtConsignee.Text = ""
+                txtExporterRef.Text = ""
+                txtNotifyAddress.Text = ""
+                txtPreCarriageBy.Text = ""
+                txtPlaceOfReceipt.Text = ""
+                txtCountryOfOrgin.Text = ""
+                txtCountryOfFinal.Text = ""
+                txtvesselfilghtno.Text = ""
+                txtportofloading.Text = ""
+                txtportofdischarge.Text = ""
+                txtfinaldestination.Text = ""
+                txtTermOfPayment.Text = ""
                 MsgBox("Buyer Detail is NOT Available", MsgBoxStyle.Exclamation, "Data Not Found!")
                 Exit Function
 

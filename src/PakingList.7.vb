@@ -29,6 +29,7 @@ Partial Public Class PakingList
         ' Converts the item size between cm and feet and switches the length unit with it.
         If txtsize.Text = "" Then Exit Sub
         Dim ss As New Sizesetting
+        Try
         If rbMeter.Checked Then
             txtsize.Text = ss.ConvertCmSizeToFeetSize(txtsize.Text)
             rbFeet.Checked = True
@@ -36,6 +37,9 @@ Partial Public Class PakingList
             txtsize.Text = ss.ConvertFeetSizeToCmSize(txtsize.Text)
             rbMeter.Checked = True
         End If
+        Catch ex As Exception
+            ' A size the conversions reject, such as one with no x, stays as typed.
+        End Try
     End Sub
 
     Private Sub RadioButton7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton7.CheckedChanged

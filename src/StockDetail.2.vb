@@ -256,6 +256,7 @@ Partial Public Class StockDetail
         sep(0) = "X"c
         sep(1) = "."c
         sep(2) = "x"c
+        Try
         While dtr.Read
             Dim s_size As String = dtr.GetString(1)
             ar = s_size.Split(sep)
@@ -328,8 +329,10 @@ Partial Public Class StockDetail
             End Try
             Label4.Text = "Total Pcs. : " & lst.Items.Count & ",     Actual Area : " & Format(Total_Area, "0.00") & "&()"
         End While
+        Finally
         dtr.Close()
         lst.EndUpdate()
+        End Try
         ttl.Text = "Total Pcs : " & (lst.Items.Count - 1)
     End Sub
 #Region ""

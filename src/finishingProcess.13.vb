@@ -241,9 +241,9 @@ Partial Public Class finishingProcess
         End If
         Dim typ As Integer = 0
 
-        ' This needs at least one row; with an empty list the index is -1 and the next line throws
-        ' before the Try.
+        ' This needs at least one row; with an empty list a key here does nothing.
         cnt1 = ListView1.Items.Count - 1
+        If cnt1 < 0 Then Exit Sub
         ListView1.Items(cnt1).SubItems(6).Text = TextBox3.Text
         ListView1.Items(cnt1).SubItems(8).Text = txtRate1.Text
         ListView1.Items(cnt1).SubItems(9).Text = TextBox1.Text
@@ -298,6 +298,7 @@ Partial Public Class finishingProcess
         ' if that lookup failed.
         If cmblenopt.Visible = True Then
             sprat_len_bre()
+            sumColumn7()
         End If
         Button12.Focus()
     End Sub

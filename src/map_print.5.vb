@@ -50,6 +50,7 @@ Partial Public Class map_print
 
         y = "A5"
         Dim xlApp As New Microsoft.Office.Interop.Excel.Application
+        Try
         Dim xlWorkBook1 As Microsoft.Office.Interop.Excel.Workbook
         Dim xlWorskSheet1 As Microsoft.Office.Interop.Excel.Worksheet
         ' Opens the template from the Common Files folder beside the executable. Every cell
@@ -144,7 +145,7 @@ Partial Public Class map_print
                         End If
 
                     End If
-                    ethin.Add(reader.GetValue(0))
+                    If Not ethin.Contains(CStr(reader.GetValue(0))) Then ethin.Add(reader.GetValue(0))
 Lp:
                 Loop
 
@@ -400,9 +401,7 @@ Lp1:
                 con3.Close()
 
             Catch ex As Exception
-                ' On a read error, the payment lines gathered so far are still printed. Finally
-                ' closes reader1 and con3 in either case.
-                GoTo endp
+                Throw
             Finally
                 reader1.Close()
                 con3.Close()
@@ -493,7 +492,7 @@ endp:
 
                         End If
 
-                        ethin.Add(reader.GetValue(0))
+                        If Not ethin.Contains(CStr(reader.GetValue(0))) Then ethin.Add(reader.GetValue(0))
 Lp4:
                     Loop
 
@@ -709,8 +708,7 @@ Lp6:
                 xlWorskSheet1.Cells(q, 7) = sumam
                 ' totar collects the area of every printed section for the G.Total row.
                 totar = totar + sumar
-                ' totp is assigned, not added, here and at the end of each later section. The
-                ' G.Total row therefore shows the piece count of the last section printed.
+                ' totp collects the piece count of every printed section for the G.Total row.
                 totp = ttll
                 q = q + 1
 
@@ -756,6 +754,7 @@ Lp6:
                     GoTo Lp2
 
                 Catch ex As Exception
+                    Throw
                 Finally
                     reader1.Close()
                     con3.Close()
@@ -826,7 +825,7 @@ Lp2:
                             End If
 
                         End If
-                        ethin.Add(reader.GetValue(0))
+                        If Not ethin.Contains(CStr(reader.GetValue(0))) Then ethin.Add(reader.GetValue(0))
 lp3:
                     Loop
 
@@ -1100,7 +1099,7 @@ lp5:
                 xlWorskSheet1.Cells(q, 6) = sumar
                 xlWorskSheet1.Cells(q, 7) = sumam
                 totar = totar + sumar
-                totp = tot
+                totp = totp + tot
 
             End If
 
@@ -1157,7 +1156,7 @@ lp5:
                             End If
 
                         End If
-                        ethin.Add(reader.GetValue(0))
+                        If Not ethin.Contains(CStr(reader.GetValue(0))) Then ethin.Add(reader.GetValue(0))
 lp8:
                     Loop
 
@@ -1411,7 +1410,7 @@ lp9:
                 xlWorskSheet1.Cells(q, 7) = sumam
 
                 totar = totar + sumar
-                totp = tot
+                totp = totp + tot
             End If
 
             ' saree final
@@ -1451,6 +1450,12 @@ lp9:
         releaseObject(xlApp)
         releaseObject(xlWorkBook1)
         releaseObject(xlWorskSheet1)
+        Catch ex As Exception
+            xlApp.DisplayAlerts = False
+            xlApp.Quit()
+            releaseObject(xlApp)
+            Throw
+        End Try
 
     End Function
 

@@ -640,7 +640,7 @@ Public Class printOrderSheet2
 
         ' The list is bound even when empty, which shows a report with no rows.
         frmCompleteOrderReportWise.repOrderSheetBindingSource.DataSource = ds
-        frmCompleteOrderReportWise.ReportViewer1.Refresh()
+        frmCompleteOrderReportWise.ReportViewer1.RefreshReport()
         ' The viewer form is focused if it is already open. Otherwise it is shown.
         If frmCompleteOrderReportWise.Visible = True Then
             frmCompleteOrderReportWise.Focus()

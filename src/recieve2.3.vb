@@ -615,7 +615,7 @@ Partial Public Class recieve2
 
         frmVendorOrdersheetIssueOrder.repVendorOrderSheetBindingSource.DataSource = rrLst
         frmVendorOrdersheetIssueOrder.repMaterialRequirementBindingSource.DataSource = resultsList
-        frmVendorOrdersheetIssueOrder.ReportViewer1.Refresh()
+        frmVendorOrdersheetIssueOrder.ReportViewer1.RefreshReport()
         If frmVendorOrdersheetIssueOrder.Visible = True Then
             frmVendorOrdersheetIssueOrder.Focus()
 
