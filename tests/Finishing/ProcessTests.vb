@@ -186,5 +186,116 @@ Namespace Finishing
             Assert.Equal("1", Db.Scalar("select instock from rawstock where baleno=@p0", "B" & k).ToString())
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub ListsStockByQualityDesignAndSize()
+            Dim k = Key()
+            Dim f = Ready(k)
+            f.ComboBox9.Text = "Q" & k
+            f.ComboBox12.Text = "D"
+            f.ComboBox10.Text = "5x8"
+            Handler(f, "ComboBox10_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("B" & k, f.lishMain.Items.Cast(Of ListViewItem)().Single().Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ABaleAtNoProcessLeavesTheReceiveListAlone()
+            Dim f = Open(Of finishingProcess)()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.ComboBox2.Text = "X" & Key()
+            Dialogs.Answer()
+            Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Empty(f.ListView2.Items)
+            Assert.Empty(Dialogs.Seen)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ReceiveListsEveryRowOfABaleInFinishedStock()
+            Dim k = Key()
+            Dim tbl = FinData.NewType("T" & k)
+            For Each ch In {"1", "2"}
+                Db.Exec("insert into " & tbl & " values(@p0,@p1,@p2,1,'F','---','01/01/2025',@p3,'Whole Area','---','5x8','5x8',25,0,'---',0,'01/02/2025')", "OS" & k, "F" & k, "B" & k, ch)
+            Next
+            Db.Exec("insert into finishedstock values(@p0,@p1,@p2,'D','5x8','RED','RECT','0','F','NO','R','01/01/2025','','1')", "OS" & k, "B" & k, "Q" & k)
+            Dim f = Open(Of finishingProcess)()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.ComboBox2.Text = "B" & k
+            Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal({"Q" & k, "Q" & k}, f.ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(3).Text).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheReceiveChallanFollowsTheHighestReceivedOne()
+            Dim k = Key()
+            Dim tbl = FinData.NewType("T" & k)
+            For Each r In {New String() {"5", "02/01/2025"}, New String() {"20", "---"}, New String() {"3", "02/01/2025"}}
+                Db.Exec("insert into " & tbl & " values(@p0,@p1,@p2,0,'F','---','01/01/2025','9','Whole Area','---','5x8','5x8',25,@p3,@p4,0,'01/02/2025')", "OS" & k, "F" & k, "B" & k & r(0), r(0), r(1))
+            Next
+            Dim f = Open(Of finishingProcess)()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            Assert.Equal("6", f.txtchal.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheOldFinishingScreenIssuesAStockCarpetInStockAtTheProcess()
+            Dim k = Key()
+            Dim tbl = FinData.NewType("T" & k)
+            Db.Exec("insert into rawstock values(@p0,@p1,@p2,'D','5x8','RED','RECT','1','F','NO','R','01/01/2025',0)", "OS" & k, "B" & k, "Q" & k)
+            Dim f = Open(Of TORVAVIK.finishing)()
+            Dim wait = Sub(done As Func(Of Boolean))
+                           Dim t = Date.Now.AddSeconds(30)
+                           While Not done() AndAlso Date.Now < t
+                               Application.DoEvents()
+                           End While
+                       End Sub
+            wait(Function() f.btnIssue.Enabled)
+            f.cmbFinishingType.Text = "Raw Stock"
+            f.btnShowData.PerformClick()
+            wait(Function() f.btnShowData.Enabled)
+            f.ListView2.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = "B" & k).Checked = True
+            f.lbWork.SelectedItem = "T" & k
+            f.cmbFinisherId.Text = "F" & k
+            f.txtChallanNo.Text = "4"
+            f.rates.Text = "30"
+            Dialogs.Answer()
+            f.btnIssue.PerformClick()
+            wait(Function() Not f.bgLoadData.IsBusy)
+            Assert.Equal("Stock(s) issued to T" & k & " Successfully.", Dialogs.Seen.Single())
+            Assert.Equal({"1", "4", "30"}, Db.Rows("select instock, challan, rate1 from " & tbl & " where baleno=@p0", "B" & k).Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheEnterButtonAsksForTheQuantity()
+            Dim f = Ready(Key())
+            Dialogs.Answer()
+            f.Button12.PerformClick()
+            Assert.Equal("Check qnty", Dialogs.Last())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheIssueListOfAnOrderShowsFinishedStockAndPrintsItsSummary()
+            Dim k = Key()
+            Dim f = Issued(k)
+            Db.Exec("insert into finishedstock select *, '1' from rawstock where baleno=@p0", "B" & k)
+            Db.Exec("delete from rawstock where baleno=@p0", "B" & k)
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.ComboBox4.Text = "T" & k
+            f.cmbodrno.Text = "OS" & k
+            f.Datfrom.Value = Date.Today.AddDays(-1)
+            f.Button30.PerformClick()
+            Assert.Equal("Q" & k, f.ListView3.Items(0).SubItems(2).Text)
+            f.Button20.PerformClick()
+            f.prnt_smry.Checked = True
+            f.Button32.PerformClick()
+            Assert.False(f.Panel17.Visible)
+            f.Close()
+        End Sub
     End Class
 End Namespace

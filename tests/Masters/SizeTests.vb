@@ -85,5 +85,53 @@ Namespace Masters
             Assert.True(f.Visible)
             f.Close()
         End Sub
+
+        ' Meter And Feet saves the lower size as a second row under the other length.
+        <Fact>
+        Public Sub SavesThePairedSizeAsMeter()
+            Dim n = New Random().Next(100000, 999999)
+            Dim f = Open(Of Sizesetting)()
+            f.CheckBox1.Checked = True
+            f.txtms.Text = "9X" & n
+            f.txtkhap.Text = "9X" & n
+            f.txtfinishing.Text = "274X" & n
+            f.txtfinsize.Text = "9X" & n
+            f.Stdfeet.Text = "274X" & n
+            f.Khapsz.Text = "274X" & n
+            f.Mtrsz.Text = "9X" & n
+            f.Finsz.Text = "274X" & n
+            Dialogs.Answer("OK")
+            f.btnadd.PerformClick()
+            Assert.Equal("Record saved sucessfully", Dialogs.Last())
+            Assert.Equal("Meter", Db.Scalar("select len from sizesetting where ms=@p0", "274X" & n))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub UpdatesAnEditedMasterSize()
+            Dim n = New Random().Next(100000, 999999)
+            Db.Exec("insert into sizesetting values(@p0,'9.2X12.2','9X12','8.9X11.9','Feet')", "8X" & n)
+            Dim f = Open(Of Sizesetting)()
+            f.list.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "8X" & n).Selected = True
+            Handler(f, "list_DoubleClick")
+            f.txtms.Text = "7X" & n
+            Dialogs.Answer("Yes", "OK")
+            f.btnupdt.PerformClick()
+            Assert.Equal("Data Updated successfully", Dialogs.Last())
+            Assert.Equal("9.2X12.2", Db.Scalar("select khap from sizesetting where ms=@p0 and len='Feet'", "7X" & n))
+            f.Close()
+        End Sub
+
+        ' A size with no x, such as a round size, stays as typed when the box is left.
+        <Fact>
+        Public Sub KeepsASizeWithoutX()
+            Dim f = Open(Of Sizesetting)()
+            f.txtms.Focus()
+            f.txtms.Text = "200"
+            f.txtkhap.Focus()
+            Application.DoEvents()
+            Assert.Equal("200", f.txtms.Text)
+            f.Close()
+        End Sub
     End Class
 End Namespace

@@ -181,5 +181,18 @@ Namespace Materials
             Assert.Equal("M2", Db.Scalar("select material from materialsetting2 where quality=@p0 and color='6.0X9.0'", "Q" & k))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub DeletesAnItemWithTheQuantityHidden()
+            Dim k = Key()
+            Db.Exec("insert into materials values(@p0,'S1','5','Kg.','','','','','')", "DEL" & k)
+            Dim f = Open(Of Editcreatematerial)()
+            f.Button1.PerformClick()
+            f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "DEL" & k).Selected = True
+            Dialogs.Answer("Yes", "OK")
+            f.btndelete.PerformClick()
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from materials where material=@p0", "DEL" & k)))
+            f.Close()
+        End Sub
     End Class
 End Namespace

@@ -72,5 +72,30 @@ Namespace Orders
             Assert.Equal(0, f.list.Items.Count)
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub ASlipShowsEachOfItsOrders()
+            Dim k = Issued()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',3,'1',@p2,'M','1','3','01/04/2026','F')", "W" & k, "P" & k, "S" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D2','Rect.','Blue','3','',3,1,'1','3','3','2.000',0,@p1,'10.00')", "P" & k, "Q" & k)
+            Dim f = Open(Of issueorderReport)()
+            f.txtId.Text = "W" & k
+            f.cmbSlip.Text = "S" & k
+            f.Button3.PerformClick()
+            Assert.Equal({"", "", "O" & k, "P" & k}, f.list.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).OrderBy(Function(t) t).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ASlipShowsEverySheetRowOfAnOrderLineInFull()
+            Dim k = Issued()
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D2','Rect.','Blue','6','',4,1,'1','6','3','2.000',1,@p1,'10.00')", "O" & k, "Q" & k)
+            Dim f = Open(Of issueorderReport)()
+            f.txtId.Text = "W" & k
+            f.cmbSlip.Text = "S" & k
+            f.Button3.PerformClick()
+            Assert.Equal({"D1", "D2"}, f.list.Items.Cast(Of ListViewItem)().Take(2).Select(Function(r) r.SubItems(1).Text).OrderBy(Function(t) t).ToArray())
+            f.Close()
+        End Sub
     End Class
 End Namespace

@@ -336,6 +336,50 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub TheJobCardShowsTheCardsPaymentOnEachCarpet()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            ' Two carpets received; 300 paid on the card.
+            For Each b In {"1", "2"}
+                Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'1','01/04/2026','CH1','1','0','---','12','5.0X8.0','01/04/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k, b)
+            Next
+            Db.Exec("insert into payments values ('01/04/2026','D1','By Cash','300',@p0,@p1,'','Weaving ','01/04/2026')", "W" & k, "S" & k)
+            Dim f = Open(Of Issueorder)()
+            f.btnPrint.PerformClick()
+            f.RadioButton6.Checked = True
+            f.cmbchallan.Text = "S" & k
+            f.Button12.PerformClick()
+            Dim viewer = TORVAVIK.My.MyProject.Forms.frmVendorOrdersheetIssueOrder
+            Dim rows = CType(viewer.repVendorOrderSheetBindingSource.DataSource, List(Of repVendorOrderSheet))
+            Assert.Equal({300D, 300D}, rows.Select(Function(r) r.NetWeight).ToArray())
+            viewer.Close()
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TheJobCardNetsTheClothIssuedAndReturnedWhenTheExpenseBoxIsEmpty()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',1,'1',@p2,'F','1','1','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,'1','1','01/04/2026','CH1','1','0','---','12','5.0X8.0','01/04/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k)
+            ' Cloth issued at 5 and 3, returned at 1 and 1: 6 left.
+            For Each q In {"5", "3"}
+                Db.Exec("insert into issuedmaterial values(@p0,@p1,@p2,'1','01/03/2026','Cloth','SM',@p3,'','10',0)", "W" & k, "O" & k, "S" & k, q)
+                Db.Exec("insert into creditmaterial(id,material,submaterial,quantity,remarks,dat,challan) values(@p0,'Cloth','SM','1','---','01/03/2026',@p1)", "W" & k, "S" & k)
+            Next
+            Dim f = Open(Of Issueorder)()
+            f.btnPrint.PerformClick()
+            f.RadioButton6.Checked = True
+            f.cmbchallan.Text = "S" & k
+            f.txtexp.Text = ""
+            f.Button12.PerformClick()
+            Dim viewer = TORVAVIK.My.MyProject.Forms.frmVendorOrdersheetIssueOrder
+            Dim m = CType(viewer.repMaterialRequirementBindingSource.DataSource, List(Of repMaterialRequirement)).Single()
+            Assert.Equal({8D, 2D, 6D}, {m.BalanceQuantity, m.Wastage, m.RequirementQuantity})
+            viewer.Close()
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub PrintsTheWeaverAccountOfASlip()
             Dim k = OrderSheet()
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','21/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)

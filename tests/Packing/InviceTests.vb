@@ -231,5 +231,35 @@ Namespace Packing
             Assert.All(loom, Sub(l) Assert.StartsWith("1" & vbTab, l))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub DeletesOnlyTheChosenLineOfAnInvoice()
+            Dim k = Key()
+            Db.Exec("insert into invoice values (@p0,'3','1','12','120',@p1,'OS','20','18','0','0','0','-','Cons'),(@p0,'3','1','13','120',@p1,'OS','21','19','0','0','0','-','Cons')", "IN" & k, "B" & k)
+            Dim f = Open(Of editInvoice)()
+            f.cmbInvoiceNo.Text = "IN" & k
+            f.Button1.PerformClick()
+            f.listviewInvoice.Items.Cast(Of ListViewItem)().First(Function(r) r.SubItems(2).Text = "12").Selected = True
+            Dialogs.Answer("Yes", "OK")
+            f.btndelete.PerformClick()
+            Assert.Equal("13", Db.Scalar("select group_concat(area) from invoice where invoiceno=@p0", "IN" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub UpdatingAgainWithNoLineChosenChangesNoLine()
+            Dim k = Key()
+            Db.Exec("insert into invoice values (@p0,'3','1','12','120',@p1,'OS','20','18','0','0','0','-','Cons')", "IN" & k, "B" & k)
+            Dim f = Open(Of editInvoice)()
+            f.cmbInvoiceNo.Text = "IN" & k
+            f.Button1.PerformClick()
+            f.listviewInvoice.Items(0).Selected = True
+            f.txtBaleNo.Text = "4"
+            Dialogs.Answer("Yes", "OK", "Yes", "OK")
+            f.btnupdate.PerformClick()
+            f.btnupdate.PerformClick()
+            Assert.Equal("4", Db.Scalar("select noofpcs from invoice where invoiceno=@p0", "IN" & k))
+            f.Close()
+        End Sub
     End Class
 End Namespace

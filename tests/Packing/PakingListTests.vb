@@ -341,5 +341,45 @@ Namespace Packing
             Assert.Equal("", Report("packing_wt_"))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub DeletesNoPackingGeneralRowThatIsNotChosen()
+            Dim k = Key()
+            Saved("PL" & k, "B" & k, "A" & k)
+            Dim f = Open(Of editPackingGeneral)()
+            f.cmbPackingListNo.Text = "PL" & k
+            f.Button1.PerformClick()
+            Dialogs.Answer("Yes", "OK")
+            f.btndelete.PerformClick()
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from packinggeneral where packinglistno=@p0", "PL" & k)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ShippingDetailEmptiesTheFieldsForACodeWithoutTemplate()
+            Dim k = Key()
+            Db.Exec("insert into buyer values (@p0,'Buyer','St','City','State','Country','1','2','3',''),(@p1,'Buyer','St','City','State','Country','1','2','3','')", "A" & k, "N" & k)
+            Db.Exec("insert into buyertemplates values (@p0,@p1,'-','Cons','-','-','-','-','-','-','-','-','-','-','CAD')", "A" & k, "Exporter " & k)
+            Dim f = Open(Of ShipingDetail)()
+            f.cmbBuyerCode.SelectedItem = "A" & k
+            Assert.Equal("Exporter " & k, f.txtExporter.Text)
+            f.cmbBuyerCode.SelectedItem = "N" & k
+            Assert.Equal("", f.txtExporter.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PackingListEmptiesTheTemplateFieldsForACodeWithoutTemplate()
+            Dim k = Key()
+            Db.Exec("insert into buyer values (@p0,'Buyer','St','City','State','Country','1','2','3',''),(@p1,'Buyer','St','City','State','Country','1','2','3','')", "A" & k, "N" & k)
+            Db.Exec("insert into buyertemplates values (@p0,@p1,'-','Cons','-','-','-','-','-','-','-','-','-','-','CAD')", "A" & k, "Exporter " & k)
+            Dim f = Open(Of PakingList)()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.cmbBuyerCode.SelectedItem = "A" & k
+            Assert.Equal("Exporter " & k, f.txtExporter.Text)
+            f.cmbBuyerCode.SelectedItem = "N" & k
+            Assert.Equal("", f.txtExporter.Text)
+            f.Close()
+        End Sub
     End Class
 End Namespace

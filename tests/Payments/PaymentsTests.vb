@@ -420,5 +420,62 @@ Namespace Payments
             Assert.Equal(" Please Select Name ", Dialogs.Last())
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub MapPrintShowsABalancePieceAtItsFlatRate()
+            Dim k = Key()
+            ' Round carpet C<k> (200) of order O<k> was bought by the piece (unit P) at 10 and has no receipt yet.
+            Db.Exec("insert into purchase values (@p0,@p1,'CH1',@p2,'S1','Q1','D1','200','Red','10','P','0','10','T1','1','1')", "O" & k, DayText, "C" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.Datfrom.Value = Day.AddDays(-1)
+            f.Datto.Value = Day.AddDays(1)
+            f.chkbal.Checked = True
+            f.cmbosno.Text = "O" & k
+            f.Button30.PerformClick()
+            Dim row = CType(f.BindingSource.DataSource, List(Of TORVAVIK.map_class)).Single()
+            Assert.Equal({"Piece", "10"}, {row.len, row.Remark.ToString()})
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintBillsARateOfTwoDaysOnceAndTotalsTheArea()
+            Dim k = Key()
+            ' Gate pass G<k>: a 5x8 ft carpet cut at rate 10 on each of two days, and one looped.
+            For Each d In {DayText, Day.AddDays(1).ToString("dd/MM/yyyy")}
+                Db.Exec("insert into wasrec values (@p0,@p1,@p2,'OS1','Addr',@p3,'D1','Red','5x8','1','10','1','B1','S1','Feet','ok','C1')", d, "G" & k, "W" & k, "Q" & k)
+            Next
+            Db.Exec("insert into finrec values (@p0,@p1,@p2,'OS1','Addr',@p3,'D1','Red','5x8','1','10','1','B1','S1','Feet','ok',@p4)", DayText, "G" & k, "W" & k, "Q" & k, "L" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.RadioButton1.Checked = True
+            f.rbtall.Checked = True
+            f.CheckBox2.Checked = True
+            f.cmbnam.Text = "W" & k
+            f.cmbbilno.Text = "G" & k
+            f.Button1.PerformClick()
+            Dim rows = Report("Fin_Bill_").Split(ControlChars.Lf)
+            Assert.Equal({"1", "10", "2", " Q" & k, "10", "80", "800.00"}, rows(10).Split(ControlChars.Tab).Take(7).ToArray())
+            Assert.Equal({"G.Total", "3", "120.00"}, rows(62).Split(ControlChars.Tab).Skip(3).Take(3).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintLoopAndKnotBillCountsAGatePassOfTwoDaysOnce()
+            Dim k = Key()
+            ' Gate pass G<k>: two 5x8 ft carpets looped at rate 10 on two days; the first, L<k>, is also knotted at 3.
+            For Each d In {DayText, Day.AddDays(1).ToString("dd/MM/yyyy")}
+                Db.Exec("insert into finrec values (@p0,@p1,@p2,'OS1','Addr',@p3,'D1','Red','5x8','1','10','1','B1','S1','Feet','ok',@p4)", d, "G" & k, "W" & k, "Q" & k, If(d = DayText, "L", "M") & k)
+            Next
+            Db.Exec("insert into knotrec values (@p0,'3')", "L" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.RadioButton2.Checked = True
+            f.CheckBox3.Checked = True
+            f.cmbnam.Text = "W" & k
+            f.cmbbilno.Text = "G" & k
+            f.Button1.PerformClick()
+            Dim rows = Report("Fin_Bill_").Split(ControlChars.Lf)
+            ' Loop: 2 pieces, 80 sq ft at 10; knot: 1 piece, twice its 5 ft at 3.
+            Assert.Equal({"G.Total", "3", "90.00", "830.00"}, rows(62).Split(ControlChars.Tab).Skip(3).Take(4).ToArray())
+            f.Close()
+        End Sub
     End Class
 End Namespace

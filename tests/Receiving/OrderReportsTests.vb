@@ -335,5 +335,20 @@ Namespace Receiving
             Assert.Equal("Not Rec.", map.Split(vbTab(0))(8))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub AllOrdersOfABuyerShowTheBalanceOfAnOrderWithNoIssuedQuantity()
+            Dim k = Key()
+            Db.Exec("insert into ordersheet values(@p0,'01/01/2026',@p1,'4',NULL,'F','P1','1','4','01/03/2026','','',0)", "OS" & k, "B" & k)
+            Try
+                Dim f = Open(Of allorderreport)()
+                f.radid.Checked = True
+                f.ComboBox1.SelectedItem = "B" & k
+                Assert.Equal("4", f.ListView1.Items(0).SubItems(5).Text)
+                f.Close()
+            Finally
+                Db.Exec("delete from ordersheet where osno=@p0", "OS" & k)
+            End Try
+        End Sub
     End Class
 End Namespace

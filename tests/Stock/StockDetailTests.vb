@@ -82,5 +82,24 @@ Namespace Stock
             w.Close()
             w2.Close()
         End Sub
+
+        <Fact>
+        Public Sub CmToFeetConvertsTheSizesAndBack()
+            Dim k = Key()
+            Dim n = New Random().Next(100000, 999999)
+            Db.Exec("insert into finishedstock values(@p0,@p1,@p2,'D1',@p3,'Red','Rect',0,'M','No','','10/12/2026','0','1')", "O" & k, "A" & k, "Q" & k, "274X" & n)
+            Db.Exec("insert into sizesetting values(@p0,'9.2X12.2',@p1,'8.9X11.9','Meter')", "274X" & n, "9X" & n)
+            Dim f = Open(Of StockDetail)()
+            f.Button1.PerformClick()
+            f.rbname.Checked = True
+            f.cmbosno.Text = "O" & k
+            f.Button5.PerformClick()
+            StockData.WaitFor(Function() f.btnShowAll.Enabled AndAlso f.lst.Items.Count > 0)
+            f.CheckBox1.Checked = True
+            Assert.Equal("9X" & n, f.lst.Items(0).SubItems(4).Text)
+            f.CheckBox1.Checked = False
+            Assert.Equal("274X" & n, f.lst.Items(0).SubItems(4).Text)
+            f.Close()
+        End Sub
     End Class
 End Namespace

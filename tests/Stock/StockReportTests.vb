@@ -82,5 +82,79 @@ Namespace Stock
             End Try
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub SizeReportAddsNoAreaForAPieceWithoutAUnit()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Col" & k)
+            StockData.Carpet("O" & k, "B" & k, "Q" & k, "D" & k, "Col" & k)
+            Db.Exec("update finishedstock set len='' where baleno=@p0", "B" & k)
+            Dim f = Open(Of StockReport)()
+            f.Button8.PerformClick()
+            f.CheckBox28.Checked = True
+            f.ComboBox3.SelectedItem = "O" & k
+            f.Button30.PerformClick()
+            ' 5x8 feet is 40 square feet; the piece without a unit adds none.
+            Assert.Contains("5x8" & vbTab & "2" & vbTab & "40" & vbLf, Report("Print Stock By Size_"))
+            ' Carpet-number wise, all sizes: one row a piece.
+            f.RadioButton17.Checked = True
+            f.Button30.PerformClick()
+            Assert.Contains("B" & k & vbTab & " Q" & k & vbTab & "D" & k & vbTab & "Col" & k & vbTab & "5x8" & vbTab & "0" & vbTab, Report(" Chart_stk_Report_"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub QuantityReportTakesRawStockAreaInItsOwnUnit()
+            Dim k = Key()
+            For Each b In {"A", "B"}
+                Db.Exec("insert into rawstock values(@p0,@p1,@p2,@p3,'4.7x6.1',@p4,'Rect',1,'F','No','','10/12/2026','0')", "O" & k, b & k, "Q" & k, "D" & k, "Col" & k)
+            Next
+            Dim f = Open(Of StockReport)()
+            f.Button3.PerformClick()
+            f.CheckBox9.Checked = False
+            f.CheckBox10.Checked = True
+            f.RadioButton18.Checked = True
+            f.Button35.PerformClick()
+            ' 4.7 x 6.1 feet is 55 x 73 inches, 27.88 square feet a piece.
+            Assert.Contains("'Q" & k & vbTab & "'D" & k & vbTab & "'Col" & k & vbTab & "4.7x6.1" & vbTab & "2" & vbTab & "55.76", Report("Print All Stocks_"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ChartAreaOfRawStockCountsEveryPiece()
+            Dim k = Key()
+            For Each b In {"A", "B"}
+                Db.Exec("insert into finishingstock values(@p0,@p1,@p2,@p3,'5x8',@p4,'Rect',1,'F','No','','10/12/2026','0')", "O" & k, b & k, "Q" & k, "D" & k, "Col" & k)
+            Next
+            Dim f = Open(Of StockReport)()
+            f.RadioButton23.Checked = True
+            f.Button2.PerformClick()
+            Dim rows = Report(" Chart_stk_Report_").Split(vbLf).SkipWhile(Function(l) Not l.StartsWith(vbTab & "Raw Stock")).Select(Function(l) l.Split(vbTab)).ToList()
+            ' Our two pieces are in the 5x8 column; its Area is a piece's 4.44 square yards times its Pcs.
+            Dim col = Array.IndexOf(rows.First(Function(r) r(0) = " Q" & k), "2")
+            Dim pcs = rows.First(Function(r) r.Length > 2 AndAlso r(2) = "Pcs.")(col)
+            Assert.Equal(CDec(pcs) * 4.44D, CDec(rows.First(Function(r) r.Length > 2 AndAlso r(2) = "Area")(col)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub QualityAndColourReportsCountACarpetSoldByThePieceAsOne()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Col" & k)
+            StockData.Carpet("O" & k, "B" & k, "Q" & k, "D" & k, "Col" & k)
+            Db.Exec("update finishedstock set len='P' where baleno=@p0", "B" & k)
+            Dim f = Open(Of StockReport)()
+            f.Button5.PerformClick()
+            f.Button11.PerformClick()
+            ' A 5x8 ft carpet counts 4.44 square yards here, one sold by the piece counts 1.
+            Assert.Contains("'Q" & k & vbTab & "2" & vbTab & "5.44" & vbLf, Report("Print Stock By Quality_"))
+            f.Button7.PerformClick()
+            f.RadioButton9.Checked = True
+            f.ListBox6.SelectedItem = "Col" & k
+            f.Button24.PerformClick()
+            f.Button25.PerformClick()
+            Assert.Contains("'Col" & k & vbTab & "2" & vbTab & "5.44" & vbLf, Report("Print Stock By Color_"))
+            f.Close()
+        End Sub
     End Class
 End Namespace
