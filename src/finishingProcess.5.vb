@@ -2,6 +2,20 @@ Partial Public Class finishingProcess
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The Catch of each load_data stage: resets con and con1, and drops and shows a row that the
+    ''' error left half-built.
+    ''' </summary>
+    Private Sub loadStageFailed(ByVal ex As Exception)
+        con.Close()
+        con.Open()
+        con1.Close()
+        con1.Open()
+        If ListView2.Items.Count > irec Then
+            ListView2.Items.RemoveAt(irec)
+            MsgBox(ex.Message, vbExclamation, "Load Error")
+        End If
+    End Sub
+    ''' <summary>
     ''' Looks up the bale in ComboBox2 and appends one ListView2 row per in-stock record. It
     ''' searches finishing1 to finishing10 in that order and stops at the first table that yields
     ''' any row. It returns False for a bale already in the list or found in no table, and True
@@ -224,14 +238,7 @@ Partial Public Class finishingProcess
             End If
 
         Catch ex As Exception
-            con.Close()
-            con.Open()
-            con1.Close()
-            con1.Open()
-            If ListView2.Items.Count > irec Then
-                ListView2.Items.RemoveAt(irec)
-                MsgBox(ex.Message, vbExclamation, "Load Error")
-            End If
+            loadStageFailed(ex)
         End Try
 
         ' Stage 2 runs even after stage 1 threw, because stage 1's Catch does not rethrow. Unlike stage 1
@@ -354,14 +361,7 @@ Partial Public Class finishingProcess
             End While
             rdr1.Close()
         Catch ex As Exception
-            con.Close()
-            con.Open()
-            con1.Close()
-            con1.Open()
-            If ListView2.Items.Count > irec Then
-                ListView2.Items.RemoveAt(irec)
-                MsgBox(ex.Message, vbExclamation, "Load Error")
-            End If
+            loadStageFailed(ex)
         End Try
         ' The Then part is empty. When stage 2 counted any row, every later stage and the closing
         ' listMainRec step are skipped. Stages 3 to 10 below are nested the same way, each inside
@@ -484,14 +484,7 @@ Partial Public Class finishingProcess
                 End While
                 rdr1.Close()
             Catch ex As Exception
-                con.Close()
-                con.Open()
-                con1.Close()
-                con1.Open()
-                If ListView2.Items.Count > irec Then
-                    ListView2.Items.RemoveAt(irec)
-                    MsgBox(ex.Message, vbExclamation, "Load Error")
-                End If
+                loadStageFailed(ex)
             End Try
             If i <> 0 Then
             Else
@@ -612,14 +605,7 @@ Partial Public Class finishingProcess
                     End While
                     rdr1.Close()
                 Catch ex As Exception
-                    con.Close()
-                    con.Open()
-                    con1.Close()
-                    con1.Open()
-                    If ListView2.Items.Count > irec Then
-                        ListView2.Items.RemoveAt(irec)
-                        MsgBox(ex.Message, vbExclamation, "Load Error")
-                    End If
+                    loadStageFailed(ex)
                 End Try
                 If i <> 0 Then
                 Else
@@ -737,14 +723,7 @@ Partial Public Class finishingProcess
                         End While
                         rdr1.Close()
                     Catch ex As Exception
-                        con.Close()
-                        con.Open()
-                        con1.Close()
-                        con1.Open()
-                        If ListView2.Items.Count > irec Then
-                            ListView2.Items.RemoveAt(irec)
-                            MsgBox(ex.Message, vbExclamation, "Load Error")
-                        End If
+                        loadStageFailed(ex)
                     End Try
                     If i <> 0 Then
                     Else
@@ -860,14 +839,7 @@ Partial Public Class finishingProcess
                             End While
                             rdr1.Close()
                         Catch ex As Exception
-                            con.Close()
-                            con.Open()
-                            con1.Close()
-                            con1.Open()
-                            If ListView2.Items.Count > irec Then
-                                ListView2.Items.RemoveAt(irec)
-                                MsgBox(ex.Message, vbExclamation, "Load Error")
-                            End If
+                            loadStageFailed(ex)
                         End Try
                         If i <> 0 Then
                         Else
@@ -980,14 +952,7 @@ Partial Public Class finishingProcess
                                 End While
                                 rdr1.Close()
                             Catch ex As Exception
-                                con.Close()
-                                con.Open()
-                                con1.Close()
-                                con1.Open()
-                                If ListView2.Items.Count > irec Then
-                                    ListView2.Items.RemoveAt(irec)
-                                    MsgBox(ex.Message, vbExclamation, "Load Error")
-                                End If
+                                loadStageFailed(ex)
                             End Try
                             If i <> 0 Then
                             Else
@@ -1104,14 +1069,7 @@ Partial Public Class finishingProcess
                                     End While
                                     rdr1.Close()
                                 Catch ex As Exception
-                                    con.Close()
-                                    con.Open()
-                                    con1.Close()
-                                    con1.Open()
-                                    If ListView2.Items.Count > irec Then
-                                        ListView2.Items.RemoveAt(irec)
-                                        MsgBox(ex.Message, vbExclamation, "Load Error")
-                                    End If
+                                    loadStageFailed(ex)
                                 End Try
                                 If i <> 0 Then
                                 Else
@@ -1227,14 +1185,7 @@ Partial Public Class finishingProcess
                                         End While
                                         rdr1.Close()
                                     Catch ex As Exception
-                                        con.Close()
-                                        con.Open()
-                                        con1.Close()
-                                        con1.Open()
-                                        If ListView2.Items.Count > irec Then
-                                            ListView2.Items.RemoveAt(irec)
-                                            MsgBox(ex.Message, vbExclamation, "Load Error")
-                                        End If
+                                        loadStageFailed(ex)
                                     End Try
                                     If i <> 0 Then
                                     Else
@@ -1349,14 +1300,7 @@ Partial Public Class finishingProcess
                                             End While
                                             rdr1.Close()
                                         Catch ex As Exception
-                                            con.Close()
-                                            con.Open()
-                                            con1.Close()
-                                            con1.Open()
-                                            If ListView2.Items.Count > irec Then
-                                                ListView2.Items.RemoveAt(irec)
-                                                MsgBox(ex.Message, vbExclamation, "Load Error")
-                                            End If
+                                            loadStageFailed(ex)
                                         End Try
                                         ' This point is reached only when stages 1 to 9 all added
                                         ' no row. Stage 1 exits early on a match, and stages 2 to
