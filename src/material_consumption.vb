@@ -45,7 +45,7 @@ Public Class material_consumption
             reader.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Function
     Public Function load_slipno()
@@ -63,7 +63,7 @@ Public Class material_consumption
             reader.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Function
     ''' <summary>
@@ -155,12 +155,15 @@ Public Class material_consumption
                 Dim reader3 As MySqlDataReader = com2.ExecuteReader
                 ' Only the first sheetdetails row is used, and one must exist for this osno and
                 ' tno or GetValue throws.
-                reader3.Read()
+                Try
+                    reader3.Read()
 
-                Me.quality_list.Add(reader3.GetValue(0))
-                Me.design_list.Add(reader3.GetValue(1))
-                Me.color_list.Add(reader3.GetValue(2))
-                reader3.Close()
+                    Me.quality_list.Add(reader3.GetValue(0))
+                    Me.design_list.Add(reader3.GetValue(1))
+                    Me.color_list.Add(reader3.GetValue(2))
+                Finally
+                    reader3.Close()
+                End Try
 
                 If RadioButton5.Checked = False Then
                     ' For issue orders the size comes from the paymode column, and for received
@@ -798,12 +801,16 @@ ENDDD1:
                 ' saves in the same minute get the same name.
                 oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Mat_Req_" & Format(Date.Now, "d_M_yyyy H_m"))
 
-                ' The COM objects are released only after SaveAs succeeds.
+                ' The COM objects are released after SaveAs, whether it succeeds or fails.
                 releaseObject(oXL)
                 releaseObject(oWB)
                 releaseObject(oSheet)
 
             Catch ex As Exception
+                MsgBox(ex.Message)
+                releaseObject(oXL)
+                releaseObject(oWB)
+                releaseObject(oSheet)
             End Try
         Catch ex As Exception
             MsgBox("Error in Retriving data/Please Select Record in Text Field", MsgBoxStyle.Information, "Error")
@@ -892,20 +899,19 @@ ENDDD1:
                 ' in query_data, so each pair is totalled once.
                 If IFOUND = 0 Then
 
-                    ' Keys join material and submaterial with an uppercase "X". The split below
-                    ' cuts at the first X, so a material name containing X would be divided in the
-                    ' wrong place.
-                    query_data.Add(readerd.GetString(2) & "X" & readerd.GetString(3))
+                    ' Keys join material and submaterial with a null character. The split below
+                    ' cuts at the first null character, which material names do not contain.
+                    query_data.Add(readerd.GetString(2) & vbNullChar & readerd.GetString(3))
                     IFOUND = IFOUND + 1
                 Else
                     For k As Integer = 0 To query_data.Count - 1
-                        If query_data.Item(k) = readerd.GetString(2) & "X" & readerd.GetString(3) Then
+                        If query_data.Item(k) = readerd.GetString(2) & vbNullChar & readerd.GetString(3) Then
                             Found = True
                             Exit For
                         End If
                     Next
                     If Found = False Then
-                        query_data.Add(readerd.GetString(2) & "X" & readerd.GetString(3))
+                        query_data.Add(readerd.GetString(2) & vbNullChar & readerd.GetString(3))
 
                     End If
                 End If
@@ -928,7 +934,7 @@ ENDDD1:
             Dim len As Integer = 1
             For n As Integer = 1 To query_data.Item(m).Length
 
-                If Mid(query_data.Item(m), n, 1) = "X" Then
+                If Mid(query_data.Item(m), n, 1) = vbNullChar Then
                     pc = Mid(query_data.Item(m), 1, n - 1)
                     len_Sp = Mid(query_data.Item(m), n + 1)
                     Exit For
@@ -1052,7 +1058,7 @@ ENDDD1:
                     Catch ex As Exception
                     End Try
                 Catch ex As Exception
-                    rdr.Close()
+                    If rdr IsNot Nothing Then rdr.Close()
                 End Try
             End If
         Next
@@ -1094,7 +1100,12 @@ ENDDD1:
 
 
         Catch ex As Exception
-            reader2.Close()
+            MsgBox(ex.Message)
+            lblisuto.Text = ""
+            lblosno.Text = ""
+            lblisudate.Text = ""
+            ilen = ""
+            If reader2 IsNot Nothing Then reader2.Close()
         End Try
 
     End Sub
