@@ -314,9 +314,10 @@ Partial Public Class ordersheet
         Dim s As ListView.SelectedIndexCollection = list.SelectedIndices
         Dim i As Integer
         ' The empty loop only leaves i at the last selected index, or 0 when nothing is selected.
-        ' Every tno lookup below uses that i, not ind.
+        ' i is then set to ind, so every tno lookup below uses the row being edited.
         For Each i In s
         Next
+        i = ind
         Dim tot As Integer = 0
 
         Try
@@ -326,10 +327,10 @@ Partial Public Class ordersheet
             isscmd = New MySql.Data.MySqlClient.MySqlCommand(str, con)
             isscmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
             ' Column 12 of a row holds its tno, the key of the row in sheetdetails.
-            isscmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
+            isscmd.Parameters.AddWithValue("@tno", RowTno(i))
             issdr = isscmd.ExecuteReader
             While issdr.Read
-                tot = issdr.GetString(0)
+                If Not issdr.IsDBNull(0) Then tot = issdr.GetString(0)
                 ' Only the first distinct issued quantity is checked. Any value above 0 blocks the
                 ' whole update.
                 Exit While
@@ -354,7 +355,7 @@ Partial Public Class ordersheet
 
         modecmd = New MySql.Data.MySqlClient.MySqlCommand(strmode, con1)
         modecmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
-        modecmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
+        modecmd.Parameters.AddWithValue("@tno", RowTno(i))
         moderdr = modecmd.ExecuteReader
 
         While moderdr.Read
@@ -369,7 +370,7 @@ Partial Public Class ordersheet
             Dim str As String = "select isueqnty from sheetdetails where osno=@osno and tno=@tno"
             isscmd = New MySql.Data.MySqlClient.MySqlCommand(str, con)
             isscmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
-            isscmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
+            isscmd.Parameters.AddWithValue("@tno", RowTno(i))
             issdr = isscmd.ExecuteReader
             Try
 
@@ -454,12 +455,12 @@ Partial Public Class ordersheet
             Dim balancestr As String = "select isueqnty from sheetdetails where osno=@osno and tno=@tno"
             balancecmd = New MySql.Data.MySqlClient.MySqlCommand(balancestr, con)
             balancecmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
-            balancecmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
+            balancecmd.Parameters.AddWithValue("@tno", RowTno(i))
             balancedr = balancecmd.ExecuteReader
             While balancedr.Read
                 ' Any issued quantity above 0 keeps the PO, sheet number and buyer from being
                 ' carried over.
-                If balancedr.GetString(0) > 0 Then
+                If Not balancedr.IsDBNull(0) AndAlso balancedr.GetString(0) > 0 Then
                     MsgBox("You can't change the O.S.No. because this is already issued")
                     updateIsssueBalanceQty = 0
                 End If
@@ -495,10 +496,10 @@ Partial Public Class ordersheet
             Dim balancestr As String = "select isueqnty from sheetdetails where osno=@osno and tno=@tno"
             balancecmd = New MySql.Data.MySqlClient.MySqlCommand(balancestr, con)
             balancecmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
-            balancecmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
+            balancecmd.Parameters.AddWithValue("@tno", RowTno(i))
             balancedr = balancecmd.ExecuteReader
             While balancedr.Read
-                If balancedr.GetString(0) > 0 Then
+                If Not balancedr.IsDBNull(0) AndAlso balancedr.GetString(0) > 0 Then
                     MsgBox("You can't change the O.S.No. because this is already issued")
                     updateIsssueBalanceQty = 0
                 End If
@@ -514,6 +515,11 @@ Partial Public Class ordersheet
 
 
         End If
+    End Function
+
+    Private Function RowTno(ByVal r As Integer) As String
+        If list.Items(r).SubItems.Count > 12 Then Return list.Items(r).SubItems(12).Text
+        Return ""
     End Function
 
     Private Sub btnPupdate_AutoSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPupdate.AutoSizeChanged
