@@ -236,9 +236,9 @@ Partial Public Class ordersheet
         mReader73 = mycontmd73.ExecuteReader()
         Try
             While mReader73.Read
-                ' The string is converted to Integer on assignment. A non-numeric value throws
-                ' into the empty Catch, leaving ONo at the last value read.
-                ONo = mReader73.GetString(0)
+                ' The string is converted to Integer and the highest value is kept. A non-numeric
+                ' value throws into the empty Catch, leaving ONo at the highest value read so far.
+                ONo = Math.Max(ONo, CInt(mReader73.GetString(0)))
             End While
             mReader73.Close()
 
@@ -246,7 +246,7 @@ Partial Public Class ordersheet
         Finally
             mReader73.Close()
         End Try
-        ' ONo ends as the value in the last row read. With no rows it stays 0, so numbering starts
+        ' ONo ends as the highest value read. With no rows it stays 0, so numbering starts
         ' at bale 1. If the last endbale was 120, SBale becomes 121.
         SBale = ONo + 1
     End Function
@@ -426,6 +426,13 @@ Partial Public Class ordersheet
                 End If
             End If
         Next
+        Dim wt As Decimal
+        Dim rate As Decimal
+        If Not Decimal.TryParse(txtweight.Text, wt) OrElse Not Decimal.TryParse(txtRate.Text, rate) Then
+            MsgBox("Please Enter Valid Weight and Rate", MsgBoxStyle.Exclamation, "Required")
+            Return False
+        End If
+        totqnty = totqnty + txtquantity.Text
         index = list.Items.Count
 
         list.Items.Add(txtquality.Text)
@@ -445,11 +452,11 @@ Partial Public Class ordersheet
         ' This column (index 7) holds the bale range shown before this add, which FindStartEndBale
         ' and the duplicate-bale check in Button1_Click read back by position.
         list.Items(index).SubItems.Add(txtBales.Text)
-        ' Convert.ToDecimal throws on non-numeric weight or rate. An empty weight is set to
+        ' Weight and rate were parsed before the row was added. An empty weight is set to
         ' "0.000" beforehand by ValidateText.
-        list.Items(index).SubItems.Add(Format(Convert.ToDecimal(txtweight.Text), "0.000"))
+        list.Items(index).SubItems.Add(Format(wt, "0.000"))
         list.Items(index).SubItems.Add(txtCollectionNo.Text)
-        list.Items(index).SubItems.Add(Format(Convert.ToDecimal(txtRate.Text), "0.00"))
+        list.Items(index).SubItems.Add(Format(rate, "0.00"))
         list.Items(index).SubItems.Add("")
         list.Items(index).SubItems.Add(txtWarp.Text)
         list.Items(index).SubItems.Add(txtWeft.Text)
@@ -544,7 +551,7 @@ Partial Public Class ordersheet
 
 
             Dim mycommand As New MySqlCommand
-            Dim myReader As MySqlDataReader
+            Dim myReader As MySqlDataReader = Nothing
             Dim str1 As String
 
             Try
@@ -554,7 +561,7 @@ Partial Public Class ordersheet
                 While myReader.Read()
                     ' Answering Yes stops the scan and lets this line be added to an existing
                     ' order number. Answering No closes the reader and abandons the add.
-                    If Not myReader.GetString(0) = Nothing Then
+                    If Not myReader.IsDBNull(0) AndAlso Not myReader.GetString(0) = Nothing Then
 
                         If myReader.GetString(0) = txtordersheet.Text Then
                             Dim mess As DialogResult = MsgBox("This Order No.Already Exists.Do You Want To Continue ?", MsgBoxStyle.YesNo, "Conformation")
@@ -570,7 +577,9 @@ Partial Public Class ordersheet
                 End While
                 myReader.Close()
             Catch ex As Exception
-                myReader.Close()
+                If myReader IsNot Nothing Then myReader.Close()
+                MsgBox("Could not check existing order numbers. " & ex.Message, MsgBoxStyle.Critical, "Error")
+                Exit Sub
             End Try
 
 
@@ -586,7 +595,6 @@ Partial Public Class ordersheet
                     MsgBox("Please enter Rate or 0 ", MsgBoxStyle.Exclamation, "Define Rate")
 
                 Else
-                    totqnty = totqnty + txtquantity.Text
                     Dim v As Boolean
                     v = ValidateText()
                     If Not v Then
