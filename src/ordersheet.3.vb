@@ -285,8 +285,8 @@ finish:
 
         ' Line items are written only after the header insert succeeded; any failure above leaves
         ' the function before this block.
+        Dim i As Integer = 0
         Try
-            Dim i As Integer = 0
 
             For i = 0 To list.Items.Count - 1
                 ' avgwt is a class-level field, so the last row's value stays set after the loop
@@ -411,7 +411,7 @@ finish:
                     WriteLine(1, Date.Now.ToString)
                     WriteLine(1, "Order Sheet")
                     WriteLine(1, ex.Message)
-                    WriteLine(1, ex.Message)
+                    WriteLine(1, ex1.Message)
                     WriteLine(1, "-----------------------------------------------------")
                     FileClose(1)
                     MsgBox("Error Recorded In Log File!", MsgBoxStyle.Exclamation, "Log")
