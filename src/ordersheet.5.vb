@@ -9,6 +9,12 @@ Partial Public Class ordersheet
 
     Public Function details() As Boolean
         list.Items.Clear()
+        qualityvar.Clear()
+        designvar.Clear()
+        colorvar.Clear()
+        sizvar.Clear()
+        shape.Clear()
+        tnov.Clear()
         Dim cmd As MySqlCommand
         Dim qry As String
         Dim read As MySqlDataReader
@@ -130,7 +136,8 @@ Partial Public Class ordersheet
             cmds1.Parameters.AddWithValue("@osno", txtordersheet.Text)
             reads1 = cmds1.ExecuteReader
             ' The result of Read is not checked. With no header row, the GetValue calls throw, and
-            ' the empty Catch leaves the header fields as they were.
+            ' the Catch leaves the header fields as they were. It shows the error unless the sheet
+            ' was already reported missing above.
             reads1.Read()
 
             txtpono.Text = reads1.GetValue(6)
@@ -140,9 +147,11 @@ Partial Public Class ordersheet
             ordstrtdt.Text = reads1.GetString(10)
             odcmpdt.Text = reads1.GetString(11)
         Catch ex As Exception
+            If list.Items.Count > 0 OrElse reads1 Is Nothing Then MsgBox(ex.Message, 48, "Error")
         Finally
             read.Close()
             If reads1 IsNot Nothing Then reads1.Close()
+            If con1.State = System.Data.ConnectionState.Open Then con1.Close()
         End Try
     End Function
 
