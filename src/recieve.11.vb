@@ -97,8 +97,8 @@ Partial Public Class recieve
                                 ar = ar + 0.9
                                 s1 = ar
                             Case 11
-                                s1 = Format(ar + 0.01, "0.00")
-                                ar = Format(ar + 0.01, "0.00")
+                                s1 = Format(ar + 0.1, "0.00")
+                                ar = Format(ar + 0.1, "0.00")
                         End Select
                     ElseIf ar > 3.6 And ar <= 8.7 Then
                         ' Two steps down: ".n" for n from 3 to 11 gives whole.(n-2), so "5.6"
@@ -214,6 +214,9 @@ Partial Public Class recieve
                     ar = FirstPosition - 0.1
                     s1 = FirstPosition - 0.1
                 End If
+            ElseIf ar1 = 0 And InStr(LastPosition, ".") = 0 Then
+                ' A length with no point after a width with one is read as ".0" by the loop below.
+                LastPosition = LastPosition & ".0"
             End If
             ' The length uses the same stepping as the width but with wider bands: whole part 0–5,
             ' 6–10, and 11 and up. For example, "7.5" gives 7.3 and "12.0" gives 11.9.
