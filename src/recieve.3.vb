@@ -46,21 +46,22 @@ Partial Public Class recieve
         cmd.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
         r = cmd.ExecuteReader
 
-        r.Read()
-        chk_found = True
+        If r.Read() Then
+            chk_found = True
 
-        ' The len code selects the unit radio button, and an unrecognised code leaves the current
-        ' choice unchanged.
-        If r.GetValue(0) = "M" Then
-            RadioButton4.Checked = True
-        ElseIf r.GetValue(0) = "F" Then
-            RadioButton3.Checked = True
-        ElseIf r.GetValue(0) = "Y" Then
-            RadioButton5.Checked = True
-        ElseIf r.GetValue(0) = "I" Then
-            RadioButton6.Checked = True
-        ElseIf r.GetValue(0) = "P" Then
-            rbPcs.Checked = True
+            ' The len code selects the unit radio button, and an unrecognised code leaves the
+            ' current choice unchanged.
+            If r.GetValue(0) = "M" Then
+                RadioButton4.Checked = True
+            ElseIf r.GetValue(0) = "F" Then
+                RadioButton3.Checked = True
+            ElseIf r.GetValue(0) = "Y" Then
+                RadioButton5.Checked = True
+            ElseIf r.GetValue(0) = "I" Then
+                RadioButton6.Checked = True
+            ElseIf r.GetValue(0) = "P" Then
+                rbPcs.Checked = True
+            End If
         End If
         r.Close()
 
@@ -110,8 +111,10 @@ Partial Public Class recieve
 
             i = i + 1
         End While
-        dtpDD.Text = r.GetValue(9)
-        lblIssueDate.Text = r.GetValue(2)
+        If i > 0 Then
+            dtpDD.Text = r.GetValue(9)
+            lblIssueDate.Text = r.GetValue(2)
+        End If
         r.Close()
 
         tmpIndex = 0
@@ -277,31 +280,37 @@ Partial Public Class recieve
         Next
 
         tmpIndex = 0
-        ' tmpIndex advances once per detail row, not once per pair. Rows and strsz stay aligned
-        ' only when each tno has exactly one detail row.
+        ' tmpIndex follows the pair, and strsz keeps one size per pair. When several detail rows
+        ' match, the last row's values remain.
         For i = 0 To arrayList.Count - 1
+            tmpIndex = i
             str = "select quality, design, color, siz, shape from sheetdetails where osno=@osno and tno=@tno"
             cmd1 = New MySqlCommand(str, con)
             cmd1.Parameters.AddWithValue("@osno", txtOrderSheet.Text)
             cmd1.Parameters.AddWithValue("@tno", CStr(arrayList(i)))
             r1 = cmd1.ExecuteReader
             While r1.Read = True
-                strsz.Add(r1.GetString(3))
+                If strsz.Count > i Then
+                    strsz(i) = r1.GetString(3)
+                Else
+                    strsz.Add(r1.GetString(3))
+                End If
                 ListView1.Items(tmpIndex).SubItems(2).Text = r1.GetValue(0)
                 ListView1.Items(tmpIndex).SubItems(3).Text = r1.GetValue(1)
                 ListView1.Items(tmpIndex).SubItems(4).Text = r1.GetString(2)
                 ListView1.Items(tmpIndex).SubItems(6).Text = r1.GetString(4)
-                tmpIndex = tmpIndex + 1
 
             End While
             r1.Close()
+            If strsz.Count = i Then
+                strsz.Add("")
+            End If
         Next
 
         For i = 0 To arrayList.Count - 1
             Dim ms1 As String
             Dim msValue As String
             Try
-                ' strsz(i) is the size of row i only while that alignment holds.
                 msValue = strsz(i)
                 ms1 = "select  distinct(khap) from sizesetting where ms=@ms"
             Catch ex As Exception
@@ -505,9 +514,8 @@ Partial Public Class recieve
                     ListView1.Items.Item(i).SubItems(8).Text = txtRecievedWt.Text
                 Next
             ElseIf RadioButton2.Checked = True Then
-                ' Division binds first, so 50 over 5 rows gives 50/5 - 1 = 9. The count includes
-                ' rows that are not selected.
-                netwt = txtRecievedWt.Text / ListView1.Items.Count - 1
+                ' The typed weight is divided evenly among the selected rows.
+                netwt = txtRecievedWt.Text / indexes.Count
                 For Each itm In indexes
                     i = itm
                     ListView1.Items.Item(i).SubItems(8).Text = netwt
