@@ -79,9 +79,9 @@ Partial Public Class recieve
                     ListView1.Items(i).Text = txtQnty.Text
                 End If
             Next
-            ' i is the last selected index here, or 0 when no row is selected. If the list is
-            ' empty this throws, and the Catch swallows it.
-            ListView1.Items(i).Checked = True
+            ' i is the last selected index here; a row is checked only when one is selected.
+            ' Any error is swallowed by the Catch.
+            If indexes.Count > 0 Then ListView1.Items(i).Checked = True
 
         Catch ex As Exception
 
@@ -105,7 +105,8 @@ Partial Public Class recieve
             ' 101 - 1 = 105. Non-numeric text throws and falls to the Catch.
             tqnty = ((txtQnty.Text * 1) + txtcno2.Text) - 1
         Catch ex As Exception
-            tqnty = ((txtQnty.Text * 1) + InputBox("Please Enter Carpet No."))
+            txtcno2.Text = InputBox("Please Enter Carpet No.")
+            tqnty = ((txtQnty.Text * 1) + txtcno2.Text) - 1
         End Try
 
         ' The space goes in only when there is a code, because seprateBale splits code from number
