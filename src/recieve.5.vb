@@ -64,16 +64,9 @@ Partial Public Class recieve
         End While
         dr.Close()
         txtLcno.Text = Trim(sstr) + " " & maxcno + 1
-        ' strcno here holds the cno of the last row read, not of the highest one.
-        txtLcno.Text = strcno + "-" + strcno
-        Try
-            ' A non-numeric cno makes CDbl throw, and the raw text is shown unchanged instead.
-            txtcno.Text = CStr(CDbl(strcno) + 1)
-            txtcno2.Text = CStr(CDbl(strcno) + 1)
-        Catch ex As Exception
-            txtcno.Text = strcno
-            txtcno2.Text = strcno
-        End Try
+        txtLcno.Text = txtLcno.Text + "-" + txtLcno.Text
+        txtcno.Text = CStr(maxcno + 1)
+        txtcno2.Text = CStr(maxcno + 1)
     End Function
 
     Private Sub txtId_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -278,6 +271,11 @@ Partial Public Class recieve
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' creatcno and strqnty below need a number in txtQnty.
+        If Not IsNumeric(txtQnty.Text) Then
+            MsgBox("Please Enter Valid Quantity!")
+            Exit Sub
+        End If
         If txtcno2.Text = " " Then
             txtcno2.Text = InputBox("Please Enter Carpet No")
         End If
@@ -325,7 +323,7 @@ Partial Public Class recieve
             Exit Sub
         End If
 
-        ' txtQnty must hold a number. strqnty and strlc are the inputs auto_lc later works from.
+        ' strqnty and strlc are the inputs auto_lc later works from.
         strqnty = txtQnty.Text
         strlc = txtLcno.Text
 
@@ -424,7 +422,7 @@ Partial Public Class recieve
 
         ' Exit For right after RemoveAt, because removal shifts the indices of later rows.
         For i As Integer = 0 To ListView1.Items.Count - 1
-            If ListView1.Items(i).Selected = True Then
+            If ListView1.Items(i).Checked = True Then
                 ListView1.Items.RemoveAt(i)
                 Exit For
             End If
@@ -553,7 +551,9 @@ Partial Public Class recieve
                 Next
 
 
-                ListView1.Items(i).SubItems(10).Text = "Incentive Pay"
+                If ListView1.SelectedIndices.Count > 0 Then
+                    ListView1.Items(i).SubItems(10).Text = "Incentive Pay"
+                End If
             Catch
             End Try
 
