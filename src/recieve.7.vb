@@ -66,8 +66,11 @@ Partial Public Class recieve
         ElseIf txtId.Text <> "" And txtqlity.Text <> "" And txtdesgn.Text <> "" And txtOrderSheet.Text <> "" Then
             quer = "select distinct wf,osno from isudetails where id=@id and quality =@quality and ph =@ph and osno=@osno"
 
-        ElseIf txtId.Text <> "" And txtqlity.Text <> "" And txtdesgn.Text <> "" And txtOrderSheet.Text <> "" Then
-            quer = "select distinct wf,osno from isudetails where id=@id and quality =@quality and ph =@ph and osno=@osno"
+        ElseIf txtId.Text <> "" And txtqlity.Text = "" And txtdesgn.Text <> "" And txtOrderSheet.Text <> "" Then
+            quer = "select distinct wf,osno from isudetails where id=@id and ph =@ph and osno=@osno"
+
+        ElseIf txtId.Text <> "" And txtqlity.Text <> "" And txtdesgn.Text = "" And txtOrderSheet.Text <> "" Then
+            quer = "select distinct wf,osno from isudetails where id=@id and quality =@quality and osno=@osno"
 
         ElseIf txtId.Text <> "" And txtqlity.Text <> "" And txtdesgn.Text <> "" Then
             quer = "select distinct wf,osno from isudetails where id=@id and quality =@quality and ph =@ph"
@@ -83,6 +86,9 @@ Partial Public Class recieve
 
         ElseIf txtId.Text <> "" Then
             quer = "select distinct wf,osno from isudetails where id=@id"
+        End If
+        If quer Is Nothing Then
+            Exit Function
         End If
 
         ' All five values are bound whichever query was chosen, so the placeholders of any branch
