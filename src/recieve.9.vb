@@ -29,7 +29,7 @@ Partial Public Class recieve
         Dim ebal As Integer = 0
         Dim issueorder As Integer = 0
         ' These conversions run before any Try. Non-numeric text throws out of SaveDataorder into
-        ' the Catch of btnsav_Click, so nothing is saved and no message shows.
+        ' the Catch of btnsav_Click, so nothing is saved and that Catch shows the error.
         issueorder = txtqunt2.Text
         sbal = strtbal.Text
         ebal = endbal.Text
@@ -114,8 +114,7 @@ Partial Public Class recieve
             Dim [to] As Decimal
 
             ' A blank or non-numeric weight throws an InvalidCastException here. The Catch below
-            ' only handles MySqlException, so the error leaves SaveDataorder and the issue order
-            ' is not saved.
+            ' shows the error, and the details and options rows are not written.
             [to] = txtweight.Text
 
             ' This is a positional insert of 16 values in the table's column order.
@@ -152,8 +151,8 @@ Partial Public Class recieve
 
             MsgBox(" Save Order Sheet Succssesfully!", MsgBoxStyle.Information)
 
-        Catch ex As MySqlException ' catch Error of data insert from Try Blok
-            ' Any MySqlException from the details or options insert shows this message. If the
+        Catch ex As Exception ' catch Error of data insert from Try Blok
+            ' Any error from the weight or the details or options insert shows this message. If the
             ' details insert fails, the options row is not written.
             MsgBox("Error While Saving Order Sheet Data!" & Chr(13) & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
         End Try
@@ -450,7 +449,7 @@ rException:
                 Exit Sub
             End If
 
-            ' A carpet number that is not an integer throws here. The outer Catch swallows the
+            ' A carpet number that is not an integer throws here. The outer Catch shows the
             ' error, so nothing is saved.
             Dim crpno As Integer = txtcno.Text
             Dim chkcrp As String = False
@@ -491,6 +490,7 @@ oust:
                 txtqunt2.Text = ""
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
 
