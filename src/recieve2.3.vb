@@ -83,6 +83,7 @@ Partial Public Class recieve2
         count = 0
         counter = 0
         Dim comAmt As Double = 0
+        Dim SNo As Integer = 1
 
         ' Dr keeps its reader open on con for the whole loop, and Connector/NET allows only one
         ' open reader per connection. So every nested lookup below runs on con1, con2 or con3 and
@@ -127,7 +128,6 @@ Partial Public Class recieve2
                 While Dr1.Read
                     st = Dr.GetValue(3)
                     Dim rpts As New repVendorOrderSheet
-                    Dim SNo As Integer = 1
                     rpts.SerialNo = SNo
                     rpts.CompanyName = CompanyNam
                     rpts.CompanyAddress = CompanyAddress1
@@ -135,9 +135,9 @@ Partial Public Class recieve2
                     rpts.Design = Dr1.GetString(1)
                     Dim sch As String
 
-                    ' If baleno is null, Arr keeps the previous row's text, or Nothing on the
-                    ' first row. A baleno without "-" goes in whole. For example, "12-3" gives a
-                    ' Color of "12 / " followed by the challan.
+                    ' If baleno is null, Arr is empty. A baleno without "-" goes in whole. For
+                    ' example, "12-3" gives a Color of "12 / " followed by the challan.
+                    Arr = ""
                     Try
                         sch = Dr.GetString(4)
 
@@ -293,6 +293,7 @@ Partial Public Class recieve2
                 con1.Close()
             Catch ex As Exception
                 con1.Close()
+                System.Windows.Forms.MessageBox.Show(ex.Message)
             End Try
         End While
         Dr.Close()
@@ -501,9 +502,8 @@ Partial Public Class recieve2
                 rate = 0
 
                 Dim coutNoN As Integer = 0
-                ' Empty or non-numeric text makes CInt throw outside any Try, which ends the whole
-                ' function before the report is shown.
-                coutNoN = CInt(txtexp.Text)
+                ' Empty or non-numeric text leaves the percent at 0.
+                If IsNumeric(txtexp.Text) Then coutNoN = CInt(txtexp.Text)
                 Dim rateDR1 As MySqlDataReader
                 Try
                     con2.Open()
@@ -577,7 +577,7 @@ Partial Public Class recieve2
                     Dim remarkW1 As Decimal = 0
                     Try
                         con2.Open()
-                        ry = "select distinct(quantity) from issuedmaterial where material=@material and submaterial=@submaterial and  id=@id and slipno=@slipno"
+                        ry = "select quantity from issuedmaterial where material=@material and submaterial=@submaterial and  id=@id and slipno=@slipno"
                         cmd1 = New MySqlCommand(ry, con2)
                         cmd1.Parameters.AddWithValue("@material", matAdd(m))
                         cmd1.Parameters.AddWithValue("@submaterial", presAdd(m))
