@@ -85,31 +85,31 @@ Partial Public Class recieve2
                     set_chk = True
                 End If
                 Dim str1 As String = reader1.GetValue(8)
-                ListView1.Items.Add(reader1.GetString(3))
+                Dim lvItem As ListViewItem = ListView1.Items.Add(reader1.GetString(3))
                 ' Column 1 holds "start-end". updateQnty splits it on "-" and converts both parts
                 ' to Integer.
-                ListView1.Items(Me.i).SubItems.Add(no2.Item(i) & "-" & reader1.GetString(8))
+                lvItem.SubItems.Add(no2.Item(i) & "-" & reader1.GetString(8))
                 ' Columns 2 to 6 are placeholders filled later: quality, design, colour and shape
                 ' come from sheetdetails, and column 5 from sizesetting.
-                ListView1.Items(Me.i).SubItems.Add(" ")
-                ListView1.Items(Me.i).SubItems.Add(" ")
-                ListView1.Items(Me.i).SubItems.Add(" ")
-                ListView1.Items(Me.i).SubItems.Add(" ")
-                ListView1.Items(Me.i).SubItems.Add(" ")
-                ListView1.Items(Me.i).SubItems.Add(reader1.GetValue(6))
-                ListView1.Items(Me.i).SubItems.Add("0.00")
-                ListView1.Items(Me.i).SubItems.Add("0.00")
-                ListView1.Items(Me.i).SubItems.Add("---")
-                ListView1.Items(Me.i).SubItems.Add(no.Item(i))
-                ListView1.Items(Me.i).SubItems.Add(str & "-" & str1)
+                lvItem.SubItems.Add(" ")
+                lvItem.SubItems.Add(" ")
+                lvItem.SubItems.Add(" ")
+                lvItem.SubItems.Add(" ")
+                lvItem.SubItems.Add(" ")
+                lvItem.SubItems.Add(reader1.GetValue(6))
+                lvItem.SubItems.Add("0.00")
+                lvItem.SubItems.Add("0.00")
+                lvItem.SubItems.Add("---")
+                lvItem.SubItems.Add(no.Item(i))
+                lvItem.SubItems.Add(str & "-" & str1)
                 ' Column 13 is filled with the collection number further down.
-                ListView1.Items(Me.i).SubItems.Add(" ")
-                ListView1.Items(Me.i).SubItems.Add(" ")
+                lvItem.SubItems.Add(" ")
+                lvItem.SubItems.Add(" ")
                 ' Columns 15 and 17 key the received-quantity lookup in updateQnty, so their
                 ' positions must not shift.
-                ListView1.Items(Me.i).SubItems.Add(txtOrderSheet.Text)
-                ListView1.Items(Me.i).SubItems.Add(reader1.GetValue(2))
-                ListView1.Items(Me.i).SubItems.Add(reader1.GetValue(9))
+                lvItem.SubItems.Add(txtOrderSheet.Text)
+                lvItem.SubItems.Add(reader1.GetValue(2))
+                lvItem.SubItems.Add(reader1.GetValue(9))
             End While
             dtpDD.Text = reader1.GetValue(9)
             lblIssueDate.Text = reader1.GetValue(2)
@@ -144,7 +144,7 @@ Partial Public Class recieve2
                 sizeMs = strsz.Item(i)
                 collectionQuery = "select  distinct(khap) from sizesetting where ms=@ms"
             Catch ex As Exception
-
+                Continue For
             End Try
 
             Dim sizecmd As New MySqlCommand(collectionQuery, con)
@@ -314,9 +314,8 @@ Partial Public Class recieve2
                     ListView1.Items(i).SubItems(8).Text = txtRecievedWt.Text
                 Next
             ElseIf RadioButton2.Checked Then
-                ' By precedence this is (weight / row count) - 1, counting all rows and not only
-                ' the selected ones. For example, 10 over 4 rows gives 1.5.
-                Dim porWt As Decimal = txtRecievedWt.Text / ListView1.Items.Count - 1
+                ' The typed weight is divided evenly among the selected rows.
+                Dim porWt As Decimal = txtRecievedWt.Text / indexes.Count
                 For Each i In indexes
                     ListView1.Items(i).SubItems(8).Text = porWt
                 Next
