@@ -16,24 +16,28 @@ Public Class setupmode
         ' and only one setup screen is open at a time.
         objContractorRate.ShowDialog()
         objContractorRate.Focus()
+        objContractorRate.Dispose()
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim objBuyer As New Buyer
         objBuyer.ShowDialog()
         objBuyer.Focus()
+        objBuyer.Dispose()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim objContractor As New Contractor
         objContractor.ShowDialog()
         objContractor.Focus()
+        objContractor.Dispose()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim objFinisher As New Finisher
         objFinisher.ShowDialog()
         objFinisher.Focus()
+        objFinisher.Dispose()
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -42,36 +46,42 @@ Public Class setupmode
         Dim objsize As New size
         objsize.ShowDialog()
         objsize.Focus()
+        objsize.Dispose()
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim objFinishingtype As New Finishingtype
         objFinishingtype.ShowDialog()
         objFinishingtype.Focus()
+        objFinishingtype.Dispose()
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Dim objMaterialsettings As New MaterialSetting
         objMaterialsettings.ShowDialog()
         objMaterialsettings.Focus()
+        objMaterialsettings.Dispose()
     End Sub
 
     Private Sub btnmaterialsetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim objMaterialsettings As New MaterialSetting
         objMaterialsettings.ShowDialog()
         objMaterialsettings.Focus()
+        objMaterialsettings.Dispose()
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Dim objContractorlist As New Contractorslist
         objContractorlist.ShowDialog()
         objContractorlist.Focus()
+        objContractorlist.Dispose()
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim objFinisher As New FinisherList
         objFinisher.ShowDialog()
         objFinisher.Focus()
+        objFinisher.Dispose()
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
@@ -79,6 +89,7 @@ Public Class setupmode
         Dim objsize As New Sizesetting
         objsize.ShowDialog()
         objsize.Focus()
+        objsize.Dispose()
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
@@ -89,18 +100,21 @@ Public Class setupmode
         Dim objbuyerlist As New BuyerList
         objbuyerlist.ShowDialog()
         objbuyerlist.Focus()
+        objbuyerlist.Dispose()
     End Sub
 
     Private Sub btnCreateCollection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateCollection.Click
         Dim createCollectionobj As New createCollection
         createCollectionobj.ShowDialog()
         createCollectionobj.Focus()
+        createCollectionobj.Dispose()
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         Dim objFrmFinishingRate = New Finishing_Rate()
         objFrmFinishingRate.ShowDialog()
         objFrmFinishingRate.Focus()
+        objFrmFinishingRate.Dispose()
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
@@ -108,6 +122,7 @@ Public Class setupmode
         Dim objconstruction As New Construction_Master
         objconstruction.ShowDialog()
         objconstruction.Focus()
+        objconstruction.Dispose()
     End Sub
 
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
@@ -115,5 +130,6 @@ Public Class setupmode
         Dim obj As New Edit_Quality_Dsgn
         obj.ShowDialog()
         obj.Focus()
+        obj.Dispose()
     End Sub
 End Class
