@@ -122,7 +122,8 @@ Public Class material_ordr_agnst_req
             Exit Function
         End If
         Dim n As Integer = 0
-        ' Each row is inserted on its own. An error on one row is swallowed and the loop moves on,
+        Dim saved As Boolean = True
+        ' Each row is inserted on its own. An error on one row is reported and the loop moves on,
         ' so a save can store only some of the rows.
         For i = n To listview1.Items.Count - 1
             Dim insert As String
@@ -145,12 +146,13 @@ Public Class material_ordr_agnst_req
                 cmd65.Parameters.AddWithValue("@p7", listview1.Items(i).SubItems(2).Text)
                 cmd65.Parameters.AddWithValue("@p8", listview1.Items(i).SubItems(6).Text)
                 cmd65.Parameters.AddWithValue("@p9", listview1.Items(i).SubItems(8).Text)
-                cmd65.Parameters.AddWithValue("@p10", cmbtype.Text)
+                cmd65.Parameters.AddWithValue("@p10", listview1.Items(i).SubItems(5).Text)
                 cmd65.Parameters.AddWithValue("@p11", listview1.Items(i).SubItems(9).Text)
                 cmd65.Parameters.AddWithValue("@p12", listview1.Items(i).SubItems(10).Text)
                 cmd65.ExecuteNonQuery()
             Catch ex As Exception
-
+                saved = False
+                MsgBox("Row " & (i + 1) & " not saved: " & ex.Message, MsgBoxStyle.Information, "No Save")
             End Try
 
         Next
@@ -172,10 +174,11 @@ Public Class material_ordr_agnst_req
             cmd651.Parameters.AddWithValue("@p6", txtfret.Text)
             cmd651.ExecuteNonQuery()
         Catch ex As Exception
+            saved = False
             MsgBox("Data not saved ", MsgBoxStyle.Information, "No Save")
         End Try
 
-        MsgBox("Data saved sucessfully", MsgBoxStyle.Information, "Saved")
+        If saved Then MsgBox("Data saved sucessfully", MsgBoxStyle.Information, "Saved")
     End Function
     ''' <summary>
     ''' Sets txtordno to the highest slipno plus one. On an empty table max returns NULL, the
@@ -311,8 +314,7 @@ Public Class material_ordr_agnst_req
     End Sub
 
     ''' <summary>
-    ''' Sets txtordno to the slipno of the last row the reader returns, plus one. The query has no
-    ''' ORDER BY, so this is whichever row the server returns last.
+    ''' Sets txtordno to the highest slipno the reader returns, plus one.
     ''' </summary>
     Public Function challan()
 
@@ -324,7 +326,7 @@ Public Class material_ordr_agnst_req
         Try
             dr23 = cmd23.ExecuteReader
             While dr23.Read()
-                i = dr23.GetValue(0)
+                If dr23.GetValue(0) > i Then i = dr23.GetValue(0)
                 txtordno.AutoCompleteCustomSource.Add(0)
             End While
             dr23.Close()
@@ -562,8 +564,9 @@ Public Class material_ordr_agnst_req
                 stringg = dr4.GetValue(3)
                 size_list.Add(dr4.GetValue(3))
                 Dim g As Integer
-                ' The number before the first ".", "X" or "x" is taken as is_number. For example,
-                ' "5.6x8.2" gives "5" and "160x230" gives "160".
+                is_number = Trim(stringg)
+                ' The number before the first ".", "X" or "x" is taken as is_number, or the whole
+                ' size when it has none. For example, "5.6x8.2" gives "5" and "160x230" gives "160".
                 For g = 1 To stringg.Length
                     If Mid(stringg, g, 1) = "." Or Mid(stringg, g, 1) = "X" Or Mid(stringg, g, 1) = "x" Then
                         is_number = Trim(Mid(stringg, 1, g - 1))
@@ -649,22 +652,22 @@ Public Class material_ordr_agnst_req
                     ' 120 shows 30.000.
                     ListView3.Items(ListView3.Items.Count - 1).SubItems.Add(Format(dr0.GetValue(4) * ListView4.Items(tt).SubItems(4).Text, "0.000"))
                     flag111 = False
-                    ' material_list keeps each item and pack type once, joined as "itemXpack". y
-                    ' only marks the first add.
+                    ' material_list keeps each item and pack type once, joined by a null character,
+                    ' which item names do not contain. y only marks the first add.
                     If y = 0 Then
-                        material_list.Add(dr0.GetString(2) + "X" + dr0.GetString(3))
+                        material_list.Add(dr0.GetString(2) + vbNullChar + dr0.GetString(3))
                         y = y + 1
                     Else
                         For k = 0 To material_list.Count - 1
 
-                            If material_list(k) = dr0.GetString(2) + "X" + dr0.GetString(3) Then
+                            If material_list(k) = dr0.GetString(2) + vbNullChar + dr0.GetString(3) Then
 
                                 flag111 = True
                                 Exit For
                             End If
                         Next
                         If flag111 = False Then
-                            material_list.Add(dr0.GetString(2) + "X" + dr0.GetString(3))
+                            material_list.Add(dr0.GetString(2) + vbNullChar + dr0.GetString(3))
                         End If
                     End If
 
@@ -690,19 +693,19 @@ Public Class material_ordr_agnst_req
                     ListView3.Items(ListView3.Items.Count - 1).SubItems.Add(Format(dr0.GetValue(4) * ListView4.Items(tt).SubItems(4).Text, "0.000"))
                     flag111 = False
                     If y = 0 Then
-                        material_list.Add(dr0.GetString(2) + "X" + dr0.GetString(3))
+                        material_list.Add(dr0.GetString(2) + vbNullChar + dr0.GetString(3))
                         y = y + 1
                     Else
                         For k = 0 To material_list.Count - 1
 
-                            If material_list(k) = dr0.GetString(2) + "X" + dr0.GetString(3) Then
+                            If material_list(k) = dr0.GetString(2) + vbNullChar + dr0.GetString(3) Then
 
                                 flag111 = True
                                 Exit For
                             End If
                         Next
                         If flag111 = False Then
-                            material_list.Add(dr0.GetString(2) + "X" + dr0.GetString(3))
+                            material_list.Add(dr0.GetString(2) + vbNullChar + dr0.GetString(3))
                         End If
                     End If
 
@@ -723,9 +726,8 @@ Public Class material_ordr_agnst_req
 
             Dim g111 As Integer
             For g111 = 1 To material_list(t11).Length
-                ' The key is split at the first capital X. An item name containing X therefore
-                ' yields a different m and n than were joined.
-                If Mid(material_list(t11), g111, 1) = "X" Then
+                ' The key is split at the first null character, where item and pack type were joined.
+                If Mid(material_list(t11), g111, 1) = vbNullChar Then
                     m = Mid(material_list(t11), 1, g111 - 1)
                     n = Mid(material_list(t11), g111 + 1)
                     Exit For
@@ -907,6 +909,7 @@ Public Class material_ordr_agnst_req
     Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
         Dim i As Integer
         Dim indexs As ListView.SelectedIndexCollection = ListView2.SelectedIndices
+        If indexs.Count = 0 Then Exit Sub
         ' The empty loop leaves i at the last selected index. That single row is the one copied.
         For Each i In indexs
 
