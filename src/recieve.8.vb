@@ -216,10 +216,15 @@ Partial Public Class recieve
         i = 0
         Dim q As Integer = 0
         Dim qq As Integer = 0
+        Dim qs As New Dictionary(Of Integer, Integer)
+        Dim qqs As New Dictionary(Of Integer, Integer)
+        Dim sel As New List(Of Integer)
         ' Only one reader can be open on the connection at a time, so each reader is closed before
         ' the next ExecuteReader.
         For Each i In indexes
 
+            q = 0
+            qq = 0
             Dim cmd3 As New MySqlCommand
             Dim sql3 As String = "select quantity from recieved where slipno=@slipno and id=@id and osno=@osno and  tno=@tno"
             cmd3 = New MySqlCommand(sql3, con)
@@ -230,8 +235,8 @@ Partial Public Class recieve
             Dim dr3 As MySqlDataReader = cmd3.ExecuteReader
             Try
                 While dr3.Read
-                    ' If the query returns several rows, q keeps the last one. Across the loop, q
-                    ' and qq keep the values of the last selected row.
+                    ' If the query returns several rows, q keeps the last one. Each row's q and
+                    ' qq are kept by its index.
                     q = (dr3.GetString(0))
                 End While
             Catch ex As Exception
@@ -254,24 +259,34 @@ Partial Public Class recieve
             Finally
                 dr4.Close()
             End Try
+            qs(i) = q
+            qqs(i) = qq
+            sel.Insert(0, i)
 
         Next
-        ' The text is converted to a number for this comparison, and non-numeric text raises an
-        ' exception here. The entered quantity is compared only with the last q read.
-        If txtQnty.Text > q Then
+        ' The entered quantity must be a number no greater than the received quantity of any
+        ' selected row.
+        Dim rq As Double
+        Dim ok As Boolean = Double.TryParse(txtQnty.Text, rq)
+        For Each i In sel
+            If rq > qs(i) Then ok = False
+        Next
+        If Not ok Then
 
             MsgBox("Quantity is greater than Received Quantity", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Check Quantity  ")
             Exit Sub
 
         End If
         i = 0
-        For Each i In indexes
+        For Each i In sel
 
+            q = qs(i)
+            qq = qqs(i)
             If ListView1.Items.Item(i).SubItems(1).Text = "" Then
                 MsgBox("List BaleNo is Empty.")
                 Exit Sub
             End If
-            ' The same q and entered quantity apply to every selected row. For example, q 10 and
+            ' Each row uses its own q and the entered quantity. For example, q 10 and
             ' quantity 3 give 7.
             Dim lqnty As Integer = q - txtQnty.Text
 
@@ -306,7 +321,7 @@ Partial Public Class recieve
             Catch ex As Exception
                 MsgBox("Error")
                 Dim cmd As New MySqlCommand
-                Dim sql As String = "update recieved set quantity=" & (q + txtQnty.Text) & " where slipno=@slipno and id=@id and osno=@osno and  tno=@tno"
+                Dim sql As String = "update recieved set quantity=" & (q) & " where slipno=@slipno and id=@id and osno=@osno and  tno=@tno"
                 cmd = New MySqlCommand(sql, con)
                 cmd.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
                 cmd.Parameters.AddWithValue("@id", txtId.Text)
@@ -364,10 +379,11 @@ Partial Public Class recieve
             ListView2.Items.Item(j).SubItems.Add(ListView1.Items.Item(i).SubItems(19).Text)
 
 
-            ' Each pass removes one row of ListView1: the first one that is ticked.
+            ' Each pass removes one row of ListView1: the row just returned. Rows are taken from
+            ' the highest index down, so the indices still to come stay valid.
             Dim x As Integer = 0
             For x = 0 To ListView1.Items.Count - 1
-                If ListView1.Items(x).Checked = True Then
+                If x = i Then
                     ListView1.Items.RemoveAt(x)
 
                     Exit For
