@@ -104,5 +104,25 @@ Namespace Materials
             Assert.Equal(60D, CDec(Db.Scalar("select quantity from materials where material=@p0", "P" & k)))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub EachRowOfAnOrderIsSavedWithItsOwnUnit()
+            Dim k = Key()
+            Db.Weaver("C" & k, "Supplier", "St")
+            Dim f = Open(Of material_ordr_agnst_req)()
+            f.txtid.Text = "C" & k
+            f.txtordno.Text = CStr(New Random().Next(100000, 999999))
+            For Each r In {({"S1", "Kg"}), ({"S2", "Meter"})}
+                f.cmbmaterial.Text = "Y" & k
+                f.cmbsubmat.Text = r(0)
+                f.cmbtype.Text = r(1)
+                f.txtqnty.Text = "30"
+                f.Txtrat.Text = "10"
+                f.btnadd.PerformClick()
+            Next
+            SaveAndCloseTheNext(f)
+            Assert.Equal("Kg", Db.Scalar("select type from placematorder where material=@p0 and submaterial='S1'", "Y" & k))
+            f.Close()
+        End Sub
     End Class
 End Namespace

@@ -52,5 +52,19 @@ Namespace Materials
             Assert.Equal("Please Select Item ", Dialogs.Last())
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub TheConsumptionOfAnItemNamedWithAnXIsTotalled()
+            Dim k = Key()
+            Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',2,'1',@p2,'F','1','2','01/03/2026','5x8','','','','')", "W" & k, "OS" & k, "SL" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'5x8','D1','Rect.','Red','2','','0',1,'1','2','0','2.000',0,@p1,'10.00')", "OS" & k, "Q" & k)
+            Db.Exec("insert into materialsetting values(@p0,'D1',@p1,'S1','0.5','Sq.Ft.','5x8','0','0')", "Q" & k, "MIX" & k)
+            Dim f = Open(Of material_consumption)()
+            f.cmbslipno.Text = "SL" & k
+            f.Button1.PerformClick()
+            Assert.Equal("MIX" & k & " S1", f.ListView4.Items(0).Text)
+            Assert.Equal(Format(0.5 * CDec(f.ListView1.Items(0).SubItems(4).Text), "0.000"), f.ListView4.Items(0).SubItems(3).Text)
+            f.Close()
+        End Sub
     End Class
 End Namespace

@@ -117,5 +117,26 @@ Namespace Orders
             viewer.Close()
             p.Close()
         End Sub
+
+        <Fact>
+        Public Sub UpdateChecksTheOpenedLineNotTheSelectedOne()
+            Dim k = Key()
+            SavedSheet("OU" & k, 0)
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',2,2,'6','10','0','2.000',0,'Q1','10.00')", "OU" & k)
+            Dim f = OpenSheet()
+            LoadSheet(f, "OU" & k)
+            ' Opens the issued line (tno 2), then selects the other one before pressing update.
+            Dim r = If(f.list.Items(0).SubItems(12).Text = "2", 0, 1)
+            f.list.Items(r).Selected = True
+            Handler(f, "list_DoubleClick")
+            f.list.Items(r).Selected = False
+            f.list.Items(1 - r).Selected = True
+            f.txtPqnty.Text = "1"
+            Dialogs.Answer()
+            f.btnPupdate.PerformClick()
+            Assert.Equal("This Order Already Issued,You Can't Update.", Dialogs.Last())
+            Assert.Equal("5", f.list.Items(r).SubItems(5).Text)
+            f.Close()
+        End Sub
     End Class
 End Namespace

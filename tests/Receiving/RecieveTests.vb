@@ -143,5 +143,90 @@ Namespace Receiving
             Assert.Equal(0L, Db.Scalar("select count(*) from recieved where id=@p0", d.Id))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub SplitsABulkWeightAmongTheSelectedRows()
+            Dim d As New ReceivingData
+            Dim f = Open(Of recieve)()
+            f.txtId.Text = d.Id
+            f.txtSlipNo.Text = d.Slip
+            ReceivingData.Enter(f, "txtSlipNo_KeyDown", f.txtSlipNo)
+            f.ListView1.Items(0).Selected = True
+            f.RadioButton2.Checked = True
+            f.txtRecievedWt.Text = "10"
+            Assert.Equal("10", f.ListView1.Items(0).SubItems(8).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AddTakesTheCheckedRowOffTheList()
+            Dim d As New ReceivingData
+            Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',5,'2',@p2,'F','6','10','01/03/2026','5x8','','','','')", d.Id, d.Osno, d.Slip)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,'Q" & d.K & "','D" & d.K & "','Red','2','','')", d.Id, d.Osno, d.Slip)
+            Dim f = Open(Of recieve)()
+            f.txtId.Text = d.Id
+            f.txtSlipNo.Text = d.Slip
+            ReceivingData.Enter(f, "txtSlipNo_KeyDown", f.txtSlipNo)
+            Assert.Equal(2, f.ListView1.Items.Count)
+            f.ListView1.Items(0).Selected = True
+            f.txtQnty.Text = "2"
+            f.txtcod2.Text = d.Code
+            f.txtcno2.Text = "1"
+            f.ListView1.Items(1).Checked = True
+            f.Button1.PerformClick()
+            Assert.Equal(1, f.ListView2.Items.Count)
+            Assert.Equal(1, f.ListView1.Items.Count)
+            Assert.False(f.ListView1.Items(0).Checked)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ReturnsEachSelectedCarpetFromItsOwnQuantity()
+            Dim d As New ReceivingData
+            d.Received()
+            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'2','01/03/2026',@p4,'4','0','---','4','5x8','02/02/2026','F','1','0','0')", d.Id, d.Osno, d.Slip, d.Code & " 3-" & d.Code & " 6", d.Challan)
+            Db.Exec("insert into rawstock values(@p0,@p1,'Q" & d.K & "','D" & d.K & "','5x8','Red','Rect',1,'F','No','---','02/02/2026','1')", d.Osno, d.Code & " 3")
+            Dim f = Open(Of recieve)()
+            f.txtChallanNo.Text = d.Challan
+            ReceivingData.Enter(f, "txtChallanNo_KeyDown", f.txtChallanNo)
+            Assert.Equal(2, f.ListView1.Items.Count)
+            f.CheckBox6.Checked = True
+            For Each it As ListViewItem In f.ListView1.Items
+                it.Selected = True : it.Checked = True
+            Next
+            f.txtQnty.Text = "1"
+            Dialogs.Answer("Yes")
+            f.Button4.PerformClick()
+            Assert.Equal("1", Db.Scalar("select quantity from recieved where challan=@p0 and tno='1'", d.Challan))
+            Assert.Equal("3", Db.Scalar("select quantity from recieved where challan=@p0 and tno='2'", d.Challan))
+            Assert.Equal(0, f.ListView1.Items.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SavesTheIssueOrderWithABlankWeight()
+            Dim d As New ReceivingData
+            Dim f = Open(Of recieve)()
+            f.CheckBox9.Checked = True
+            f.txtId.Text = d.Id : f.txtSlipNo.Text = d.Slip & "N" : f.txtOrderSheet.Text = d.Osno & "N"
+            f.txtbuyercode.Text = "B" & d.K : f.txtChallanNo.Text = d.Challan
+            f.txtquality.Text = "Q" & d.K : f.txtdesign.Text = "D" & d.K : f.txtcolor.Text = "Red"
+            f.cmbsize.Text = "5x8" : f.TextBox2.Text = "5x8" : f.txtqunt2.Text = "2" : f.txtweight.Text = ""
+            f.strtbal.Text = "1" : f.endbal.Text = "2" : f.txttno.Text = "1" : f.txtcno.Text = CStr(New Random().Next(100000000, 999999999))
+            Dialogs.Answer("Yes")
+            f.btnsav.PerformClick()
+            Assert.Equal(1L, Db.Scalar("select count(*) from issueorder where slipno=@p0", d.Slip & "N"))
+            Assert.Equal("2", Db.Scalar("select quantity from recieved where challan=@p0", d.Challan))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub EnterInAnEmptyIdBoxListsNothing()
+            Dim f = Open(Of recieve)()
+            f.txtId.Text = ""
+            ReceivingData.Enter(f, "txtId_KeyDown", f.txtId)
+            Assert.Equal(0, f.ListView1.Items.Count)
+            f.Close()
+        End Sub
     End Class
 End Namespace
