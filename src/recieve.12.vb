@@ -59,8 +59,9 @@ Partial Public Class recieve
         End If
     End Sub
     ''' <summary>
-    ''' Each time the rate box loses focus, the quantity is added to the running balance again.
-    ''' Example: balance 10, quantity 5 gives 15, and a second focus loss gives 20.
+    ''' Each time the rate box loses focus, cretBaleNo sets both balances afresh and then the
+    ''' quantity is added to the end balance. Example: next bale 10 and quantity 5 give 15, however
+    ''' often the box loses focus.
     ''' </summary>
     Private Sub txtratt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtratt.LostFocus
         cretBaleNo()
