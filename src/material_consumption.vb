@@ -800,14 +800,10 @@ ENDDD1:
                 ' The file name is "Mat_Req_" plus the current time in "d_M_yyyy H_m" form, so two
                 ' saves in the same minute get the same name.
                 oWB.SaveAs(Application.StartupPath & "\Common Files\XL_Report\ Mat_Req_" & Format(Date.Now, "d_M_yyyy H_m"))
-
-                ' The COM objects are released after SaveAs, whether it succeeds or fails.
-                releaseObject(oXL)
-                releaseObject(oWB)
-                releaseObject(oSheet)
-
             Catch ex As Exception
                 MsgBox(ex.Message)
+            Finally
+                ' The COM objects are released after SaveAs, whether it succeeds or fails.
                 releaseObject(oXL)
                 releaseObject(oWB)
                 releaseObject(oSheet)

@@ -289,12 +289,9 @@ Partial Public Class recieve
             cmd1.Parameters.AddWithValue("@osno", txtOrderSheet.Text)
             cmd1.Parameters.AddWithValue("@tno", CStr(arrayList(i)))
             r1 = cmd1.ExecuteReader
+            Dim sz As String = ""
             While r1.Read = True
-                If strsz.Count > i Then
-                    strsz(i) = r1.GetString(3)
-                Else
-                    strsz.Add(r1.GetString(3))
-                End If
+                sz = r1.GetString(3)
                 ListView1.Items(tmpIndex).SubItems(2).Text = r1.GetValue(0)
                 ListView1.Items(tmpIndex).SubItems(3).Text = r1.GetValue(1)
                 ListView1.Items(tmpIndex).SubItems(4).Text = r1.GetString(2)
@@ -302,9 +299,7 @@ Partial Public Class recieve
 
             End While
             r1.Close()
-            If strsz.Count = i Then
-                strsz.Add("")
-            End If
+            strsz.Add(sz)
         Next
 
         For i = 0 To arrayList.Count - 1

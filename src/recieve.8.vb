@@ -379,16 +379,9 @@ Partial Public Class recieve
             ListView2.Items.Item(j).SubItems.Add(ListView1.Items.Item(i).SubItems(19).Text)
 
 
-            ' Each pass removes one row of ListView1: the row just returned. Rows are taken from
-            ' the highest index down, so the indices still to come stay valid.
-            Dim x As Integer = 0
-            For x = 0 To ListView1.Items.Count - 1
-                If x = i Then
-                    ListView1.Items.RemoveAt(x)
-
-                    Exit For
-                End If
-            Next
+            ' Each pass removes the row just returned. Rows are taken from the highest index down,
+            ' so the indices still to come stay valid.
+            ListView1.Items.RemoveAt(i)
 
         Next
 
