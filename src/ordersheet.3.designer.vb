@@ -1,4 +1,0 @@
-Partial Class ordersheet
-    Inherits System.Windows.Forms.Form
-
-End Class
