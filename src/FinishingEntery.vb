@@ -207,7 +207,7 @@ x:
     End Sub
 
     Private Sub txtrate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtrate.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtpanlty.Focus()
         End If
     End Sub
@@ -223,7 +223,7 @@ x:
     End Sub
 
     Private Sub txtsize_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtsize.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtshape.Focus()
         End If
     End Sub
@@ -237,7 +237,7 @@ x:
     End Sub
 
     Private Sub txtpanlty_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtpanlty.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtremarks.Focus()
         End If
     End Sub
@@ -379,7 +379,7 @@ rv:
     ''' Enter on the collection number opens the picker list.
     ''' </summary>
     Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbcolectn.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             colecsn_no()
         End If
     End Sub
@@ -415,9 +415,9 @@ rv:
     ''' Escape (27) hides the list. Enter (13) copies the selected row and moves to the size box.
     ''' </summary>
     Private Sub ListView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView2.KeyDown
-        If e.KeyCode = 27 Then
+        If e.KeyCode = Keys.Escape Then
             ListView2.Visible = False
-        ElseIf e.KeyCode = 13 Then
+        ElseIf e.KeyCode = Keys.Enter Then
 
             Try
                 txtquality.Text = ListView2.Items(indxx).Text
@@ -453,7 +453,7 @@ rv:
     End Sub
 
     Private Sub cmbfinishingname_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbfinishingname.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtid.Focus()
         End If
     End Sub
@@ -463,7 +463,7 @@ rv:
     End Sub
 
     Private Sub txtid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtid.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtosno.Focus()
         End If
     End Sub
@@ -473,7 +473,7 @@ rv:
     End Sub
 
     Private Sub txtosno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtosno.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtcahallan.Focus()
         End If
     End Sub
@@ -483,7 +483,7 @@ rv:
     End Sub
 
     Private Sub txtcahallan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcahallan.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtbale.Focus()
         End If
     End Sub
@@ -497,7 +497,7 @@ rv:
     ''' collection, quality, design, color, size, shape, rate, penalty, remarks, Save.
     ''' </summary>
     Private Sub txtbale_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtbale.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             cmbcolectn.Focus()
         End If
     End Sub
@@ -515,7 +515,7 @@ rv:
     End Sub
 
     Private Sub txtremarks_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtremarks.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             btnsave.Focus()
         End If
     End Sub
@@ -529,13 +529,13 @@ rv:
     ''' header fields.
     ''' </summary>
     Private Sub btnsave_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnsave.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtbale.Focus()
         End If
     End Sub
 
     Private Sub txtquality_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtquality.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtdesign.Focus()
         End If
     End Sub
@@ -545,7 +545,7 @@ rv:
     End Sub
 
     Private Sub txtdesign_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtdesign.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtcolor.Focus()
         End If
     End Sub
@@ -555,7 +555,7 @@ rv:
     End Sub
 
     Private Sub txtcolor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcolor.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtsize.Focus()
         End If
     End Sub
@@ -569,7 +569,7 @@ rv:
     End Sub
 
     Private Sub txtshape_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtshape.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtrate.Focus()
         End If
     End Sub

@@ -135,18 +135,18 @@ AA:
     Private Sub cmbQuality_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbqlty.KeyDown
         ' Key code 13 is Enter. Enter moves focus through type, quality, design, rate and unit,
         ' then to Save.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             cmbDesgn.Focus()
         End If
     End Sub
     Private Sub cmbDesign_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbDesgn.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             cmbrt.Focus()
         End If
     End Sub
 
     Private Sub cmbColor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbrt.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             cmbrtin.Focus()
         End If
     End Sub
@@ -266,7 +266,7 @@ AA:
     End Sub
 
     Private Sub cmbrtin_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbrtin.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             btnSav.Focus()
         End If
     End Sub

@@ -249,7 +249,7 @@ Partial Public Class recieve2
     Private Sub txtPenalty_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPenalty.KeyDown
         ' Enter moves through the fields in order: quantity, weight, penalty, remarks, size, then
         ' Button1.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtRemarks.Focus()
         End If
     End Sub
@@ -275,7 +275,7 @@ Partial Public Class recieve2
     End Sub
 
     Private Sub txtRemarks_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRemarks.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtSize.Focus()
         End If
     End Sub
@@ -293,7 +293,7 @@ Partial Public Class recieve2
     End Sub
 
     Private Sub txtRecievedWt_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRecievedWt.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtPenalty.Focus()
         End If
     End Sub
@@ -327,12 +327,12 @@ Partial Public Class recieve2
     End Sub
 
     Private Sub listID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles listID.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             panelID.Visible = False
             panelID.Enabled = False
             loadOrdersheet()
             panelOrdersheet.Visible = True
-        ElseIf e.KeyCode = 27 Then
+        ElseIf e.KeyCode = Keys.Escape Then
             panelID.Visible = False
         End If
     End Sub
@@ -352,7 +352,7 @@ Partial Public Class recieve2
     End Sub
     Private Sub listOrdersheet_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles listOrdersheet.KeyDown
         ' Enter and Escape both close the list and enable receiving, but not updating.
-        If e.KeyCode = 13 Or e.KeyCode = 27 Then
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Escape Then
             panelOrdersheet.Visible = False
             btnRecieve.Enabled = True
             btnUpdate.Enabled = False
@@ -396,7 +396,7 @@ Partial Public Class recieve2
     End Sub
 
     Private Sub txtQnty_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtQnty.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtRecievedWt.Focus()
             Try
                 indexes = ListView1.SelectedIndices
@@ -531,7 +531,7 @@ Partial Public Class recieve2
     End Function
 
     Private Sub txtSize_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSize.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Button1.Focus()
         End If
     End Sub
