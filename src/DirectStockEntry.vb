@@ -436,7 +436,7 @@ Public Class DirectStockEntry
         End Try
 
         If isExist = True Then
-            MsgBox("Carpet No. " & txtBaleNo.Text & " is already exist in database." & Chr(13) & "Please enter new carpet no.", MsgBoxStyle.Critical, "Error")
+            MsgBox("Carpet No. " & txtBaleNo.Text & " is already exist in database." & vbCr & "Please enter new carpet no.", MsgBoxStyle.Critical, "Error")
             ' Leaving here skips both the list row and the stock insert for a number that already
             ' exists.
             Exit Function
@@ -474,7 +474,7 @@ Public Class DirectStockEntry
             ' The prompt is shown only when the current stock table is not Raw Stock. For Raw
             ' Stock, a rejected piece goes through the main path with rejected = "Yes".
             If tableNam <> "Raw Stock" Then
-                dr = MsgBox("Rejected carpets are only stored in Raw Stock," & Chr(13) & " Do you want to store it in Raw Stock?", MsgBoxStyle.YesNo, "Save rejected in Raw Stock")
+                dr = MsgBox("Rejected carpets are only stored in Raw Stock," & vbCr & " Do you want to store it in Raw Stock?", MsgBoxStyle.YesNo, "Save rejected in Raw Stock")
                 rejFlag = True
             End If
         End If

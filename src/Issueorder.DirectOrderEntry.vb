@@ -473,7 +473,7 @@ Partial Public Class Issueorder
         Catch ex As Exception
             ' On failure the sheet detail and option rows are skipped together, but the issue
             ' order below is still attempted.
-            MsgBox("Error While Saving Sheet detail Data!" + Chr(13) + "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
+            MsgBox("Error While Saving Sheet detail Data!" + vbCr + "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
         End Try
         IntQ = 0
         IntQ = txtqunt.Text
@@ -625,7 +625,7 @@ Partial Public Class Issueorder
             MsgBox(" Save Issue Order Succssesfully!", MsgBoxStyle.Information)
 
         Catch ex As Exception
-            MsgBox("Error While Saving Issue Order Data!" + Chr(13) + "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
+            MsgBox("Error While Saving Issue Order Data!" + vbCr + "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
         End Try
         ' Runs whether or not the save succeeded. The quantity is then cleared for the next entry.
         savQDSCS()

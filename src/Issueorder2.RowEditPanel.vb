@@ -125,7 +125,7 @@ Partial Public Class Issueorder2
             rs = cmd.ExecuteReader
             rs.Read()
             lblName.Text = "Name : " & rs.GetValue(1)
-            lblAddrss.Text = "Address : " & rs.GetValue(2) & "," & Chr(13) & "              " & rs.GetValue(3) & ", " & rs.GetValue(4) & ", " & Chr(13) & "              " & rs.GetValue(5) & ", " & rs.GetValue(6)
+            lblAddrss.Text = "Address : " & rs.GetValue(2) & "," & vbCr & "              " & rs.GetValue(3) & ", " & rs.GetValue(4) & ", " & vbCr & "              " & rs.GetValue(5) & ", " & rs.GetValue(6)
             lblContact.Text = "Contact : " & rs.GetValue(9) & " (Off), " & rs.GetValue(7) & " (mob)"
             rs.Close()
         Catch ex As Exception
@@ -317,7 +317,7 @@ Partial Public Class Issueorder2
         ' is added back. Example: sheet 50, issued 30 of which 10 sit on this slip, so up to 30
         ' may be entered. The message shows only sheetQty - issueQty, 20 here.
         If Qntyy > sheetQty - issueQty + totalIssued Then
-            MsgBox("Quantity entered is greater than available qnty." & Chr(13) & "Carpet available to issue is '" & sheetQty - issueQty & "' pcs.", MsgBoxStyle.Exclamation, "Quantity Not Exist")
+            MsgBox("Quantity entered is greater than available qnty." & vbCr & "Carpet available to issue is '" & sheetQty - issueQty & "' pcs.", MsgBoxStyle.Exclamation, "Quantity Not Exist")
             txtPqnty.Focus()
             Exit Sub
         End If

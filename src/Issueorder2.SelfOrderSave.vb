@@ -588,7 +588,7 @@ Partial Public Class Issueorder2
 
         Catch ex As MySqlException
 
-            MsgBox("Error While Saving Order Sheet Data!" & Chr(13) & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
+            MsgBox("Error While Saving Order Sheet Data!" & vbCr & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
 
         End Try
        
@@ -706,7 +706,7 @@ Partial Public Class Issueorder2
 
             MsgBox(" Save Issue Order Succssesfully!", MsgBoxStyle.Information)
         Catch ex As Exception
-            MsgBox("Error While Saving Issue Order Data!" & Chr(13) & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
+            MsgBox("Error While Saving Issue Order Data!" & vbCr & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
 
         End Try
 

@@ -41,13 +41,13 @@ Public Class RestoreBackup
         EOF(22)
         Try
             dr = cmd.ExecuteReader
-            Print(22, "Data Backup Trace" & Chr(13))
+            Print(22, "Data Backup Trace" & vbCr)
 
             Print(22, DateTime.Now.ToLongTimeString.ToString)
 
 
             fnumb = 0
-            Print(22, "Generating Structure....." & Chr(13))
+            Print(22, "Generating Structure....." & vbCr)
             Do While dr.Read
                 li.Add(dr.GetString(0))
                 fnumb = fnumb + 1
@@ -56,10 +56,10 @@ Public Class RestoreBackup
             ' The bar's range is the table count. Each loop sets Value to the table index, so it
             ' peaks at count - 1.
             RunOnUi(Sub() prg.Maximum = fnumb)
-            Print(22, fnumb & " Structure Created." & Chr(13))
+            Print(22, fnumb & " Structure Created." & vbCr)
 
             I = 0
-            Print(22, "Writing Structure....." & Chr(13))
+            Print(22, "Writing Structure....." & vbCr)
             ' The backup gets its own folder named after the backup. Structure.dtp and Data.dtp
             ' are written inside it.
             RunOnUi(Sub() folder = txtBackUpLoc.Text & txtBackupAs.Text)
@@ -100,7 +100,7 @@ Public Class RestoreBackup
             Next
             FileClose(1)
 
-            Print(22, "Generating Data Structure....." & Chr(13))
+            Print(22, "Generating Data Structure....." & vbCr)
             filepath = folder & "\Data.dtp"
 
             FileClose(1)
@@ -150,7 +150,7 @@ Public Class RestoreBackup
         End Try
 
 
-        Print(22, "Done." & Chr(13))
+        Print(22, "Done." & vbCr)
         FileClose(22)
 
 

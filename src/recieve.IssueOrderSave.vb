@@ -154,7 +154,7 @@ Partial Public Class recieve
         Catch ex As Exception ' catch Error of data insert from Try Blok
             ' Any error from the weight or the details or options insert shows this message. If the
             ' details insert fails, the options row is not written.
-            MsgBox("Error While Saving Order Sheet Data!" & Chr(13) & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
+            MsgBox("Error While Saving Order Sheet Data!" & vbCr & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
         End Try
 
 
@@ -297,7 +297,7 @@ Partial Public Class recieve
 
         Catch ex As Exception ' catch Error of data insert from Try Blok
 
-            MsgBox("Error While Saving Issue Order Data!" & Chr(13) & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
+            MsgBox("Error While Saving Issue Order Data!" & vbCr & "This May Be Due To Dublicate Order Sheet No.!", MsgBoxStyle.Critical, "Error")
         End Try
 
 
