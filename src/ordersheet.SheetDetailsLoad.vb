@@ -126,7 +126,7 @@ Partial Public Class ordersheet
             count = co
             ' The message does not stop the method; the header query still runs.
             If list.Items.Count = 0 Then
-                MsgBox("'" + txtordersheet.Text + "' order sheet number is not exist", 64, "Not exist")
+                MsgBox("'" + txtordersheet.Text + "' order sheet number is not exist", MsgBoxStyle.Information, "Not exist")
 
             End If
 
@@ -147,7 +147,7 @@ Partial Public Class ordersheet
             ordstrtdt.Text = reads1.GetString(10)
             odcmpdt.Text = reads1.GetString(11)
         Catch ex As Exception
-            If list.Items.Count > 0 OrElse reads1 Is Nothing Then MsgBox(ex.Message, 48, "Error")
+            If list.Items.Count > 0 OrElse reads1 Is Nothing Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
         Finally
             read.Close()
             If reads1 IsNot Nothing Then reads1.Close()
@@ -303,7 +303,7 @@ Partial Public Class ordersheet
                 Loop
 
                 If read.GetString(1) = Nothing Then
-                    MsgBox("Collection No.'" + txtCollectionNo.Text + "' does not exist.", 48, "Not Exist")
+                    MsgBox("Collection No.'" + txtCollectionNo.Text + "' does not exist.", MsgBoxStyle.Exclamation, "Not Exist")
                     txtquantity.Focus()
                     read.Close()
                     Exit Sub
@@ -312,7 +312,7 @@ Partial Public Class ordersheet
                 ListView1.Visible = True
                 ListView1.Focus()
             Catch ex As Exception
-                MsgBox("Collection No.'" + txtCollectionNo.Text + "' does not exist.", 48, "Not Exist")
+                MsgBox("Collection No.'" + txtCollectionNo.Text + "' does not exist.", MsgBoxStyle.Exclamation, "Not Exist")
                 txtquantity.Focus()
 
 
@@ -338,7 +338,7 @@ Partial Public Class ordersheet
     Private Sub ListView2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView2.DoubleClick
 
         If txtbuyercode.Text = "" Then
-            MsgBox("There are no Buyer code selected Please select perticular buyer code", 64, "Blank fields")
+            MsgBox("There are no Buyer code selected Please select perticular buyer code", MsgBoxStyle.Information, "Blank fields")
         Else
 
             ' The buyer code and flag are shared values, set before the modal dialog opens.
