@@ -264,7 +264,7 @@ Partial Public Class Issueorder
             Do While dr.Read
                 str = dr.GetString(0)
             Loop
-            uu = CStr(txtmastersize.Text)
+            uu = txtmastersize.Text
             If str = uu Then
                 fg = 1
             End If

@@ -173,21 +173,21 @@ Partial Public Class OrderIssRecReport
                     o = dr.GetString(6)
                     rqnt = dr4.GetString(0)
 
-                    If CStr(dr.GetString(6)) = "M" Then
+                    If dr.GetString(6) = "M" Then
                         Call calculateArea(dr4.GetString(0), "Meter")
                         ' cAREA is formatted to two decimals and multiplied by the pending
                         ' quantity. For example, 1.25 × 6 gives 7.50.
                         ListView3.Items(i).SubItems.Add(Format(cAREA, "0.00") * sbalqty)
 
-                    ElseIf CStr(dr.GetString(6)) = "F" Then
+                    ElseIf dr.GetString(6) = "F" Then
                         Call calculateArea(dr4.GetString(0), "Feet")
                         ListView3.Items(i).SubItems.Add(Format(cAREA, "0.00") * sbalqty)
 
-                    ElseIf CStr(dr.GetString(6)) = "I" Then
+                    ElseIf dr.GetString(6) = "I" Then
                         Call calculateArea(dr4.GetString(0), "Inch")
                         ListView3.Items(i).SubItems.Add(Format(cAREA, "0.00") * sbalqty)
 
-                    ElseIf CStr(dr.GetString(6)) = "P" Then
+                    ElseIf dr.GetString(6) = "P" Then
                         Call calculateArea(dr4.GetString(0), "Piece")
                         ListView3.Items(i).SubItems.Add(Format(cAREA, "0.00") * sbalqty)
                     Else

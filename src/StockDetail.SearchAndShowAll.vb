@@ -84,7 +84,7 @@ Partial Public Class StockDetail
             If v1.Text <> "" Then
                 If v1.Text = "shape" Then
                     v1_str = "shape"
-                    type = h1.Text.ToString
+                    type = h1.Text
 
                 End If
 
@@ -92,7 +92,7 @@ Partial Public Class StockDetail
             If v2.Text <> "" Then
                 If v2.Text = "shape" Then
                     v2_str = "shape"
-                    type = h2.Text.ToString
+                    type = h2.Text
 
                 End If
 
@@ -101,7 +101,7 @@ Partial Public Class StockDetail
             If v3.Text <> "" Then
                 If v3.Text = "shape" Then
                     v3_str = "shape"
-                    type = h3.Text.ToString
+                    type = h3.Text
 
                 End If
 
@@ -110,7 +110,7 @@ Partial Public Class StockDetail
             If v4.Text <> "" Then
                 If v4.Text = "shape" Then
                     v4_str = "shape"
-                    type = h4.Text.ToString
+                    type = h4.Text
 
                 End If
 

@@ -222,7 +222,7 @@ Partial Public Class StockDetail
                 ch1 = "ssize"
                 ' Only one Std Size value is kept. If several boxes choose Std Size, the last box
                 ' checked wins.
-                rw = h1.Text.ToString
+                rw = h1.Text
             Else
                 ch1 = QuoteColumn(v1.Text)
             End If
@@ -242,7 +242,7 @@ Partial Public Class StockDetail
                 ch2 = "osno"
             ElseIf v2.Text = "Std Size" Then
                 ch2 = "ssize"
-                rw = h2.Text.ToString
+                rw = h2.Text
             Else
                 ch2 = QuoteColumn(v2.Text)
             End If
@@ -262,7 +262,7 @@ Partial Public Class StockDetail
                 ch3 = "osno"
             ElseIf v3.Text = "Std Size" Then
                 ch3 = "ssize"
-                rw = h3.Text.ToString
+                rw = h3.Text
             Else
                 ch3 = QuoteColumn(v3.Text)
             End If
@@ -283,7 +283,7 @@ Partial Public Class StockDetail
                 ch4 = "osno"
             ElseIf v4.Text = "Std Size" Then
                 ch4 = "ssize"
-                rw = h4.Text.ToString
+                rw = h4.Text
             Else
                 ch4 = QuoteColumn(v4.Text)
             End If
@@ -295,10 +295,10 @@ Partial Public Class StockDetail
             MsgBox("Please select at least one search criteria!")
             Exit Function
         End If
-        c1 = h1.Text.ToString
-        c2 = h2.Text.ToString
-        c3 = h3.Text.ToString
-        c4 = h4.Text.ToString
+        c1 = h1.Text
+        c2 = h2.Text
+        c3 = h3.Text
+        c4 = h4.Text
 
         lblLoad.Visible = True
         Me.UseWaitCursor = True
