@@ -454,7 +454,7 @@ Partial Public Class Form5
                     x5 = x5 + ListView3.Items(x2).SubItems.Item(2).Text
                 End If
             Next
-            Total = CDec("0")
+            Total = 0
             Total = x5
             ' TOTAL rows start with "TOTAL" in column 0, so later passes never count them again.
             ListView3.Items.Add("TOTAL  " & st_material1 & " " & st_material2)

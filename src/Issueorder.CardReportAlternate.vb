@@ -92,7 +92,7 @@ Partial Public Class Issueorder
         designs = New List(Of String)
         sizes = New List(Of String)
         areas = New List(Of Decimal)
-        sizeUnit = CStr(0)
+        sizeUnit = "0"
         ' If the slip has several rows, the last row read supplies both dates. The due date is
         ' also printed as the return date.
         sql = "select recdate,ddat from recieved where slipno=@slipno"

@@ -522,8 +522,8 @@ Partial Public Class PakingList
         clearData()
 
         PackingList.Items.Clear()
-        labTotalNoOfCartons.Text = CStr(0)
-        labTotalPcs.Text = CStr(0)
+        labTotalNoOfCartons.Text = "0"
+        labTotalPcs.Text = "0"
     End Sub
 
     Private Sub Panel5_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel5.Paint

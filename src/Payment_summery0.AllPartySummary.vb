@@ -122,8 +122,8 @@ Partial Public Class Payment_summery0
             cmd1 = New MySqlCommand(qry, con)
             cmd1.Parameters.AddWithValue("@id", idarray(counttor2))
             dr = cmd1.ExecuteReader()
-            eq01 = CDec("0")
-            ep01 = CDec("0")
+            eq01 = 0
+            ep01 = 0
             Try
                 While dr.Read()
                     If CheckGreaterMonth(Datfrom.Text, dr.GetValue(12)) = True And CheckGreaterMonth(dr.GetValue(12), Datto.Text) = True Then
@@ -179,7 +179,7 @@ Partial Public Class Payment_summery0
                             dr4.Close()
                         End Try
                         dr4.Close()
-                        ep01 = CDec("0")
+                        ep01 = 0
                         qry2 = "select * from isumasterrate where osno=@osno and qlty=@qlty and design=@design and  slipno=@slipno"
 
                         cmd = New MySqlCommand(qry2, con1)
@@ -196,8 +196,8 @@ Partial Public Class Payment_summery0
                                 ep01 = dr4.GetString(5)
                             End While
                         Catch ex As Exception
-                            eq01 = CDec("0")
-                            ep01 = CDec("0")
+                            eq01 = 0
+                            ep01 = 0
                         End Try
                         Try
                             ' Format returns text that is converted back to Decimal, which rounds
@@ -430,8 +430,8 @@ Partial Public Class Payment_summery0
             cmd1 = New MySqlCommand(qry, con)
             cmd1.Parameters.AddWithValue("@sid", idarray(counttor2))
             dr = cmd1.ExecuteReader()
-            eep1 = CDec("0")
-            ep01 = CDec("0")
+            eep1 = 0
+            ep01 = 0
 
             Try
                 While dr.Read()

@@ -253,7 +253,7 @@ Partial Public Class Payment_summery0
 
                     ' The multiplier is always 1, so the description always ends in "1 Pcs" and
                     ' the totals below are not scaled.
-                    gtotalmtr = CDec("1")
+                    gtotalmtr = 1
                     Dim WIDTH As String = ""
                     Dim RATEantser As String = ""
                     Dim CARPET_RATE As String = ""
@@ -278,10 +278,10 @@ Partial Public Class Payment_summery0
                         AQTY = CDec(reader.GetString(9))
                         ' PRICE is 0 on both paths, so lT below is always 0 and a row's balance
                         ' reduces to tottal minus regtot.
-                        PRICE = CDec("0")
+                        PRICE = 0
                     Catch ex As Exception
-                        AQTY = CDec("0")
-                        PRICE = CDec("0")
+                        AQTY = 0
+                        PRICE = 0
                     End Try
                     Try
                         regtot = reader.GetString(11)
@@ -291,8 +291,8 @@ Partial Public Class Payment_summery0
                         lT = Format((cAREA * PRICE) * gtotalmtr, "0")
 
                         ListView1.Items.Item(serial).SubItems.Add(CStr(tottal))
-                        AQTY = CDec("0")
-                        PRICE = CDec("0")
+                        AQTY = 0
+                        PRICE = 0
                     Catch ex As Exception
                         ListView1.Items.Item(serial).SubItems.Add("0")
 

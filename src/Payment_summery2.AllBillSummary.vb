@@ -160,10 +160,10 @@ Partial Public Class Payment_summery2
                             pc = CDec(da.GetString(9))
                             ' pp is only ever zero, so pd stays zero and adds nothing to the
                             ' balance.
-                            pp = CDec("0")
+                            pp = 0
                         Catch ex As Exception
-                            pc = CDec("0")
-                            pp = CDec("0")
+                            pc = 0
+                            pp = 0
 
                         End Try
                         Try
@@ -172,8 +172,8 @@ Partial Public Class Payment_summery2
                             bal = bal + Format(((cAREA * pc) * cgr), "0")
                             pd += Format(((cAREA * pp) * cgr), "0")
                             Tot_pcs = Tot_pcs + cgr
-                            pc = CDec("0")
-                            pp = CDec("0")
+                            pc = 0
+                            pp = 0
                             ' Column 11 is summed per row and shown with the payments, so it is
                             ' subtracted from the balance.
                             m += da.GetString(11)
@@ -359,8 +359,8 @@ Partial Public Class Payment_summery2
                             rate = da.GetValue(7)
                             dis = da.GetValue(11)
                         Catch ex As Exception
-                            rate = CDec("0")
-                            dis = CDec("0")
+                            rate = 0
+                            dis = 0
 
 
                         End Try
@@ -395,8 +395,8 @@ Partial Public Class Payment_summery2
                             ' Column 11 is a percentage on the net value, e.g. 5% of 900 = 45.
                             tax += Format((((rate * ttn * ok)) - dis1) * dis / 100, "0")
                             Tot_pcs = Tot_pcs + ttn
-                            rate = CDec("0")
-                            dis = CDec("0")
+                            rate = 0
+                            dis = 0
                         Catch ex As Exception
 
 

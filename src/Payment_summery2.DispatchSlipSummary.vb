@@ -66,15 +66,15 @@ Partial Public Class Payment_summery2
         ' k is the ListView row index of the next slip's row.
         For i = 0 To pb.Count - 1
             td = False
-            slp = CDec(0)
+            slp = 0
             sc1 = New MySqlCommand
             Dim darea As Decimal = 0
 
-            pp = CDec(0)
+            pp = 0
             Dim btl As Integer = 0
             Dim ur As Decimal = 0
             Dim phr As Decimal = 0
-            dis = CDec(0)
+            dis = 0
 
             Dim sr2 As Decimal
             Dim pfg As String
@@ -130,8 +130,8 @@ Partial Public Class Payment_summery2
                             pp = CDec(read.GetValue(10))
                             sr2 = CDec(read.GetValue(4))
                         Catch ex As Exception
-                            pp = CDec("0")
-                            sr2 = CDec("0")
+                            pp = 0
+                            sr2 = 0
 
                         End Try
 
@@ -188,8 +188,8 @@ Partial Public Class Payment_summery2
                             ' Tot_pcs is reset after each slip, so the "Pcs" column counts only
                             ' this slip.
                             Tot_pcs = Tot_pcs + btl
-                            pp = CDec("0")
-                            sr2 = CDec("0")
+                            pp = 0
+                            sr2 = 0
                         Catch ex As Exception
 
                         End Try
@@ -318,11 +318,11 @@ Partial Public Class Payment_summery2
 
         For i = 0 To pb.Count - 1
             td = False
-            ps2 = CDec(0)
+            ps2 = 0
             sc1 = New MySqlCommand
-            ps1 = CDec(0)
-            ps6 = CDec(0)
-            ps3 = CDec(0)
+            ps1 = 0
+            ps6 = 0
+            ps3 = 0
 
             Dim btl As Integer = 0
             Dim ss As Decimal
@@ -378,10 +378,10 @@ Partial Public Class Payment_summery2
                         Try
                             ps1 = read.GetString(9)
                             ' ss is always 0, so ps6 and the tax column stay 0 in this report.
-                            ss = CDec("0")
+                            ss = 0
                         Catch ex As Exception
-                            ps1 = CDec("0")
-                            ss = CDec("0")
+                            ps1 = 0
+                            ss = 0
                         End Try
 
                         Try
@@ -390,8 +390,8 @@ Partial Public Class Payment_summery2
                             ps3 = ps3 + Format(cAREA * CDec(ps1) * btl, "0")
                             ps6 = ps6 + Format(cAREA * ss * btl, "0")
                             Tot_pcs = Tot_pcs + btl
-                            ps1 = CDec("0")
-                            ss = CDec("0")
+                            ps1 = 0
+                            ss = 0
                             ' The column 11 amounts are added to the payments column and
                             ' subtracted from the balance.
                             ps2 = ps2 + read.GetString(11)

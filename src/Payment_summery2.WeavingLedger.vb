@@ -267,8 +267,8 @@ Partial Public Class Payment_summery2
                                 ach = CDec(dr21.GetString(5))
                             End While
                         Catch ex As Exception
-                            arch = CDec("0")
-                            ach = CDec("0")
+                            arch = 0
+                            ach = 0
 
                         End Try
                         Try
@@ -281,8 +281,8 @@ Partial Public Class Payment_summery2
                             ww = CDec(Format((cAREA * ach * tslp), "0.00"))
                             ListView1.Items(ind).SubItems.Add(result)
                             ' Rates are reset so the next slip cannot reuse them.
-                            arch = CDec("0")
-                            ach = CDec("0")
+                            arch = 0
+                            ach = 0
                             dr21.Close()
                             con1.Close()
                         Catch ex As Exception

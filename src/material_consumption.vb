@@ -856,7 +856,7 @@ ENDDD1:
         Dim execu As String
         For i As Integer = 0 To ListView1.Items.Count - 1
 
-            tot_qty = CDec("0")
+            tot_qty = 0
             calc = False
 
 
@@ -946,7 +946,7 @@ ENDDD1:
                 End If
             Next
 
-            total_paise = CDec("0")
+            total_paise = 0
             total_paise = tot_qtyt
 
             ListView2.Items.Add("TOTAL  " & pc & " " & len_Sp)
@@ -991,9 +991,9 @@ ENDDD1:
         Dim ite, cm_id As String
 
         Dim wast, icons, iwast As Decimal
-        iwast = CDec("0")
-        icons = CDec("0")
-        wast = CDec("0")
+        iwast = 0
+        icons = 0
+        wast = 0
         condid = False
         For i As Integer = 0 To ListView4.Items.Count - 1
             condid = False
