@@ -396,6 +396,7 @@ Public Class Buyer
             btnattechimages.Focus()
             clear()
             ListView1.Items.Clear()
+            i = 0
         Catch ex As Exception
             MsgBox("Error while delete record", MsgBoxStyle.Information, "Error")
         End Try
@@ -457,12 +458,12 @@ Public Class Buyer
             cmd.Parameters.AddWithValue("@mobile", txtmobile.Text)
             cmd.Parameters.AddWithValue("@oldcode", txtbcod2.Text)
             cmd.ExecuteNonQuery()
-            ' Rate rows are replaced wholesale: every row under the code is deleted, then each
-            ' list row is inserted again. Removing a row from the list therefore removes it from
-            ' the table.
-            str = "delete from buyerrate where bcode=@bcode"
+            ' Rate rows are replaced wholesale: every row under the loaded code is deleted, then
+            ' each list row is inserted again under the code in txtbcode. Removing a row from the
+            ' list therefore removes it from the table.
+            str = "delete from buyerrate where bcode=@oldcode"
             Dim cmd1 As New MySqlCommand(str, con)
-            cmd1.Parameters.AddWithValue("@bcode", txtbcode.Text)
+            cmd1.Parameters.AddWithValue("@oldcode", txtbcod2.Text)
             cmd1.ExecuteNonQuery()
             For j As Integer = 0 To ListView1.Items.Count - 1 Step 1
                 str = "insert into buyerrate values(@bcode,@quality,@design,@rate,@length)"
@@ -477,6 +478,7 @@ Public Class Buyer
             ' Data_listRate indexes new rows from s, so s must be back at 0 before the reload or
             ' it would address rows that do not exist.
             s = 0
+            Buyer_Id = txtbcode.Text
             Data_listRate()
             load_Buyerlist()
             MsgBox("Data Updated successfully", MsgBoxStyle.Information, "Updated")

@@ -77,8 +77,27 @@ Namespace Masters
             f.btndelete.PerformClick()
             Assert.Equal(0L, Db.Scalar("select count(*) from buyer where bcode=@p0", "B" & k))
             Assert.Equal(0L, Db.Scalar("select count(*) from buyerrate where bcode=@p0", "B" & k))
+            AddRate(f, "Q3", "D3", "30", "F")
+            Assert.Equal(4, f.ListView1.Items(0).SubItems.Count)
             f.btnclose.PerformClick()
             Assert.False(TORVAVIK.components.Buyer_update)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ChangingTheCodeMovesTheRatesToTheNewCode()
+            Dim k = Key()
+            Saved(k)
+            TORVAVIK.components.Buyer_Id = "B" & k
+            TORVAVIK.components.Buyer_update = True
+            Dim f = Open(Of Buyer)()
+            f.txtbcode.Text = "C" & k
+            Dialogs.Answer("Yes", "OK")
+            f.btnsave.PerformClick()
+            Assert.Equal(0L, Db.Scalar("select count(*) from buyerrate where bcode=@p0", "B" & k))
+            Assert.Equal(2L, Db.Scalar("select count(*) from buyerrate where bcode=@p0", "C" & k))
+            Assert.Equal(2, f.ListView1.Items.Count)
+            f.btnclose.PerformClick()
             f.Close()
         End Sub
 
