@@ -270,10 +270,10 @@ Partial Public Class Issueorder
         cretBaleNo()
         cmplt_tno()
         Try
-            ' End bale is the start bale plus quantity, e.g. 101 + 20 = 121. Multiplying by 1
-            ' makes the left side numeric, so + adds instead of joining text. If either box does
-            ' not convert, the end bale keeps its old text.
-            endbal.Text = ((strtbal.Text * 1) + txtqunt.Text)
+            ' End bale is the last of the quantity's bales, e.g. 101 + 20 - 1 = 120. Multiplying
+            ' by 1 makes the left side numeric, so + adds instead of joining text. If either box
+            ' does not convert, the end bale keeps its old text.
+            endbal.Text = ((strtbal.Text * 1) + txtqunt.Text) - 1
         Catch ex As Exception
         End Try
     End Sub

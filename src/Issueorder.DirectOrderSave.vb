@@ -315,9 +315,9 @@ Partial Public Class Issueorder
 
 
         ' Multiplying by 1 forces numeric conversion so + adds instead of joining strings.
-        ' Example: start 42, quantity 10 gives 52. Non-numeric text throws, and endbal keeps its
-        ' old value.
-        endbal.Text = strtbal.Text * 1 + txtqunt.Text * 1
+        ' Example: start 42, quantity 10 gives 51, the last of the 10 bales. Non-numeric text
+        ' throws, and endbal keeps its old value.
+        endbal.Text = strtbal.Text * 1 + txtqunt.Text * 1 - 1
         Catch ex As Exception
 
         End Try

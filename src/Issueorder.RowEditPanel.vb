@@ -95,13 +95,15 @@ Partial Public Class Issueorder
                     End If
                 Next
 
-                For Each i In indexes
+                If q_carpet_No <> "" Then
+                    For Each i In indexes
 
-                    list.Items(i).SubItems(1).Text = (pre_CarpetNo & "-" & q_carpet_No)
-                    txtBaleNo.Text = ""
-                    txtBaleNo.Text = q_carpet_No
+                        list.Items(i).SubItems(1).Text = (pre_CarpetNo & "-" & q_carpet_No)
+                        txtBaleNo.Text = ""
+                        txtBaleNo.Text = q_carpet_No
 
-                Next
+                    Next
+                End If
             Catch ex As Exception
 
             End Try
@@ -204,15 +206,17 @@ Partial Public Class Issueorder
                 MsgBox("Please Fill Name or Slip no")
             Else
 
+                Dim tr As MySqlTransaction = Nothing
                 Try
                     Dim s, s1, s2, ss4, ss5 As String
                     Dim cmd, cmd1, cm, ucmd, uucmd As MySqlCommand
                     ' All five updates match on the old slip number and contractor from txtSlipNo
                     ' and txtId, so those boxes must still hold the old values until the last
-                    ' statement. There is no transaction: a failure part way leaves the earlier
-                    ' tables already moved and shows only the generic message.
+                    ' statement. They run in one transaction: a failure part way leaves every
+                    ' table as it was and shows only the generic message.
+                    tr = con.BeginTransaction()
                     s = "update issueorder set id=@nam,slipno=@slp,dat=@datfrom,dd=@datto where slipno=@slipno and  id=@id"
-                    cmd = New MySqlCommand(s, con)
+                    cmd = New MySqlCommand(s, con, tr)
                     cmd.Parameters.AddWithValue("@nam", txtnam.Text)
                     cmd.Parameters.AddWithValue("@slp", txtslp.Text)
                     cmd.Parameters.AddWithValue("@datfrom", datfrom.Text)
@@ -223,7 +227,7 @@ Partial Public Class Issueorder
 
 
                     s1 = "update isumasterrate set id=@nam,slipno=@slp where slipno=@slipno and  id=@id"
-                    cmd1 = New MySqlCommand(s1, con)
+                    cmd1 = New MySqlCommand(s1, con, tr)
                     cmd1.Parameters.AddWithValue("@nam", txtnam.Text)
                     cmd1.Parameters.AddWithValue("@slp", txtslp.Text)
                     cmd1.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
@@ -232,7 +236,7 @@ Partial Public Class Issueorder
 
 
                     s2 = "update issuedmaterial set id=@nam,slipno=@slp,dat=@datfrom where slipno=@slipno and  id=@id"
-                    cm = New MySqlCommand(s2, con)
+                    cm = New MySqlCommand(s2, con, tr)
                     cm.Parameters.AddWithValue("@nam", txtnam.Text)
                     cm.Parameters.AddWithValue("@slp", txtslp.Text)
                     cm.Parameters.AddWithValue("@datfrom", datfrom.Text)
@@ -242,7 +246,7 @@ Partial Public Class Issueorder
 
 
                     ss4 = "update isudetails set id=@nam,slipno=@slp where slipno=@slipno and  id=@id"
-                    ucmd = New MySqlCommand(ss4, con)
+                    ucmd = New MySqlCommand(ss4, con, tr)
                     ucmd.Parameters.AddWithValue("@nam", txtnam.Text)
                     ucmd.Parameters.AddWithValue("@slp", txtslp.Text)
                     ucmd.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
@@ -251,13 +255,14 @@ Partial Public Class Issueorder
 
 
                     ss5 = "update mapno set id=@nam,slipno=@slp,dat=@datfrom where slipno=@slipno and  id=@id"
-                    uucmd = New MySqlCommand(ss5, con)
+                    uucmd = New MySqlCommand(ss5, con, tr)
                     uucmd.Parameters.AddWithValue("@nam", txtnam.Text)
                     uucmd.Parameters.AddWithValue("@slp", txtslp.Text)
                     uucmd.Parameters.AddWithValue("@datfrom", datfrom.Text)
                     uucmd.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
                     uucmd.Parameters.AddWithValue("@id", txtId.Text)
                     uucmd.ExecuteNonQuery()
+                    tr.Commit()
 
                     Panel19.Visible = False
 
@@ -271,6 +276,7 @@ Partial Public Class Issueorder
                     f1.Focus()
 
                 Catch ex As Exception
+                    If tr IsNot Nothing Then tr.Rollback()
                     MsgBox("unable to Update data in issue order", MsgBoxStyle.Information)
                 End Try
             End If

@@ -214,12 +214,13 @@ Partial Public Class Issueorder2
                 Exit Sub
             End If
 
+            Dim tr As MySqlTransaction = Nothing
             Try
                 ' The five updates below match on the old slip number and contractor id and run
-                ' without a transaction, so a failure partway leaves the earlier tables already
-                ' changed before the error message appears.
+                ' in one transaction, so a failure partway leaves every table as it was.
+                tr = con.BeginTransaction()
                 Dim qry As String = "update issueorder set id=@newid,slipno=@newslipno,dat=@dat,dd=@dd where slipno=@slipno and  id=@id"
-                Dim cmd3 As New MySqlCommand(qry, con)
+                Dim cmd3 As New MySqlCommand(qry, con, tr)
                 cmd3.Parameters.AddWithValue("@newid", txtnam.Text)
                 cmd3.Parameters.AddWithValue("@newslipno", txtslp.Text)
                 cmd3.Parameters.AddWithValue("@dat", datfrom.Text)
@@ -229,7 +230,7 @@ Partial Public Class Issueorder2
                 cmd3.ExecuteNonQuery()
 
                 Dim qry3 As String = "update isumasterrate set id=@newid,slipno=@newslipno where slipno=@slipno and  id=@id"
-                Dim cmd6 As New MySqlCommand(qry3, con)
+                Dim cmd6 As New MySqlCommand(qry3, con, tr)
                 cmd6.Parameters.AddWithValue("@newid", txtnam.Text)
                 cmd6.Parameters.AddWithValue("@newslipno", txtslp.Text)
                 cmd6.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
@@ -237,7 +238,7 @@ Partial Public Class Issueorder2
                 cmd6.ExecuteNonQuery()
 
                 Dim qry2 As String = "update issuedmaterial set id=@newid,slipno=@newslipno,dat=@dat where slipno=@slipno and  id=@id"
-                Dim cmd4 As New MySqlCommand(qry2, con)
+                Dim cmd4 As New MySqlCommand(qry2, con, tr)
                 cmd4.Parameters.AddWithValue("@newid", txtnam.Text)
                 cmd4.Parameters.AddWithValue("@newslipno", txtslp.Text)
                 cmd4.Parameters.AddWithValue("@dat", datfrom.Text)
@@ -245,7 +246,7 @@ Partial Public Class Issueorder2
                 cmd4.Parameters.AddWithValue("@id", txtId.Text)
                 cmd4.ExecuteNonQuery()
                 Dim qry4 As String = "update isudetails set id=@newid,slipno=@newslipno where slipno=@slipno and  id=@id"
-                Dim cmd5 As New MySqlCommand(qry4, con)
+                Dim cmd5 As New MySqlCommand(qry4, con, tr)
                 cmd5.Parameters.AddWithValue("@newid", txtnam.Text)
                 cmd5.Parameters.AddWithValue("@newslipno", txtslp.Text)
                 cmd5.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
@@ -253,13 +254,14 @@ Partial Public Class Issueorder2
                 cmd5.ExecuteNonQuery()
 
                 Dim qry5 As String = "update mapno set id=@newid,slipno=@newslipno,dat=@dat where slipno=@slipno and  id=@id"
-                Dim cmd7 As New MySqlCommand(qry5, con)
+                Dim cmd7 As New MySqlCommand(qry5, con, tr)
                 cmd7.Parameters.AddWithValue("@newid", txtnam.Text)
                 cmd7.Parameters.AddWithValue("@newslipno", txtslp.Text)
                 cmd7.Parameters.AddWithValue("@dat", datfrom.Text)
                 cmd7.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
                 cmd7.Parameters.AddWithValue("@id", txtId.Text)
                 cmd7.ExecuteNonQuery()
+                tr.Commit()
 
                 Panel19.Visible = False
                 MsgBox("data update Suxcessfully", MsgBoxStyle.Information)
@@ -271,6 +273,7 @@ Partial Public Class Issueorder2
                 a1.Focus()
 
             Catch ex As Exception
+                If tr IsNot Nothing Then tr.Rollback()
                 MsgBox("unable to Update data in issue order", MsgBoxStyle.Information)
 
             End Try

@@ -205,7 +205,7 @@ Partial Public Class Issueorder2
             rdr.Close()
         End Try
         ' For example, a highest endbale of 120 puts 121 in both boxes, and an empty table gives 1.
-        ' txtqunt_LostFocus then moves endbal on by the quantity.
+        ' txtqunt_LostFocus then moves endbal to the last of the quantity's bales.
         temp = maxnum + 1
         strtbal.Text = temp
         endbal.Text = temp
@@ -254,9 +254,9 @@ Partial Public Class Issueorder2
         Call cmplt_tno()
 
         Try
-            ' For example, start bale 121 and quantity 5 give end bale 126. A quantity that isn't
+            ' For example, start bale 121 and quantity 5 give end bale 125. A quantity that isn't
             ' numeric throws here, and endbal stays equal to strtbal.
-            endbal.Text = (CDbl(endbal.Text) * 1 + CDbl(txtqunt.Text))
+            endbal.Text = (CDbl(endbal.Text) * 1 + CDbl(txtqunt.Text) - 1)
         Catch ex As Exception
 
         End Try

@@ -249,6 +249,7 @@ Namespace Orders
             f.txtcolor.Text = "Red"
             f.txtsize.Text = "5.0X8.0"
             f.txtqunt.Text = "2"
+            Handler(f, "txtqunt_LostFocus")
             f.txtratt.Text = "10"
             f.txtid2.SelectedItem = "W" & k
             f.txtSlipNo2.Text = "S" & k
@@ -258,10 +259,32 @@ Namespace Orders
             f.btnsav.PerformClick()
             Assert.Equal("2", Db.Scalar("select totqnty from ordersheet where osno=@p0", "O" & k))
             Assert.Equal("Q" & k, Db.Scalar("select quality from sheetdetails where osno=@p0", "O" & k))
-            Dim row = Db.Rows("select id,quantity from issueorder where slipno=@p0", "S" & k).Rows(0)
+            Dim row = Db.Rows("select id,quantity,startbale,endbale from issueorder where slipno=@p0", "S" & k).Rows(0)
             Assert.Equal("W" & k, row(0))
             Assert.Equal(2.0, CDbl(row(1)))
+            ' The 2 carpets take the start bale and the next one.
+            Assert.Equal(CInt(row(2)) + 1, CInt(row(3)))
             Assert.Equal(1L, CLng(Db.Scalar("select count(*) from isudetails where slipno=@p0", "S" & k)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TypingAQuantityWithTheBaleBoxEmptyKeepsTheLinesBales()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Dim f = Open(Of Issueorder)()
+            f.CheckBox9.Checked = False
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            ' A quantity typed carpet-no-wise, then back to plain quantities with the bale box emptied.
+            f.CheckBox4.Checked = True
+            f.list.Items(0).Selected = True
+            f.txtquantity.Text = "1"
+            f.CheckBox4.Checked = False
+            f.txtBaleNo.Text = ""
+            Dim bale = f.list.Items(0).SubItems(1).Text
+            f.txtquantity.Text = "2"
+            Assert.Equal(bale, f.list.Items(0).SubItems(1).Text)
             f.Close()
         End Sub
 
