@@ -467,8 +467,8 @@ Public Class Loom_Report
                     con1.Close()
                 End Try
 
+                row = row + 1
             End If
-            row = row + 1
         End While
         reader.Close()
         ' Show the Excel Worksheet on the screen

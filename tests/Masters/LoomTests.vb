@@ -59,6 +59,23 @@ Namespace Masters
         End Sub
 
         <Fact>
+        Public Sub TheDetailLoomReportLeavesNoLineForAnIssueOutsideTheDates()
+            Dim k = Key()
+            Issued(k)
+            ' An earlier slip of the same weaver, issued in October, before the chosen dates.
+            Db.Exec("insert into issueorder values (@p0,@p1,'10/10/2026',2,'1',@p2,'F','1',@p3,'20/10/2026','5X8','','','','')", "C" & k, "OS" & k, "R" & k, "E" & k)
+            Dim f = Open(Of Loom_Report)()
+            f.CheckBox3.Checked = True
+            f.cmbid.Text = "C" & k
+            f.datfrom.Value = New Date(2026, 12, 1)
+            f.datto.Value = New Date(2026, 12, 31)
+            f.Button12.PerformClick()
+            ' Row 4 names the contractor, row 5 is blank, and the December slip is on row 6.
+            Assert.Contains("Contracter Name C" & k & vbLf & vbLf & "S" & k & vbTab & "10/12/2026", Report(" loom_visit_reportdet-_"))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub WritesTheLoomingReportOfABranch()
             Dim k = Key()
             Issued(k)
