@@ -29,7 +29,11 @@ Partial Public Class Order_Tally
         comm.Parameters.AddWithValue("@issueto", idn)
         comm.Parameters.AddWithValue("@slipno", slip)
         reader_issueorder = comm.ExecuteReader
-        comm = New MySqlCommand("select len from ordersheet where osno=@osno", con)
+        ' reader_issueorder holds con until its loop ends, so the other readers run on con1 and
+        ' con2.
+        con1.Open()
+        con2.Open()
+        comm = New MySqlCommand("select len from ordersheet where osno=@osno", con1)
         comm.Parameters.AddWithValue("@osno", ordno)
         reader_ordersheet = comm.ExecuteReader
         reader_ordersheet.Read()
@@ -40,7 +44,7 @@ Partial Public Class Order_Tally
         Dim reader_sheetdet As MySqlDataReader
         While reader_issueorder.Read()
             tempString2 = reader_issueorder.GetValue(7)
-            comm = New MySqlCommand("select quality,design,siz from sheetdetails where osno=@osno and tno=@tno", con)
+            comm = New MySqlCommand("select quality,design,siz from sheetdetails where osno=@osno and tno=@tno", con1)
             comm.Parameters.AddWithValue("@osno", ordno)
             comm.Parameters.AddWithValue("@tno", reader_issueorder.GetString(5))
             reader_quality = comm.ExecuteReader
@@ -49,7 +53,7 @@ Partial Public Class Order_Tally
             ' The quality value from sheetdetails is matched against the materials color column.
             ' Each matching row gives one material line: column 5 is the name and column 6 is the
             ' per-area factor.
-            comm = New MySqlCommand("select * from materials where color=@color and design=@design", con)
+            comm = New MySqlCommand("select * from materials where color=@color and design=@design", con2)
             comm.Parameters.AddWithValue("@color", reader_quality.GetString(0))
             comm.Parameters.AddWithValue("@design", reader_quality.GetString(1))
             reader_sheetdet = comm.ExecuteReader
@@ -82,8 +86,13 @@ Partial Public Class Order_Tally
                 colLIST(1, l) = weight
                 l = l + 1
             End While
+            reader_sheetdet.Close()
+            reader_quality.Close()
 
         End While
+        reader_issueorder.Close()
+        con1.Close()
+        con2.Close()
 
         Dim reqstQty As Decimal
         ' Holds at most 501 distinct slots. A material's first occurrence keeps the index of its
@@ -145,7 +154,9 @@ skip3:
         comm.Parameters.AddWithValue("@issueto", idn)
         comm.Parameters.AddWithValue("@slipno", slip)
         reader_issueorder = comm.ExecuteReader
-        comm = New MySqlCommand("select len from ordersheet where osno=@osno", con)
+        con1.Open()
+        con2.Open()
+        comm = New MySqlCommand("select len from ordersheet where osno=@osno", con1)
         comm.Parameters.AddWithValue("@osno", ordno)
         reader_ordersheet = comm.ExecuteReader
         reader_ordersheet.Read()
@@ -157,13 +168,13 @@ skip3:
         Dim tempString3 As String
         While reader_issueorder.Read()
             tempString2 = reader_issueorder.GetValue(7)
-            comm = New MySqlCommand("select quality,design,siz from sheetdetails where osno=@osno and tno=@tno", con)
+            comm = New MySqlCommand("select quality,design,siz from sheetdetails where osno=@osno and tno=@tno", con1)
             comm.Parameters.AddWithValue("@osno", ordno)
             comm.Parameters.AddWithValue("@tno", reader_issueorder.GetString(5))
             reader_quality = comm.ExecuteReader
             reader_quality.Read()
 
-            comm = New MySqlCommand("select * from materials where color=@color and design=@design", con)
+            comm = New MySqlCommand("select * from materials where color=@color and design=@design", con2)
             comm.Parameters.AddWithValue("@color", reader_quality.GetString(0))
             comm.Parameters.AddWithValue("@design", reader_quality.GetString(1))
             reader_sheetdet = comm.ExecuteReader
@@ -203,8 +214,13 @@ skip3:
                 colLIST(1, l) = weight
                 l = l + 1
             End While
+            reader_sheetdet.Close()
+            reader_quality.Close()
 
         End While
+        reader_issueorder.Close()
+        con1.Close()
+        con2.Close()
 
         Dim reqstQty As Decimal
         Dim tempArr(1, 500) As String
@@ -253,7 +269,10 @@ skip3:
         comm.Parameters.AddWithValue("@issueto", idn)
         comm.Parameters.AddWithValue("@slipno", slip)
         reader_issueorder = comm.ExecuteReader
-        comm = New MySqlCommand("select len from ordersheet where osno=@osno", con)
+        con1.Open()
+        con2.Open()
+        con3.Open()
+        comm = New MySqlCommand("select len from ordersheet where osno=@osno", con1)
         comm.Parameters.AddWithValue("@osno", ordno)
         reader_ordersheet = comm.ExecuteReader
         reader_ordersheet.Read()
@@ -266,13 +285,13 @@ skip3:
         Dim reader_fractions As MySqlDataReader
         While reader_issueorder.Read()
             tempString2 = reader_issueorder.GetValue(7)
-            comm = New MySqlCommand("select quality,design,siz from sheetdetails where osno=@osno and tno=@tno", con)
+            comm = New MySqlCommand("select quality,design,siz from sheetdetails where osno=@osno and tno=@tno", con1)
             comm.Parameters.AddWithValue("@osno", ordno)
             comm.Parameters.AddWithValue("@tno", reader_issueorder.GetString(5))
             reader_quality = comm.ExecuteReader
             reader_quality.Read()
 
-            comm = New MySqlCommand("select * from materials where color=@color and design=@design", con)
+            comm = New MySqlCommand("select * from materials where color=@color and design=@design", con2)
             comm.Parameters.AddWithValue("@color", reader_quality.GetString(0))
             comm.Parameters.AddWithValue("@design", reader_quality.GetString(1))
             reader_sheetdet = comm.ExecuteReader
@@ -295,7 +314,7 @@ skip3:
                     ' sizemaster (cm to feet) and computed as Yard.
                     If ((tempString = "M") Or (tempString = "Meter")) And ((tempString2 = "F") Or (tempString2 = "Feet") Or (tempString2 = "Y") Or (tempString2 = "Yard")) Then
                         tempString3 = "select feet from sizemaster where cm=@cm"
-                        comm = New MySqlCommand(tempString3, con)
+                        comm = New MySqlCommand(tempString3, con3)
                         comm.Parameters.AddWithValue("@cm", reader_quality.GetValue(2))
                         reader_fractions = comm.ExecuteReader
                         reader_fractions.Read()
@@ -306,7 +325,7 @@ skip3:
                     ' sizemaster (feet to cm) and computed as Meter.
                     If ((tempString2 = "M") Or (tempString2 = "Meter")) And ((tempString = "F") Or (tempString = "Feet") Or (tempString = "Y") Or (tempString = "Yard")) Then
                         tempString3 = "select cm from sizemaster where feet=@feet"
-                        comm = New MySqlCommand(tempString3, con)
+                        comm = New MySqlCommand(tempString3, con3)
                         comm.Parameters.AddWithValue("@feet", reader_quality.GetValue(2))
                         reader_fractions = comm.ExecuteReader
                         reader_fractions.Read()
@@ -321,8 +340,14 @@ skip3:
                 colLIST(1, l) = weight
                 l = l + 1
             End While
+            reader_sheetdet.Close()
+            reader_quality.Close()
 
         End While
+        reader_issueorder.Close()
+        con1.Close()
+        con2.Close()
+        con3.Close()
 
         ' Integer here, so each weight is rounded to a whole number on assignment, with halves
         ' going to the even neighbour: 2.5 becomes 2 and 3.5 becomes 4.
