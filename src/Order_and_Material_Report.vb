@@ -68,6 +68,8 @@ Public Class Order_and_Material_Report
             ' the sheet with no blank rows between them.
             If CheckGreaterMonth(datfrom.Text, datareader.GetValue(2)) = True And CheckGreaterMonth(datareader.GetValue(2), datto.Text) = True Then
                 o = datareader.GetString(1)
+                desi = Nothing
+                colour = Nothing
                 Try
                     ' A second connection is needed here because the reader on con stays open for
                     ' the whole loop, and a MySQL connection allows only one open reader at a
@@ -241,9 +243,8 @@ Public Class Order_and_Material_Report
                     cmd1 = New MySqlCommand(sql1, con1)
                     cmd1.Parameters.AddWithValue("@id", datareader.GetString(0))
                     cmd1.Parameters.AddWithValue("@slipno", datareader.GetString(5))
-                    ' desi and colour are declared outside the row loop and set only in the Issue
-                    ' Order branch. Otherwise they hold the last values set, possibly from an
-                    ' earlier row, and Nothing is sent as an empty string.
+                    ' desi and colour are set only in the Issue Order branch, from this row's
+                    ' isudetails. Otherwise they stay Nothing, which is sent as an empty string.
                     cmd1.Parameters.AddWithValue("@design", If(desi, ""))
                     cmd1.Parameters.AddWithValue("@quality", If(colour, ""))
                     datareader1 = cmd1.ExecuteReader
