@@ -84,20 +84,23 @@ Public Class Test
     End Sub
 
     ''' <summary>
-    ''' Each of these handlers clears the other two boxes on any change, so at most one format is
-    ''' ever checked.
+    ''' Each of these handlers clears the other two boxes when its own box becomes checked, so at
+    ''' most one format is ever checked.
     ''' </summary>
     Private Sub chkjpg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkjpg.CheckedChanged
+        If Not chkjpg.Checked Then Exit Sub
         chkbitmap.Checked = False
         chkbmp.Checked = False
     End Sub
 
     Private Sub chkbmp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbmp.CheckedChanged
+        If Not chkbmp.Checked Then Exit Sub
         chkbitmap.Checked = False
         chkjpg.Checked = False
     End Sub
 
     Private Sub chkbitmap_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbitmap.CheckedChanged
+        If Not chkbitmap.Checked Then Exit Sub
         chkjpg.Checked = False
         chkbmp.Checked = False
     End Sub

@@ -54,6 +54,15 @@ Namespace Masters
         End Sub
 
         <Fact>
+        Public Sub AnotherImageFormatCanBeChosen()
+            Dim f = Open(Of Test)()
+            f.chkjpg.Checked = True
+            f.chkbmp.Checked = True
+            Assert.Equal({False, True}, {f.chkjpg.Checked, f.chkbmp.Checked})
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub AnImageFormatMustBeChosen()
             Dim f = Open(Of Test)()
             f.chkjpg.Checked = False
