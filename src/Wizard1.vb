@@ -447,7 +447,8 @@ Public Class Wizard1
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        rbQuality.Checked = True
+        ' Quality is only the default: a category the user has picked is kept.
+        If Not (rbDesign.Checked Or rbSize.Checked Or rbColor.Checked) Then rbQuality.Checked = True
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -84,6 +84,18 @@ Namespace Stock
         End Sub
 
         <Fact>
+        Public Sub WizardKeepsTheChosenCategoryWhenItRepaints()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")
+            Dim w = Open(Of Wizard1)()
+            w.rbDesign.Checked = True
+            w.Panel1.Refresh()
+            w.btnDone.PerformClick()
+            Assert.Contains("D" & k, w.lbAll.Items.Cast(Of String)())
+            w.Close()
+        End Sub
+
+        <Fact>
         Public Sub CmToFeetConvertsTheSizesAndBack()
             Dim k = Key()
             Dim n = New Random().Next(100000, 999999)
