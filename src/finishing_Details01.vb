@@ -100,7 +100,7 @@ Partial Public Class finishing_Details01
                   cmbrat.Text = rdr1.GetValue(5)
                End If
             Catch ex As Exception
-               rdr1.Close()
+               Exit While
             End Try
          End While
          ' MySQL allows only one open reader per connection, so it must be closed before the

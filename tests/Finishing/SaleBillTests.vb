@@ -72,6 +72,18 @@ Namespace Finishing
         End Sub
 
         <Fact>
+        Public Sub ABaleWithoutRemarksStillFillsTheLine()
+            Dim k = Key()
+            ' The rate of a purchase comes from remarks, which this finished stock row leaves empty.
+            Db.Exec("insert into finishedstock(osno, baleno, quality, design, siz, color, shape, instock, len, tno) values(@p0,@p1,@p2,'D','5x8','RED','Rect',1,'F','T1')", "OS" & k, "B" & k, "Q" & k)
+            Dim f = Open(Of finishing_Details01)()
+            f.cmbcno.Text = "B" & k
+            f.lodcno()
+            Assert.Equal({"Q" & k, "D", "5x8", "RED"}, {f.cmbqlty.Text, f.cmbdsgn.Text, f.cmbsize.Text, f.cmbclr.Text})
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub ALineWithoutItemIsNotAdded()
             Dim f = Filled(Key(), "1")
             f.cmbqlt2.Text = ""
