@@ -256,6 +256,9 @@ Public Class material_consumption
                         area_list.Add(cAREA)
                         Exit While
                     End While
+                    ' A size that sizescale does not list gets an area of 0, so area_list stays
+                    ' index-aligned with tno_list.
+                    If Not reader5.HasRows Then area_list.Add(0)
                     reader5.Close()
                 Next
             End If

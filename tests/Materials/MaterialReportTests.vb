@@ -66,5 +66,22 @@ Namespace Materials
             Assert.Equal(Format(0.5 * CDec(f.ListView1.Items(0).SubItems(4).Text), "0.000"), f.ListView4.Items(0).SubItems(3).Text)
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub ASlipWithAnOrderInAnotherUnitListsEachCarpetWithItsOwnArea()
+            Dim k = Key()
+            ' The slip's first order is in feet; its second is in meters, in a size that sizescale does not list.
+            Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',2,'1',@p2,'F','1','2','01/03/2026','5x8','','','',''),(@p0,@p3,'01/01/2026',1,'1',@p2,'M','3','3','01/03/2026','1.71x2.43','','','','')", "W" & k, "OS" & k, "SL" & k, "OM" & k)
+            Db.Exec("insert into sheetdetails values(@p0,'5x8','D1','Rect.','Red','2','','0',1,'1','2','0','2.000',0,@p2,'10.00'),(@p1,'1.71x2.43','D1','Rect.','Red','1','','0',1,'3','3','0','2.000',0,@p2,'10.00')", "OS" & k, "OM" & k, "Q" & k)
+            Dim f = Open(Of material_consumption)()
+            f.cmbslipno.Text = "SL" & k
+            f.Button1.PerformClick()
+            Dim rows = f.ListView1.Items.Cast(Of ListViewItem).ToDictionary(Function(x) x.SubItems(3).Text, Function(x) x.SubItems(4).Text & " " & x.SubItems(5).Text)
+            ' Area times pieces: 5x8 feet is 40 a piece; the meter size can't be put in feet, so it counts 0.
+            Assert.Equal(2, rows.Count)
+            Assert.Equal("80 2", rows("5x8"))
+            Assert.Equal("0 1", rows("1.71x2.43"))
+            f.Close()
+        End Sub
     End Class
 End Namespace
