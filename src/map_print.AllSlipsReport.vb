@@ -232,9 +232,9 @@ Partial Public Class map_print
             sql = "select * from finrec order by gpno,cno"
         ElseIf cmbbilno.Text = "" And cmbnam.Text = "" And cmbcno.Text <> "" And cmbdgn.Text = "" Then
             sql = "select * from finrec where cno=@cno"
-        ElseIf cmbbilno.Text = "" And cmbnam.Text = "" And cmbcno.Text = "" And cmbdgn.Text <> "" Then
+        ElseIf cmbosno.Text = "" And cmbnam.Text = "" And cmbdgn.Text <> "" Then
             sql = "select * from finrec where design=@design"
-        ElseIf cmbbilno.Text = "" And cmbnam.Text <> "" And cmbcno.Text = "" And cmbdgn.Text <> "" Then
+        ElseIf cmbnam.Text <> "" And cmbdgn.Text <> "" Then
             sql = "select * from finrec where design=@design and id=@id"
         ElseIf cmbbilno.Text <> "" And cmbnam.Text <> "" And cmbcno.Text = "" And cmbdgn.Text = "" Then
             sql = "select * from finrec where gpno=@gpno and id=@id"

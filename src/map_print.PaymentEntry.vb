@@ -122,6 +122,7 @@ Partial Public Class map_print
     End Sub
 
     Function save() As Boolean
+        Dim trans As MySqlTransaction = Nothing
         Try
             Dim i As Integer
             i = 0
@@ -130,6 +131,7 @@ Partial Public Class map_print
                 MsgBox("No Record For Save", MsgBoxStyle.Information, "Empty Recordlist")
                 Exit Function
             End If
+            trans = con.BeginTransaction()
             For i = 0 To listPayEntry.Items.Count - 1
                 ' The insert has no column list, so the order of @p0 to @p8 must match the column
                 ' order of the payments table. The ListView columns are read out of display order
@@ -145,15 +147,20 @@ Partial Public Class map_print
                 cmd.Parameters.AddWithValue("@p6", listPayEntry.Items(i).SubItems(8).Text)
                 cmd.Parameters.AddWithValue("@p7", listPayEntry.Items(i).SubItems(6).Text)
                 cmd.Parameters.AddWithValue("@p8", listPayEntry.Items(i).SubItems(7).Text)
-                ' An exception ends the loop silently. Rows already inserted stay in the table,
-                ' and the list is not cleared.
+                ' An exception rolls back the rows already inserted, shows the error and keeps
+                ' the list.
+                cmd.Transaction = trans
                 cmd.ExecuteNonQuery()
             Next
+            trans.Commit()
+            trans = Nothing
             MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
             listPayEntry.Items.Clear()
             MaxChallan()
 
         Catch ex As Exception
+            If trans IsNot Nothing Then trans.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Data Not Saved")
         End Try
 
     End Function
@@ -195,6 +202,7 @@ Partial Public Class map_print
 
     End Function
     Function savenet() As Boolean
+        Dim trans As MySqlTransaction = Nothing
         Try
             Dim i As Integer
             i = 0
@@ -203,6 +211,7 @@ Partial Public Class map_print
                 MsgBox("No Record For Save", MsgBoxStyle.Information, "Empty Recordlist")
                 Exit Function
             End If
+            trans = con.BeginTransaction()
             For i = 0 To listPayEntry.Items.Count - 1
                 ' Opening-balance rows go to netbal with contractor, date, signed amount, memo no
                 ' and process. The bank and remarks columns are not written.
@@ -213,12 +222,17 @@ Partial Public Class map_print
                 cmd.Parameters.AddWithValue("@p2", listPayEntry.Items(i).SubItems(4).Text)
                 cmd.Parameters.AddWithValue("@p3", listPayEntry.Items(i).SubItems(3).Text)
                 cmd.Parameters.AddWithValue("@p4", listPayEntry.Items(i).SubItems(6).Text)
+                cmd.Transaction = trans
                 cmd.ExecuteNonQuery()
             Next
+            trans.Commit()
+            trans = Nothing
             MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
             listPayEntry.Items.Clear()
 
         Catch ex As Exception
+            If trans IsNot Nothing Then trans.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Data Not Saved")
         End Try
 
     End Function

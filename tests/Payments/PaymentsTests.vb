@@ -477,5 +477,44 @@ Namespace Payments
             Assert.Equal({"G.Total", "3", "90.00", "830.00"}, rows(62).Split(ControlChars.Tab).Skip(3).Take(4).ToArray())
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub MapPrintAllSlipsOfABillAndADesignListTheLoopPieces()
+            Dim k = Key()
+            ' Gate pass G<k> of design D<k>: carpet C<k> cut and carpet L<k> looped.
+            Db.Exec("insert into wasrec values (@p0,@p1,@p2,'OS1','Addr','Q1',@p3,'Red','5x8','1','10','1','B1','S1','Feet','ok',@p4)", DayText, "G" & k, "W" & k, "D" & k, "C" & k)
+            Db.Exec("insert into finrec values (@p0,@p1,@p2,'OS1','Addr','Q1',@p3,'Red','5x8','1','10','1','B1','S1','Feet','ok',@p4)", DayText, "G" & k, "W" & k, "D" & k, "L" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.rbtall.Checked = True
+            f.cmbbilno.Text = "G" & k
+            ' A bill and a design: the design's pieces, cut from wasrec and looped from finrec.
+            f.cmbdgn.Text = "D" & k
+            f.Button30.PerformClick()
+            Dim rows = CType(f.BindingSource.DataSource, List(Of TORVAVIK.map_class)).Where(Function(r) r.Quality <> "Payment")
+            Assert.Equal({"C" & k, "L" & k}, rows.Select(Function(r) r.Type).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintSavesNoPaymentOfTheListWhenOneIsRefused()
+            Dim k = Key()
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.Panel1.Visible = True
+            f.cmbnam.Text = "W" & k
+            f.cmbbilno.Text = "G" & k
+            f.txtAmt.Text = "400"
+            f.txtDdno.Text = "V" & k
+            f.Button7.PerformClick()
+            ' The second payment's remark is longer than the column's 255 characters, which the
+            ' server refuses in its default strict mode.
+            f.txtRemarks.Text = New String("r"c, 300)
+            f.Button7.PerformClick()
+            Call New MySql.Data.MySqlClient.MySqlCommand("set session sql_mode='STRICT_TRANS_TABLES'", TORVAVIK.components.con).ExecuteNonQuery()
+            f.btnSave.PerformClick()
+            Assert.NotEqual("", Dialogs.Last())
+            Assert.Equal(0L, Db.Scalar("select count(*) from payments where id=@p0", "W" & k))
+            Assert.Equal(2, f.listPayEntry.Items.Count)
+            f.Close()
+        End Sub
     End Class
 End Namespace
