@@ -139,7 +139,7 @@ Partial Public Class ordersheet
                 cmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
                 cmd.Parameters.AddWithValue("@tno", list.Items(i).SubItems(12).Text)
                 cmd.ExecuteNonQuery()
-            ElseIf CDbl(list.Items(i).SubItems(5).Text) < qty(i) Then
+            Else
                 If flg = 0 Then
                     Dim total As Double
                     Dim pquty As Integer
@@ -179,8 +179,8 @@ Partial Public Class ordersheet
                     cmd99.ExecuteNonQuery()
                     flg = 1
                 End If
-                ' val is the start bale plus the new quantity, and the end bale stored is val - 1.
-                ' For example, a range of 101-150 cut to 30 gives 130.
+                ' Quantity lowered or raised: val is the start bale plus the new quantity, and the
+                ' end bale stored is val - 1. For example, a range of 101-150 cut to 30 gives 130.
                 Dim val As Object = SeperateBales(list.Items(i).SubItems(7).Text, 1) * 1 + CDbl(list.Items(i).SubItems(5).Text) * 1
                 sql = "update sheetdetails set osno=@newosno,quality=@quality,design=@design,color=@color,siz=@siz,shape=@shape,quantity=@quantity, endbale=@endbale,avgwt=@avgwt,remarks=@remarks, rate=@rate where osno=@osno and tno=@tno"
                 cmd = New MySqlCommand(sql, con)

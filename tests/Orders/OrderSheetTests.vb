@@ -138,5 +138,28 @@ Namespace Orders
             Assert.Equal("5", f.list.Items(r).SubItems(5).Text)
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub SavesALineWhoseQuantityWasRaised()
+            Dim k = Key()
+            SavedSheet("OR" & k, 0)
+            Dim f = OpenSheet()
+            LoadSheet(f, "OR" & k)
+            f.list.Items(0).Selected = True
+            Handler(f, "list_DoubleClick")
+            f.txtPqnty.Text = "8"
+            ' The user writes the longer range over the suggested one.
+            f.cmbPbale.Text = "1-8"
+            Dialogs.Answer()
+            f.btnPupdate.PerformClick()
+            Dim t = CloseOthers(Of ordersheet)(f)
+            Dialogs.Answer("Yes")
+            f.Button2.PerformClick()
+            t.Stop()
+            Dim line = Db.Rows("select quantity,startbale,endbale from sheetdetails where osno=@p0", "OR" & k).Rows(0)
+            Assert.Equal("8", line(0))
+            Assert.Equal("1", line(1))
+            Assert.Equal("8", line(2))
+        End Sub
     End Class
 End Namespace
