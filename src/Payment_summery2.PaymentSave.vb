@@ -117,16 +117,19 @@ Partial Public Class Payment_summery2
         End Try
     End Function
     Function savenet() As Boolean
+        Dim tran As MySqlTransaction = Nothing
         Try
             Dim i As Integer = 0
             If listPayEntry.Items.Count = 0 Then
                 MsgBox("No Record For Save", MsgBoxStyle.Information, "Empty Recordlist")
             Else
-                ' Rows are inserted one at a time. If an insert fails, earlier rows stay saved,
-                ' the list is not cleared, and no message appears.
+                ' Rows are inserted one at a time in one transaction. If an insert fails, all
+                ' rows are rolled back, the error is shown and the list is not cleared.
+                tran = con.BeginTransaction()
                 For i = 0 To listPayEntry.Items.Count - 1
                     Dim sql As String = "insert into netbal values(@name,@dat,@amt,@ddno,@process)"
                     Dim stm1 As New MySqlCommand(sql, con)
+                    stm1.Transaction = tran
                     stm1.Parameters.AddWithValue("@name", listPayEntry.Items(i).SubItems(2).Text)
                     ' Column positions follow the order showdata() adds sub-items: 0 date, 2 name,
                     ' 3 memo no, 4 signed amount, 6 process. Reordering showdata() changes what is
@@ -137,12 +140,14 @@ Partial Public Class Payment_summery2
                     stm1.Parameters.AddWithValue("@process", listPayEntry.Items(i).SubItems(6).Text)
                     stm1.ExecuteNonQuery()
                 Next
+                tran.Commit()
                 MsgBox("Data Save Successfully", MsgBoxStyle.Information, "Data Saved")
                 ' The list is cleared only after every row has been inserted.
                 listPayEntry.Items.Clear()
             End If
         Catch ex As Exception
-
+            If tran IsNot Nothing Then tran.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
 

@@ -34,7 +34,8 @@ Partial Public Class Payment_summery2
         Dim slipmemo As New List(Of String)
 
         If cmbnam.Text <> "" Then
-            ' The list is distinct over the gpno and dat pair, not over gpno alone.
+            ' The list is distinct over the gpno and dat pair, so a slip on several dates comes
+            ' back once per date; it is kept once below.
             selcthed = "select distinct(gpno),dat from finiss where id =@id"
         End If
 
@@ -50,7 +51,7 @@ Partial Public Class Payment_summery2
                 ' A slip is kept only when CheckGreaterMonth holds both for (Datfrom, date) and
                 ' for (date, Datto).
                 If CheckGreaterMonth(Datfrom.Text, Reader.GetValue(1)) = True And CheckGreaterMonth(Reader.GetValue(1), Datto.Text) = True Then
-                    slipmemo.Add(Reader.GetString(0))
+                    If Not slipmemo.Contains(Reader.GetString(0)) Then slipmemo.Add(Reader.GetString(0))
 
                 End If
 
@@ -131,7 +132,7 @@ Partial Public Class Payment_summery2
                         ' Any failure on this row's totals is swallowed, and the loop goes on to
                         ' the next row.
                         Try
-                            Tot_invoice += Format(Reader.GetValue(13), "0")
+                            Tot_invoice += Format(CDec(Reader.GetValue(13)), "0")
                             ' The rate share is column 13 times the percentage in column 4,
                             ' rounded to a whole number. For example, 1250 at 4 gives 50. Column
                             ' 13 is also rounded before it is added to Tot_invoice.
@@ -182,6 +183,7 @@ Partial Public Class Payment_summery2
                 con3.Close()
                 Reader.Close()
             Catch ex As Exception
+                con3.Close()
                 con1.Close()
                 Reader.Close()
             End Try

@@ -129,8 +129,8 @@ Partial Public Class map_print
                 rdr1.Close()
                 con1.Close()
                 ' Splits the size at the x into its two sides, d2 and d3, and keeps the whole part
-                ' of each. For "5.6x8.2", d5 = 5 and d6 = 8.
-                If CheckBox3.Checked = True Then
+                ' of each. For "5.6x8.2", d5 = 5 and d6 = 8. Binding (CheckBox4) needs d6 too.
+                If CheckBox3.Checked = True Or CheckBox4.Checked = True Then
                     Try
                         Dim g As Integer
                         d1 = rdr4.GetString(8)
@@ -197,8 +197,13 @@ Partial Public Class map_print
                     rdr1.Close()
                     con1.Close()
                 End Try
+                ' Bound pieces get a rate of twice the second whole dimension, as knotted pieces
+                ' do with the first; pieces without a bindrec row get 0.
                 If flg1 = True Then
                     str1 = d6 * 2
+                    mapnew50.Rate = str1
+                Else
+                    mapnew50.Rate = 0
                 End If
             End If
             ' Pieces measured in "Pcs" are paid the flat rate. Others pay area times rate, so area
@@ -300,7 +305,7 @@ Partial Public Class map_print
                 Loop
                 rdr1.Close()
                 con1.Close()
-                If CheckBox3.Checked = True Then
+                If CheckBox3.Checked = True Or CheckBox4.Checked = True Then
                     Try
                         Dim g As Integer
                         d1 = rdr4.GetString(8)
@@ -364,8 +369,13 @@ Partial Public Class map_print
                     rdr1.Close()
                     con1.Close()
                 End Try
+                ' Bound pieces get a rate of twice the second whole dimension, as knotted pieces
+                ' do with the first; pieces without a bindrec row get 0.
                 If flg1 = True Then
                     str1 = d6 * 2
+                    mapnew51.Rate = str1
+                Else
+                    mapnew51.Rate = 0
                 End If
             End If
             If mapnew51.len = "Pcs" Then

@@ -516,5 +516,61 @@ Namespace Payments
             Assert.Equal(2, f.listPayEntry.Items.Count)
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub PaymentSummery2TotalsASaleSlipOfTwoDaysOnce()
+            Dim k = Key()
+            ' Sale slip G<k> of party S<k>: an item of 1000 on each of two days, and a payment of 300.
+            For Each d In {Day, Day.AddDays(1)}
+                Db.Exec("insert into finiss values (@p0,@p1,@p2,'OS1','Addr','Q1','D1','Red','5x8','1','10','0','T1','1000','ok','','')", d.ToString("dd/MM/yyyy"), "G" & k, "S" & k)
+            Next
+            Db.Exec("insert into payments values (@p0,@p1,'By Cash','300',@p2,@p3,'','Sale Item',@p0)", DayText, "V" & k, "S" & k, "G" & k)
+            TORVAVIK.components.sale_item = 0
+            Dim f = Open(Of TORVAVIK.Payment_summery2)()
+            f.Datfrom.Value = Day.AddDays(-1)
+            f.Datto.Value = Day.AddDays(2)
+            f.cmbnam.Text = "S" & k
+            Handler(f, "cmbnm2_SelectedIndexChanged")
+            Assert.Equal(1700D, CDec(f.lblamt.Text))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentSummery2SavesNoOpeningBalanceOfTheListWhenOneIsRefused()
+            Dim k = Key()
+            TORVAVIK.components.sale_item = 0
+            Dim f = Open(Of TORVAVIK.Payment_summery2)()
+            f.cmbnm2.Text = "P" & k
+            f.cmbbil2.Text = "B" & k
+            f.txtAmt.Text = "1200"
+            ' The second balance's memo number is longer than the column's 255 characters.
+            For Each d In {"Opn.Balance", New String("r"c, 300)}
+                f.txtDdno.Text = d
+                f.showdata()
+            Next
+            Call New MySql.Data.MySqlClient.MySqlCommand("set session sql_mode='STRICT_TRANS_TABLES'", TORVAVIK.components.con).ExecuteNonQuery()
+            f.savenet()
+            Assert.NotEqual("", Dialogs.Last())
+            Assert.Equal(0L, Db.Scalar("select count(*) from netbal where id=@p0", "P" & k))
+            Assert.Equal(2, f.listPayEntry.Items.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintAllSlipsRateABoundPieceByItsBinding()
+            Dim k = Key()
+            ' Gate pass G<k>: 5x8 ft carpet L<k> looped at rate 10 and bound.
+            Db.Exec("insert into finrec values (@p0,@p1,@p2,'OS1','Addr','Q1','D1','Red','5x8','1','10','1','B1','S1','Feet','ok',@p3)", DayText, "G" & k, "W" & k, "L" & k)
+            Db.Exec("insert into bindrec values (@p0,'3')", "L" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.rbtall.Checked = True
+            f.CheckBox4.Checked = True
+            f.cmbbilno.Text = "G" & k
+            f.Button30.PerformClick()
+            ' Twice the 8 ft side, on the piece's 40 sq ft.
+            Dim row = CType(f.BindingSource.DataSource, List(Of TORVAVIK.map_class)).Single(Function(r) r.Type = "L" & k)
+            Assert.Equal({16D, 640D}, {row.Rate, row.Remark})
+            f.Close()
+        End Sub
     End Class
 End Namespace
