@@ -146,11 +146,11 @@ Partial Public Class StockDetail
 
                 ' Unit code "M" means meter and "F" means feet. Any other code is treated as yard.
                 If unit = "M" Then
-                    calculateArea(dtr.GetString(8), "METER")
+                    calculateArea(dtr.GetString(4), "Meter")
                 ElseIf unit = "F" Then
-                    calculateArea(dtr.GetString(8), "FEET")
+                    calculateArea(dtr.GetString(4), "Feet")
                 Else
-                    calculateArea(dtr.GetString(8), "YARD")
+                    calculateArea(dtr.GetString(4), "Yard")
                 End If
 
                 ' cAREA is read right after each calculateArea call, so the call must come before

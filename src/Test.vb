@@ -21,7 +21,8 @@ Public Class Test
             Dim str As String
 
             ' The checked format's extension is appended to the input text, e.g. "D:\design\111"
-            ' gives "D:\design\111.jpg". Any load failure falls back to the fixed default picture.
+            ' gives "D:\design\111.jpg". Any load failure falls back to the fixed default picture;
+            ' when that fails too, the format message is shown and nothing is saved.
             Try
                 If chkjpg.Checked Then
                     str = txtinput.Text + ".jpg"
@@ -35,7 +36,12 @@ Public Class Test
                 End If
             Catch ex As Exception
                 str = "D:\design\111.jpg"
-                img2 = img2.FromFile(str)
+                Try
+                    img2 = img2.FromFile(str)
+                Catch ex1 As Exception
+                    MsgBox("Please write correct Format jpg , bmp or bitmap !", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Invalid Format ")
+                    Exit Function
+                End Try
             End Try
 
 

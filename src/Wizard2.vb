@@ -142,10 +142,13 @@ Public Class Wizard2
                 cmd.Parameters.AddWithValue("@val", listWIZARD1.Item(i))
                 If wiz_osno <> "" Then cmd.Parameters.AddWithValue("@osno", wiz_osno)
                 Dim rd As MySqlDataReader = cmd.ExecuteReader
-                While rd.Read
-                    list1.Add(rd.GetString(0))
-                End While
-                rd.Close()
+                Try
+                    While rd.Read
+                        list1.Add(rd.GetString(0))
+                    End While
+                Finally
+                    rd.Close()
+                End Try
             Next
 
             Dim flag As Boolean = False

@@ -154,10 +154,13 @@ Public Class Wizard3
                         cmd.Parameters.AddWithValue("@osno", wiz_osno)
                     End If
                     Dim dr As MySqlDataReader = cmd.ExecuteReader
-                    While dr.Read
-                        list1.Add(dr.GetString(0))
-                    End While
-                    dr.Close()
+                    Try
+                        While dr.Read
+                            list1.Add(dr.GetString(0))
+                        End While
+                    Finally
+                        dr.Close()
+                    End Try
                 Next
 
             Next

@@ -132,10 +132,13 @@ Public Class Wizard4
                         cmd.Parameters.AddWithValue("@val3", TORVAVIK.components.listWIZARD3(k))
                         cmd.Parameters.AddWithValue("@osno", TORVAVIK.components.wiz_osno)
                         Dim dr As MySqlDataReader = cmd.ExecuteReader
-                        While dr.Read
-                            list1.Add(dr.GetString(0))
-                        End While
-                        dr.Close()
+                        Try
+                            While dr.Read
+                                list1.Add(dr.GetString(0))
+                            End While
+                        Finally
+                            dr.Close()
+                        End Try
                     Next
                 Next
             Next

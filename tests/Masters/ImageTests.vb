@@ -71,5 +71,18 @@ Namespace Masters
             Assert.Equal("Please Select Image Format !", Dialogs.Last())
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub AnImageThatCannotBeLoadedIsReported()
+            Dim dir = Path.Combine(Path.GetTempPath(), "img" & Key())
+            Dim f = Open(Of Test)()
+            f.txtinput.Text = Path.Combine(dir, "none")
+            f.txtoutput.Text = Path.Combine(dir, "out.bmp")
+            f.chkjpg.Checked = True
+            Dialogs.Answer("OK")
+            f.Button3.PerformClick()
+            Assert.Equal("Please write correct Format jpg , bmp or bitmap !", Dialogs.Last())
+            f.Close()
+        End Sub
     End Class
 End Namespace

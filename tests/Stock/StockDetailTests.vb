@@ -113,5 +113,44 @@ Namespace Stock
             Assert.Equal("274X" & n, f.lst.Items(0).SubItems(4).Text)
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub SearchByShapeWorksOutTheAreaFromTheSize()
+            Dim k = Key()
+            Db.Exec("insert into finishedstock values(@p0,@p1,@p2,'D1','7x9','Red',@p3,1,'F','No','','10/12/2026','0','1')", "O" & k, "A" & k, "Q" & k, "S" & k)
+            Dim f = Open(Of StockDetail)()
+            f.v1.SelectedItem = "shape"
+            f.h1.SelectedItem = "S" & k
+            f.btnSearch.PerformClick()
+            Assert.Equal({"A" & k}, Listed(f))
+            Assert.Equal("63.00", f.lst.Items(0).SubItems(5).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub WizardStepFourLoadsAgainAfterABlankValue()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")
+            Db.Exec("update finishedstock set color=NULL where baleno=@p0", "A" & k)
+            TORVAVIK.components.listWIZARD1.Clear()
+            TORVAVIK.components.listWIZARD1.Add("Q" & k)
+            TORVAVIK.components.tabWIZARD1 = "Quality"
+            TORVAVIK.components.listWIZARD2.Clear()
+            TORVAVIK.components.listWIZARD2.Add("D" & k)
+            TORVAVIK.components.tabWIZARD2 = "Design"
+            TORVAVIK.components.listWIZARD3.Clear()
+            TORVAVIK.components.listWIZARD3.Add("5x8")
+            TORVAVIK.components.tabWIZARD3 = "siz"
+            TORVAVIK.components.wiz_osno = ""
+            Dim w = Open(Of Wizard4)()
+            w.rbColor.Checked = True
+            Dialogs.Answer("OK")
+            w.btnDone.PerformClick()
+            Assert.Equal("Error in loading data", Dialogs.Last())
+            Db.Exec("update finishedstock set color='Red' where baleno=@p0", "A" & k)
+            w.btnDone.PerformClick()
+            Assert.Equal({"Red"}, w.lbAll.Items.Cast(Of String)())
+            w.Close()
+        End Sub
     End Class
 End Namespace
