@@ -492,8 +492,9 @@ Public Class Buyer
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         If Buyer_update = True Then
             index = ListView1.SelectedIndices
-            ' The empty loop leaves inx at the last selected index. With no selection, inx keeps
-            ' its previous value.
+            ' The empty loop leaves inx at the last selected index. With no selection, as after a
+            ' remove, inx goes back to -1, so typing a new rate row edits no listed row.
+            inx = -1
             For Each inx In index
             Next
             Try

@@ -208,10 +208,11 @@ Partial Public Class ordersheet
             For i As Integer = listRow + 1 To list.Items.Count - 1
 
                 ' tno is numbered within each order sheet as the current maximum plus one. It is
-                ' re-read on every pass, so consecutive inserts get consecutive numbers.
+                ' re-read on every pass, so consecutive inserts get consecutive numbers. With
+                ' Byrcodchng checked the lines go under the new osno from TextBox2, as the header did.
                 sql = "select max(tno) from sheetdetails where osno=@osno"
                 cmd = New MySqlCommand(sql, con)
-                cmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
+                cmd.Parameters.AddWithValue("@osno", If(Byrcodchng.Checked, TextBox2.Text, txtordersheet.Text))
                 Dim dr6 As MySqlDataReader = cmd.ExecuteReader
                 dr6.Read()
                 Dim maxOrdsheetno As Integer = dr6.GetValue(0)
@@ -222,7 +223,8 @@ Partial Public Class ordersheet
                 cmd = New MySqlCommand(sql, con)
                 Dim dr7 As MySqlDataReader = cmd.ExecuteReader
                 While dr7.Read()
-                    dbEndbale = dr7.GetValue(0)
+                    ' A line saved without a numeric end bale (empty or NULL) is passed over.
+                    If IsNumeric(dr7.GetValue(0)) Then dbEndbale = dr7.GetValue(0)
                     If dbEndbale > maxEndbale Then
                         maxEndbale = dbEndbale
                     End If
@@ -235,7 +237,7 @@ Partial Public Class ordersheet
                 ' sheetdetails.
                 sql = "insert into sheetdetails values(@osno,@siz,@design,@shape,@color,@quantity,@remarks,0,@tno,@startbale,@endbale,'0',@avgwt,0,@quality, @rate)"
                 cmd = New MySqlCommand(sql, con)
-                cmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
+                cmd.Parameters.AddWithValue("@osno", If(Byrcodchng.Checked, TextBox2.Text, txtordersheet.Text))
                 cmd.Parameters.AddWithValue("@siz", list.Items(i).SubItems(3).Text)
                 cmd.Parameters.AddWithValue("@design", list.Items(i).SubItems(1).Text)
                 cmd.Parameters.AddWithValue("@shape", list.Items(i).SubItems(4).Text)
@@ -256,7 +258,7 @@ Partial Public Class ordersheet
                 ' tno.
                 sql = "insert into orderoptions values(@osno,@tno,@sub12,@sub13,@sub14,@sub15,@prodmangr,@sub16)"
                 cmd = New MySqlCommand(sql, con)
-                cmd.Parameters.AddWithValue("@osno", txtordersheet.Text)
+                cmd.Parameters.AddWithValue("@osno", If(Byrcodchng.Checked, TextBox2.Text, txtordersheet.Text))
                 cmd.Parameters.AddWithValue("@tno", maxOrdsheetno + 1)
                 cmd.Parameters.AddWithValue("@sub12", list.Items(i).SubItems(12).Text)
                 cmd.Parameters.AddWithValue("@sub13", list.Items(i).SubItems(13).Text)

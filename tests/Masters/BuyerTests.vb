@@ -150,5 +150,20 @@ Namespace Masters
             Assert.NotNull(f.PictureBox1.Image)
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub ARateRowAddedAfterARemoveLeavesTheOtherRowsAlone()
+            Dim k = Key()
+            Saved(k)
+            TORVAVIK.components.Buyer_Id = "B" & k
+            TORVAVIK.components.Buyer_update = True
+            Dim f = Open(Of Buyer)()
+            f.ListView1.Items.Cast(Of ListViewItem).Single(Function(r) r.Text = "Q1").Selected = True
+            f.btnremove.PerformClick()
+            AddRate(f, "Q3", "D3", "30", "F")
+            Assert.Equal({"Q2", "Q3"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) r.Text).OrderBy(Function(q) q).ToArray())
+            f.btnclose.PerformClick()
+            f.Close()
+        End Sub
     End Class
 End Namespace

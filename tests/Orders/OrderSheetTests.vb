@@ -161,5 +161,58 @@ Namespace Orders
             Assert.Equal("1", line(1))
             Assert.Equal("8", line(2))
         End Sub
+
+        <Fact>
+        Public Sub ARenamedSheetTakesItsNewLinesAlong()
+            Dim k = Key()
+            SavedSheet("ON" & k, 0)
+            Dim f = OpenSheet()
+            LoadSheet(f, "ON" & k)
+            f.txtquality.Text = "Q1"
+            f.txtdesign.Text = "D1"
+            f.txtcolor.Text = "Red"
+            f.txtsize.Text = "5.0X8.0"
+            f.txtquantity.Text = "2"
+            f.txtRate.Text = "10"
+            f.txtweight.Text = "2"
+            f.Button1.PerformClick()
+            ' Change All renames the sheet to the number held in the edit panel.
+            f.list.Items(0).Selected = True
+            Handler(f, "list_DoubleClick")
+            f.TextBox2.Text = "OM" & k
+            f.Byrcodchng.Checked = True
+            Dim t = CloseOthers(Of ordersheet)(f)
+            Dialogs.Answer("Yes")
+            f.Button2.PerformClick()
+            t.Stop()
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from ordersheet where osno=@p0", "OM" & k)))
+            Assert.Equal(2L, CLng(Db.Scalar("select count(*) from sheetdetails where osno=@p0", "OM" & k)))
+            Assert.Equal(1L, CLng(Db.Scalar("select count(*) from orderoptions where osno=@p0 and tno='2'", "OM" & k)))
+        End Sub
+
+        <Fact>
+        Public Sub AddsALineWhileAnotherSheetHasALineWithoutBales()
+            Dim k = Key()
+            SavedSheet("OA" & k, 0)
+            ' A line saved with a bale box that held no range keeps an empty end bale.
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','1','',0,1,'','','0','2.000',0,'Q1','10.00')", "OE" & k)
+            Dim f = OpenSheet()
+            LoadSheet(f, "OA" & k)
+            f.txtquality.Text = "Q1"
+            f.txtdesign.Text = "D1"
+            f.txtcolor.Text = "Red"
+            f.txtsize.Text = "5.0X8.0"
+            f.txtquantity.Text = "2"
+            f.txtRate.Text = "10"
+            f.txtweight.Text = "2"
+            f.Button1.PerformClick()
+            Dim t = CloseOthers(Of ordersheet)(f)
+            Dialogs.Answer("Yes")
+            f.Button2.PerformClick()
+            t.Stop()
+            Db.Exec("delete from sheetdetails where osno=@p0", "OE" & k)
+            Assert.Equal("Data Updated Successfully.", Dialogs.Last())
+            Assert.Equal(2L, CLng(Db.Scalar("select count(*) from sheetdetails where osno=@p0", "OA" & k)))
+        End Sub
     End Class
 End Namespace
