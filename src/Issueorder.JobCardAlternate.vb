@@ -299,13 +299,15 @@ Partial Public Class Issueorder
 
                 TORVAVIK.components.con4.Open()
 
-                ' The query has no filter, and the loop keeps only the last row read. The Catch
-                ' still closes the reader when a column cannot be converted.
-                Dim sql5S As String = "select distinct(tar),fere,weight from recieved "
+                ' Only this card's received rows are read, and the loop keeps the last one. The
+                ' Catch still closes the reader when a column cannot be converted.
+                Dim sql5S As String = "select distinct(tar),fere,weight from recieved where id=@id and slipno=@slipno"
                 Dim cmdS As MySql.Data.MySqlClient.MySqlCommand
                 Dim rS As MySql.Data.MySqlClient.MySqlDataReader
 
                 cmdS = New MySql.Data.MySqlClient.MySqlCommand(sql5S, TORVAVIK.components.con4)
+                cmdS.Parameters.AddWithValue("@id", txtid2.Text)
+                cmdS.Parameters.AddWithValue("@slipno", txtSlipNo2.Text)
 
                 rS = cmdS.ExecuteReader
                 Try

@@ -316,7 +316,13 @@ Partial Public Class Issueorder
             dbrs.Close()
 
             ' Assigning the text to an Integer throws if the quantity is empty or not numeric.
-            changed_total = txtPqnty.Text
+            Try
+                changed_total = txtPqnty.Text
+            Catch ex As Exception
+                MsgBox("Please Enter Valid Quantity.", MsgBoxStyle.Exclamation, "Quantity")
+                txtPqnty.Focus()
+                Exit Sub
+            End Try
 
             ' Allowed maximum is the stock not yet issued plus what this order already holds,
             ' because the order's current share is being replaced. Example: quantity 100, issued

@@ -234,7 +234,8 @@ label:
     Function transferMaterials(ByVal q As String, ByVal d As String, ByVal c As String)
         Dim dr2 As MySqlDataReader
 
-        i = 0
+        ' The rows of this line follow those of lines listed before it in the same pass.
+        i = listMaterials.Items.Count
         Dim str As String = "select material from materialsetting where quality=@quality and design=@design"
         Dim cmd As New MySqlCommand(str, con)
         cmd.Parameters.AddWithValue("@quality", q)
@@ -1016,12 +1017,13 @@ label:
                     cmdd.Parameters.AddWithValue("@tno", List1.Items(i).SubItems(13).Text)
                     cmdd.Parameters.AddWithValue("@slipno", slipno)
                     cmdd.ExecuteNonQuery()
-
-                    tran.Commit()
                 Catch ex As Exception
-
+                    tran.Rollback()
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    Exit Sub
                 End Try
             Next
+            tran.Commit()
             MsgBox("Successfully saved", MsgBoxStyle.Information, "Split order sheet")
 
             ' Same reset as after a normal save: a new screen opens modally before this one

@@ -315,7 +315,14 @@ Partial Public Class Issueorder2
         Dim issueQty As Integer = rs.GetValue(1)
         Dim recQty As Integer = rs.GetValue(2)
         rs.Close()
-        Qntyy = txtPqnty.Text
+        ' Assigning the text to an Integer throws if the quantity is empty or not numeric.
+        Try
+            Qntyy = txtPqnty.Text
+        Catch ex As Exception
+            MsgBox("Please Enter Valid Quantity.", MsgBoxStyle.Exclamation, "Quantity")
+            txtPqnty.Focus()
+            Exit Sub
+        End Try
         ' issueQty already counts what this slip issued for the same tno and osno, so totalIssued
         ' is added back. Example: sheet 50, issued 30 of which 10 sit on this slip, so up to 30
         ' may be entered. The message shows only sheetQty - issueQty, 20 here.

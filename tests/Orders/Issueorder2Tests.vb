@@ -72,6 +72,33 @@ Namespace Orders
             Dim rows = f.list.Items.Cast(Of ListViewItem)().OrderBy(Function(r) r.SubItems(12).Text).ToList()
             Assert.Equal({"1", "2"}, rows.Select(Function(r) r.SubItems(12).Text).ToArray())
             Assert.Equal({"40.00", "24.00"}, rows.Select(Function(r) r.SubItems(8).Text).ToArray())
+            ' Both lines selected: each material row carries its own quantity.
+            Db.Exec("insert into materialsetting values(@p0,'D1','WOOL','WOOL RED','1.5','Sq.Ft.','Red','Red','0')", "Q" & k)
+            Db.Exec("insert into materialsetting values(@p0,'D2','WOOL','WOOL BLUE','2.5','Sq.Ft.','Blue','Blue','0')", "Q" & k)
+            rows(0).Selected = True
+            rows(1).Selected = True
+            Dim mats = f.listMaterials.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "=" & r.SubItems(r.SubItems.Count - 1).Text).OrderBy(Function(t) t).ToArray()
+            Assert.Equal({"WOOL BLUE=2.5", "WOOL RED=1.5"}, mats)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ClearingTheQuantityOfALineAsksForAQuantity()
+            Dim k = Key()
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',4,1,'1','5','3','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Dim f = Open(Of Issueorder2)()
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.list.Items(0).Selected = True
+            Handler(f, "list_DoubleClick", EventArgs.Empty)
+            f.txtPqnty.Text = ""
+            Dialogs.Answer()
+            f.btnPupdate.PerformClick()
+            Assert.Equal("Please Enter Valid Quantity.", Dialogs.Last())
+            Assert.Equal("4", f.list.Items(0).Text)
             f.Close()
         End Sub
 

@@ -238,6 +238,37 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub ClearingTheQuantityOfALineAsksForAQuantity()
+            Dim k = OrderSheet()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Dim f = Open(Of Issueorder)()
+            f.CheckBox9.Checked = False
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.list.Items(0).Selected = True
+            Handler(f, "list_DoubleClick", EventArgs.Empty)
+            f.txtPqnty.Text = ""
+            Dialogs.Answer()
+            f.btnPupdate.PerformClick()
+            Assert.Equal("Please Enter Valid Quantity.", Dialogs.Last())
+            Assert.Equal("2", f.list.Items(0).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub TwoSelectedLinesListEachMaterialWithItsQuantity()
+            Dim k = OrderSheet()
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D2','Rect.','Blue','5','',0,2,'6','10','0','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into materialsetting values(@p0,'D1','WOOL','WOOL RED','1.5','Sq.Ft.','Red','Red','0')", "Q" & k)
+            Db.Exec("insert into materialsetting values(@p0,'D2','WOOL','WOOL BLUE','2.5','Sq.Ft.','Blue','Blue','0')", "Q" & k)
+            Dim f = PickOrder(k)
+            f.list.Items(1).Selected = True
+            Dim rows = f.listMaterials.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "=" & r.SubItems(r.SubItems.Count - 1).Text).OrderBy(Function(t) t).ToArray()
+            Assert.Equal({"WOOL BLUE=2.5", "WOOL RED=1.5"}, rows)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub IssuesWithoutAnExistingOrder()
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
             Db.Weaver("W" & k, "Weaver", "Loom Road")
