@@ -119,9 +119,9 @@ Partial Public Class Issuematerial
     End Sub
 
     ''' <summary>
-    ''' Each row is inserted, then its stock is read and written back reduced. Nothing groups the
-    ''' rows together. An exception stops the loop, rows already handled stay saved, and the list is
-    ''' not cleared.
+    ''' Each row is inserted, then its stock is read and written back reduced, all in one
+    ''' transaction. An exception stops the loop and rolls back the rows already handled, so nothing
+    ''' is saved, and the list is not cleared.
     ''' </summary>
     Public Function issue_save() As Boolean
         Dim checkFailed As Boolean = check()
@@ -134,12 +134,15 @@ Partial Public Class Issuematerial
             Exit Function
         End If
 
+        Dim trans As MySqlTransaction = Nothing
+        Dim dr2 As MySqlDataReader = Nothing
         Try
+            trans = con.BeginTransaction()
             For index As Integer = 0 To Me.ListView1save.Items.Count - 1
                 ' Values are positional, so their order must follow the column order of
                 ' issuedmaterial. The last column is always written as 0.
                 Dim sql As String = "insert into issuedmaterial values(@issueto,@ordno,@slipno,@invoice,@dat,@material,@submaterial,@quantity,@remarks,@extra,0)"
-                Dim insert As New MySqlCommand(sql, con)
+                Dim insert As New MySqlCommand(sql, con, trans)
                 insert.Parameters.AddWithValue("@issueto", txtissueto.Text)
                 insert.Parameters.AddWithValue("@ordno", txtordno.Text)
                 insert.Parameters.AddWithValue("@slipno", txtslipno.Text)
@@ -162,11 +165,11 @@ Partial Public Class Issuematerial
                     quary = "select quantity from materials where material=@material and submaterial=@submaterial"
                 End If
 
-                Dim read_quantity As New MySqlCommand(quary, con)
+                Dim read_quantity As New MySqlCommand(quary, con, trans)
                 read_quantity.Parameters.AddWithValue("@material", ListView1save.Items.Item(index).Text)
                 read_quantity.Parameters.AddWithValue("@submaterial", ListView1save.Items(index).SubItems(1).Text)
                 read_quantity.Parameters.AddWithValue("@lotno", ListView1save.Items(index).SubItems(3).Text)
-                Dim dr2 As MySqlDataReader = read_quantity.ExecuteReader
+                dr2 = read_quantity.ExecuteReader
                 Dim before_quantity As Decimal
                 ' If several stock rows match, the last one read wins. If none match,
                 ' before_quantity stays 0 and the later update changes no row.
@@ -187,17 +190,21 @@ Partial Public Class Issuematerial
                     update_status = "update materials set quantity=@quantity where material=@material and submaterial=@submaterial"
                 End If
 
-                Dim after_update_status As New MySqlCommand(update_status, con)
+                Dim after_update_status As New MySqlCommand(update_status, con, trans)
                 after_update_status.Parameters.AddWithValue("@quantity", CStr(after_quantity))
                 after_update_status.Parameters.AddWithValue("@material", ListView1save.Items.Item(index).Text)
                 after_update_status.Parameters.AddWithValue("@submaterial", ListView1save.Items(index).SubItems(1).Text)
                 after_update_status.Parameters.AddWithValue("@lotno", ListView1save.Items(index).SubItems(3).Text)
                 after_update_status.ExecuteNonQuery()
             Next
+            trans.Commit()
             MsgBox("Record saved", MsgBoxStyle.Information, "Saved")
             ListView1save.Items.Clear()
             i = 0
         Catch ex As Exception
+            ' Rollback fails while the stock reader is still open on con.
+            If dr2 IsNot Nothing Then dr2.Close()
+            If trans IsNot Nothing Then trans.Rollback()
             MsgBox("Error while insert data", MsgBoxStyle.Critical, "Error")
         End Try
 

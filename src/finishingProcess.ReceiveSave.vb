@@ -50,8 +50,8 @@ Partial Public Class finishingProcess
                         While read.Read
                             avl = True
                             ' The weaver number is read from rawstock column 12 and stays 0 when
-                            ' the carpet is found only in finishedstock.
-                            iWeaverNo = read.GetValue(12)
+                            ' the carpet is found only in finishedstock or column 12 is empty.
+                            iWeaverNo = Val("" & read.GetValue(12))
                         End While
                         If avl = False Then
                             read.Close()
@@ -63,8 +63,8 @@ Partial Public Class finishingProcess
                                 avl = True
                             End While
                         End If
-                        ' Any error from the insert shows no message; Finally closes the reader
-                        ' and the loop moves on to the next carpet.
+                        ' An error from the insert is shown and ends the save before this
+                        ' carpet's finishing row is updated; Finally closes the reader.
                         Try
                             If avl = True Then
                                 stype = "insert into tempstock values(@p0, @p1, @p2, @p3, @p4, @p5, @p6, 1 ,@p7, @p8, @p9, @p10, @p11 )"
@@ -89,7 +89,8 @@ Partial Public Class finishingProcess
                                 read.Close()
                             End If
                         Catch ex As Exception
-
+                            MsgBox("Error While Save Data", MsgBoxStyle.Exclamation, "Error")
+                            Exit Sub
                         Finally
                             read.Close()
                         End Try
@@ -213,7 +214,7 @@ Partial Public Class finishingProcess
                     End If
                 Next
 
-                ' This message appears after the loop whether or not each insert succeeded.
+                ' This message appears only when every carpet's insert succeeded.
                 MsgBox("Data Send SuccessFully", MsgBoxStyle.Information, "Saved")
                 panelSendToRec.Visible = False
                 ListView2.Items.Clear()

@@ -84,6 +84,25 @@ Namespace Finishing
         End Sub
 
         <Fact>
+        Public Sub ReceivesACarpetEnteredAtAFinisher()
+            Dim k = Key()
+            Dim tbl = FinData.NewType("T" & k)
+            FinData.Entered("T" & k, "F" & k, "B" & k)
+            Dim f = Open(Of finishingProcess)()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.listFinRec.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "T" & k).Selected = True
+            f.ComboBox2.Text = "B" & k
+            f.cmbFinRec.Text = "F" & k
+            Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Dialogs.Answer("Yes")
+            f.Button17.PerformClick()
+            Assert.Equal("Data Send SuccessFully", Dialogs.Last())
+            Assert.Equal("0", Db.Scalar("select instock from " & tbl & " where baleno=@p0", "B" & k).ToString())
+            Assert.Equal(1L, Db.Scalar("select count(*) from tempstock where trim(baleno)=@p0 and instock=1", "B" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub EditingAnIssuedCarpetKeepsItsRemarks()
             Dim k = Key()
             Dim f = Issued(k)

@@ -58,6 +58,31 @@ Namespace Materials
         End Sub
 
         <Fact>
+        Public Sub AListWithAQuantityThatIsNoNumberIsSavedNotAtAll()
+            Dim k = Key()
+            Db.Exec("insert into contractor values(@p0,'Weaver','St','','','','','','','','','','','','','','')", "C" & k)
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.')", "Y" & k)
+            Dim f = Open(Of Issuematerial)()
+            f.txtissueto.Text = "C" & k
+            f.txtslipno.Text = "SL" & k
+            f.txtordno.Text = "OS" & k
+            f.txtinvoice.Text = "I" & k
+            f.CheckBox2.Checked = False
+            For Each row In {New String() {"Y" & k, "12"}, New String() {"Z" & k, "1/2"}}
+                f.cmbmaterial.Text = row(0)
+                f.cmbsubmaterial.Text = "S1"
+                f.txtqnty.Text = row(1)
+                f.btnAdd.PerformClick()
+            Next
+            f.btnissue.PerformClick()
+            Assert.Equal("Error while insert data", Dialogs.Last())
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from issuedmaterial where id=@p0", "C" & k)))
+            Assert.Equal(50D, Stock("Y" & k))
+            Assert.Equal(2, f.ListView1save.Items.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub ShowsTheRequirementOfAnOrderNumber()
             Dim k = Key()
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "C" & k, "OS" & k, "SL" & k)
