@@ -287,9 +287,9 @@ Partial Public Class recieve
                             cmdUpdateRecieve.Parameters.AddWithValue("@penalty", ListView1.Items.Item(i).SubItems(9).Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@weight", ListView1.Items.Item(i).SubItems(8).Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@remarks", ListView1.Items.Item(i).SubItems(10).Text)
-                            ' dtpDate is hidden after a lookup, so this is whatever date it
-                            ' currently holds, not the date shown in dtrtn.
-                            cmdUpdateRecieve.Parameters.AddWithValue("@recdate", dtpDate.Text)
+                            ' dtpDate is hidden after a lookup, so the received date is the
+                            ' one shown in dtrtn.
+                            cmdUpdateRecieve.Parameters.AddWithValue("@recdate", dtrtn.Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@comm", ListView1.Items.Item(i).SubItems(19).Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@oldbaleno", listBaleNo.Item(i))
                             cmdUpdateRecieve.ExecuteNonQuery()
@@ -305,8 +305,8 @@ Partial Public Class recieve
                                 design = ""
                                 siz = ""
                                 ' Assigning cell text to a Decimal throws on empty or non-numeric
-                                ' text. The outer catch then stops the loop silently, and rows
-                                ' already written stay written.
+                                ' text. The outer catch then shows the error and stops the loop;
+                                ' rows already written stay written.
                                 weavingRate = ListView1.Items.Item(i).SubItems(18).Text
                                 comission = ListView1.Items.Item(i).SubItems(19).Text
                                 osno = ListView1.Items.Item(i).SubItems(15).Text
@@ -376,7 +376,7 @@ Partial Public Class recieve
                                     cmdInsertRaw.Parameters.AddWithValue("@col7", ListView1.Items.Item(i).SubItems(7).Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@rejected", rejected)
                                     cmdInsertRaw.Parameters.AddWithValue("@remarks", ListView1.Items.Item(i).SubItems(10).Text)
-                                    cmdInsertRaw.Parameters.AddWithValue("@recdat", dtpDate.Text)
+                                    cmdInsertRaw.Parameters.AddWithValue("@recdat", dtrtn.Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@col11", ListView1.Items.Item(i).SubItems(11).Text)
                                     cmdInsertRaw.ExecuteNonQuery()
                                 Next
@@ -443,6 +443,7 @@ Partial Public Class recieve
                     txtQnty.Enabled = True
                     txtBaleNo.Enabled = True
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
                 End Try
             End If
 

@@ -34,15 +34,17 @@ Partial Public Class recieve2
     Dim int_firstBal As Integer
     Dim char_secondBal As String
     Dim int_secondBal As Integer
-    Dim listBaleNo As List(Of String)
-    Dim listQnty As List(Of String)
+    Dim listBaleNo As New List(Of String)
+    Dim listQnty As New List(Of String)
 
     ''' <summary>
     ''' On Enter, loads the challan's bales from recieved, their details from rawstock, dates from
     ''' recieved and rates from isumasterrate into ListView1.
     ''' </summary>
-    Private Sub txtChallanNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtChallanNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtChallanNo.KeyDown
         If e.KeyCode = Keys.Enter Then    'IF ENTER IS PRESSED
+            listBaleNo.Clear()
+            listQnty.Clear()
             Button1.Visible = False 'HIDE BUTTON1
             dtrtn.Visible = True    'SHOW RECIEVED DATE IN A TEXTBOX
             dtpDate.Visible = False 'HIDE DATEPICKER CONTROL FOR RECIEVING CARPET ONLY
@@ -252,7 +254,7 @@ Partial Public Class recieve2
     ''' Writes each checked row back to recieved, optionally to isumasterrate, then adds or removes
     ''' rawstock bales to match the new quantity.
     ''' </summary>
-    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         'ONE BALENO MULTIPLE QUANTITY 
         '**UPDATE RECIEVED INFO
         '**CHECK IF SEND INFO IS CHANGED, UPDATE ISUMASTER, UPDATE RECIEVED
@@ -310,9 +312,9 @@ Partial Public Class recieve2
                             cmdUpdateRecieve.Parameters.AddWithValue("@penalty", ListView1.Items.Item(i).SubItems(9).Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@weight", ListView1.Items.Item(i).SubItems(8).Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@remarks", ListView1.Items.Item(i).SubItems(10).Text)
-                            ' dtpDate is hidden after a lookup, so this is whatever date it
-                            ' currently holds, not the date shown in dtrtn.
-                            cmdUpdateRecieve.Parameters.AddWithValue("@recdate", dtpDate.Text)
+                            ' dtpDate is hidden after a lookup, so the received date is the
+                            ' one shown in dtrtn.
+                            cmdUpdateRecieve.Parameters.AddWithValue("@recdate", dtrtn.Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@comm", ListView1.Items.Item(i).SubItems(13).Text)
                             cmdUpdateRecieve.Parameters.AddWithValue("@oldbaleno", listBaleNo.Item(i))
                             cmdUpdateRecieve.ExecuteNonQuery()
@@ -328,8 +330,8 @@ Partial Public Class recieve2
                                 design = ""
                                 siz = ""
                                 ' Assigning cell text to a Decimal throws on empty or non-numeric
-                                ' text. The outer catch then stops the loop silently, and rows
-                                ' already written stay written.
+                                ' text. The outer catch then shows the error and stops the loop;
+                                ' rows already written stay written.
                                 weavingRate = ListView1.Items.Item(i).SubItems(18).Text
                                 comission = ListView1.Items.Item(i).SubItems(19).Text
                                 osno = ListView1.Items.Item(i).SubItems(15).Text
@@ -399,7 +401,7 @@ Partial Public Class recieve2
                                     cmdInsertRaw.Parameters.AddWithValue("@col7", ListView1.Items.Item(i).SubItems(7).Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@rejected", rejected)
                                     cmdInsertRaw.Parameters.AddWithValue("@remarks", ListView1.Items.Item(i).SubItems(10).Text)
-                                    cmdInsertRaw.Parameters.AddWithValue("@recdat", dtpDate.Text)
+                                    cmdInsertRaw.Parameters.AddWithValue("@recdat", dtrtn.Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@col11", ListView1.Items.Item(i).SubItems(11).Text)
                                     cmdInsertRaw.ExecuteNonQuery()
                                 Next
@@ -466,6 +468,7 @@ Partial Public Class recieve2
                     txtQnty.Enabled = True
                     txtBaleNo.Enabled = True
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
                 End Try
             End If
 

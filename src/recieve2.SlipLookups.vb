@@ -82,9 +82,9 @@ Partial Public Class recieve2
                 listOrdersheet.Items(pull).SubItems.Add(dr.GetValue(2))
                 listOrdersheet.Items(pull).SubItems.Add(rcvd)
                 listOrdersheet.Items(pull).SubItems.Add(dr.GetValue(3))
-                ' k is not reset between rows of the same slip, so each skip covers every row
-                ' counted so far for that slip.
-                For a As Integer = 0 To k - 1
+                ' The row just read is the first of its order sheet's rcvd rows, so the other
+                ' rcvd - 1 are skipped.
+                For a As Integer = 1 To rcvd - 1
                     dr.Read()
                 Next
 

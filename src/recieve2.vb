@@ -242,7 +242,7 @@ Partial Public Class recieve2
         Next
     End Function
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         FadeClose(Me)
     End Sub
 

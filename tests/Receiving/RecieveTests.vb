@@ -76,11 +76,72 @@ Namespace Receiving
             Dim f = OpenChallan(d)
             Assert.Equal(d.Slip, f.txtSlipNo.Text)
             f.ListView1.Items(0).SubItems(8).Text = "9.5"
+            ' An empty rate stops the update with its error, not a success.
+            f.CheckBox5.Checked = True
+            f.ListView1.Items(0).SubItems(18).Text = ""
+            Dialogs.Answer("Yes")
+            f.btnUpdate.PerformClick()
+            Assert.NotEqual("Stock Updated Successfully.", Dialogs.Last())
+            Assert.Equal(2, Dialogs.Seen.Count)
+            f.CheckBox5.Checked = False
+            ' One carpet more keeps the challan's received date, on the new carpet too.
+            f.ListView1.Items(0).Text = "3"
+            f.ListView1.Items(0).SubItems(1).Text = d.Code & " 1-" & d.Code & " 3"
             Dialogs.Answer("Yes")
             f.btnUpdate.PerformClick()
             Assert.Equal("9.5", Db.Scalar("select weight from recieved where challan=@p0", d.Challan))
             Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+            Assert.Equal("02/02/2026", Db.Scalar("select recdate from recieved where challan=@p0", d.Challan))
+            Assert.Equal("02/02/2026", Db.Scalar("select recdat from rawstock where baleno=@p0", d.Code & " 3"))
             f.Close()
+        End Sub
+
+        ' recieve2, the older copy the data-entry hub opens, loads and updates a challan as recieve does.
+        <Fact>
+        Public Sub OlderCopyUpdatesAChallan()
+            Dim d As New ReceivingData
+            Dim cno = New Random().Next(100000000, 999999999)
+            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'1','01/03/2026',@p4,'2','0','---','4','5x8','02/02/2026','F','1','0','0')", d.Id, d.Osno, d.Slip, cno & "-" & (cno + 1), d.Challan)
+            Db.Exec("insert into rawstock values(@p0,@p1,'Q" & d.K & "','D" & d.K & "','5x8','Red','Rect',1,'F','No','---','02/02/2026','1')", d.Osno, CStr(cno))
+            Dim f = Open(Of recieve2)()
+            f.txtChallanNo.Text = d.Challan
+            ReceivingData.Enter(f, "txtChallanNo_KeyDown", f.txtChallanNo)
+            f.ListView1.Items(0).Checked = True
+            f.ListView1.Items(0).SubItems(8).Text = "9.5"
+            Dialogs.Answer("Yes")
+            f.btnUpdate.PerformClick()
+            Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+            Assert.Equal("02/02/2026", Db.Scalar("select recdate from recieved where challan=@p0", d.Challan))
+            ' A second lookup lists the challan afresh; an empty rate then stops the update with its error.
+            Db.Exec("update recieved set quantity='3', baleno=@p1 where challan=@p0", d.Challan, cno & "-" & (cno + 2))
+            ReceivingData.Enter(f, "txtChallanNo_KeyDown", f.txtChallanNo)
+            Assert.Equal("3", f.ListView1.Items(0).Text)
+            f.ListView1.Items(0).Checked = True
+            f.CheckBox5.Checked = True
+            f.ListView1.Items(0).SubItems(18).Text = ""
+            Dialogs.Answer("Yes")
+            f.btnUpdate.PerformClick()
+            Assert.NotEqual("Stock Updated Successfully.", Dialogs.Last())
+            Assert.Equal(2, Dialogs.Seen.Count)
+            f.Button2.PerformClick()
+            Assert.True(f.IsDisposed)
+        End Sub
+
+        <Fact>
+        Public Sub ListsEachOrderSheetOfASlip()
+            Dim d As New ReceivingData
+            Db.Exec("insert into ordersheet values(@p0,'01/01/2026','B" & d.K & "','5','5','F','P1','1','5','01/03/2026','','',0)", d.Osno & "B")
+            Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',5,'1',@p2,'F','1','5','01/03/2026','5x8','','','','')", d.Id, d.Osno & "B", d.Slip)
+            Dim f = Open(Of recieve)()
+            f.txtId.Text = d.Id
+            Handler(f, "txtSlipNo_Enter")
+            Assert.Equal({d.Osno, d.Osno & "B"}, f.listOrdersheet.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(2).Text).ToArray())
+            f.Close()
+            Dim f2 = Open(Of recieve2)()
+            f2.txtId.Text = d.Id
+            Handler(f2, "txtSlipNo_Enter")
+            Assert.Equal(2, f2.listOrdersheet.Items.Count)
+            f2.Close()
         End Sub
 
         <Fact>
