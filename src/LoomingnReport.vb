@@ -28,6 +28,10 @@ Public Class LoomingnReport
         ' only one open reader at a time, so con1 and con2 carry the nested queries.
         con1.Open()
         con2.Open()
+        Dim mReader As MySqlDataReader = Nothing
+        ' A failed print closes the reader and both connections on its way out, so the next print
+        ' can open them again.
+        Try
         Dim xlapp As New Microsoft.Office.Interop.Excel.Application
         ' The template is only read; SaveAs writes the filled copy into XL_Report.
         Dim xlwbook As Workbook = xlapp.Workbooks.Open(System.Windows.Forms.Application.StartupPath & "\Common Files\ReportToExcel\lr.xls")
@@ -41,7 +45,6 @@ Public Class LoomingnReport
         xlsheet.Cells(4, 8) = "From Month " & DateTimePicker1.Text & " to " & DateTimePicker2.Text
         Dim str As String = "select bid from branch where nam=@nam"
         Dim mcmd As MySqlCommand
-        Dim mReader As MySqlDataReader
         Dim lReader As MySqlDataReader
         Dim sReader As MySqlDataReader
         mcmd = New MySqlCommand(str, con)
@@ -107,6 +110,11 @@ Public Class LoomingnReport
         releaseObject(xlapp)
         releaseObject(xlwbook)
         releaseObject(xlsheet)
+        Finally
+            If mReader IsNot Nothing Then mReader.Close()
+            con1.Close()
+            con2.Close()
+        End Try
     End Function
     Private Sub releaseObject(ByVal obj As Object)
         Try

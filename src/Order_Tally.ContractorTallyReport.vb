@@ -402,11 +402,10 @@ Partial Public Class Order_Tally
                     dr123.Close()
                 End Try
 
-                ' With no rate found, or a rate of 0, the amount equals the area. For example, 18
-                ' area gives 18 with no rate, or 810 at rate 45.
+                ' With no rate found, or a rate of 0, the amount is 0 and adds nothing to the
+                ' total. For example, 18 area gives 0 with no rate, or 810 at rate 45.
                 If xrate1 = 0 Then
-                    vWorkSheet.Cells(roww1, 11) = cAREA * dr.GetString(7)
-                    totalamnt = totalamnt + cAREA * dr.GetString(7)
+                    vWorkSheet.Cells(roww1, 11) = 0
                 Else
                     vWorkSheet.Cells(roww1, 11) = cAREA * dr.GetString(7) * xrate1
                     totalamnt = totalamnt + cAREA * dr.GetString(7) * xrate1

@@ -262,8 +262,8 @@ Partial Public Class Order_Tally
             End If
             xlws.Cells(i, 9) = cAREA * recR.GetString(7)
             ' knotsvalues stays 0 when no isudetails row is found. In that case the amount is
-            ' just area × pieces, for example 4 × 3 = 12. With a rate of 25 the amount is 4 ×
-            ' 3 × 25 = 300.
+            ' 0. With a rate of 25 the amount is area × pieces × rate, for example 4 × 3 × 25 =
+            ' 300.
             Dim knotsvalues As Decimal = Nothing
             str = "select knots from isudetails where osno=@osno and wf=@wf and slipno=@slipno"
             ' This reuses con1, which is still open for this row. It works only because
@@ -284,8 +284,7 @@ Partial Public Class Order_Tally
                 sheetdR.Close()
             End Try
             If knotsvalues = 0 Then
-                xlws.Cells(i, 11) = cAREA * recR.GetString(7)
-                tAMOUNT += cAREA * recR.GetString(7)
+                xlws.Cells(i, 11) = 0
             Else
                 xlws.Cells(i, 11) = cAREA * recR.GetString(7) * knotsvalues
                 tAMOUNT += cAREA * recR.GetString(7) * knotsvalues

@@ -566,9 +566,8 @@ Public Class OrdrCmpltTimLine
                 Loop
 
                 If flg = True And sno <> "" Then
-                    ' Map lines are judged against column 3, the same map start date printed in
-                    ' the heading.
-                    ordredat = Format(rdr.GetValue(3), "dd/MM/yyyy")
+                    ' Map lines are judged against column 4, the map finish date.
+                    ordredat = Format(rdr.GetValue(4), "dd/MM/yyyy")
                     If TORVAVIK.components.CheckGreaterMonth(sno, ordredat) = False Then
                         xlWorkSheet1.Cells(row, 9) = "OVER TIME"
                     Else

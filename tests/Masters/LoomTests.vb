@@ -90,5 +90,22 @@ Namespace Masters
             Assert.Contains("Br" & k & vbTab & "10/12/2026" & vbTab & "20/12/2026" & vbTab & "OS" & k & vbTab & "B" & k & vbTab & "1" & vbTab & "Q1" & vbTab & "D1" & vbTab & "Red" & vbTab & "5X8" & vbTab & "2" & vbTab & "80.00", Report("LoomReport_"))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub ALoomingReportThatFailsLetsTheNextOneRun()
+            Dim k = Key()
+            Issued(k)
+            Db.Exec("insert into branch values (@p0,@p1)", "C" & k, "Br" & k)
+            Dim f = Open(Of LoomingnReport)()
+            f.cmbBuyer.Text = "Br" & k
+            f.DateTimePicker1.Value = New Date(2026, 11, 1)
+            f.DateTimePicker2.Value = New Date(2027, 1, 1)
+            ' No buyer is named as the branch yet, so the buyer code lookup fails.
+            Assert.ThrowsAny(Of Exception)(Sub() f.Button1.PerformClick())
+            Db.Exec("insert into buyer values (@p0,@p1,'','','','','','','','')", "B" & k, "Br" & k)
+            f.Button1.PerformClick()
+            Assert.Contains("Br" & k & vbTab & "10/12/2026" & vbTab & "20/12/2026" & vbTab & "OS" & k & vbTab & "B" & k, Report("LoomReport_"))
+            f.Close()
+        End Sub
     End Class
 End Namespace

@@ -301,6 +301,25 @@ Namespace Receiving
         End Sub
 
         <Fact>
+        Public Sub OrderTallyOfAReceiptWithoutARateOwesNothingForIt()
+            Dim d As New ReceivingData
+            d.Received()
+            ' The slip's isudetails row carries no knots rate: its 80 of area come to an amount, and a balance, of 0.
+            Dim payment = vbLf & vbTab & "80" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbLf
+            Dim f = Open(Of Order_Tally)()
+            f.lv.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = d.Slip).Selected = True
+            f.Button2.PerformClick()
+            Assert.Contains(payment, Report(" ordertally-" & d.Slip))
+            ' The weaver's tally over the month of the receipt.
+            f.ComboBox1.Text = d.Id
+            f.Datfrom.Value = New Date(2026, 2, 1)
+            f.Datto.Value = New Date(2026, 2, 28)
+            f.Button2.PerformClick()
+            Assert.Contains(payment, Report(" ordertally-" & d.Slip))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub OrderTallyOfAWeaverListsItsPaymentsWhenNothingWasIssuedInTheRange()
             Dim d As New ReceivingData
             Db.Exec("insert into payments values ('15/06/2026',@p1,'By Cash','300',@p0,@p2,'','Weaving ','15/06/2026')", d.Id, "CHQ" & d.K, d.Slip)
