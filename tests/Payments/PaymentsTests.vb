@@ -506,11 +506,12 @@ Namespace Payments
             f.txtDdno.Text = "V" & k
             f.Button7.PerformClick()
             ' The second payment's remark is longer than the column's 255 characters, which the
-            ' server refuses in its default strict mode.
+            ' server refuses in strict mode, set here for this save alone.
             f.txtRemarks.Text = New String("r"c, 300)
             f.Button7.PerformClick()
             Call New MySql.Data.MySqlClient.MySqlCommand("set session sql_mode='STRICT_TRANS_TABLES'", TORVAVIK.components.con).ExecuteNonQuery()
             f.btnSave.PerformClick()
+            Call New MySql.Data.MySqlClient.MySqlCommand("set session sql_mode=@@global.sql_mode", TORVAVIK.components.con).ExecuteNonQuery()
             Assert.NotEqual("", Dialogs.Last())
             Assert.Equal(0L, Db.Scalar("select count(*) from payments where id=@p0", "W" & k))
             Assert.Equal(2, f.listPayEntry.Items.Count)
@@ -550,6 +551,7 @@ Namespace Payments
             Next
             Call New MySql.Data.MySqlClient.MySqlCommand("set session sql_mode='STRICT_TRANS_TABLES'", TORVAVIK.components.con).ExecuteNonQuery()
             f.savenet()
+            Call New MySql.Data.MySqlClient.MySqlCommand("set session sql_mode=@@global.sql_mode", TORVAVIK.components.con).ExecuteNonQuery()
             Assert.NotEqual("", Dialogs.Last())
             Assert.Equal(0L, Db.Scalar("select count(*) from netbal where id=@p0", "P" & k))
             Assert.Equal(2, f.listPayEntry.Items.Count)
