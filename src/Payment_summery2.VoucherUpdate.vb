@@ -37,6 +37,9 @@ Partial Public Class Payment_summery2
             ' The list is distinct over the gpno and dat pair, so a slip on several dates comes
             ' back once per date; it is kept once below.
             selcthed = "select distinct(gpno),dat from finiss where id =@id"
+        Else
+            ' No party chosen yet (a name picked in cmbnm2 first): there is nothing to total.
+            Exit Sub
         End If
 
         Dim cmd As New MySqlCommand(selcthed, con)

@@ -457,15 +457,15 @@ Partial Public Class map_print
                                 ' Unlike the cut section, piece areas are summed here without
                                 ' rounding.
                                 area1 = area1 + cAREA
+                                ' Each record is billed at its own rate: areas 10 at 4 and 12 at
+                                ' 5 give 40 + 60 = 100. Prod keeps the rate of the last priced
+                                ' record for the rate column.
+                                totbitcon = totbitcon + cAREA * LTotProdCan
                                 flage = True
-                                ' Prod keeps the rate of the last priced record, and the whole
-                                ' group is billed at that one rate: areas 10 and 12 with a last
-                                ' rate of 5 give 22 × 5 = 110.
                                 Prod = LTotProdCan
                             End If
                         End While
                         If flage = True Then
-                            totbitcon = totbitcon + (area1 * Prod)
                             totbit = totbit + area1
                             totdaam = totdaam + totbit
                             totoar = totoar + totbitcon
@@ -689,6 +689,7 @@ Partial Public Class map_print
                                 Area = m3 * 2
 
                                 area1 = area1 + Area
+                                totbitcon = totbitcon + Area * LTotProdCan
 
                                 flage = True
 
@@ -696,7 +697,6 @@ Partial Public Class map_print
 
                         End While
                         If flage = True Then
-                            totbitcon = area1 * Prod
                             totbit = totbit + area1
                             totdaam = totdaam + totbit
                             totoar = totoar + totbitcon
@@ -910,6 +910,7 @@ Partial Public Class map_print
                                 ' "5.6x8.2" gives 8 × 2 = 16.
                                 Area = m4 * 2
                                 area1 = area1 + Area
+                                totbitcon = totbitcon + Area * LTotProdCan
 
                                 flage = True
 
@@ -917,7 +918,6 @@ Partial Public Class map_print
 
                         End While
                         If flage = True Then
-                            totbitcon = area1 * Prod
                             totbit = totbit + area1
                             totdaam = totdaam + totbit
                             knotareaqty = knotareaqty + TotProdbin

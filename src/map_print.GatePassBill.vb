@@ -519,6 +519,9 @@ Partial Public Class map_print
                                     ' In the loop section, areas are summed without per-piece
                                     ' rounding.
                                     Garea = Garea + cAREA
+                                    ' Each piece is billed at its own rate. For example, 10.5
+                                    ' × 30 = 315.
+                                    AR_T_wt = AR_T_wt + (cAREA * Gtqty_weight)
                                     rl = True
                                     ' rate is overwritten for every matched piece, so the
                                     ' printed line uses the rate of the last matched piece in
@@ -527,9 +530,6 @@ Partial Public Class map_print
                                 End If
                             End While
                             If rl Then
-                                ' The line amount is area × rate. For example, 10.5 × 30 =
-                                ' 315.
-                                AR_T_wt = AR_T_wt + (Garea * rate)
 
                                 Gtqty = Gtqty + Garea
                                 ar_tqty = ar_tqty + Gtqty
@@ -807,13 +807,12 @@ Partial Public Class map_print
                                     ' to Garea.
                                     NCNTN_WT = nCTN * 2
                                     Garea = Garea + NCNTN_WT
+                                    ' Each piece is billed at its own rate.
+                                    AR_T_wt = AR_T_wt + (NCNTN_WT * rate)
                                     rl = True
                                 End If
                             End While
                             If rl Then
-                                ' This is an assignment rather than a sum, because AR_T_wt was
-                                ' cleared at the start of this quality.
-                                AR_T_wt = (Garea * rate)
                                 Gtqty = Gtqty + Garea
                                 ar_tqty = ar_tqty + Gtqty
                                 ar_weight = ar_weight + AR_T_wt
@@ -1013,11 +1012,11 @@ Partial Public Class map_print
                                     NCNTN_WT = 0
                                     NCNTN_WT = lCTN * 2
                                     Garea = Garea + NCNTN_WT
+                                    AR_T_wt = AR_T_wt + (NCNTN_WT * rate)
                                     rl = True
                                 End If
                             End While
                             If rl Then
-                                AR_T_wt = (Garea * rate)
                                 Gtqty = Gtqty + Garea
                                 ar_tqty = ar_tqty + Gtqty
                                 Tot_ctn = Tot_ctn + Gctn

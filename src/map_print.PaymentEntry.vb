@@ -379,11 +379,16 @@ Partial Public Class map_print
             Dim cmd As New MySqlCommand(sql, con)
             cmd.Parameters.AddWithValue("@id", cmbnam.Text)
             Dim dr As MySqlDataReader = cmd.ExecuteReader
-            While dr.Read = True
-                cmbbilno.Items.Add(dr.GetString(0))
-                cmbbilno.AutoCompleteCustomSource.Add(dr.GetString(0))
-            End While
-            dr.Close()
+            Try
+                While dr.Read = True
+                    cmbbilno.Items.Add(dr.GetString(0))
+                    cmbbilno.AutoCompleteCustomSource.Add(dr.GetString(0))
+                End While
+            Finally
+                ' A NULL bill number ends the list; the reader is closed all the same, so later
+                ' commands on con still run.
+                dr.Close()
+            End Try
         Catch ex As Exception
         End Try
     End Sub

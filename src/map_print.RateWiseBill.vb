@@ -589,7 +589,7 @@ Lp4:
                         If cmbbilno.Text <> "" Then
 
                             'specific billno
-                            s = "select * from finrec where gpno =@bill and qulty =@qulty"
+                            s = "select * from finrec where gpno =@bill and qulty =@qulty and rate =@rate"
                         Else
                             If cmbnam.Text <> "" Then
                                 s = "select * from finrec where rate =@rate and qulty =@qulty and id =@id"
@@ -1042,6 +1042,8 @@ lp3:
                                     ' * 3 = 96.
                                     larea = Dm * 2
                                     ar = ar + larea
+                                    ' Each piece is charged at its own rate.
+                                    am = am + larea * calpay
                                     clor1 = True
 
 
@@ -1049,10 +1051,9 @@ lp3:
 lp5:
                             Loop
                             If clor1 = True Then
-                                ' The group amount is total length times the rate of the last
-                                ' matched row, so every piece in the group is charged at that one
-                                ' rate. Example: length 32 at rate 3 gives 96.
-                                am = ar * ij
+                                ' The group amount is the sum of each piece's length times its
+                                ' own rate; the rate column shows the last matched row's rate.
+                                ' Example: lengths 16 at rate 3 and 16 at rate 4 give 112.
 
 
                                 sumar = sumar + ar
@@ -1354,6 +1355,8 @@ lp8:
                                     ' dimension. Example: "8.6x5.4" gives 5 * 2 = 10.
                                     larea = Dm * 2
                                     ar = ar + larea
+                                    ' Each piece is charged at its own rate.
+                                    am = am + larea * calpay
                                     clor1 = True
 
 
@@ -1361,7 +1364,6 @@ lp8:
 lp9:
                             Loop
                             If clor1 = True Then
-                                am = ar * ij
                                 sumar = sumar + ar
                                 tot = tot + pcs
 

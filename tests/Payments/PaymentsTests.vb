@@ -574,5 +574,77 @@ Namespace Payments
             Assert.Equal({16D, 640D}, {row.Rate, row.Remark})
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub MapPrintListsTheBillsOfANameWithABlankBillNumberAndStillShowsItsSlips()
+            Dim k = Key()
+            ' Weaver W<k>: gate pass G<k>, then a cut slip whose gate pass number was left blank (NULL).
+            Db.Exec("insert into wasrec values (@p0,@p1,@p2,'OS1','Addr','Q1','D1','Red','5x8','1','10','1','B1','S1','F','ok',@p3)", DayText, "G" & k, "W" & k, "C" & k)
+            Db.Exec("insert into wasrec values (@p0,NULL,@p1,'OS1','Addr','Q1','D1','Red','5x8','1','10','1','B1','S1','F','ok',@p2)", DayText, "W" & k, "N" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.Datfrom.Value = Day.AddDays(-1)
+            f.Datto.Value = Day.AddDays(1)
+            f.RadioButton1.Checked = True
+            f.cmbnam.SelectedItem = "W" & k
+            Assert.Contains("G" & k, f.cmbbilno.Items.Cast(Of Object).Select(Function(o) o.ToString))
+            f.cmbbilno.Text = "G" & k
+            f.Button30.PerformClick()
+            Dim rows = CType(f.BindingSource.DataSource, List(Of TORVAVIK.map_class)).Where(Function(r) r.Quality <> "Payment")
+            Assert.Equal({"C" & k}, rows.Select(Function(r) r.Type).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintKnotBillChargesEachPieceAtItsOwnRate()
+            Dim k = Key()
+            ' Gate pass G<k>: 5x8 ft carpets L<k> and M<k> looped at rate 10, knotted at 3 and at 4.
+            For Each c In {"L", "M"}
+                Db.Exec("insert into finrec values (@p0,@p1,@p2,'OS1','Addr',@p3,'D1','Red','5x8','1','10','1','B1','S1','Feet','ok',@p4)", DayText, "G" & k, "W" & k, "Q" & k, c & k)
+            Next
+            Db.Exec("insert into knotrec values (@p0,'3')", "L" & k)
+            Db.Exec("insert into knotrec values (@p0,'4')", "M" & k)
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.RadioButton2.Checked = True
+            f.CheckBox3.Checked = True
+            f.cmbnam.Text = "W" & k
+            f.cmbbilno.Text = "G" & k
+            f.Button1.PerformClick()
+            Dim rows = Report("Fin_Bill_").Split(ControlChars.Lf)
+            ' Loop: 2 pieces, 80 sq ft at 10 (800); knot: twice the 5 ft side of each, at 3 and at 4 (70).
+            Assert.Equal({"G.Total", "4", "100.00", "870.00"}, rows(62).Split(ControlChars.Tab).Skip(3).Take(4).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MapPrintLoopBillOfAGatePassOfTwoRatesBillsEachPieceOnce()
+            Dim k = Key()
+            ' Gate pass G<k>: 5x8 ft carpets L<k> looped at rate 10 and M<k> at rate 12, of one quality.
+            For Each r In {"10", "12"}
+                Db.Exec("insert into finrec values (@p0,@p1,@p2,'OS1','Addr',@p3,'D1','Red','5x8','1',@p4,'1','B1','S1','Feet','ok',@p5)", DayText, "G" & k, "W" & k, "Q" & k, r, If(r = "10", "L", "M") & k)
+            Next
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.RadioButton2.Checked = True
+            f.cmbnam.Text = "W" & k
+            f.cmbbilno.Text = "G" & k
+            f.Button1.PerformClick()
+            Dim rows = Report("Fin_Bill_").Split(ControlChars.Lf)
+            ' 40 sq ft at 10 and 40 sq ft at 12.
+            Assert.Equal({"G.Total", "2", "80.00", "880.00"}, rows(62).Split(ControlChars.Tab).Skip(3).Take(4).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PaymentSummery2TakesANameInThePaymentPanelBeforeAnyInTheLedger()
+            Dim k = Key()
+            ' Party S<k> has a sale slip, so the payment panel lists the name.
+            Db.Exec("insert into finiss values (@p0,@p1,@p2,'OS1','Addr','Q1','D1','Red','5x8','1','10','0','T1','1000','ok','','')", DayText, "G" & k, "S" & k)
+            TORVAVIK.components.sale_item = 0
+            Dim f = Open(Of TORVAVIK.Payment_summery2)()
+            f.Button6.PerformClick()
+            f.cmbnm2.SelectedItem = "S" & k
+            Assert.Equal("S" & k, f.cmbnm2.Text)
+            Assert.Equal("0", f.lblamt.Text)
+            f.Close()
+        End Sub
     End Class
 End Namespace
