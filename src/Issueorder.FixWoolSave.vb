@@ -16,6 +16,14 @@ Partial Public Class Issueorder
         If c = True Then
             Exit Function
         End If
+        ' A quantity that is not a number stops the save before any material is written.
+        For Each t As TextBox In {txtwool, txttharra, txtlachhi, txttani}
+            If t.Text <> "" And Not IsNumeric(t.Text) Then
+                MsgBox("Please Enter a valid Quantity", MsgBoxStyle.Exclamation, "Fill Record(s) Correctly")
+                t.Focus()
+                Exit Function
+            End If
+        Next
         'insert into IssuedMaterial
         Dim str As String
         Dim q As String
@@ -70,8 +78,7 @@ Partial Public Class Issueorder
             Dim mat2 As String
             mat2 = "Yarn"
             quantity = txtwoolrat.Text
-            ' CDec sits outside the Try. Non-numeric text here throws out of this method, and any
-            ' materials earlier in the method have already been saved by then.
+            ' CDec sits outside the Try; the quantity was checked as a number above.
             quant = CDec(txtwool.Text)
 
             Try

@@ -257,6 +257,8 @@ Partial Public Class Issueorder
         Dim k As Integer
         Me.listMaterials.Items.Clear()
         If Me.cbShowDetails.Checked = True Then
+            ' Before any line is selected there are no totals to show.
+            If matArr1 Is Nothing Then Exit Sub
             ' Rows are shown up to the first one with an empty name, and nothing after it is
             ' listed. Item index k matches the row only because the list was cleared above.
             For k = 0 To matArr1.GetUpperBound(0)

@@ -251,8 +251,11 @@ label:
 
             ' VB array bounds are upper bounds, so this gives len+1 rows (0..len) with a name and
             ' a quantity column. The count ignores color, so there are at least as many slots as
-            ' the color-filtered rows read below. ReDim drops earlier totals.
+            ' the color-filtered rows read below. ReDim drops earlier totals, so the z slots of
+            ' lines listed before this one in the same pass are copied back.
+            Dim kept(,) As String = matArr1
             ReDim matArr1(len, 1)
+            If i > 0 Then Array.Copy(kept, matArr1, z * 2)
 
             Dim str2 As String = "select submaterial, quantity from materialsetting where quality=@quality and design=@design and color=@color"
             Dim cmd2 As New MySqlCommand(str2, con)
@@ -1298,6 +1301,8 @@ label:
                 End If
             End If
 
+            ' A saved split has already opened the fresh screen and closed this one.
+            If Not Me.Visible Then Exit Sub
             ' ShowDialog blocks, so a fresh, empty screen is used until dismissed, and only then
             ' is this one closed.
             Dim obj As New Issueorder2

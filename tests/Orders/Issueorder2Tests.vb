@@ -79,6 +79,56 @@ Namespace Orders
             rows(1).Selected = True
             Dim mats = f.listMaterials.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "=" & r.SubItems(r.SubItems.Count - 1).Text).OrderBy(Function(t) t).ToArray()
             Assert.Equal({"WOOL BLUE=2.5", "WOOL RED=1.5"}, mats)
+            ' The details total the material of both lines: WOOL 1.5 + 2.5.
+            f.cbShowDetails.Checked = True
+            Assert.Equal({"WOOL=4"}, f.listMaterials.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "=" & r.SubItems(1).Text).ToArray())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ASavedSplitOpensOneFreshScreen()
+            Dim k = Key()
+            Db.Weaver("W" & k, "Weaver", "Loom Road")
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D1','Rect.','Red','5','',4,1,'1','5','3','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',4,'1',@p2,'F','1','4','01/04/2026','5.0X8.0')", "W" & k, "O" & k, "S" & k)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,@p3,'D1','Red','1','10.00','0.00')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10.00','0.00','0.00',@p3,'D1','5.0X8.0')", "W" & k, "O" & k, "S" & k, "Q" & k)
+            Dim f = Open(Of Issueorder2)()
+            f.cbSubJobOrder.Checked = True
+            f.txtSubJobOrder.Text = "J" & k
+            f.txtSlipNo.Text = "S" & k
+            Handler(f, "txtSlipNo_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.list.Items(0).Selected = True
+            f.list.Items(0).Checked = True
+            f.txtquantity.Text = "1"
+            Dialogs.Answer("Yes")
+            f.btnadd.PerformClick()
+            Assert.Equal("1", f.List1.Items(0).Text)
+            ' Each fresh screen the save opens is closed once it shows, and counted.
+            Dim shown As New HashSet(Of Form)
+            ' Screens that a failed test before this one left open are not counted.
+            Dim before = Application.OpenForms.OfType(Of Issueorder2)().ToList()
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each o In Application.OpenForms.OfType(Of Issueorder2)().Where(Function(x) x IsNot f AndAlso x.Visible AndAlso Not before.Contains(x)).ToList()
+                                       shown.Add(o)
+                                       o.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Dialogs.Answer("Yes", "Yes", "OK")
+            f.Button2.PerformClick()
+            t.Stop()
+            Assert.Contains("Successfully saved", Dialogs.Seen)
+            Assert.Equal(1.0, CDbl(Db.Scalar("select quantity from issueorder where slipno=@p0", "J" & k)))
+            Assert.Equal(1, shown.Count)
+        End Sub
+
+        <Fact>
+        Public Sub ShowingTheDetailsBeforeALineIsSelectedListsNothing()
+            Dim f = Open(Of Issueorder2)()
+            f.cbShowDetails.Checked = True
+            Assert.Equal(0, f.listMaterials.Items.Count)
             f.Close()
         End Sub
 

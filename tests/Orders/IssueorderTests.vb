@@ -2,12 +2,23 @@ Namespace Orders
     Public Class IssueorderTests
         Inherits ProgramTest
 
-        ' Saving opens a fresh screen modally: close it once it shows.
-        Private Shared Sub Save(f As Issueorder)
-            Dim t = CloseOthers(Of Issueorder)(f)
+        ' Saving opens a fresh screen modally: close it once it shows. Returns how many showed.
+        Private Shared Function Save(f As Issueorder) As Integer
+            Dim shown As New HashSet(Of Form)
+            ' Screens that a failed test before this one left open are not counted.
+            Dim before = Application.OpenForms.OfType(Of Issueorder)().ToList()
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each o In Application.OpenForms.OfType(Of Issueorder)().Where(Function(x) x IsNot f AndAlso x.Visible AndAlso Not before.Contains(x)).ToList()
+                                       shown.Add(o)
+                                       o.Close()
+                                   Next
+                               End Sub
+            t.Start()
             f.Button2.PerformClick()
             t.Stop()
-        End Sub
+            Return shown.Count
+        End Function
 
         ' Weaver W<k> is registered; order O<k> has one line (tno 1) of 5 carpets, bales 1-5, none issued yet.
         Private Shared Function OrderSheet() As String
@@ -269,6 +280,48 @@ Namespace Orders
         End Sub
 
         <Fact>
+        Public Sub TheDetailsOfTwoSelectedLinesTotalTheMaterialOfBoth()
+            Dim k = OrderSheet()
+            Db.Exec("insert into sheetdetails values(@p0,'5.0X8.0','D2','Rect.','Blue','5','',0,2,'6','10','0','2.000',0,@p1,'10.00')", "O" & k, "Q" & k)
+            Db.Exec("insert into materialsetting values(@p0,'D1','WOOL','WOOL RED','1.5','Sq.Ft.','Red','Red','0')", "Q" & k)
+            Db.Exec("insert into materialsetting values(@p0,'D2','WOOL','WOOL BLUE','2.5','Sq.Ft.','Blue','Blue','0')", "Q" & k)
+            Dim f = PickOrder(k)
+            f.list.Items(1).Selected = True
+            ' Both shades are WOOL: 1.5 + 2.5.
+            f.cbShowDetails.Checked = True
+            Dim rows = f.listMaterials.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "=" & r.SubItems(1).Text).ToArray()
+            Assert.Equal({"WOOL=4"}, rows)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ShowingTheDetailsBeforeALineIsSelectedListsNothing()
+            Dim f = Open(Of Issueorder)()
+            f.cbShowDetails.Checked = True
+            Assert.Equal(0, f.listMaterials.Items.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AYarnIssueWithAQuantityThatIsNotANumberSavesNothing()
+            Dim k = OrderSheet()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values('Yarn',@p0,'10','Kg.')", "Y" & k)
+            Dim f = Open(Of Issueorder)()
+            f.txtid2.SelectedItem = "W" & k
+            f.txtordersheet2.Text = "O" & k
+            f.txtSlipNo2.Text = "S" & k
+            f.cmbsubmaterial2.Text = "Y" & k
+            f.txtwool.Text = "3"
+            f.txtlachhi.Text = "."
+            Dialogs.Answer("Yes")
+            Handler(f, "txtlachhirat_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("Please Enter a valid Quantity", Dialogs.Last())
+            Assert.Equal(0L, CLng(Db.Scalar("select count(*) from issuedmaterial where id=@p0", "W" & k)))
+            Assert.Equal("10", Db.Scalar("select quantity from materials where material='Yarn' and submaterial=@p0", "Y" & k))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub IssuesWithoutAnExistingOrder()
             Dim k = Guid.NewGuid().ToString("N").Substring(0, 8)
             Db.Weaver("W" & k, "Weaver", "Loom Road")
@@ -338,7 +391,8 @@ Namespace Orders
             f.btnadd.PerformClick()
             Assert.Equal("1", f.List1.Items(0).Text)
             Dialogs.Answer("Yes", "Yes", "OK")
-            Save(f)
+            ' One fresh screen follows the saved split.
+            Assert.Equal(1, Save(f))
             Assert.Contains("Successfully saved", Dialogs.Seen)
             Assert.Equal(1.0, CDbl(Db.Scalar("select quantity from issueorder where slipno=@p0", "J" & k)))
             Assert.Equal(3.0, CDbl(Db.Scalar("select quantity from issueorder where slipno=@p0", "S" & k)))
