@@ -569,16 +569,16 @@ Partial Public Class Order_Tally
                     srdr = cmdslip.ExecuteReader
 
                     While srdr.Read = True
-                        If osdr.GetValue(6) = "M" Then
-                            CalculateArea(osdr.GetValue(3).ToString, "Meter")
-                        ElseIf osdr.GetValue(6) = "F" Then
-                            CalculateArea(osdr.GetValue(3).ToString, "Feet")
-                        ElseIf osdr.GetValue(6) = "Y" Then
-                            CalculateArea(osdr.GetValue(3).ToString, "Yard")
-                        ElseIf osdr.GetValue(6) = "I" Then
-                            CalculateArea(osdr.GetValue(3).ToString, "Inch")
-                        ElseIf osdr.GetValue(6) = "P" Then
-                            CalculateArea(osdr.GetValue(3).ToString, "Piece")
+                        If osdr.GetValue(3) = "M" Then
+                            CalculateArea(osdr.GetValue(6).ToString, "Meter")
+                        ElseIf osdr.GetValue(3) = "F" Then
+                            CalculateArea(osdr.GetValue(6).ToString, "Feet")
+                        ElseIf osdr.GetValue(3) = "Y" Then
+                            CalculateArea(osdr.GetValue(6).ToString, "Yard")
+                        ElseIf osdr.GetValue(3) = "I" Then
+                            CalculateArea(osdr.GetValue(6).ToString, "Inch")
+                        ElseIf osdr.GetValue(3) = "P" Then
+                            CalculateArea(osdr.GetValue(6).ToString, "Piece")
                         End If
 
                         con2.Open()

@@ -33,7 +33,7 @@ Partial Public Class recieve
             End While
             dr.Close()
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
         ' Quality, design and slip lists are loaded only for the contractor-specific mode.
         If CheckBox9.Checked = False Then

@@ -35,7 +35,7 @@ Partial Public Class recieve
             End If
 
             ' Each statement below runs on its own. An exception anywhere ends the whole removal
-            ' without a message, and statements already run stay applied.
+            ' with its message, and statements already run stay applied.
             Try
                 Dim recq As Integer
                 Dim delrecq As Integer
@@ -177,7 +177,7 @@ Partial Public Class recieve
                 ListView1.Items.Clear()
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             End Try
         End If
 
@@ -245,7 +245,7 @@ Partial Public Class recieve
 
 
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
         Try
             sel = "select distinct(osno),id from issueorder where slipno=@slipno order by osno"
@@ -268,7 +268,7 @@ Partial Public Class recieve
             reader.Close()
 
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
 
@@ -310,7 +310,7 @@ Partial Public Class recieve
             reader.Close()
 
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function

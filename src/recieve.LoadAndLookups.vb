@@ -99,11 +99,11 @@ Partial Public Class recieve
             dr.Close()
             txtChallanNo.Text = max + 1
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             ' On any read error the challan box is left blank for manual entry.
             txtChallanNo.Text = ""
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
 
@@ -132,7 +132,7 @@ Partial Public Class recieve
             Loop
             dr.Close()
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
         Try
@@ -153,7 +153,7 @@ Partial Public Class recieve
             txtId.Text = dr.GetString(1)
             dr.Close()
         Catch ex As Exception
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
     Public Function loadId() As Boolean

@@ -320,6 +320,26 @@ Namespace Receiving
         End Sub
 
         <Fact>
+        Public Sub OrderTallyOfAWeaverRequiresYarnForTheSizeOfEachIssuedOrder()
+            Dim d As New ReceivingData
+            ' Slips numbered as Issue Order numbers them: slip 1 has the 5 carpets of 5x8 feet, slip 2
+            ' one carpet of 2x3 feet of the same line.
+            Db.Exec("update issueorder set slipno='1' where id=@p0", d.Id)
+            Db.Exec("update isudetails set slipno='1' where id=@p0", d.Id)
+            Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',1,'1','2','F','6','6','01/03/2026','2x3','','','','')", d.Id, d.Osno)
+            Db.Exec("insert into isudetails values(@p0,@p1,'2','Q" & d.K & "','D" & d.K & "','Red','1','','')", d.Id, d.Osno)
+            Db.Exec("insert into materialsetting2 values('Q" & d.K & "','D" & d.K & "','M" & d.K & "','SM" & d.K & "',0.5,'Sq.Ft.','Red','','')")
+            Dim f = Open(Of Order_Tally)()
+            f.ComboBox1.Text = d.Id
+            f.Datfrom.Value = New Date(2026, 1, 1)
+            f.Datto.Value = New Date(2026, 1, 31)
+            f.Button2.PerformClick()
+            ' Required by issue: 0.5 kg a square foot of 5 x 40 + 1 x 6 square feet.
+            Assert.Contains(" M" & d.K & vbTab & " SM" & d.K & vbTab & "103.000" & vbTab, Report(" ordertally-"))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub OrderTallyOfAWeaverListsItsPaymentsWhenNothingWasIssuedInTheRange()
             Dim d As New ReceivingData
             Db.Exec("insert into payments values ('15/06/2026',@p1,'By Cash','300',@p0,@p2,'','Weaving ','15/06/2026')", d.Id, "CHQ" & d.K, d.Slip)

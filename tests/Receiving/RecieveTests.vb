@@ -281,6 +281,21 @@ Namespace Receiving
             f.Close()
         End Sub
 
+        ' A failed removal says so, and leaves the challan as it was.
+        <Fact>
+        Public Sub DeleteReportsAFailedRemoval()
+            Dim d As New ReceivingData
+            Dim f = OpenChallan(d)
+            f.ListView1.Items(0).Text = "two"
+            Dialogs.Answer("Yes")
+            f.Button3.PerformClick()
+            Assert.Equal(2, Dialogs.Seen.Count)
+            Assert.NotEqual("Data Deleted Successfully.", Dialogs.Last())
+            Assert.Equal(1L, Db.Scalar("select count(*) from recieved where challan=@p0", d.Challan))
+            Assert.Equal("2", Db.Scalar("select recqnty from sheetdetails where osno=@p0", d.Osno))
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub EnterInAnEmptyIdBoxListsNothing()
             Dim f = Open(Of recieve)()
