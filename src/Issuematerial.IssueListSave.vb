@@ -20,7 +20,7 @@ Partial Public Class Issuematerial
         Try
 
             ' The button caption selects the mode. A row click switches it to "&Update", and
-            ' saving an edit switches it back.
+            ' saving an edit or removing a row switches it back.
             If btnAdd.Text = "&Add" Then
                 add_List()
             ElseIf btnAdd.Text = "&Update" Then
@@ -91,7 +91,9 @@ Partial Public Class Issuematerial
 
     Private Sub ListView1save_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1save.SelectedIndexChanged
         index = ListView1save.SelectedIndices
-        ' The loop leaves ind at the last selected index, which btnremove_Click removes.
+        ' The loop leaves ind at the last selected index, which btnremove_Click removes, or -1
+        ' when no row is selected.
+        ind = -1
         For Each ind In index
 
         Next
@@ -104,6 +106,7 @@ Partial Public Class Issuematerial
             Try
                 ListView1save.Items.RemoveAt(ind)
                 i -= 1
+                btnAdd.Text = "&Add"
                 Try
                     ' Subtracts the quantity now in txtqnty, not the removed row's quantity. A
                     ' non-numeric value leaves the label as it was.

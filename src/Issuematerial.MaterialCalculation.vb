@@ -26,7 +26,7 @@ Partial Public Class Issuematerial
         Dim readdata2 As MySqlDataReader
         ' Each product gets a blue header row, then its material rows, then a "--------"
         ' separator.
-        For i = 0 To ListView1.Items.Count - 1
+        For i As Integer = 0 To ListView1.Items.Count - 1
             pqty = 0
             found = False
             ListView2.Items.Add(ListView1.Items(i).SubItems(0).Text)

@@ -177,5 +177,74 @@ Namespace Materials
             Assert.Equal({20D, 15D}, {Stock("R" & k), Stock("N" & k)})
             ed.Close()
         End Sub
+
+        ' The issue form for contractor C<k>, slip SL<k>, order OS<k> and invoice I<k>, without material settings.
+        Private Shared Function IssueTo(k As String) As Issuematerial
+            Db.Exec("insert into contractor values(@p0,'Weaver','St','','','','','','','','','','','','','','')", "C" & k)
+            Dim f = Open(Of Issuematerial)()
+            f.txtissueto.Text = "C" & k
+            f.txtslipno.Text = "SL" & k
+            f.txtordno.Text = "OS" & k
+            f.txtinvoice.Text = "I" & k
+            f.CheckBox2.Checked = False
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub RemovingARowTwiceWithoutChoosingAgainKeepsTheOtherRow()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.'),(@p1,'S1','50','Kg.'),(@p2,'S1','50','Kg.')", "Y" & k, "Z" & k, "W" & k)
+            Dim f = IssueTo(k)
+            For Each row In {New String() {"Y" & k, "12"}, New String() {"Z" & k, "5"}}
+                f.cmbmaterial.Text = row(0)
+                f.cmbsubmaterial.Text = "S1"
+                f.txtqnty.Text = row(1)
+                f.btnAdd.PerformClick()
+            Next
+            f.ListView1save.Items(0).Selected = True
+            f.btnremove.PerformClick()
+            ' The second click has no row chosen, so it removes nothing.
+            f.btnremove.PerformClick()
+            Assert.Equal({"Z" & k}, f.ListView1save.Items.Cast(Of ListViewItem).Select(Function(r) r.Text))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AnAddAfterRemovingTheRowBeingEditedAddsANewRow()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.'),(@p1,'S1','50','Kg.'),(@p2,'S1','50','Kg.')", "Y" & k, "Z" & k, "W" & k)
+            Dim f = IssueTo(k)
+            For Each row In {New String() {"Y" & k, "12"}, New String() {"Z" & k, "5"}, New String() {"W" & k, "3"}}
+                If row(0) = "W" & k Then
+                    ' A click on the first row takes it up for editing; removing it ends the edit.
+                    f.ListView1save.Items(0).Selected = True
+                    Handler(f, "ListView1save_MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                    f.btnremove.PerformClick()
+                End If
+                f.cmbmaterial.Text = row(0)
+                f.cmbsubmaterial.Text = "S1"
+                f.txtqnty.Text = row(1)
+                f.btnAdd.PerformClick()
+            Next
+            Assert.Equal({"Z" & k, "W" & k}, f.ListView1save.Items.Cast(Of ListViewItem).Select(Function(r) r.Text))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub AnOrderRequirementPickedFromTheListIsIssued()
+            Dim k = Key()
+            Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "C" & k, "OS" & k, "SL" & k)
+            Db.Exec("insert into sheetdetails(osno,quality,design,color,tno) values(@p0,@p1,'D1','Red',1)", "OS" & k, "Q" & k)
+            Db.Exec("insert into materialsetting2 values(@p0,'D1',@p1,'S1',0.125,'Sq.Ft.','5.0X8.0','M1','0')", "Q" & k, "FLAX" & k)
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.')", "FLAX" & k)
+            Dim f = IssueTo(k)
+            Handler(f, "txtordno_KeyDown", New KeyEventArgs(Keys.Enter))
+            f.ListView4.Items(0).Selected = True
+            f.btnAdd.PerformClick()
+            f.btnissue.PerformClick()
+            Assert.Equal("Record saved", Dialogs.Last())
+            Assert.Equal(40D, Stock("FLAX" & k))
+            f.Close()
+        End Sub
     End Class
 End Namespace
