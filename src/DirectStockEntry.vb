@@ -687,6 +687,7 @@ Public Class DirectStockEntry
         Dim w As Integer
         Dim pl, pw As String
 
+        Try
         While reader.Read
             w = 0
             pl = reader.GetString(0)
@@ -718,8 +719,9 @@ Public Class DirectStockEntry
                 End If
             End If
         End While
-
+        Finally
         reader.Close()
+        End Try
 
     End Function
     Private Sub Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint

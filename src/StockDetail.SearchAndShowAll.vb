@@ -249,7 +249,7 @@ Partial Public Class StockDetail
 
         End If
         cmd = New MySqlCommand(qry, con)
-        Dim dtr As MySqlDataReader = cmd.ExecuteReader
+        Dim dtr As MySqlDataReader = Nothing
         Dim ar() As String
         Dim Total_Area As Decimal = 0
         Dim sep(3) As Char
@@ -257,6 +257,7 @@ Partial Public Class StockDetail
         sep(1) = "."c
         sep(2) = "x"c
         Try
+        dtr = cmd.ExecuteReader
         While dtr.Read
             Dim s_size As String = dtr.GetString(1)
             ar = s_size.Split(sep)
@@ -330,21 +331,23 @@ Partial Public Class StockDetail
             Label4.Text = "Total Pcs. : " & lst.Items.Count & ",     Actual Area : " & Format(Total_Area, "0.00") & "&()"
         End While
         Finally
-        dtr.Close()
+        If dtr IsNot Nothing Then dtr.Close()
         lst.EndUpdate()
         End Try
         ttl.Text = "Total Pcs : " & (lst.Items.Count - 1)
     End Sub
 #Region ""
     ''' <summary>
-    ''' Restores the idle layout and turns off the blinking timer.
+    ''' Restores the idle layout and turns off the blinking timer. A failed load shows its error
+    ''' and no total.
     ''' </summary>
     Private Sub bgShowAll_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgShowAll.RunWorkerCompleted
         ProgressBar1.Visible = False
         Timer1.Enabled = False
         lblLoad.Visible = False
-        ttl.Visible = True
+        ttl.Visible = e.Error Is Nothing
         btnShowAll.Enabled = True
+        If e.Error IsNot Nothing Then MsgBox(e.Error.GetBaseException().Message, MsgBoxStyle.Critical, "Error")
     End Sub
 #End Region
 

@@ -24,8 +24,8 @@ Partial Public Class StockReport
         xls.Cells(2, 1) = ""
 
         If Me.RadioButton8.Checked = True Then
-            ' Any failure here ends the listing, but the rows already written and the totals so
-            ' far still go to the sheet and are saved.
+            ' Any failure here ends the listing: the error is shown and the partial sheet is
+            ' closed unsaved.
             Dim drd As MySqlDataReader = Nothing
             Try
                 If Me.CheckBox19.Checked = True Then
@@ -112,6 +112,10 @@ Partial Public Class StockReport
             Catch ex As Exception
                 If drd IsNot Nothing Then drd.Close()
                 con1.Close()
+                xlw.Close(False)
+                xlt.Quit()
+                MsgBox(ex.Message, vbCritical, "Report Error")
+                Return False
             End Try
 
         ElseIf RadioButton6.Checked = True Then

@@ -424,6 +424,7 @@ Public Class Wizard2
                 cmdSortedQuality.Parameters.AddWithValue("@val2", lbSelected.Items(j).ToString)
                 If wiz_osno <> "" Then cmdSortedQuality.Parameters.AddWithValue("@osno", wiz_osno)
                 Dim rdstk As MySqlDataReader = cmdSortedQuality.ExecuteReader
+                Try
                 While rdstk.Read
                     Dim qualRead As MySqlDataReader
                     ' The lookup uses con1 because con still has rdstk open, and a connection
@@ -476,8 +477,10 @@ Public Class Wizard2
                     con1.Close()
 
                 End While
-
+                Finally
                 rdstk.Close()
+                con1.Close()
+                End Try
             Next
         Next
         Me.Button2.Enabled = True
@@ -498,7 +501,14 @@ Public Class Wizard2
             ' returns. StockDetail then loads on its background worker.
             Button2.Text = "Wait"
             Button2.Enabled = False
-            Call chrtprnt()
+            Try
+                Call chrtprnt()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                Button2.Text = "&Show"
+                Button2.Enabled = True
+                Exit Sub
+            End Try
             StockDetail.lst.Items.Clear()
             StockDetail.ttl.Visible = False
             StockDetail.ProgressBar1.Visible = True

@@ -519,6 +519,7 @@ Public Class Wizard3
                         cmd1.Parameters.AddWithValue("@osno", wiz_osno)
                     End If
                     Dim dr = cmd1.ExecuteReader
+                    Try
                     While dr.Read
 
                         Dim ms As String = Nothing
@@ -574,7 +575,10 @@ Public Class Wizard3
                         End Try
 
                     End While
+                    Finally
                     dr.Close()
+                    con1.Close()
+                    End Try
 
                 Next
             Next
@@ -595,7 +599,14 @@ Public Class Wizard3
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Button1.Text = "Wait"
         Button1.Enabled = False
-        chrtprnt()
+        Try
+            chrtprnt()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+            Button1.Text = "&Show"
+            Button1.Enabled = True
+            Exit Sub
+        End Try
 
         ' These calls go to the StockDetail default instance and start its background load of the
         ' chart data.

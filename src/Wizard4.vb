@@ -391,6 +391,7 @@ Public Class Wizard4
 
                         ' The outer reader holds con open, so the size lookup and the insert run
                         ' on con1, which is opened and closed for each bale row.
+                        Try
                         While dr.Read
                             siz = Nothing
                             TORVAVIK.components.con1.Open()
@@ -438,7 +439,9 @@ Public Class Wizard4
                                 TORVAVIK.components.con1.Close()
                             End Try
                         End While
+                        Finally
                         dr.Close()
+                        End Try
                     Next
                 Next
             Next
@@ -456,7 +459,14 @@ Public Class Wizard4
         ' Disabled while the chart data is built, and chrtprnt enables it again afterwards.
         Button1.Text = "Wait"
         Button1.Enabled = False
-        chrtprnt()
+        Try
+            chrtprnt()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+            Button1.Text = "&Show"
+            Button1.Enabled = True
+            Exit Sub
+        End Try
 
         StockDetail.lst.Items.Clear()
         StockDetail.ttl.Visible = False

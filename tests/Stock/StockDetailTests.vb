@@ -152,5 +152,54 @@ Namespace Stock
             Assert.Equal({"Red"}, w.lbAll.Items.Cast(Of String)())
             w.Close()
         End Sub
+
+        <Fact>
+        Public Sub WizardStepFourChartCanBeTriedAgainAfterAFailedRow()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")
+            Db.Exec("update finishedstock set remarks=NULL where baleno=@p0", "A" & k)
+            TORVAVIK.components.listWIZARD1.Clear()
+            TORVAVIK.components.listWIZARD1.Add("Q" & k)
+            TORVAVIK.components.tabWIZARD1 = "Quality"
+            TORVAVIK.components.listWIZARD2.Clear()
+            TORVAVIK.components.listWIZARD2.Add("D" & k)
+            TORVAVIK.components.tabWIZARD2 = "Design"
+            TORVAVIK.components.listWIZARD3.Clear()
+            TORVAVIK.components.listWIZARD3.Add("5x8")
+            TORVAVIK.components.tabWIZARD3 = "siz"
+            TORVAVIK.components.wiz_osno = ""
+            Dim w = Open(Of Wizard4)()
+            w.rbColor.Checked = True
+            w.btnDone.PerformClick()
+            w.lbAll.SelectedItem = "Red"
+            w.btnSelectOne.PerformClick()
+            Dialogs.Answer()
+            w.Button1.PerformClick()
+            Db.Exec("update finishedstock set remarks='' where baleno=@p0", "A" & k)
+            Assert.NotEqual("", Dialogs.Last())
+            ' The same chart again, now that the row reads.
+            w.Button1.PerformClick()
+            Dim sd = TORVAVIK.My.MyProject.Forms.StockDetail
+            StockData.WaitFor(Function() sd.btnShowAll.Enabled AndAlso sd.lst.Items.Count > 0)
+            Assert.Equal({"A" & k}, Listed(sd))
+            sd.Close()
+            w.Close()
+        End Sub
+
+        <Fact>
+        Public Sub ShowAllReportsASizeItCannotRead()
+            Dim k = Key()
+            Dim f = Open(Of StockDetail)()
+            ' The chart tables as a chart print leaves them: one piece, whose size has no number.
+            Db.Exec("delete from sortcarpetstring")
+            Db.Exec("delete from sortcarpetint")
+            Db.Exec("insert into sortcarpetstring values(@p0,@p1,@p2,'D1','Red',@p3,@p3,'','')", "A" & k, "R" & k & "x8", "Q" & k, "O" & k)
+            Dialogs.Answer()
+            f.btnShowAll.PerformClick()
+            StockData.WaitFor(Function() f.btnShowAll.Enabled)
+            Db.Exec("delete from sortcarpetstring where baleno=@p0", "A" & k)
+            Assert.NotEqual("", Dialogs.Last())
+            f.Close()
+        End Sub
     End Class
 End Namespace

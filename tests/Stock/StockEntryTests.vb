@@ -45,5 +45,20 @@ Namespace Stock
             Assert.Equal(1, f.cbQuality.Items.Cast(Of Object).Count(Function(o) o.ToString = "Q" & k))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub SizeListLoadsAgainAfterASizeItCannotRead()
+            Dim k = Key()
+            Dim f = Open(Of DirectStockEntry)()
+            Db.Exec("insert into siz values(@p0)", "20x" & k)
+            ' Its length is no number, so listing it fails.
+            Db.Exec("insert into siz values(@p0)", "Q" & k & "x8")
+            f.rbFeet.PerformClick()
+            Db.Exec("delete from siz where siz=@p0", "Q" & k & "x8")
+            f.rbFeet.PerformClick()
+            Db.Exec("delete from siz where siz=@p0", "20x" & k)
+            Assert.Contains("20x" & k, f.cbSize.Items.Cast(Of Object).Select(Function(o) o.ToString))
+            f.Close()
+        End Sub
     End Class
 End Namespace

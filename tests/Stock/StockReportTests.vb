@@ -156,5 +156,22 @@ Namespace Stock
             Assert.Contains("'Col" & k & vbTab & "2" & vbTab & "5.44" & vbLf, Report("Print Stock By Color_"))
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub DesignReportOfAllDesignsShowsAFailureAndSavesNoPartialSheet()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Col" & k)
+            ' A piece without a size: its area cannot be worked out.
+            Db.Exec("update finishedstock set siz=NULL where baleno=@p0", "A" & k)
+            Dim f = Open(Of StockReport)()
+            f.Button6.PerformClick()
+            f.RadioButton8.Checked = True
+            Dialogs.Answer()
+            f.Button20.PerformClick()
+            Db.Exec("update finishedstock set siz='5x8' where baleno=@p0", "A" & k)
+            Assert.NotEqual("", Dialogs.Last())
+            Assert.Equal("", Report("Print Stock By Design_"))
+            f.Close()
+        End Sub
     End Class
 End Namespace
