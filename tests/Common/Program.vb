@@ -33,11 +33,14 @@ Namespace Common
             Return If(f Is Nothing, "", IO.File.ReadAllText(f.FullName))
         End Function
 
-        ''' <summary>Closes every other T that shows (the fresh copy a save opens modally) until the timer is stopped.</summary>
-        Public Shared Function CloseOthers(Of T As Form)(keep As Form) As Timer
+        ''' <summary>Closes every other T that shows (the fresh copy a save opens modally) until the timer is stopped.
+        ''' Each one opened after the start goes into shown, when given; those an earlier failed test left open are not counted.</summary>
+        Public Shared Function CloseOthers(Of T As Form)(keep As Form, Optional shown As HashSet(Of Form) = Nothing) As Timer
+            Dim before = Application.OpenForms.OfType(Of T)().ToList()
             Dim tm As New Timer With {.Interval = 100}
             AddHandler tm.Tick, Sub()
                                     For Each o In Application.OpenForms.OfType(Of T)().Where(Function(x) x IsNot keep AndAlso x.Visible).ToList()
+                                        If shown IsNot Nothing AndAlso Not before.Contains(o) Then shown.Add(o)
                                         o.Close()
                                     Next
                                 End Sub

@@ -106,16 +106,7 @@ Namespace Orders
             Assert.Equal("1", f.List1.Items(0).Text)
             ' Each fresh screen the save opens is closed once it shows, and counted.
             Dim shown As New HashSet(Of Form)
-            ' Screens that a failed test before this one left open are not counted.
-            Dim before = Application.OpenForms.OfType(Of Issueorder2)().ToList()
-            Dim t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each o In Application.OpenForms.OfType(Of Issueorder2)().Where(Function(x) x IsNot f AndAlso x.Visible AndAlso Not before.Contains(x)).ToList()
-                                       shown.Add(o)
-                                       o.Close()
-                                   Next
-                               End Sub
-            t.Start()
+            Dim t = CloseOthers(Of Issueorder2)(f, shown)
             Dialogs.Answer("Yes", "Yes", "OK")
             f.Button2.PerformClick()
             t.Stop()

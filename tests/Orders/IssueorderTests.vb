@@ -5,16 +5,7 @@ Namespace Orders
         ' Saving opens a fresh screen modally: close it once it shows. Returns how many showed.
         Private Shared Function Save(f As Issueorder) As Integer
             Dim shown As New HashSet(Of Form)
-            ' Screens that a failed test before this one left open are not counted.
-            Dim before = Application.OpenForms.OfType(Of Issueorder)().ToList()
-            Dim t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each o In Application.OpenForms.OfType(Of Issueorder)().Where(Function(x) x IsNot f AndAlso x.Visible AndAlso Not before.Contains(x)).ToList()
-                                       shown.Add(o)
-                                       o.Close()
-                                   Next
-                               End Sub
-            t.Start()
+            Dim t = CloseOthers(Of Issueorder)(f, shown)
             f.Button2.PerformClick()
             t.Stop()
             Return shown.Count
