@@ -313,9 +313,7 @@ Partial Public Class recieve
                                 quality = ListView1.Items.Item(i).SubItems(2).Text
                                 design = ListView1.Items.Item(i).SubItems(3).Text
                                 siz = ListView1.Items.Item(i).SubItems(5).Text
-                                ' There is no size condition, so every size of this quality and
-                                ' design on the slip gets these rates.
-                                Dim sqlUpdateIsu As String = "update isumasterrate set weavingrate = @weavingrate, comission = @comission where osno=@osno and id=@id and slipno=@slipno and qlty=@qlty and design=@design"
+                                Dim sqlUpdateIsu As String = "update isumasterrate set weavingrate = @weavingrate, comission = @comission where osno=@osno and id=@id and slipno=@slipno and qlty=@qlty and design=@design and siz=@siz"
                                 Dim cmdUpdateIsu As New MySqlCommand(sqlUpdateIsu, con)      'UPDATE ISUDATE FOR ALL THE CHECKED ITEM
                                 cmdUpdateIsu.Parameters.AddWithValue("@weavingrate", weavingRate)
                                 cmdUpdateIsu.Parameters.AddWithValue("@comission", comission)
@@ -324,6 +322,7 @@ Partial Public Class recieve
                                 cmdUpdateIsu.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
                                 cmdUpdateIsu.Parameters.AddWithValue("@qlty", quality)
                                 cmdUpdateIsu.Parameters.AddWithValue("@design", design)
+                                cmdUpdateIsu.Parameters.AddWithValue("@siz", siz)
                                 cmdUpdateIsu.ExecuteNonQuery()
                             End If                                                                           '**end update isumasteR
 
@@ -367,7 +366,7 @@ Partial Public Class recieve
                                     Dim sqlInsert As String = "insert into rawstock values(@osno, @baleno, @qlty, @design, @siz, @color, @shape, '1', @col7, @rejected, @remarks, @recdat, @col11)"
                                     Dim cmdInsertRaw As New MySqlCommand(sqlInsert, con)
                                     cmdInsertRaw.Parameters.AddWithValue("@osno", txtOrderSheet.Text)
-                                    cmdInsertRaw.Parameters.AddWithValue("@baleno", string_baleStart & " " & z)
+                                    cmdInsertRaw.Parameters.AddWithValue("@baleno", string_baleStart & If(string_baleStart = "", "", " ") & z)
                                     cmdInsertRaw.Parameters.AddWithValue("@qlty", ListView1.Items.Item(i).SubItems(2).Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@design", ListView1.Items.Item(i).SubItems(3).Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@siz", ListView1.Items.Item(i).SubItems(5).Text)
@@ -403,7 +402,7 @@ Partial Public Class recieve
                                 For m = int_newBale + 1 To int_baleStart            'FOR COLLECTIG INFO FROM iSSUDATE
                                     strInsert = "select instock from rawstock where baleno=@baleno"
                                     cmdInsert = New MySqlCommand(strInsert, con)
-                                    cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & " " & m)
+                                    cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & If(string_baleStart = "", "", " ") & m)
                                     readSearch = cmdInsert.ExecuteReader
                                     Try
                                         While readSearch.Read
@@ -428,7 +427,7 @@ Partial Public Class recieve
                                     For n = int_newBale + 1 To int_baleStart
                                         strInsert = "delete  from rawstock where baleno=@baleno"
                                         cmdInsert = New MySqlCommand(strInsert, con)
-                                        cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & " " & n)
+                                        cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & If(string_baleStart = "", "", " ") & n)
                                         cmdInsert.ExecuteNonQuery()
                                     Next
                                 End If

@@ -501,9 +501,9 @@ Partial Public Class recieve
 
         For i = 0 To tno.Count - 1
 
-            ' Rates are matched on quality and design already shown in the row. Columns 3 and 5 of
-            ' the first matching row are used, and a missing row leaves both rate columns blank.
-            sel = "select * from isumasterrate where osno=@osno and slipno=@slipno and id=@id and qlty=@qlty and design=@design"
+            ' Rates are matched on quality, design and size already shown in the row. Columns 3 and 5
+            ' of the first matching row are used, and a missing row leaves both rate columns blank.
+            sel = "select * from isumasterrate where osno=@osno and slipno=@slipno and id=@id and qlty=@qlty and design=@design and siz=@siz"
 
             Dim comm5 As New MySqlCommand(sel, con)
             comm5.Parameters.AddWithValue("@osno", osno.Item(i))
@@ -511,6 +511,7 @@ Partial Public Class recieve
             comm5.Parameters.AddWithValue("@id", txtId.Text)
             comm5.Parameters.AddWithValue("@qlty", ListView1.Items(i).SubItems(2).Text)
             comm5.Parameters.AddWithValue("@design", ListView1.Items(i).SubItems(3).Text)
+            comm5.Parameters.AddWithValue("@siz", ListView1.Items(i).SubItems(5).Text)
             Dim reader5 As MySqlDataReader = comm5.ExecuteReader
 
             reader5.Read()

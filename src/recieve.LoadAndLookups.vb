@@ -373,18 +373,19 @@ Partial Public Class recieve
                 For i = 0 To tno.Count - 1
                     ' Each size has its own try, so a missing size or khap leaves only that row's
                     ' khap blank.
+                    Dim dr As MySqlDataReader = Nothing
                     Try
                         Dim sql As String = "select  distinct(khap) from sizesetting where ms=@ms"
                         Dim cmd57s As New MySqlCommand(sql, con)
                         cmd57s.Parameters.AddWithValue("@ms", strsz(i))
-                        Dim dr As MySqlDataReader = cmd57s.ExecuteReader
+                        dr = cmd57s.ExecuteReader
                         ' With several distinct khap values the last one read is kept.
                         Do While dr.Read
                             ListView1.Items(i).SubItems(5).Text = dr.GetString(0)
                         Loop
                         dr.Close()
                     Catch ex As Exception
-
+                        If dr IsNot Nothing Then dr.Close()
                     End Try
                 Next
 

@@ -106,7 +106,7 @@ Partial Public Class recieve2
                 ' form fields.
                 int_firstBal = 0
                 char_firstBal = ""
-                Call seprateBale(read.GetString(3))
+                Call seprateBale2(read.GetString(3))
                 Dim int_BaleNo As Integer = int_firstBal
                 ' listBaleNo and listQnty are form-level and are read by btnUpdate as the old bale
                 ' no. and old quantity. Their order must match the ListView rows.
@@ -338,9 +338,7 @@ Partial Public Class recieve2
                                 quality = ListView1.Items.Item(i).SubItems(2).Text
                                 design = ListView1.Items.Item(i).SubItems(3).Text
                                 siz = ListView1.Items.Item(i).SubItems(5).Text
-                                ' There is no size condition, so every size of this quality and
-                                ' design on the slip gets these rates.
-                                Dim sqlUpdateIsu As String = "update isumasterrate set weavingrate = @weavingrate, comission = @comission where osno=@osno and id=@id and slipno=@slipno and qlty=@qlty and design=@design"
+                                Dim sqlUpdateIsu As String = "update isumasterrate set weavingrate = @weavingrate, comission = @comission where osno=@osno and id=@id and slipno=@slipno and qlty=@qlty and design=@design and siz=@siz"
                                 Dim cmdUpdateIsu As New MySqlCommand(sqlUpdateIsu, con)      'UPDATE ISUDATE FOR ALL THE CHECKED ITEM
                                 cmdUpdateIsu.Parameters.AddWithValue("@weavingrate", weavingRate)
                                 cmdUpdateIsu.Parameters.AddWithValue("@comission", comission)
@@ -349,6 +347,7 @@ Partial Public Class recieve2
                                 cmdUpdateIsu.Parameters.AddWithValue("@slipno", txtSlipNo.Text)
                                 cmdUpdateIsu.Parameters.AddWithValue("@qlty", quality)
                                 cmdUpdateIsu.Parameters.AddWithValue("@design", design)
+                                cmdUpdateIsu.Parameters.AddWithValue("@siz", siz)
                                 cmdUpdateIsu.ExecuteNonQuery()
                             End If                                                                           '**end update isumasteR
 
@@ -362,14 +361,14 @@ Partial Public Class recieve2
                                 Dim baleStart As String = listBaleNo.Item(i)
                                 ' Reset before each call, because the split result is read back
                                 ' from int_secondBal and char_secondBal.
-                                Call seprateBale(baleStart)
+                                Call seprateBale2(baleStart)
                                 int_baleStart = int_secondBal
                                 string_baleStart = char_secondBal
                                 int_secondBal = 0
                                 char_secondBal = " "
                                 secondBal = ""
                                 Dim newBale As String = ListView1.Items.Item(i).SubItems(1).Text
-                                Call seprateBale(newBale)
+                                Call seprateBale2(newBale)
                                 int_newBale = int_secondBal
                                 string_newBale = char_secondBal
                                 ' Adds one rawstock row per new bale number. For example, an old
@@ -392,7 +391,7 @@ Partial Public Class recieve2
                                     Dim sqlInsert As String = "insert into rawstock values(@osno, @baleno, @qlty, @design, @siz, @color, @shape, '1', @col7, @rejected, @remarks, @recdat, @col11)"
                                     Dim cmdInsertRaw As New MySqlCommand(sqlInsert, con)
                                     cmdInsertRaw.Parameters.AddWithValue("@osno", txtOrderSheet.Text)
-                                    cmdInsertRaw.Parameters.AddWithValue("@baleno", string_baleStart & " " & z)
+                                    cmdInsertRaw.Parameters.AddWithValue("@baleno", string_baleStart & If(string_baleStart = "", "", " ") & z)
                                     cmdInsertRaw.Parameters.AddWithValue("@qlty", ListView1.Items.Item(i).SubItems(2).Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@design", ListView1.Items.Item(i).SubItems(3).Text)
                                     cmdInsertRaw.Parameters.AddWithValue("@siz", ListView1.Items.Item(i).SubItems(5).Text)
@@ -412,14 +411,14 @@ Partial Public Class recieve2
                                 secondBal = ""
                                 Dim issued As Boolean = False
                                 Dim baleStart As String = listBaleNo.Item(i)
-                                Call seprateBale(baleStart)
+                                Call seprateBale2(baleStart)
                                 Dim int_baleStart As Integer = int_secondBal
                                 Dim string_baleStart As String = char_secondBal
                                 int_secondBal = 0
                                 char_secondBal = " "
                                 secondBal = ""
                                 Dim newBale As String = ListView1.Items.Item(i).SubItems(1).Text
-                                Call seprateBale(newBale)
+                                Call seprateBale2(newBale)
                                 Dim int_newBale As Integer = int_secondBal
                                 Dim string_newBale As String = char_secondBal
                                 ' Every bale being removed is checked first. A single instock of
@@ -428,7 +427,7 @@ Partial Public Class recieve2
                                 For m = int_newBale + 1 To int_baleStart            'FOR COLLECTIG INFO FROM iSSUDATE
                                     strInsert = "select instock from rawstock where baleno=@baleno"
                                     cmdInsert = New MySqlCommand(strInsert, con)
-                                    cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & " " & m)
+                                    cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & If(string_baleStart = "", "", " ") & m)
                                     readSearch = cmdInsert.ExecuteReader
                                     Try
                                         While readSearch.Read
@@ -453,7 +452,7 @@ Partial Public Class recieve2
                                     For n = int_newBale + 1 To int_baleStart
                                         strInsert = "delete  from rawstock where baleno=@baleno"
                                         cmdInsert = New MySqlCommand(strInsert, con)
-                                        cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & " " & n)
+                                        cmdInsert.Parameters.AddWithValue("@baleno", string_baleStart & If(string_baleStart = "", "", " ") & n)
                                         cmdInsert.ExecuteNonQuery()
                                     Next
                                 End If

@@ -96,13 +96,19 @@ Namespace Receiving
             f.Close()
         End Sub
 
+        ' Saves a challan of two carpets numbered without a code, cno and cno + 1, and returns cno.
+        Private Shared Function PlainChallan(d As ReceivingData) As Integer
+            Dim cno = New Random().Next(100000000, 999999999)
+            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'1','01/03/2026',@p4,'2','0','---','4','5x8','02/02/2026','F','1','0','0')", d.Id, d.Osno, d.Slip, cno & "-" & (cno + 1), d.Challan)
+            Db.Exec("insert into rawstock values(@p0,@p1,'Q" & d.K & "','D" & d.K & "','5x8','Red','Rect',1,'F','No','---','02/02/2026','1')", d.Osno, CStr(cno))
+            Return cno
+        End Function
+
         ' recieve2, the older copy the data-entry hub opens, loads and updates a challan as recieve does.
         <Fact>
         Public Sub OlderCopyUpdatesAChallan()
             Dim d As New ReceivingData
-            Dim cno = New Random().Next(100000000, 999999999)
-            Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'1','01/03/2026',@p4,'2','0','---','4','5x8','02/02/2026','F','1','0','0')", d.Id, d.Osno, d.Slip, cno & "-" & (cno + 1), d.Challan)
-            Db.Exec("insert into rawstock values(@p0,@p1,'Q" & d.K & "','D" & d.K & "','5x8','Red','Rect',1,'F','No','---','02/02/2026','1')", d.Osno, CStr(cno))
+            Dim cno = PlainChallan(d)
             Dim f = Open(Of recieve2)()
             f.txtChallanNo.Text = d.Challan
             ReceivingData.Enter(f, "txtChallanNo_KeyDown", f.txtChallanNo)
@@ -125,6 +131,67 @@ Namespace Receiving
             Assert.Equal(2, Dialogs.Seen.Count)
             f.Button2.PerformClick()
             Assert.True(f.IsDisposed)
+        End Sub
+
+        ' On a challan of carpets numbered without a code, recieve and then recieve2 each change the rate
+        ' of its size, which leaves another size of the slip alone, and add a carpet, stocked under its no.
+        <Fact>
+        Public Sub UpdatesTheRateOfOneSizeAndStocksACarpetAddedToAPlainNumberedChallan()
+            Dim d As New ReceivingData
+            Dim cno = PlainChallan(d)
+            Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'10','0','1','Q" & d.K & "','D" & d.K & "','6x9')", d.Id, d.Osno, d.Slip)
+            For added = 2 To 3
+                Dim f As Form = If(added = 2, CType(Open(Of recieve)(), Form), Open(Of recieve2)())
+                ' Both forms hold the same controls under the same names.
+                Dim c = Function(name As String) CObj(f.Controls.Find(name, True)(0))
+                c("txtChallanNo").Text = d.Challan
+                ReceivingData.Enter(f, "txtChallanNo_KeyDown", c("txtChallanNo"))
+                Dim row = c("ListView1").Items(0)
+                row.Checked = True
+                c("CheckBox5").Checked = True
+                row.SubItems(18).Text = "1" & added
+                row.Text = CStr(added + 1)
+                row.SubItems(1).Text = cno & "-" & (cno + added)
+                Dialogs.Answer("Yes")
+                c("btnUpdate").PerformClick()
+                Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+                Assert.Equal("1" & added, Db.Scalar("select weavingrate from isumasterrate where slipno=@p0 and siz='5x8'", d.Slip))
+                Assert.Equal("10", Db.Scalar("select weavingrate from isumasterrate where slipno=@p0 and siz='6x9'", d.Slip))
+                Assert.Equal(1L, Db.Scalar("select count(*) from rawstock where baleno=@p0", CStr(cno + added)))
+                f.Close()
+            Next
+        End Sub
+
+        ' Two sizes of one quality and design on a slip each show their own rate.
+        <Fact>
+        Public Sub ListsEachSizeWithItsOwnRate()
+            Dim d As New ReceivingData
+            Db.Exec("insert into issueorder values(@p0,@p1,'01/01/2026',5,'2',@p2,'F','6','10','01/03/2026','6x9','','','','')", d.Id, d.Osno, d.Slip)
+            Db.Exec("insert into isudetails values(@p0,@p1,@p2,'Q" & d.K & "','D" & d.K & "','Red','2','','')", d.Id, d.Osno, d.Slip)
+            Db.Exec("insert into isumasterrate values(@p0,@p1,@p2,'20','0','3','Q" & d.K & "','D" & d.K & "','6x9')", d.Id, d.Osno, d.Slip)
+            Dim f = Open(Of recieve)()
+            f.txtId.Text = d.Id : f.txtSlipNo.Text = d.Slip
+            f.load_info()
+            Assert.Equal({"10", "20"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(18).Text).ToArray())
+            f.Close()
+        End Sub
+
+        ' recieve2 lists a challan whose carpet nos. carry a code, and one carpet more goes to stock.
+        <Fact>
+        Public Sub OlderCopyStocksTheCarpetAddedToACodedChallan()
+            Dim d As New ReceivingData
+            d.Received()
+            Dim f = Open(Of recieve2)()
+            f.txtChallanNo.Text = d.Challan
+            ReceivingData.Enter(f, "txtChallanNo_KeyDown", f.txtChallanNo)
+            f.ListView1.Items(0).Checked = True
+            f.ListView1.Items(0).Text = "3"
+            f.ListView1.Items(0).SubItems(1).Text = d.Code & " 1-" & d.Code & " 3"
+            Dialogs.Answer("Yes")
+            f.btnUpdate.PerformClick()
+            Assert.Equal("Stock Updated Successfully.", Dialogs.Last())
+            Assert.Equal(1L, Db.Scalar("select count(*) from rawstock where baleno=@p0", d.Code & " 3"))
+            f.Close()
         End Sub
 
         <Fact>
