@@ -87,6 +87,7 @@ Partial Public Class OrderIssRecReport
             cmd.Parameters.AddWithValue("@dat", ds(j))
             dr = cmd.ExecuteReader
 
+            Try
             While dr.Read
                 If Not CheckBox1.Checked Then
                     If CheckGreaterMonth(Datfrom.Text, dr.GetValue(2)) And CheckGreaterMonth(dr.GetValue(2), Datto.Text) Then
@@ -231,7 +232,10 @@ Partial Public Class OrderIssRecReport
 
 
             End While
-            dr.Close()
+            Finally
+                dr.Close()
+                con1.Close()
+            End Try
 
 
         Next
@@ -434,7 +438,7 @@ Partial Public Class OrderIssRecReport
                 ' slightly.
                 ListView3.Items.Item(it).SubItems.Item(8).Text = (cAREA * dr1.GetString(3) * p)
                 ' Tot.Amt. is Wev.Amt. less the penalty in column 9, e.g. 1000 - 50 = 950.
-                ListView3.Items.Item(it).SubItems.Item(10).Text = (cAREA * dr1.GetString(3) * p) - dr.GetString(8)
+                ListView3.Items.Item(it).SubItems.Item(10).Text = (cAREA * dr1.GetString(3) * p) - Val(dr.GetString(8))
                 ListView3.Items.Item(it).SubItems.Item(7).Text = dr1.GetString(3)
                 dr1.Close()
                 con1.Close()
@@ -455,8 +459,8 @@ Partial Public Class OrderIssRecReport
             ' that same index.
             If ListView3.Items.Item(it).SubItems(5).Text <> "-" Then qty = qty + ListView3.Items.Item(it).SubItems(5).Text
             amt1 = amt1 + ListView3.Items.Item(it).SubItems(10).Text
-            stotal = stotal + ListView3.Items.Item(it).SubItems(9).Text
-            rate = rate + ListView3.Items.Item(it).SubItems(6).Text
+            If IsNumeric(ListView3.Items.Item(it).SubItems(9).Text) Then stotal = stotal + ListView3.Items.Item(it).SubItems(9).Text
+            If IsNumeric(ListView3.Items.Item(it).SubItems(6).Text) Then rate = rate + ListView3.Items.Item(it).SubItems(6).Text
             If IsNumeric(ListView3.Items.Item(it).SubItems(4).Text) Then weight = weight + ListView3.Items.Item(it).SubItems(4).Text
             amt = amt + ListView3.Items.Item(it).SubItems(8).Text
             it = it + 1

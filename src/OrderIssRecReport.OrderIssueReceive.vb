@@ -49,6 +49,7 @@ Partial Public Class OrderIssRecReport
         cmd = New MySqlCommand(sqlr, con)
         cmd.Parameters.AddWithValue("@osno", cmbodrno.Text)
         rdr = cmd.ExecuteReader
+        Try
         While rdr.Read
             ' CheckBox1 decides which issueorder column is tested against the date range: column 2
             ' when unchecked, column 9 when checked. A skipped row adds no item and leaves tll
@@ -187,7 +188,10 @@ Partial Public Class OrderIssRecReport
             End Try
             tll = tll + 1
         End While
-        rdr.Close()
+        Finally
+            rdr.Close()
+            con1.Close()
+        End Try
 
         ' The total row lines up with the issue columns: item count at 1, pieces at 5 and area at
         ' 6.
@@ -380,7 +384,7 @@ Partial Public Class OrderIssRecReport
             Try
                 ListView3.Items.Item(tll).SubItems.Add(rdr.GetString(6))
                 ListView3.Items.Item(tll).SubItems(8).Text = cAREA * rd.GetString(3) * npcs
-                ListView3.Items.Item(tll).SubItems(10).Text = (cAREA * rd.GetString(3) * npcs) - rdr.GetString(8)
+                ListView3.Items.Item(tll).SubItems(10).Text = (cAREA * rd.GetString(3) * npcs) - Val(rdr.GetString(8))
                 ListView3.Items.Item(tll).SubItems(7).Text = rd.GetString(3)
                 rd.Close()
                 con1.Close()
@@ -405,8 +409,8 @@ Partial Public Class OrderIssRecReport
             Catch ex As Exception
             End Try
             tweig2 = tweig2 + ListView3.Items.Item(tll).SubItems(10).Text
-            tweig3 = tweig3 + ListView3.Items.Item(tll).SubItems(9).Text
-            weig2 = weig2 + ListView3.Items.Item(tll).SubItems(6).Text
+            If IsNumeric(ListView3.Items.Item(tll).SubItems(9).Text) Then tweig3 = tweig3 + ListView3.Items.Item(tll).SubItems(9).Text
+            If IsNumeric(ListView3.Items.Item(tll).SubItems(6).Text) Then weig2 = weig2 + ListView3.Items.Item(tll).SubItems(6).Text
             If IsNumeric(ListView3.Items.Item(tll).SubItems(4).Text) Then ttarea = ttarea + ListView3.Items.Item(tll).SubItems(4).Text
             ttwt = ttwt + ListView3.Items.Item(tll).SubItems(8).Text
 

@@ -53,6 +53,7 @@ Partial Public Class OrderIssRecReport
         cmd = New MySqlCommand(str, con)
         cmd.Parameters.AddWithValue("@id", ComboBox5.Text)
         dr = cmd.ExecuteReader()
+        Try
         Do While dr.Read
             If CheckBox1.Checked = False Then
                 ' With CheckBox1 clear the date in column 2 is filtered, otherwise the date in
@@ -190,7 +191,10 @@ Partial Public Class OrderIssRecReport
             j = j + 1
 1:
         Loop
-        dr.Close()
+        Finally
+            dr.Close()
+            con1.Close()
+        End Try
         ListView3.Items.Add("Total.")
         ListView3.Items(j).BackColor = Color.LightSkyBlue
         ListView3.Items(j).SubItems.Add(CStr(itm) & "  Items")
@@ -369,7 +373,7 @@ Partial Public Class OrderIssRecReport
                 ' penalty. For example, 2.5 x 120 x 3 = 900, and a penalty of 50 leaves 850. This
                 ' uses the unrounded cAREA, unlike the Area cell.
                 ListView3.Items(j).SubItems(8).Text = CDbl(cAREA * dr1.GetString(3) * PAL)
-                ListView3.Items(j).SubItems(10).Text = CDbl(cAREA * dr1.GetString(3) * PAL) - CDbl(dr.GetString(8))
+                ListView3.Items(j).SubItems(10).Text = CDbl(cAREA * dr1.GetString(3) * PAL) - Val(dr.GetString(8))
                 ListView3.Items(j).SubItems(7).Text() = dr1.GetString(3)
 
                 dr1.Close()
@@ -391,8 +395,8 @@ Partial Public Class OrderIssRecReport
             ' cells so they still convert.
             If ListView3.Items(j).SubItems(5).Text <> "-" Then areaTot = areaTot + ListView3.Items(j).SubItems(5).Text
             Tamt = Tamt + ListView3.Items(j).SubItems(10).Text
-            ToTamt = ToTamt + ListView3.Items(j).SubItems(9).Text
-            amtper = amtper + ListView3.Items(j).SubItems(6).Text
+            If IsNumeric(ListView3.Items(j).SubItems(9).Text) Then ToTamt = ToTamt + ListView3.Items(j).SubItems(9).Text
+            If IsNumeric(ListView3.Items(j).SubItems(6).Text) Then amtper = amtper + ListView3.Items(j).SubItems(6).Text
             If IsNumeric(ListView3.Items(j).SubItems(4).Text) Then OKT = OKT + ListView3.Items(j).SubItems(4).Text
             AMTw = AMTw + ListView3.Items(j).SubItems(8).Text
 

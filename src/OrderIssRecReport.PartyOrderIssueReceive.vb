@@ -44,6 +44,7 @@ Partial Public Class OrderIssRecReport
         c_id.Parameters.AddWithValue("@id", ComboBox5.Text)
         c_id.Parameters.AddWithValue("@osno", cmbodrno.Text)
         dr = c_id.ExecuteReader
+        Try
         While (dr.Read() = True)
 
             ' CheckBox1 chooses which issueorder date column filters the rows: column 2, which is
@@ -184,7 +185,10 @@ Partial Public Class OrderIssRecReport
             i += 1
 nnnn:
         End While
-        dr.Close()
+        Finally
+            dr.Close()
+            con1.Close()
+        End Try
         ' The totals row lands at index i because skipped rows added nothing. The piece total goes
         ' under column 5 and the area total under column 6, matching the rows above.
         ListView3.Items.Add("Total.")
@@ -361,7 +365,7 @@ nnnn:
                 ListView3.Items(i).SubItems(8).Text = cAREA * dr2.GetString(3) * old_qty
                 ' Tot.Amt. is Wev.Amt. minus the penalty in column 8. For example, 469.2 − 20 =
                 ' 449.2.
-                ListView3.Items(i).SubItems(10).Text = cAREA * dr2.GetString(3) * old_qty - dr.GetString(8)
+                ListView3.Items(i).SubItems(10).Text = cAREA * dr2.GetString(3) * old_qty - Val(dr.GetString(8))
                 ListView3.Items(i).SubItems(7).Text = dr2.GetString(3)
                 dr2.Close()
                 con1.Close()
@@ -388,8 +392,8 @@ nnnn:
             Catch ex As Exception
             End Try
             tot_sqft += ListView3.Items(i).SubItems(10).Text
-            tot_weight += ListView3.Items(i).SubItems(9).Text
-            tot_wag += ListView3.Items(i).SubItems(6).Text
+            If IsNumeric(ListView3.Items(i).SubItems(9).Text) Then tot_weight += ListView3.Items(i).SubItems(9).Text
+            If IsNumeric(ListView3.Items(i).SubItems(6).Text) Then tot_wag += ListView3.Items(i).SubItems(6).Text
             If IsNumeric(ListView3.Items(i).SubItems(4).Text) Then reclqty += ListView3.Items(i).SubItems(4).Text
             actul_wage += ListView3.Items(i).SubItems(8).Text
 

@@ -54,6 +54,7 @@ Partial Public Class OrderIssRecReport
         mk = mkdummy.ExecuteReader
 
 
+        Try
         While mk.Read
 
             ' When CheckBox1 is unchecked, every issue row is listed. When it is checked, a row is
@@ -220,7 +221,10 @@ Partial Public Class OrderIssRecReport
             k1 = k1 + 1
 
         End While
-        mk.Close()
+        Finally
+            mk.Close()
+            con1.Close()
+        End Try
 
 
 
@@ -430,7 +434,7 @@ Partial Public Class OrderIssRecReport
                 ' area times the rate. With cAREA 2.456, rate 100 and 3 pieces, it is 736.8, while
                 ' 7.38 × 100 gives 738. A penalty of 50 then gives a Tot.Amt. of 686.8.
                 ListView3.Items(k1).SubItems(8).Text = (cAREA * msq1.GetString(3) * itempgs)
-                ListView3.Items(k1).SubItems(10).Text = (cAREA * msq1.GetString(3) * itempgs) - MrD.GetString(8)
+                ListView3.Items(k1).SubItems(10).Text = (cAREA * msq1.GetString(3) * itempgs) - Val(MrD.GetString(8))
 
                 ListView3.Items(k1).SubItems(7).Text = msq1.GetString(3)
                 msq1.Close()
@@ -457,8 +461,8 @@ Partial Public Class OrderIssRecReport
                 Tarea = Tarea + CDbl(ListView3.Items(k1).SubItems(5).Text)
             End If
             Tamt = Tamt + CDbl(ListView3.Items(k1).SubItems(10).Text)
-            TpenAmt = TpenAmt + CDbl(ListView3.Items(k1).SubItems(9).Text)
-            PenAmt = PenAmt + CDbl(ListView3.Items(k1).SubItems(6).Text)
+            If IsNumeric(ListView3.Items(k1).SubItems(9).Text) Then TpenAmt = TpenAmt + CDbl(ListView3.Items(k1).SubItems(9).Text)
+            If IsNumeric(ListView3.Items(k1).SubItems(6).Text) Then PenAmt = PenAmt + CDbl(ListView3.Items(k1).SubItems(6).Text)
             If IsNumeric(ListView3.Items(k1).SubItems(4).Text) Then tpgs = tpgs + CDbl(ListView3.Items(k1).SubItems(4).Text)
             Tqty = Tqty + CDbl(ListView3.Items(k1).SubItems(8).Text)
 

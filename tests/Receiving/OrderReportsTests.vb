@@ -83,6 +83,24 @@ Namespace Receiving
         End Sub
 
         <Fact>
+        Public Sub IssueReceiveListingsOfAReceiptWithPenaltyAndWeightLeftBlankShowItsAmount()
+            Dim d As New ReceivingData
+            d.Received()
+            ' Receive saves the penalty and weight boxes as they are left, here cleared.
+            Db.Exec("update recieved set penalty='', weight='' where slipno=@p0", d.Slip)
+            Dim f = Open(Of OrderIssRecReport)()
+            f.Datfrom.Value = New Date(2025, 12, 1)
+            f.Datto.Value = New Date(2026, 12, 31)
+            For Each listing In {New String() {d.Id, "", ""}, New String() {d.Id, d.Osno, ""}, New String() {"", d.Osno, ""}, New String() {"", "", d.Slip}}
+                ShowListing(f, listing(0), listing(1), listing(2))
+                ' 2 carpets of 5x8 feet (40 square feet) at 10: 800, and no penalty to take off.
+                Dim r = f.ListView3.Items.Cast(Of ListViewItem)().Single(Function(x) x.SubItems.Count > 13 AndAlso x.SubItems(13).Text = d.Slip)
+                Assert.Equal("800", r.SubItems(10).Text)
+            Next
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub BalanceListingsOfALineDeletedFromItsSheetKeepTheirColumns()
             Dim d As New ReceivingData
             d.Received()
