@@ -286,6 +286,7 @@ Partial Public Class StockDetail
                 cmd2 = New MySqlCommand(strfin, con1)
                 cmd2.Parameters.AddWithValue("@osno", al_oscode(p))
                 dr = cmd2.ExecuteReader
+                Try
                 While (dr.Read)
                     lst.Items.Add(dr.GetValue(1))
                     If lst.Items.Count Mod 2 = 0 Then
@@ -347,8 +348,10 @@ Partial Public Class StockDetail
                     cAREA = 0
                     Label4.Text = "Total Pcs. : " & lst.Items.Count & ",     Actual Area : " & Format(totarea, "0.00") & "&(), " & "    Standerd Area : " & Format(totalstd, "0.00") & " ()"
                 End While
+                Finally
                 dr.Close()
                 con1.Close()
+                End Try
             End If
 
         Next

@@ -58,7 +58,8 @@ Partial Public Class StockDetail
             End If
 
         Catch ex As Exception
-            dtr.Close()
+            If dtr IsNot Nothing Then dtr.Close()
+            MsgBox(ex.Message)
         End Try
     End Function
 #End Region
@@ -174,7 +175,8 @@ Partial Public Class StockDetail
 
 
         Catch ex As Exception
-            dtr.Close()
+            If dtr IsNot Nothing Then dtr.Close()
+            MsgBox(ex.Message)
         End Try
 
     End Function

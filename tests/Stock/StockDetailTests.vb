@@ -128,6 +128,22 @@ Namespace Stock
         End Sub
 
         <Fact>
+        Public Sub SearchByShapeReportsARowItCannotRead()
+            Dim k = Key()
+            Db.Exec("insert into finishedstock values(@p0,@p1,@p2,'D1','7x9','Red',@p3,1,'F','No','','10/12/2026','0','1')", "O" & k, "A" & k, "Q" & k, "S" & k)
+            ' A carpet of the same shape with no colour.
+            Db.Exec("insert into finishedstock values(@p0,@p1,@p2,'D1','7x9',NULL,@p3,1,'F','No','','10/12/2026','0','1')", "O" & k, "B" & k, "Q" & k, "S" & k)
+            Dim f = Open(Of StockDetail)()
+            f.v1.SelectedItem = "shape"
+            f.h1.SelectedItem = "S" & k
+            Dialogs.Answer()
+            f.btnSearch.PerformClick()
+            Db.Exec("delete from finishedstock where baleno=@p0", "B" & k)
+            Assert.NotEqual("", Dialogs.Last())
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub WizardStepFourLoadsAgainAfterABlankValue()
             Dim k = Key()
             StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")
@@ -199,6 +215,30 @@ Namespace Stock
             StockData.WaitFor(Function() f.btnShowAll.Enabled)
             Db.Exec("delete from sortcarpetstring where baleno=@p0", "A" & k)
             Assert.NotEqual("", Dialogs.Last())
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub CollectionSearchWorksAfterAStockLoadStoppedAtAFinishingSize()
+            Dim k = Key()
+            StockData.Carpet("O" & k, "A" & k, "Q" & k, "D" & k, "Red")
+            Db.Exec("insert into finishingstock values(@p0,@p1,@p2,@p3,@p4,'Red','Rect',1,'F','No','','10/12/2026','0')", "O" & k, "B" & k, "Q" & k, "D" & k, "R" & k & "x8")
+            Db.Exec("insert into collection values(@p0,@p1,@p2,'5x8','Red','Rect')", "C" & k, "Q" & k, "D" & k)
+            Dim f = Open(Of StockDetail)()
+            f.Button1.PerformClick()
+            f.RadioButton2.Checked = True
+            f.cmbosno.Text = "O" & k
+            f.CheckBox4.Checked = True
+            ' The load stops at the finishing piece whose size has no number.
+            Try
+                f.Button5.PerformClick()
+            Catch ex As Exception
+            End Try
+            Db.Exec("delete from finishingstock where baleno=@p0", "B" & k)
+            f.v1.Text = "Collection No."
+            f.h1.Text = "C" & k
+            f.btnSearch.PerformClick()
+            Assert.Equal({"A" & k}, Listed(f))
             f.Close()
         End Sub
     End Class
