@@ -78,12 +78,12 @@ Public Class Buyer
             ListView1.Items(i).SubItems.Add(txtdesign.Text)
             ' Rates are stored as text with two decimals, for example "12.5" becomes "12.50".
             ' Convert.ToDecimal uses the current culture, and text it cannot parse ends in the
-            ' empty Catch with no message.
+            ' Catch, which takes the half-built row out again, with no message.
             ListView1.Items(i).SubItems.Add(Format(Convert.ToDecimal(txtrate.Text), "0.00"))
             ListView1.Items(i).SubItems.Add(txtlen.Text)
             i = i + 1
         Catch ex As Exception
-
+            ListView1.Items.RemoveAt(ListView1.Items.Count - 1)
         End Try
     End Function
 
@@ -359,7 +359,8 @@ Public Class Buyer
             Exit Sub
         End If
         Try
-            For Each ind In indx
+            ' Highest index first, so each removal leaves the indices still to remove in place.
+            For Each ind In indx.Cast(Of Integer).OrderByDescending(Function(x) x).ToArray()
                 ListView1.Items(ind).Remove()
                 ' Each removed row lowers i to keep it equal to the row count.
                 i = i - 1
@@ -382,15 +383,15 @@ Public Class Buyer
             Exit Function
         End If
         Try
-            ' Both tables are deleted by the code currently in txtbcode, the buyer row first and
-            ' its rates second.
+            ' Both tables are deleted by the code saved in txtbcod2 when the record was loaded, the
+            ' buyer row first and its rates second.
             str = "delete from buyer where bcode=@bcode"
             Dim cmd As New MySqlCommand(str, con)
-            cmd.Parameters.AddWithValue("@bcode", txtbcode.Text)
+            cmd.Parameters.AddWithValue("@bcode", txtbcod2.Text)
             cmd.ExecuteNonQuery()
             str = "delete from buyerrate where bcode=@bcode"
             Dim cmd2 As New MySqlCommand(str, con)
-            cmd2.Parameters.AddWithValue("@bcode", txtbcode.Text)
+            cmd2.Parameters.AddWithValue("@bcode", txtbcod2.Text)
             cmd2.ExecuteNonQuery()
             MsgBox("Record saved sucessfully", MsgBoxStyle.Information, "Saved")
             btnattechimages.Focus()

@@ -46,10 +46,13 @@ Public Class Test
 
 
             ' The output is always written as BMP, whatever extension the target name has. A
-            ' failed save goes to the default path instead.
+            ' failed save goes to the default path instead. The picture shown from the last save
+            ' is disposed first, as it keeps that file locked.
             Try
 
                 format = txtoutput.Text
+                If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
+                PictureBox2.Image = Nothing
                 img2.Save(format, Imaging.ImageFormat.Bmp)
             Catch ex As Exception
                 format = "D:\design\202.bmp"
@@ -69,6 +72,7 @@ Public Class Test
                     str2 = "D:\design\202.bmp"
                     img2 = img2.FromFile(str2)
                 End Try
+                img2.Dispose()
 
 
                 PictureBox2.Image = Drawing.Bitmap.FromFile(str2)

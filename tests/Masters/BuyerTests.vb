@@ -151,6 +151,46 @@ Namespace Masters
             f.Close()
         End Sub
 
+        Private Shared Function Rows(f As Buyer) As String()
+            Return f.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) String.Join(" ", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToArray()
+        End Function
+
+        <Fact>
+        Public Sub TheRateListSkipsARateThatIsNoNumberAndRemovesEverySelectedRow()
+            Dim f = NewBuyer()
+            AddRate(f, "Q1", "D1", "1..5", "F")
+            AddRate(f, "Q2", "D2", "20", "M")
+            AddRate(f, "Q3", "D3", "30", "F")
+            AddRate(f, "Q4", "D4", "40", "M")
+            Assert.Equal({"Q2 D2 20.00 M", "Q3 D3 30.00 F", "Q4 D4 40.00 M"}, Rows(f))
+            f.ListView1.Items(0).Selected = True
+            f.ListView1.Items(1).Selected = True
+            Dialogs.Answer()
+            f.btnremove.PerformClick()
+            Assert.Equal({"Q4 D4 40.00 M"}, Rows(f))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub DeleteRemovesTheLoadedBuyerEvenWhenItsCodeWasEdited()
+            Dim k = Key()
+            Dim other = Key()
+            Saved(k)
+            Saved(other)
+            TORVAVIK.components.Buyer_Id = "B" & k
+            TORVAVIK.components.Buyer_update = True
+            Dim f = Open(Of Buyer)()
+            f.txtbcode.Text = "B" & other
+            Dialogs.Answer("Yes", "OK")
+            f.btndelete.PerformClick()
+            Assert.Equal(0L, Db.Scalar("select count(*) from buyer where bcode=@p0", "B" & k))
+            Assert.Equal(0L, Db.Scalar("select count(*) from buyerrate where bcode=@p0", "B" & k))
+            Assert.Equal(1L, Db.Scalar("select count(*) from buyer where bcode=@p0", "B" & other))
+            Assert.Equal(2L, Db.Scalar("select count(*) from buyerrate where bcode=@p0", "B" & other))
+            f.btnclose.PerformClick()
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub ARateRowAddedAfterARemoveLeavesTheOtherRowsAlone()
             Dim k = Key()
