@@ -295,6 +295,7 @@ Partial Public Class Issuematerial
             ListView1save.Items(index_s).Text = cmbmaterial.Text
             ListView1save.Items(index_s).SubItems(1).Text = cmbsubmaterial.Text
             ListView1save.Items(index_s).SubItems(2).Text = txtqnty.Text
+            ListView1save.Items(index_s).SubItems(3).Text = txtremarks.Text
             btnAdd.Text = "&Add"
             ' Returns before focus moves, so after an update focus stays where it was.
             Exit Sub

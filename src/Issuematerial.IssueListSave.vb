@@ -27,6 +27,7 @@ Partial Public Class Issuematerial
                 Me.ListView1save.Items.Item(index_s).Text = cmbmaterial.Text
                 Me.ListView1save.Items.Item(index_s).SubItems(1).Text = cmbsubmaterial.Text
                 Me.ListView1save.Items.Item(index_s).SubItems(2).Text = txtqnty.Text
+                Me.ListView1save.Items.Item(index_s).SubItems(3).Text = txtremarks.Text
                 btnAdd.Text = "&Add"
                 Exit Sub
             End If

@@ -203,8 +203,8 @@ Partial Public Class Issueorder
                     orderRow.ReturnDate = returnDate
                     orderRow.OrderDate = recDate
                     orderRow.PONO = CStr(reader.GetValue(0))
-                    orderRow.GrossWeight = CDec(Format(reader.GetValue(7), "0.00"))
-                    orderRow.NetWeight = CDec(Format(reader.GetValue(8), "0.000"))
+                    orderRow.GrossWeight = CDec(Format(Val(reader.GetValue(7)), "0.00"))
+                    orderRow.NetWeight = CDec(Format(Val(reader.GetValue(8)), "0.000"))
                     orderRow.PersonAddress = contractorAddress
                     orderRow.Warp = warp
                     orderRow.PileHeight = pileHeight

@@ -93,9 +93,9 @@ Partial Public Class Issueorder
             hell = ""
             iinc = ""
 
-            ' Column 8 is weight. The sum over all received rows is the starting balance for
-            ' the material section.
-            finalrec = finalrec + ALEXT.GetValue(8)
+            ' Column 8 is weight, a blank one counting as 0. The sum over all received rows is
+            ' the starting balance for the material section.
+            finalrec = finalrec + Val(ALEXT.GetValue(8))
             ' con1 is closed on both paths of this Try because it is opened again further down
             ' for sheetdetails.
             con1.Open()
@@ -288,7 +288,7 @@ Partial Public Class Issueorder
                     ' Each row's GrossWeight is its penalty multiplied by its own area.
                     area = cAREA * ALEXT.GetDouble(2)
 
-                    qs1.GrossWeight = (Format(ALEXT.GetValue(7), "0.00")) * area
+                    qs1.GrossWeight = (Format(Val(ALEXT.GetValue(7)), "0.00")) * area
 
                     con2.Open()
                     Dim ggef As String = "select * from sheetdetails where quality=@quality and design=@design and siz=@siz"

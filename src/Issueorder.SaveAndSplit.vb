@@ -128,12 +128,13 @@ Partial Public Class Issueorder
 
                 ' Unit lookup uses column 14 as the order sheet number.
                 If CheckBox3.Checked = True Then
+                    Dim dr As MySqlDataReader = Nothing
                     Try
                         Dim der As String = ""
                         Dim str3 As String = "select len from ordersheet where osno=@osno"
                         Dim da As New MySqlCommand(str3, con)
                         da.Parameters.AddWithValue("@osno", list.Items(member_Index).SubItems(14).Text)
-                        Dim dr As MySqlDataReader = da.ExecuteReader
+                        dr = da.ExecuteReader
                         While dr.Read()
                             der = dr.GetString(0)
                         End While
@@ -157,7 +158,7 @@ Partial Public Class Issueorder
                             der = "Piece"
                         End If
                     Catch ex As Exception
-
+                        If dr IsNot Nothing Then dr.Close()
                     End Try
                 End If
             Next

@@ -231,6 +231,24 @@ Namespace Materials
         End Sub
 
         <Fact>
+        Public Sub UpdatingAListedRowKeepsItsNewShadeNo()
+            Dim k = Key()
+            Db.Exec("insert into materials(material,submaterial,quantity,type) values(@p0,'S1','50','Kg.')", "Y" & k)
+            Dim f = IssueTo(k)
+            f.cmbmaterial.Text = "Y" & k
+            f.cmbsubmaterial.Text = "S1"
+            f.txtqnty.Text = "12"
+            f.txtremarks.Text = "L1"
+            f.btnAdd.PerformClick()
+            f.ListView1save.Items(0).Selected = True
+            Handler(f, "ListView1save_MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            f.txtremarks.Text = "L2"
+            f.btnAdd.PerformClick()
+            Assert.Equal("L2", f.ListView1save.Items(0).SubItems(3).Text)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub AnOrderRequirementPickedFromTheListIsIssued()
             Dim k = Key()
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','5.0X8.0')", "C" & k, "OS" & k, "SL" & k)

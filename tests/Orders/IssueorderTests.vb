@@ -435,12 +435,12 @@ Namespace Orders
         End Sub
 
         <Fact>
-        Public Sub TheJobCardShowsTheCardsPaymentOnEachCarpet()
+        Public Sub TheJobCardShowsTheCardsPaymentAndThePenaltyOfEachCarpet()
             Dim k = OrderSheet()
             Db.Exec("insert into issueorder(id,osno,dat,quantity,tno,slipno,len,startbale,endbale,dd,paymode) values(@p0,@p1,'01/03/2026',2,'1',@p2,'F','1','2','01/04/2026','F')", "W" & k, "O" & k, "S" & k)
-            ' Two carpets received; 300 paid on the card.
-            For Each b In {"1", "2"}
-                Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'1','01/04/2026','CH1','1','0','---','12','5.0X8.0','01/04/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k, b)
+            ' Two carpets received, the second with its penalty and weight boxes cleared; 300 paid on the card.
+            For Each c In {New String() {"1", "5", "12"}, New String() {"2", "", ""}}
+                Db.Exec("insert into recieved(id,osno,slipno,baleno,tno,ddat,challan,quantity,penalty,remarks,weight,recievedsiz,recdate,len,comm,tar,fere) values(@p0,@p1,@p2,@p3,'1','01/04/2026','CH1','1',@p4,'---',@p5,'5.0X8.0','01/04/2026','F','1','0','0')", "W" & k, "O" & k, "S" & k, c(0), c(1), c(2))
             Next
             Db.Exec("insert into payments values ('01/04/2026','D1','By Cash','300',@p0,@p1,'','Weaving ','01/04/2026')", "W" & k, "S" & k)
             Dim f = Open(Of Issueorder)()
@@ -451,6 +451,8 @@ Namespace Orders
             Dim viewer = TORVAVIK.My.MyProject.Forms.frmVendorOrdersheetIssueOrder
             Dim rows = CType(viewer.repVendorOrderSheetBindingSource.DataSource, List(Of repVendorOrderSheet))
             Assert.Equal({300D, 300D}, rows.Select(Function(r) r.NetWeight).ToArray())
+            ' Penalty times the area of 40 sq. ft., a blank one as 0.
+            Assert.Equal({200D, 0D}, rows.OrderBy(Function(r) r.Color).Select(Function(r) r.GrossWeight).ToArray())
             viewer.Close()
             f.Close()
         End Sub
