@@ -414,23 +414,23 @@ Partial Public Class Invice
             If Pac_No = "" Then
                 MsgBox("Please select Invoice No in the List")
             Else
-                ' Insurance, freight and discount may be left empty; a non-numeric entry is
-                ' cleared and nothing is generated.
-                If TextBox3.Text <> "" Then
+                ' Insurance, freight and discount may be left empty unless ticked; a non-numeric
+                ' entry is cleared and nothing is generated.
+                If TextBox3.Text <> "" Or CheckBox3.Checked Then
                     If IsNumeric(TextBox3.Text) = False Then
                         MsgBox("Insurance Amount Should be in Numerics Only")
                         TextBox3.Text = ""
                         Exit Sub
                     End If
                 End If
-                If TextBox2.Text <> "" Then
+                If TextBox2.Text <> "" Or CheckBox2.Checked Then
                     If IsNumeric(TextBox2.Text) = False Then
                         MsgBox("Freight Amount Should be in Numerics Only")
                         TextBox2.Text = ""
                         Exit Sub
                     End If
                 End If
-                If TextBox1.Text <> "" Then
+                If TextBox1.Text <> "" Or CheckBox1.Checked Then
                     If IsNumeric(TextBox1.Text) = False Then
                         MsgBox("Discount Amount Should be in Numerics Only")
                         TextBox1.Text = ""

@@ -421,9 +421,9 @@ Partial Public Class Invice_new
             Exit Sub
         End If
 
-        ' An empty box passes. A value that is not numeric clears the box and stops before the
-        ' invoice is built.
-        If Not TextBox3.Text = "" Then
+        ' An empty box passes unless ticked. A value that is not numeric clears the box and stops
+        ' before the invoice is built.
+        If Not TextBox3.Text = "" Or CheckBox3.Checked Then
 
             If Not IsNumeric(TextBox3.Text) Then
                 MsgBox("Insurance Amount Should be in Numerics Only")
@@ -432,7 +432,7 @@ Partial Public Class Invice_new
                 Exit Sub
             End If
         End If
-        If Not TextBox2.Text = "" Then
+        If Not TextBox2.Text = "" Or CheckBox2.Checked Then
             If Not IsNumeric(TextBox2.Text) Then
                 MsgBox("Freight Amount Should be in Numerics Only")
                 TextBox2.Text = ""
@@ -440,7 +440,7 @@ Partial Public Class Invice_new
                 Exit Sub
             End If
         End If
-        If Not TextBox1.Text = "" Then
+        If Not TextBox1.Text = "" Or CheckBox1.Checked Then
             If Not IsNumeric(TextBox1.Text) Then
                 MsgBox("Discount Amount Should be in Numerics Only")
                 TextBox1.Text = ""

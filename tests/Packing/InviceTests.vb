@@ -76,6 +76,31 @@ Namespace Packing
             f.Close()
         End Sub
 
+        ' A ticked discount whose amount is cleared is asked for on both screens, and no invoice is made.
+        <Fact>
+        Public Sub AsksForTheAmountOfATickedAdjustment()
+            Dim k = Key()
+            PakingListTests.Saved("PL" & k, "B" & k, "A" & k)
+            Dim f = OpenOn("PL" & k)
+            f.CheckBox1.Checked = True
+            f.TextBox1.Text = ""
+            f.RadioButton4.Checked = True
+            Dialogs.Answer("OK")
+            f.Button4.PerformClick()
+            Assert.Equal("Discount Amount Should be in Numerics Only", Dialogs.Last())
+            f.Close()
+            Dim g = Open(Of Invice_new)()
+            g.ListView2.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = "PL" & k).Selected = True
+            g.Button1.PerformClick()
+            g.CheckBox1.Checked = True
+            g.TextBox1.Text = ""
+            Dialogs.Answer("OK")
+            g.Button4.PerformClick()
+            Assert.Equal("Discount Amount Should be in Numerics Only", Dialogs.Last())
+            Assert.Equal("", Report("Invoice_"))
+            g.Close()
+        End Sub
+
         <Fact>
         Public Sub RecordsTheAreaOfAPackingCumInvoice()
             Dim k = Key()
