@@ -144,32 +144,32 @@ Partial Public Class finishingProcess
                 ' column 10. Both paths add exactly two subitems, which keeps subitems 8 to 12 at
                 ' fixed positions for the reads below.
                 If baletype = "BINDING" Then
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
                     ' For these four baletype values TextBox6 takes stage column 11, the same
                     ' value as subitem 7.
-                    TextBox6.Text = rdr1.GetString(11)
+                    TextBox6.Text = "" & rdr1.GetValue(11)
                 ElseIf baletype = "KHATTI" Then
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                    TextBox6.Text = rdr1.GetString(11)
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                    TextBox6.Text = "" & rdr1.GetValue(11)
                 ElseIf baletype = "THOKAI" Then
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                    TextBox6.Text = rdr1.GetString(11)
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                    TextBox6.Text = "" & rdr1.GetValue(11)
                 ElseIf baletype = "REPAIR" Then
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                    TextBox6.Text = rdr1.GetString(11)
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                    TextBox6.Text = "" & rdr1.GetValue(11)
                 Else
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
                     ' TextBox6 gets stage column 10 as read, before the empty-size test can
                     ' replace the list cell with "0".
-                    TextBox6.Text = rdr1.GetString(10)
+                    TextBox6.Text = "" & rdr1.GetValue(10)
                     ' In VB, comparing a string with = Nothing is also True for "", so the first
-                    ' and last tests accept the same values. "--" is treated as no size as well.
-                    ' Or does not short-circuit, so all three GetString calls run.
-                    If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                    ' and last tests accept the same values. "--" and a NULL size, read as "", are
+                    ' treated as no size as well. Or does not short-circuit, so all three reads run.
+                    If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                         ' This overwrites the size cell just added at index 6 with "0". TextBox6
                         ' was set one line earlier and keeps the original "--" or "".
                         Me.ListView2.Items(irec).SubItems(6).Text = "0"
@@ -215,10 +215,10 @@ Partial Public Class finishingProcess
                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                 Me.ListView2.Items(irec).SubItems.Add(baletype)
-                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
+                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
                 ' TextBox4 shows stage column 15, the same value as subitem 12 of the row just
                 ' added.
-                TextBox4.Text = rdr1.GetValue(15)
+                TextBox4.Text = "" & rdr1.GetValue(15)
                 TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                 TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                 ' i counts the rows this stage added and decides whether the next table is
@@ -302,18 +302,18 @@ Partial Public Class finishingProcess
                 ' As in tables 1 and 3 to 10, BINDING, KHATTI, THOKAI and REPAIR take the
                 ' two-column path here.
                 If baletype = "BINDING" Then
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                    TextBox6.Text = rdr1.GetString(11)
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                    TextBox6.Text = "" & rdr1.GetValue(11)
                 ElseIf baletype = "KHATTI" Or baletype = "THOKAI" Or baletype = "REPAIR" Then
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                    TextBox6.Text = rdr1.GetString(11)
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                    TextBox6.Text = "" & rdr1.GetValue(11)
                 Else
 
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                    TextBox6.Text = rdr1.GetString(10)
-                    If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                    TextBox6.Text = "" & rdr1.GetValue(10)
+                    If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                         Me.ListView2.Items(irec).SubItems(6).Text = "0"
                         cAREA = "0"
 
@@ -351,8 +351,8 @@ Partial Public Class finishingProcess
                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                 Me.ListView2.Items(irec).SubItems.Add(baletype)
-                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                TextBox4.Text = rdr1.GetValue(15)
+                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                TextBox4.Text = "" & rdr1.GetValue(15)
                 TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                 TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                 i = i + 1
@@ -421,26 +421,26 @@ Partial Public Class finishingProcess
                     Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                     Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                     If baletype = "BINDING" Then
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                        TextBox6.Text = rdr1.GetString(11)
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                        TextBox6.Text = "" & rdr1.GetValue(11)
                     ElseIf baletype = "KHATTI" Then
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                        TextBox6.Text = rdr1.GetString(11)
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                        TextBox6.Text = "" & rdr1.GetValue(11)
                     ElseIf baletype = "THOKAI" Then
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                        TextBox6.Text = rdr1.GetString(11)
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                        TextBox6.Text = "" & rdr1.GetValue(11)
                     ElseIf baletype = "REPAIR" Then
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                        TextBox6.Text = rdr1.GetString(11)
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                        TextBox6.Text = "" & rdr1.GetValue(11)
                     Else
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                        TextBox6.Text = rdr1.GetString(10)
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                        TextBox6.Text = "" & rdr1.GetValue(10)
 
-                        If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                        If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                             Me.ListView2.Items(irec).SubItems(6).Text = "0"
                             cAREA = "0"
 
@@ -474,8 +474,8 @@ Partial Public Class finishingProcess
                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                     Me.ListView2.Items(irec).SubItems.Add(baletype)
-                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                    TextBox4.Text = rdr1.GetValue(15)
+                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                    TextBox4.Text = "" & rdr1.GetValue(15)
                     TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                     TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                     i = i + 1
@@ -542,26 +542,26 @@ Partial Public Class finishingProcess
                         Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                         Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                         If baletype = "BINDING" Then
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                            TextBox6.Text = rdr1.GetString(11)
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                            TextBox6.Text = "" & rdr1.GetValue(11)
                         ElseIf baletype = "KHATTI" Then
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                            TextBox6.Text = rdr1.GetString(11)
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                            TextBox6.Text = "" & rdr1.GetValue(11)
                         ElseIf baletype = "THOKAI" Then
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                            TextBox6.Text = rdr1.GetString(11)
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                            TextBox6.Text = "" & rdr1.GetValue(11)
                         ElseIf baletype = "REPAIR" Then
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                            TextBox6.Text = rdr1.GetString(11)
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                            TextBox6.Text = "" & rdr1.GetValue(11)
                         Else
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                            TextBox6.Text = rdr1.GetString(10)
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                            TextBox6.Text = "" & rdr1.GetValue(10)
 
-                            If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                            If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                                 Me.ListView2.Items(irec).SubItems(6).Text = "0"
                                 cAREA = "0"
 
@@ -595,8 +595,8 @@ Partial Public Class finishingProcess
                         Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                         Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                         Me.ListView2.Items(irec).SubItems.Add(baletype)
-                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                        TextBox4.Text = rdr1.GetValue(15)
+                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                        TextBox4.Text = "" & rdr1.GetValue(15)
                         TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                         TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                         i = i + 1
@@ -663,26 +663,26 @@ Partial Public Class finishingProcess
                             Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                             Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                             If baletype = "BINDING" Then
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                TextBox6.Text = rdr1.GetString(11)
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                TextBox6.Text = "" & rdr1.GetValue(11)
                             ElseIf baletype = "KHATTI" Then
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                TextBox6.Text = rdr1.GetString(11)
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                TextBox6.Text = "" & rdr1.GetValue(11)
                             ElseIf baletype = "THOKAI" Then
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                TextBox6.Text = rdr1.GetString(11)
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                TextBox6.Text = "" & rdr1.GetValue(11)
                             ElseIf baletype = "REPAIR" Then
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                TextBox6.Text = rdr1.GetString(11)
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                TextBox6.Text = "" & rdr1.GetValue(11)
                             Else
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                TextBox6.Text = rdr1.GetString(10)
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                TextBox6.Text = "" & rdr1.GetValue(10)
 
-                                If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                                If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                                     Me.ListView2.Items(irec).SubItems(6).Text = "0"
                                     cAREA = "0"
                                     If rdr1.GetValue(4) = "M" Then
@@ -713,8 +713,8 @@ Partial Public Class finishingProcess
                             Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                             Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                             Me.ListView2.Items(irec).SubItems.Add(baletype)
-                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                            TextBox4.Text = rdr1.GetValue(15)
+                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                            TextBox4.Text = "" & rdr1.GetValue(15)
                             TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                             TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                             i = i + 1
@@ -780,25 +780,25 @@ Partial Public Class finishingProcess
                                 Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                                 Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                                 If baletype = "BINDING" Then
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                    TextBox6.Text = rdr1.GetString(11)
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                 ElseIf baletype = "KHATTI" Then
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                    TextBox6.Text = rdr1.GetString(11)
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                 ElseIf baletype = "THOKAI" Then
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                    TextBox6.Text = rdr1.GetString(11)
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                 ElseIf baletype = "REPAIR" Then
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                    TextBox6.Text = rdr1.GetString(11)
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                 Else
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                    TextBox6.Text = rdr1.GetString(10)
-                                    If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                    TextBox6.Text = "" & rdr1.GetValue(10)
+                                    If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                                         Me.ListView2.Items(irec).SubItems(6).Text = "0"
                                         cAREA = "0"
                                         If rdr1.GetValue(4) = "M" Then
@@ -829,8 +829,8 @@ Partial Public Class finishingProcess
                                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                                 Me.ListView2.Items(irec).SubItems.Add(baletype)
-                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                                TextBox4.Text = rdr1.GetValue(15)
+                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                                TextBox4.Text = "" & rdr1.GetValue(15)
                                 TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                                 TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                                 i = i + 1
@@ -896,25 +896,25 @@ Partial Public Class finishingProcess
                                     Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                                     Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                                     If baletype = "BINDING" Then
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                        TextBox6.Text = rdr1.GetString(11)
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                        TextBox6.Text = "" & rdr1.GetValue(11)
                                     ElseIf baletype = "KHATTI" Then
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                        TextBox6.Text = rdr1.GetString(11)
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                        TextBox6.Text = "" & rdr1.GetValue(11)
                                     ElseIf baletype = "THOKAI" Then
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                        TextBox6.Text = rdr1.GetString(11)
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                        TextBox6.Text = "" & rdr1.GetValue(11)
                                     ElseIf baletype = "REPAIR" Then
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                        TextBox6.Text = rdr1.GetString(11)
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                        TextBox6.Text = "" & rdr1.GetValue(11)
                                     Else
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                        TextBox6.Text = rdr1.GetString(10)
-                                        If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                        TextBox6.Text = "" & rdr1.GetValue(10)
+                                        If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                                             Me.ListView2.Items(irec).SubItems(6).Text = "0"
                                             cAREA = "0"
                                             If rdr1.GetValue(4) = "M" Then
@@ -942,8 +942,8 @@ Partial Public Class finishingProcess
                                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                                     Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                                     Me.ListView2.Items(irec).SubItems.Add(baletype)
-                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                                    TextBox4.Text = rdr1.GetValue(15)
+                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                                    TextBox4.Text = "" & rdr1.GetValue(15)
                                     TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                                     TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                                     i = i + 1
@@ -1010,25 +1010,25 @@ Partial Public Class finishingProcess
                                         Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                                         Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                                         If baletype = "BINDING" Then
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                            TextBox6.Text = rdr1.GetString(11)
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                            TextBox6.Text = "" & rdr1.GetValue(11)
                                         ElseIf baletype = "KHATTI" Then
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                            TextBox6.Text = rdr1.GetString(11)
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                            TextBox6.Text = "" & rdr1.GetValue(11)
                                         ElseIf baletype = "THOKAI" Then
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                            TextBox6.Text = rdr1.GetString(11)
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                            TextBox6.Text = "" & rdr1.GetValue(11)
                                         ElseIf baletype = "REPAIR" Then
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                            TextBox6.Text = rdr1.GetString(11)
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                            TextBox6.Text = "" & rdr1.GetValue(11)
                                         Else
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                            TextBox6.Text = rdr1.GetString(10)
-                                            If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                            TextBox6.Text = "" & rdr1.GetValue(10)
+                                            If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                                                 Me.ListView2.Items(irec).SubItems(6).Text = "0"
                                                 cAREA = "0"
                                                 If rdr1.GetValue(4) = "M" Then
@@ -1059,8 +1059,8 @@ Partial Public Class finishingProcess
                                         Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                                         Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                                         Me.ListView2.Items(irec).SubItems.Add(baletype)
-                                        Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                                        TextBox4.Text = rdr1.GetValue(15)
+                                        Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                                        TextBox4.Text = "" & rdr1.GetValue(15)
                                         TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                                         TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                                         i = i + 1
@@ -1127,25 +1127,25 @@ Partial Public Class finishingProcess
                                             Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                                             Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                                             If baletype = "BINDING" Then
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                TextBox6.Text = rdr1.GetString(11)
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                TextBox6.Text = "" & rdr1.GetValue(11)
                                             ElseIf baletype = "KHATTI" Then
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                TextBox6.Text = rdr1.GetString(11)
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                TextBox6.Text = "" & rdr1.GetValue(11)
                                             ElseIf baletype = "THOKAI" Then
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                TextBox6.Text = rdr1.GetString(11)
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                TextBox6.Text = "" & rdr1.GetValue(11)
                                             ElseIf baletype = "REPAIR" Then
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                TextBox6.Text = rdr1.GetString(11)
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                TextBox6.Text = "" & rdr1.GetValue(11)
                                             Else
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                TextBox6.Text = rdr1.GetString(10)
-                                                If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                TextBox6.Text = "" & rdr1.GetValue(10)
+                                                If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                                                     Me.ListView2.Items(irec).SubItems(6).Text = "0"
                                                     cAREA = "0"
                                                     If rdr1.GetValue(4) = "M" Then
@@ -1175,8 +1175,8 @@ Partial Public Class finishingProcess
                                             Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                                             Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                                             Me.ListView2.Items(irec).SubItems.Add(baletype)
-                                            Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                                            TextBox4.Text = rdr1.GetValue(15)
+                                            Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                                            TextBox4.Text = "" & rdr1.GetValue(15)
                                             TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                                             TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                                             i = i + 1
@@ -1242,25 +1242,25 @@ Partial Public Class finishingProcess
                                                 Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(3))
                                                 Me.ListView2.Items(irec).SubItems.Add(rdr2.GetValue(5))
                                                 If baletype = "BINDING" Then
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                    TextBox6.Text = rdr1.GetString(11)
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                                 ElseIf baletype = "KHATTI" Then
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                    TextBox6.Text = rdr1.GetString(11)
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                                 ElseIf baletype = "THOKAI" Then
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                    TextBox6.Text = rdr1.GetString(11)
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                                 ElseIf baletype = "REPAIR" Then
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(11))
-                                                    TextBox6.Text = rdr1.GetString(11)
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(11))
+                                                    TextBox6.Text = "" & rdr1.GetValue(11)
                                                 Else
-                                                    Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(10))
-                                                    TextBox6.Text = rdr1.GetString(10)
-                                                    If rdr1.GetString(10) = Nothing Or rdr1.GetString(10) = "--" Or rdr1.GetString(10) = "" Then
+                                                    Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(10))
+                                                    TextBox6.Text = "" & rdr1.GetValue(10)
+                                                    If ("" & rdr1.GetValue(10)) = Nothing Or ("" & rdr1.GetValue(10)) = "--" Or ("" & rdr1.GetValue(10)) = "" Then
                                                         Me.ListView2.Items(irec).SubItems(6).Text = "0"
                                                         cAREA = "0"
                                                         If rdr1.GetValue(4) = "M" Then
@@ -1290,8 +1290,8 @@ Partial Public Class finishingProcess
                                                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(4))
                                                 Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(12))
                                                 Me.ListView2.Items(irec).SubItems.Add(baletype)
-                                                Me.ListView2.Items(irec).SubItems.Add(rdr1.GetValue(15))
-                                                TextBox4.Text = rdr1.GetValue(15)
+                                                Me.ListView2.Items(irec).SubItems.Add("" & rdr1.GetValue(15))
+                                                TextBox4.Text = "" & rdr1.GetValue(15)
                                                 TextBox2.Text = Me.ListView2.Items(irec).SubItems(8).Text
                                                 TextBox5.Text = ListView2.Items(irec).SubItems(10).Text
                                                 i = i + 1

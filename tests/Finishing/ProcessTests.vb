@@ -260,9 +260,8 @@ Namespace Finishing
             f.Close()
         End Sub
 
-        <Fact>
-        Public Sub TheOldFinishingScreenIssuesAStockCarpetInStockAtTheProcess()
-            Dim k = Key()
+        ''' <summary>Issues a raw stock carpet to a new finishing type on the old finishing screen; returns the type's table.</summary>
+        Private Shared Function IssuedOnTheOldScreen(k As String) As String
             Dim tbl = FinData.NewType("T" & k)
             Db.Exec("insert into rawstock values(@p0,@p1,@p2,'D','5x8','RED','RECT','1','F','NO','R','01/01/2025',0)", "OS" & k, "B" & k, "Q" & k)
             Dim f = Open(Of TORVAVIK.finishing)()
@@ -285,7 +284,28 @@ Namespace Finishing
             f.btnIssue.PerformClick()
             wait(Function() Not f.bgLoadData.IsBusy)
             Assert.Equal("Stock(s) issued to T" & k & " Successfully.", Dialogs.Seen.Single())
+            f.Close()
+            Return tbl
+        End Function
+
+        <Fact>
+        Public Sub TheOldFinishingScreenIssuesAStockCarpetInStockAtTheProcess()
+            Dim k = Key()
+            Dim tbl = IssuedOnTheOldScreen(k)
             Assert.Equal({"1", "4", "30"}, Db.Rows("select instock, challan, rate1 from " & tbl & " where baleno=@p0", "B" & k).Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+        End Sub
+
+        <Fact>
+        Public Sub ACarpetIssuedOnTheOldScreenIsListedForReceiving()
+            Dim k = Key()
+            IssuedOnTheOldScreen(k)
+            Dim f = Open(Of finishingProcess)()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.ComboBox2.Text = "B" & k
+            Dialogs.Answer()
+            Handler(f, "ComboBox2_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Empty(Dialogs.Seen)
+            Assert.Equal({"B" & k, "Q" & k, "0"}, f.ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) {i.Text, i.SubItems(3).Text, i.SubItems(6).Text}).Single())
             f.Close()
         End Sub
 
