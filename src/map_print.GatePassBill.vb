@@ -839,7 +839,7 @@ Partial Public Class map_print
                 osheet.Cells(row, 6) = ar_tqty
                 osheet.Cells(row, 7) = ar_weight
                 T_b_c = T_b_c + ar_tqty
-                GtqtuyAMT = Tot_ctn
+                GtqtuyAMT = GtqtuyAMT + Tot_ctn
             End If
             gweight = gweight + ar_weight
             Tot_ctn = 0 : ar_tqty = 0 : ar_weight = 0
@@ -1050,7 +1050,7 @@ Partial Public Class map_print
                 osheet.Cells(row, 6) = ar_tqty
                 osheet.Cells(row, 7) = ar_weight
                 T_b_c = T_b_c + ar_tqty
-                GtqtuyAMT = Tot_ctn
+                GtqtuyAMT = GtqtuyAMT + Tot_ctn
             End If
             ' G.Total sits on row 62. Net is the grand amount minus balpra, which holds the
             ' payments listed in the loop section.

@@ -41,7 +41,7 @@ Partial Public Class map_print
             cmbbilno.Focus()
             Exit Sub
         End If
-        If txtAmt.Text = Nothing Then
+        If txtAmt.Text = Nothing Or Not IsNumeric(txtAmt.Text) Then
             MsgBox("Please Fill the Value in Amount Field", MsgBoxStyle.Information, "Selection Error")
             txtAmt.Focus()
             Exit Sub

@@ -311,10 +311,10 @@ Lp:
                                 ' Example: 12.3456 becomes 12.35.
                                 cArea = Format(cArea, "0.00")
                                 ar = ar + cArea
-                                ' A unit of "Pcs" in column 14 is charged on the piece count pcs
-                                ' instead of on area.
+                                ' A piece whose unit in column 14 is "Pcs" is charged the rate
+                                ' once instead of on area.
                                 If reader1.GetString(14) = "Pcs" Then
-                                    am = am + pcs * rate1(j)
+                                    am = am + rate1(j)
                                 Else
                                     am = am + cArea * rate1(j)
                                 End If

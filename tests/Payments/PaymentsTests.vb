@@ -398,6 +398,24 @@ Namespace Payments
         End Sub
 
         <Fact>
+        Public Sub MapPrintBillsPiecesCountedByThePieceAtTheRateEach()
+            Dim k = Key()
+            ' Gate pass G<k>: three carpets of quality Q<k> paid by the piece at 100.
+            For i = 1 To 3
+                Db.Exec("insert into wasrec values (@p0,@p1,@p2,'OS1','Addr',@p3,'D1','Red','5x8','1','100','1','B1','S1','Pcs','ok','C1')", DayText, "G" & k, "W" & k, "Q" & k)
+            Next
+            Dim f = Open(Of TORVAVIK.map_print)()
+            f.RadioButton1.Checked = True
+            f.cmbnam.Text = "W" & k
+            f.cmbbilno.Text = "G" & k
+            f.Button1.PerformClick()
+            Dim rows = Report("Fin_Bill_").Split(ControlChars.Lf)
+            Assert.Equal({"3", " Q" & k, "100"}, rows(9).Split(ControlChars.Tab).Skip(2).Take(3).ToArray())
+            Assert.Equal("300.00", rows(9).Split(ControlChars.Tab)(6))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub MapPrintShowsTheWeavingBalance()
             Dim k = Key()
             ' Carpet C<k> of order O<k> was bought and has no receipt yet.
@@ -496,14 +514,18 @@ Namespace Payments
         End Sub
 
         <Fact>
-        Public Sub MapPrintSavesNoPaymentOfTheListWhenOneIsRefused()
+        Public Sub MapPrintListsNoPaymentWithoutANumberAndSavesNoneOfTheListWhenOneIsRefused()
             Dim k = Key()
             Dim f = Open(Of TORVAVIK.map_print)()
             f.Panel1.Visible = True
             f.cmbnam.Text = "W" & k
             f.cmbbilno.Text = "G" & k
-            f.txtAmt.Text = "400"
             f.txtDdno.Text = "V" & k
+            f.txtAmt.Text = "400/-"
+            f.Button7.PerformClick()
+            Assert.Equal("Please Fill the Value in Amount Field", Dialogs.Last())
+            Assert.Equal(0, f.listPayEntry.Items.Count)
+            f.txtAmt.Text = "400"
             f.Button7.PerformClick()
             ' The second payment's remark is longer than the column's 255 characters, which the
             ' server refuses in strict mode, set here for this save alone.
@@ -592,6 +614,8 @@ Namespace Payments
             Dim rows = CType(f.BindingSource.DataSource, List(Of TORVAVIK.map_class)).Where(Function(r) r.Quality <> "Payment")
             Assert.Equal({"C" & k}, rows.Select(Function(r) r.Type).ToArray())
             f.Close()
+            ' A blank bill number sorts first and ends every name's bill list, so it goes again.
+            Db.Exec("delete from wasrec where gpno is null and id=@p0", "W" & k)
         End Sub
 
         <Fact>
